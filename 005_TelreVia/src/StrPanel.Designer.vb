@@ -1,0 +1,20 @@
+Partial Class StrPanel
+    Inherits System.Windows.Forms.Panel
+
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overrides Sub Dispose(
+       ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        'StrPanel
+    End Sub
+
+End Class

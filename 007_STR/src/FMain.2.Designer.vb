@@ -1,0 +1,55 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TS1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoNuevoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DatosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpcionesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CalcularMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimirMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DimensionarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AyudaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoAbrirMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoGrabarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoGrabarComoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparadorCerrar As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ArchivoCerrarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparadorConfiguracion As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ArchivoConfiguracionMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ArchivoEditarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ArchivoUltimo1MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoUltimo2MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoUltimo3MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoUltimo4MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchivoUltimo5MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ArchivoSalirMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuAbrir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CalculoElasticoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CalculoPDeltaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CalculoLineasInfluenciaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PreferenciasMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents LInfo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TS2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSL_NombreProyecto As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents MenuGrabar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SEP_Archivo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SEP_Proyecto As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImprimirTextosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimirGraficosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportarResultadosArchivoSeparador As ToolStripSeparator
+    Friend WithEvents ExportarResultadosAArchivoMenuItem As ToolStripMenuItem
+    Friend WithEvents SEP_Impresora As ToolStripSeparator
+    Friend WithEvents HormigonMenuItem As ToolStripMenuItem
+    Friend WithEvents AceroMenuItem As ToolStripMenuItem
+    Friend WithEvents MostrarAyudaMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents WebStrMenuItem As ToolStripMenuItem
+End Class

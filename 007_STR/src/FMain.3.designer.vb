@@ -1,0 +1,51 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AcercaDeSTRMenuItem As ToolStripMenuItem
+    Friend WithEvents GeneraciónAutomáticaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents PropiedadesDeSeccionesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PropiedadesDeMaterialesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NudosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DatosNudosCoordenadasMenuItem As ToolStripMenuItem
+    Friend WithEvents DesplazarSelecciónToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BarrasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpcionesEscalaMenuItem As ToolStripMenuItem
+    Friend WithEvents ResultadosMatricialSeparador As ToolStripSeparator
+    Friend WithEvents ResultadosMatricialMenuItem As ToolStripMenuItem
+    Friend WithEvents TSL_Hipotesis As ToolStripLabel
+    Friend WithEvents CoHipotesisTipo As ToolStripComboBox
+    Friend WithEvents TSL_NumHipotesis As ToolStripLabel
+    Friend WithEvents CoHipotesisNumero As ToolStripComboBox
+    Friend WithEvents BHipotesisPropiedades As ToolStripButton
+    Friend WithEvents SeparadorInfo As ToolStripSeparator
+    Friend WithEvents AlinearNudosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RaP_Barras As RadioButton
+    Friend WithEvents RaP_Nudos As RadioButton
+    Friend WithEvents RaP_Cargas As RadioButton
+    Friend WithEvents RaP_Apoyos As RadioButton
+    Friend WithEvents SplitPanelIzda As SplitContainer
+    Friend WithEvents PanelIzdaSup As Panel
+    Friend WithEvents Splitter1 As Splitter
+    Friend WithEvents VentanaMenuItem As ToolStripMenuItem
+    Friend WithEvents MostrarPanelIzquierdoMenuItem As ToolStripMenuItem
+    Friend WithEvents BP_Nudos As Button
+    Friend WithEvents BP_Cargas As Button
+    Friend WithEvents BP_Apoyos As Button
+    Friend WithEvents BP_Barras As Button
+    Friend WithEvents BPanelIzqCerrar As Button
+    Friend WithEvents DatosCargasMenuItem As ToolStripMenuItem
+    Friend WithEvents CargasEnNudosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CargasEnBarrasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents CargasDebidasAPretensadoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GenerarCargasDePesoPropioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EstadosDeCargaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HerramientasMenuItem As ToolStripMenuItem
+    Friend WithEvents CalculadoraToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents BorrarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarNudosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarNudosSeleccionadosMenu As ToolStripMenuItem
+    Friend WithEvents BorrarNudosPorNumeroMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpcionesDesplazarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS_CargasNudos As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_PX As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_PY As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_PZ As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_MX As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_MY As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_MZ As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_CargarSelNudos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents IntercambiarNumeracionEntreDosNudosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RenumerarNudosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApoyosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeleccionarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelNudoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelNumBarraMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelGrupoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelPorSeccionMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelPorMaterialMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelPlanoXYMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelPlanoXZMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelPlanoYZMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelBarrasConValoresMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelBarrasPorNombreMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelTodoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnularSeleccionMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AnularSelNudosMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnularSelBarrasMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnularSelGrupoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnularSelTodoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopiarSelGraficamenteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopiarSelNumericamenteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarBarrasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarApoyosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarHipotesisActualMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarBarrasPorNumeroMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarBarrasSeleccionadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarCargasSelEstadoActualMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator36 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VistasMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GuardarVistaActualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

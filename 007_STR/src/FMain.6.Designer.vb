@@ -1,0 +1,52 @@
+Partial Class FMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BarrasAsignarNombreEjesMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator43 As ToolStripSeparator
+    Friend WithEvents BarrasIntercambiarNumeroMenuItem As ToolStripMenuItem
+    Friend WithEvents RenumerarBarrasMenuItem As ToolStripMenuItem
+    Friend WithEvents SeparadorInfoNudo As ToolStripSeparator
+    Friend WithEvents TSL_InfoNudo As ToolStripLabel
+    Friend WithEvents SeparadorInfoBarra As ToolStripSeparator
+    Friend WithEvents TSL_InfoBarra As ToolStripLabel
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents GuardarDibujoComoMapaDeBitsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TSPB As ToolStripProgressBar
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents TS_Cargas As ToolStrip
+    Friend WithEvents TSB_Estados As ToolStripButton
+    Friend WithEvents ToolStripSeparator22 As ToolStripSeparator
+    Friend WithEvents TSB_CargasNudos As ToolStripButton
+    Friend WithEvents TSB_CargasBarras As ToolStripButton
+    Friend WithEvents ToolStripSeparator23 As ToolStripSeparator
+    Friend WithEvents TSB_ArchivoEsfuerzos As ToolStripButton
+    Friend WithEvents TSB_PesoPropio As ToolStripButton
+    Friend WithEvents TSB_Pretensado As ToolStripButton
+    Friend WithEvents TSL_Plano As ToolStripLabel
+    Friend WithEvents TSC_Plano As ToolStripComboBox
+    Friend WithEvents TS_Apoyos As ToolStrip
+    Friend WithEvents TSB_ApoyoFijo As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents TSB_MuelleGiro As ToolStripButton
+    Friend WithEvents TSB_ApoyoHorizontal As ToolStripButton
+    Friend WithEvents TSB_ApoyoVertical As ToolStripButton
+    Friend WithEvents TSB_ApoyoEmpotramiento As ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents TSB_ApoyoEmpZLibre As ToolStripButton
+    Friend WithEvents TSB_ApoyoEmpXYLibre As ToolStripButton
+    Friend WithEvents TSB_MuelleVertical As ToolStripButton
+    Friend WithEvents TSB_MuelleHorizontal As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents TSB_ApGiroYImpuesto As ToolStripButton
+    Friend WithEvents TSB_ApDespZImpuesto As ToolStripButton
+    Friend WithEvents TSB_ApDespXImpuesto As ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents TSB_ApoyoGeneral As ToolStripButton
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents TSB_ApoyarSeleccion As ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As ToolStripSeparator
+    Friend WithEvents NudoContextMenu As ContextMenuStrip
+    Friend WithEvents PropiedadesNudoMenuItem As ToolStripMenuItem
+    Friend WithEvents DesplazarNudoMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As ToolStripSeparator
+End Class

@@ -1,0 +1,55 @@
+Partial Class FZapatas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents P_Th As System.Windows.Forms.Label
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents P_Gp As System.Windows.Forms.Label
+    Public WithEvents M_Punz As System.Windows.Forms.Label
+    Public WithEvents FrGamma As System.Windows.Forms.GroupBox
+    Public WithEvents TGamma_1 As System.Windows.Forms.TextBox
+    Public WithEvents TGamma_0 As System.Windows.Forms.TextBox
+    Public WithEvents Label10_5 As System.Windows.Forms.Label
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents Label10_4 As System.Windows.Forms.Label
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents FrOtros As System.Windows.Forms.GroupBox
+    Public WithEvents BKah As System.Windows.Forms.Button
+    Public WithEvents t_kah As System.Windows.Forms.TextBox
+    Public WithEvents t_densidad As System.Windows.Forms.TextBox
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents l_m_8 As System.Windows.Forms.Label
+    Friend WithEvents GrVuelco As System.Windows.Forms.GroupBox
+    Friend WithEvents GrDeslizamiento As System.Windows.Forms.GroupBox
+    Friend WithEvents ChComprobarDeslizamiento As System.Windows.Forms.CheckBox
+    Public WithEvents P_cdsd As System.Windows.Forms.Label
+    Public WithEvents T_Fi As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_Calcular As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Cerrar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SepararCargasPermanenteVariableMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CargasEnToneladasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimirMeuItem As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ImprimirDatosYResultadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimirDiagramaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelZapata As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_Mano As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Centrar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_ZoomMas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_ZoomMenos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_ImprimirDiagrama As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents TSB_DiagramaImprimir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSB_DiagramaVistaPrevia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_DiagramaImpresora As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_CopiarDibujo As System.Windows.Forms.ToolStripButton
+    Public WithEvents M_Desliz As System.Windows.Forms.Label
+End Class

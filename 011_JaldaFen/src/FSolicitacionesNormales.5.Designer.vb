@@ -1,0 +1,66 @@
+Partial Class FSolicitacionesNormales
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BDefinirAcciones As System.Windows.Forms.Button
+    Friend WithEvents CoSecuencias As System.Windows.Forms.ComboBox
+    Friend WithEvents GrMomentosCurvatura As System.Windows.Forms.GroupBox
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents TCurvaturaMaxima As System.Windows.Forms.TextBox
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents GrCurvatura As System.Windows.Forms.GroupBox
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSB_SeccionMano As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionCentrar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionZoomMas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionZoomMenos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PictSeccionCopiar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_SeccionVerG As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionVerCurvatura As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TSB_SeccionVerFN As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionCurvaturaMas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionCurvaturaMenos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LSeparacion As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TSB_SeccionCurvSeparacionMas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_SeccionCurvSeparacionMenos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChCurvaturaUltima As System.Windows.Forms.CheckBox
+
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents TEpsG As System.Windows.Forms.TextBox
+    Friend WithEvents TSB_Seguimiento As System.Windows.Forms.ToolStripButton
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OmitirImpresionDeLaFechaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents LDefFibraInf As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents LDefFibraSup As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents LDefG As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents LDominio As System.Windows.Forms.Label
+    Public WithEvents TDefTraccionHormigon As System.Windows.Forms.TextBox
+    Friend WithEvents ChLimitarDefTraccionHormigon As System.Windows.Forms.CheckBox
+    Public WithEvents LDefTraccionHormigon As System.Windows.Forms.Label
+    Public WithEvents LPresolicitacionEpsG As System.Windows.Forms.Label
+    Public WithEvents LPresolicitacionCurvatura As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents BCalcularPresolicitacion As System.Windows.Forms.Button
+    Public WithEvents LPresolicitacionSeccionAfectada As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents LPresolicitacionSeccionAfectadaNumero As System.Windows.Forms.Label
+    Friend WithEvents GrPresolicitacionAcciones As System.Windows.Forms.GroupBox
+    Friend WithEvents GrPresolicitacionPretensado As System.Windows.Forms.GroupBox
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents LPretensadoEpsilonY As System.Windows.Forms.Label
+End Class

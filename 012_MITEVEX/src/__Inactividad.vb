@@ -1,0 +1,60 @@
+Imports System.Runtime.InteropServices
+
+Public Class __Inactividad
+
+	<StructLayout(LayoutKind.Sequential)>
+	Public Structure LASTINPUTINFO
+		Dim cbSize As Integer
+		Dim dwTime As Integer
+	End Structure
+
+	<DllImport("User32.dll")>
+	Private Shared Function GetLastInputInfo(ByRef lii As LASTINPUTINFO) As Boolean
+	End Function
+
+	Private _input As New LASTINPUTINFO
+	Private _timer1 As Timer
+	Private _inactividadEvento_ms As Integer
+
+	Public Event InactividadAlcanzada()
+
+
+	Public Sub New(inactividadEvento_ms_ As Integer, Optional intervaloComprobacion_ms As Integer = 1000)
+		_inactividadEvento_ms = inactividadEvento_ms_
+
+		' GetLastInputInfo requires cbSize to hold the structure size before the call.
+		_input.cbSize = Marshal.SizeOf(_input)
+
+		_timer1 = New Timer
+
+		AddHandler _timer1.Tick, AddressOf TimerOnTick
+		_timer1.Interval = intervaloComprobacion_ms
+		_timer1.Start()
+	End Sub
+
+
+	Private Sub TimerOnTick(sender As Object, e As EventArgs)
+		GetLastInputInfo(_input)
+
+		Dim ticks As Integer = Environment.TickCount
+		' Both values are milliseconds since system start, e.g. 125000 - 120000 = 5000 ms idle.
+		Dim inactividadMs As Integer = ticks - _input.dwTime
+
+		If inactividadMs < _inactividadEvento_ms Then 'No se ha alcanzado el tiempo de inactividad
+			Return
+		End If
+
+		If _lastConsumedTime = _input.dwTime Then 'Si ha alcanzado el tiempo de inactividad antes, se comprueba si la actividad (mouse, teclado, etc) ya se ha reanudado desde que la inactividad ya ha sido capturada
+			Return
+		End If
+
+		RaiseEvent InactividadAlcanzada()
+		' Saved after raising, so further ticks in the same idle period return early until new
+		' input changes dwTime.
+		_lastConsumedTime = _input.dwTime
+
+	End Sub
+
+	Dim _lastConsumedTime As Integer
+
+End Class
