@@ -4,6 +4,7 @@ Imports System.Web.Security
 Public Module Extensiones
 #Region "STRING"
 
+    <Extension()>
     Public Function TerminarEn(texto As String, terminacionForzadaSiElTextoNoEsNulo As String) As String
         If String.IsNullOrWhiteSpace(texto) Then Return ""
         If String.IsNullOrWhiteSpace(terminacionForzadaSiElTextoNoEsNulo) Then Return texto
@@ -19,6 +20,7 @@ Public Module Extensiones
 
     'Añade comillas al final y al principio y duplica las internas
     'Si texto es NULL o vacío, devuelve NULL
+    <Extension()>
     Public Function SQL_EntreComillas(texto As String, Optional comillaTexto As String = "'") As String
         If texto Is Nothing Then Return "NULL"
         Dim maysTexto As String = texto.ToUpper
@@ -39,6 +41,7 @@ Public Module Extensiones
     End Function
 
     'Replace Case Insensitive
+    <Extension()>
     Public Function Replace_CI(ByVal texto As String, ByVal inicial As String, ByVal final As String) As String
 
         If Not String.IsNullOrWhiteSpace(inicial) Then
@@ -65,6 +68,7 @@ Public Module Extensiones
 
     'Devuelve el VALOR de una CELDA
 
+    <Extension()>
     Public Function Valor(Of T)(ByVal DR As DataRow, ByVal indice As Integer) As T
         Try
             If DR Is Nothing Then Return Nothing
@@ -75,6 +79,7 @@ Public Module Extensiones
         End Try
     End Function
 
+    <Extension()>
     Public Function Valor(Of T)(ByVal DR As DataRow, campo As String) As T
         Try
             If DR Is Nothing Then Return Nothing
@@ -88,6 +93,7 @@ Public Module Extensiones
 #End Region
 
     'Elimina etiquetas Html
+    <Extension()>
     Public Function QuitarEtiquetasHtml(ByVal textoHtml As String) As String
         Dim patron As String = "\<[^\>]*\>"
         Dim re As Regex = New Regex(patron)
@@ -99,6 +105,7 @@ Public Module Extensiones
 #Region "Expresiones Regulares"
 
     'Extrae el texto resultado de una expresión regular
+    <Extension()>
     Public Function RegEx_Extraer(texto As String, regEx As String, Optional ByVal op As RegexOptions = RegexOptions.IgnoreCase) As String
         If String.IsNullOrWhiteSpace(regEx) Then Return texto
 
@@ -113,6 +120,7 @@ Public Module Extensiones
     End Function
 
     'Devuelve TRUE en caso de que la expresión regular de match
+    <Extension()>
     Public Function RegEx_IsMatch(ByVal texto As String, regEx As String, Optional ByVal op As RegexOptions = RegexOptions.IgnoreCase) As Boolean
 
         If String.IsNullOrWhiteSpace(regEx) Then Return False
@@ -124,11 +132,13 @@ Public Module Extensiones
 #End Region
 
 #Region "STR NORMALIZAR"
+    <Extension()>
     Public Function STR_NormalizaNombreArchivo(ByVal archivo As String) As String
         Dim expression As String = String.Format("([{0}]*\.+$)|([{0}]+)", System.Text.RegularExpressions.Regex.Escape(New String(System.IO.Path.GetInvalidFileNameChars())))
         Return System.Text.RegularExpressions.Regex.Replace(archivo, expression, "_")
     End Function
 
+    <Extension()>
     Public Function STR_NormalizaNombreCarpeta(ByVal carpeta As String) As String
 
         Dim expression As String = String.Format("([{0}]*\.+$)|([{0}]+)", System.Text.RegularExpressions.Regex.Escape(New String(System.IO.Path.GetInvalidPathChars())))
@@ -142,6 +152,7 @@ Public Module Extensiones
 
     '**********************************
     'Object
+    <Extension()>
     Public Function STR_IncrementarArray(ByVal origen() As Object, ByVal incremento() As Object) As Object()
 
         If incremento Is Nothing Then Return origen
@@ -161,6 +172,7 @@ Public Module Extensiones
     End Function
 
     'STRING
+    <Extension()>
     Public Function STR_IncrementarArray(origen() As String, ByVal incremento() As String) As String()
 
         If incremento Is Nothing Then Return origen
@@ -179,6 +191,7 @@ Public Module Extensiones
 
     End Function
     'Integer
+    <Extension()>
     Public Function STR_IncrementarArray(origen() As Integer, incremento() As Integer) As Integer()
 
         If incremento Is Nothing Then Return origen
@@ -197,6 +210,7 @@ Public Module Extensiones
 
     End Function
     'Double
+    <Extension()>
     Public Function STR_IncrementarArray(origen() As Double, incremento() As Double) As Double()
 
         If incremento Is Nothing Then Return origen
@@ -215,6 +229,7 @@ Public Module Extensiones
 
     End Function
     'Control
+    <Extension()>
     Public Function STR_IncrementarArray(origen() As System.Windows.Forms.Control, incremento() As System.Windows.Forms.Control) As System.Windows.Forms.Control()
 
         If incremento Is Nothing Then Return origen
@@ -254,6 +269,7 @@ Public Module Extensiones
 #End Region
 
 #Region "PARAMETROS"
+    <Extension()>
     Public Function STR_ValorParametro(ByVal textoLineasParametros As String,
                                      ByVal parametro As String,
                                      Optional ByVal separadorParametroValor As String = "=",
@@ -310,12 +326,14 @@ Public Module Extensiones
 
 #Region "HASH"
     'Encripta una contraseña usando SHA1
+    <Extension()>
     Public Function STR_Hash_Sha1(ByVal texto As String) As String
         Return FormsAuthentication.HashPasswordForStoringInConfigFile(texto, "sha1")
     End Function
 
     'Devuelve un código de longitud n partiendo de un texto
     'El código deve ser SIEMRE el mismo para un texto y una clave determinada
+    <Extension()>
     Public Function STR_Hash(ByVal texto As String, ByVal clave As String, Optional ByVal longitud As Integer = 20) As String
         Dim r As String, _
             t As String
@@ -383,6 +401,7 @@ Public Module Extensiones
 
 #Region "NUMERO"
 
+    <Extension()>
     Public Function STR_PonEspacios(ByVal texto As String, Optional longitud As Integer = 0, Optional ByVal alineacionDerecha As Boolean = False, Optional recortarSiEsMasLargo As Boolean = False) As String
         Dim lon As Integer = Len(texto)
         Select Case lon
@@ -419,6 +438,7 @@ Public Module Extensiones
     'AA-333      ->   AA-334
     'AAA01       ->   AAA02
     'Creado 14 Feb 2011
+    <Extension()>
     Public Function STR_IncrementaCodigo(ByVal codigo As String) As String
         If codigo = "" Then Return ""
         Dim iNumerico As Integer
@@ -451,6 +471,7 @@ Public Module Extensiones
 
     End Function
     'Devuelve true si el número pasado es PAR
+    <Extension()>
     Public Function STR_EsPar(ByVal numero As Integer) As Boolean
         If CInt(numero / 2) = numero / 2 Then Return True
         Return False
@@ -495,6 +516,7 @@ Public Module Extensiones
     End Function
 
     ''' <summary>Concatena un array de textos usando el separador que se ha pasado</summary>
+    <Extension()>
     Public Function A_Texto(ByRef a() As String, Optional separador As String = ",", Optional omitirVacios As Boolean = False) As String
         If a Is Nothing Then Return ""
 
@@ -556,6 +578,7 @@ Public Module Extensiones
     End Function
 
     ''' <summary>Convierte un un textoen fecha</summary>
+    <Extension()>
     Public Function A_Fecha(valor As String) As Date
         If String.IsNullOrWhiteSpace(valor) Then Return Nothing
         If IsDate(valor) Then Return CType(valor, Date)
@@ -570,6 +593,7 @@ Public Module Extensiones
     ''' <summary>Convierte un stringen Integer. Si el string no es un Integer. Intenta evaluarlo
     ''' Si el String no es un Integer  ni evaluar devuelve GENERA EXCEPCIÓN 
     ''' Si se ha pasado omitirExcepciones = TRUE -> NO GENERA EXCEPCIONES Y DEVOLVER Integer.MaxValue</summary>
+    <Extension()>
     Public Function A_Integer(valor As String, Optional omitirExcepciones As Boolean = False) As Integer
         Try
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
@@ -584,6 +608,7 @@ Public Module Extensiones
     ''' <summary>Convierte un string en Long. Si el string no es un Long. Intenta evaluarlo
     ''' Si el String no es un Long  ni evaluar devuelve GENERA EXCEPCIÓN 
     ''' Si se ha pasado omitirExcepciones = TRUE -> NO GENERA EXCEPCIONES Y DEVOLVER Long.MaxValue</summary>
+    <Extension()>
     Public Function A_Long(valor As String, Optional omitirExcepciones As Boolean = False) As Long
         Try
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
@@ -599,6 +624,7 @@ Public Module Extensiones
     ''' <summary>Convierte un string en Decimal. Si el string no es un Decimal. Intenta evaluarlo
     ''' Si el String no es un Decimal  ni evaluar devuelve GENERA EXCEPCIÓN 
     ''' Si se ha pasado omitirExcepciones = TRUE -> NO GENERA EXCEPCIONES Y DEVOLVER Decimal.MaxValue</summary>
+    <Extension()>
     Public Function A_Decimal(valor As String, Optional omitirExcepciones As Boolean = False) As Decimal
         Try
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
@@ -614,6 +640,7 @@ Public Module Extensiones
     ''' <summary>Convierte un string en Double. Si el string no es un Double. Intenta evaluarlo
     ''' Si el String no es un Double  ni evaluar devuelve GENERA EXCEPCIÓN 
     ''' Si se ha pasado omitirExcepciones = TRUE -> NO GENERA EXCEPCIONES Y DEVOLVER Double.MaxValue</summary>
+    <Extension()>
     Public Function A_Double(valor As String, Optional omitirExcepciones As Boolean = False) As Double
         Try
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
@@ -630,6 +657,7 @@ Public Module Extensiones
 #End Region
 
 #Region "EVALUA"
+    <Extension()>
     Public Function STR_Evalua(expresion As String, Optional ByRef respError As String = "") As Double
         Try
             If expresion Is Nothing OrElse expresion = "" Then Return 0
@@ -937,6 +965,7 @@ Public Module Extensiones
 
     End Function
 #End Region
+    <Extension()>
     Public Function DT_DimeCampos(dt As DataTable, Optional separador As String = ",", Optional omitirCampos() As String = Nothing) As String
         Dim sal As String = ""
         If dt Is Nothing Then Return sal
@@ -968,6 +997,7 @@ Public Module Extensiones
     End Function
 
 
+    <Extension()>
     Public Function XML_ElminarComentarios(ByVal texto As String, Optional ByVal iniComentario As String = "<!--", Optional ByVal finComentario As String = "-->") As String
         Dim cont As Integer = 0
         Do
@@ -991,6 +1021,7 @@ Public Module Extensiones
     End Function
 
 
+    <Extension()>
     Public Function STR_TextoEntreTexto(ByVal texto As String, _
                                         ByVal cadenaInicial As String, _
                                         ByVal cadenaFinal As String, _
@@ -1023,6 +1054,7 @@ Public Module Extensiones
 
     'Busca los caracteres definidos entre cadenaInicial y cadena final,
     'son un ENTERO y los sustituye 
+    <Extension()>
     Public Function STR_ReemplazaCodigosAscii(ByVal texto As String, Optional ByVal cadenaInicial As String = "@<", Optional ByVal cadenaFinal As String = ">") As String
         If texto Is Nothing OrElse texto = "" Then Return ""
 
@@ -1053,6 +1085,7 @@ Public Module Extensiones
     End Function
 
     'Cuenta el número de filas que contiene un texto después de pegarlo desde EXCEL
+    <Extension()>
     Public Function STR_NumeroLineasTexto(ByVal texto As String, Optional ByRef numeroColumnas As Integer = Nothing) As Integer
         If texto = "" Then Return Nothing
 
@@ -1078,6 +1111,7 @@ Public Module Extensiones
     End Function
 
     'true si el email es valido.
+    <Extension()>
     Public Function STR_EsEmailValido(ByVal direccionEmail As String, Optional ByVal darMensajeSiNoEsValido As Boolean = False) As Boolean
 
         Dim pattern As [String] = "\A(?:[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])?)\Z"
@@ -1090,6 +1124,7 @@ Public Module Extensiones
         Return sal
 
     End Function
+    <Extension()>
     Public Function STR_Redondeo(ByVal valor As Double, Optional ByVal nDecimales As Integer = 0) As Double
         Dim pat As String = "0." & StrDup(nDecimales, "0")
         Return A_Double(Format(valor, pat))
@@ -1107,6 +1142,7 @@ Public Module Extensiones
         End Get
     End Property
 
+    <Extension()>
     Public Function STR_ToBinary(ByVal DenaryNumber As Integer) _
 As Integer
         Dim Result As String = ""
@@ -1148,6 +1184,7 @@ As Integer
             Return m_sepDec
         End Get
     End Property
+    <Extension()>
     Public Function SQL_Texto(ByVal Numero As Double) As String
         Dim cad As String = Numero.ToString()
         If SYS_SeparadorDecimalNumero <> "." Then
@@ -1158,6 +1195,7 @@ As Integer
         Return cad
     End Function
 
+    <Extension()>
     Public Function SQL_Numero(ByVal TextoNumero As String) As Double
         If SYS_SeparadorDecimalNumero <> "." Then
             'Si el sistema no tiene el punto como separador, sustituimos el punto por el separador correspondiente

@@ -7,6 +7,10 @@ Public Class StrGrid
     ''' -1 means no footer column is targeted; the menu handlers do nothing then.
     ''' </summary>
     Private _PieColumna As Integer = -1
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     '------PROPIEDADES PUBÑLICAS--------------------------
     Public Property PieActualizacionAutomatica As Boolean
 

@@ -71,7 +71,7 @@ Public Class StrGridView
     ''' Stored inverted: the array holds "not allowed". A Nothing array, or an index past its end,
     ''' means allowed.
     ''' </summary>
-    Default Public Property PermitirMostrarColumna(ByVal Columna As Integer) As Boolean
+    Public Property PermitirMostrarColumna(ByVal Columna As Integer) As Boolean
         Get
             If _NoMostrarColumnas Is Nothing Then
                 Return True

@@ -1,0 +1,38 @@
+Imports System.Globalization
+Imports System.Threading
+
+' Pruebas de la rejilla StrGrid puesta en un formulario, como la usan las partes que la alojan
+Public Class StrGridTests
+
+    Private Shared Function NuevaRejilla(frm As Form) As TelreVia.StrGrid
+        Dim grid As New TelreVia.StrGrid With {.Dock = DockStyle.Fill}
+        grid.MostrarPanelSuperior = False
+        grid.MostrarPanelInferior = True
+        frm.Controls.Add(grid)
+        grid.StrGr.Columns.Add("Nombre", "Nombre")
+        grid.StrGr.Columns.Add("Carga", "Carga")
+        grid.StrGr.Rows.Add("A", "1.5")
+        grid.StrGr.Rows.Add("B", "3")
+        frm.Show()
+        Return grid
+    End Function
+
+    <Fact>
+    Public Sub StrGrid_LeeCeldasYSumaLaColumna()
+        Dim anterior As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        Using frm As New Form
+            Dim grid As TelreVia.StrGrid = NuevaRejilla(frm)
+            Assert.Equal("B", grid.Texto(0, 1))
+            Assert.Equal(1.5, grid.ValorD(1, 0))
+            ' El indexador (columna, fila) de la DataGridView queda a la vista
+            Assert.Equal("3", grid.StrGr(1, 1).Value)
+            Assert.True(grid.PieSumar(1, "0.00"))
+            Assert.Equal("4.50", grid.StrGrPie.Columns(1).HeaderText)
+            Assert.True(grid.PieContar(0))
+            Assert.Equal("2", grid.StrGrPie.Columns(0).HeaderText)
+        End Using
+        Thread.CurrentThread.CurrentCulture = anterior
+    End Sub
+
+End Class
