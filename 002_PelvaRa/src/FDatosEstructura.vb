@@ -1,7 +1,7 @@
 Imports MITEVEX
 Imports EVROLIN
 Imports System.Windows.Forms
-Imports SW.Form.Control
+Imports MITEVEX.Form.Control
 
 Public Class FDatosEstructura
     Public StrDB As MITEVEX.__DB

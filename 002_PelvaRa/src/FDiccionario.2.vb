@@ -188,10 +188,10 @@ Partial Public Class FDiccionario
 
             ' A type outside the two known values leaves the combo as it was.
             Select Case z_Diccionario.Tipo
-                Case Datos.DB.ClDiccionario.TiposDiccionario.Principal
+                Case EVROLIN.__Diccionario.TiposDiccionario.Principal
                     CoTipoDiccionario.SelectedIndex = 0
 
-                Case Datos.DB.ClDiccionario.TiposDiccionario.Complemento
+                Case EVROLIN.__Diccionario.TiposDiccionario.Complemento
                     CoTipoDiccionario.SelectedIndex = 1
 
             End Select
@@ -239,7 +239,7 @@ Partial Public Class FDiccionario
             ListaTablas.Items.Clear()
             VaciarTabla()
 
-            For Each t As Datos.DB.ClDiccionario.DiccTabla In z_Diccionario.Tablas
+            For Each t As EVROLIN.__Diccionario.DiccTabla In z_Diccionario.Tablas
                 ' Only the table name is filtered, not the owner, and case is ignored: filter
                 ' "cli" matches "CLIENTES". The filter text is used inside a Like pattern, so
                 ' characters such as *, ?, # and [ act as wildcards.
@@ -279,7 +279,7 @@ Partial Public Class FDiccionario
             ListaVistas.Items.Clear()
             VaciarVista()
 
-            For Each t As Datos.DB.ClDiccionario.DiccVista In z_Diccionario.Vistas
+            For Each t As EVROLIN.__Diccionario.DiccVista In z_Diccionario.Vistas
                 If lf <> "" AndAlso Not t.Vista.ToUpper Like "*" + lf + "*" Then Continue For
 
                 ListaVistas.Items.Add(t.Propietario & "." & t.Vista)
@@ -365,13 +365,13 @@ Partial Public Class FDiccionario
                 TTablaObservacion.Text = _Tabla.Observacion
 
                 Select Case _Tabla.Tipo
-                    Case Datos.DB.ClDiccionario.DiccTabla.TiposTabla.General
+                    Case EVROLIN.__Diccionario.DiccTabla.TiposTabla.General
                         CoTablaTipo.SelectedIndex = 0
 
-                    Case Datos.DB.ClDiccionario.DiccTabla.TiposTabla.Maestro
+                    Case EVROLIN.__Diccionario.DiccTabla.TiposTabla.Maestro
                         CoTablaTipo.SelectedIndex = 1
 
-                    Case Datos.DB.ClDiccionario.DiccTabla.TiposTabla.Replica
+                    Case EVROLIN.__Diccionario.DiccTabla.TiposTabla.Replica
                         CoTablaTipo.SelectedIndex = 2
 
                 End Select
@@ -493,13 +493,13 @@ Partial Public Class FDiccionario
                 TVistaObservacion.Text = _Vista.Observacion
 
                 Select Case _Vista.Tipo
-                    Case Datos.DB.ClDiccionario.DiccVista.TiposVista.General
+                    Case EVROLIN.__Diccionario.DiccVista.TiposVista.General
                         CoVistaTipo.SelectedIndex = 0
 
-                    Case Datos.DB.ClDiccionario.DiccVista.TiposVista.Maestro
+                    Case EVROLIN.__Diccionario.DiccVista.TiposVista.Maestro
                         CoVistaTipo.SelectedIndex = 1
 
-                    Case Datos.DB.ClDiccionario.DiccVista.TiposVista.Replica
+                    Case EVROLIN.__Diccionario.DiccVista.TiposVista.Replica
                         CoVistaTipo.SelectedIndex = 2
 
                 End Select
@@ -608,10 +608,10 @@ Partial Public Class FDiccionario
 
                         Select Case CoTipoDiccionario.SelectedIndex
                             Case 0
-                                .Tipo = Datos.DB.ClDiccionario.TiposDiccionario.Principal
+                                .Tipo = EVROLIN.__Diccionario.TiposDiccionario.Principal
 
                             Case 1
-                                .Tipo = Datos.DB.ClDiccionario.TiposDiccionario.Complemento
+                                .Tipo = EVROLIN.__Diccionario.TiposDiccionario.Complemento
                         End Select
 
                         TSB_Guardar.Enabled = True
@@ -644,13 +644,13 @@ Partial Public Class FDiccionario
             ' With no type selected (index -1) the table keeps its current type.
             Select Case CoTablaTipo.SelectedIndex
                 Case 0
-                    .Tipo = Datos.DB.ClDiccionario.DiccTabla.TiposTabla.General
+                    .Tipo = EVROLIN.__Diccionario.DiccTabla.TiposTabla.General
 
                 Case 1
-                    .Tipo = Datos.DB.ClDiccionario.DiccTabla.TiposTabla.Maestro
+                    .Tipo = EVROLIN.__Diccionario.DiccTabla.TiposTabla.Maestro
 
                 Case 2
-                    .Tipo = Datos.DB.ClDiccionario.DiccTabla.TiposTabla.Replica
+                    .Tipo = EVROLIN.__Diccionario.DiccTabla.TiposTabla.Replica
             End Select
             ' A changed owner or name rewrites the list entry so it matches the new
             ' "Propietario.Tabla" text.
@@ -660,7 +660,7 @@ Partial Public Class FDiccionario
                 ListaTablas.Items(ListaTablas.SelectedIndex) = _Tabla.Propietario & "." & _Tabla.Tabla
             End If
 
-            .Version = Utils.Version(TTablaVersion.Text)
+            .Version = EVROLIN.Datos.Version(TTablaVersion.Text)
             .TablaReplica = TTablaReplica.Text
 
             TSB_Guardar.Enabled = True
@@ -681,19 +681,19 @@ Partial Public Class FDiccionario
                 .FechaObsoleta = Nothing
             End If
             .VistaReplica = TVistaReplica.Text
-            .Version = Utils.Version(TVistaVersion.Text)
+            .Version = EVROLIN.Datos.Version(TVistaVersion.Text)
             .InstruccionSql = TVistaInstruccionSql.Text
             .Observacion = TVistaObservacion.Text
             ' With no type selected (index -1) the view keeps its current type.
             Select Case CoVistaTipo.SelectedIndex
                 Case 0
-                    .Tipo = Datos.DB.ClDiccionario.DiccVista.TiposVista.General
+                    .Tipo = EVROLIN.__Diccionario.DiccVista.TiposVista.General
 
                 Case 1
-                    .Tipo = Datos.DB.ClDiccionario.DiccVista.TiposVista.Maestro
+                    .Tipo = EVROLIN.__Diccionario.DiccVista.TiposVista.Maestro
 
                 Case 2
-                    .Tipo = Datos.DB.ClDiccionario.DiccVista.TiposVista.Replica
+                    .Tipo = EVROLIN.__Diccionario.DiccVista.TiposVista.Replica
             End Select
 
             ' A changed owner or name rewrites the list entry to the new "Propietario.Vista"

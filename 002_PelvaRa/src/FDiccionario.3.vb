@@ -5,13 +5,13 @@ Partial Public Class FDiccionario
 
     Private Sub TSB_TablaNueva_Click(sender As Object, e As EventArgs) Handles TSB_TablaNueva.Click
         Dim Tabla As String
-        Dim NTabla As Datos.DB.ClDiccionario.DiccTabla
+        Dim NTabla As EVROLIN.__Diccionario.DiccTabla
         Dim ObjetoCompleto As String
         Dim Propietario As String
         Dim I As Integer
         Try
             Tabla = ""
-            If Windows.StrInputBox("Indique la denominación de la nueva tabla:", Tabla, False, False, "", False, False, False, False) Then
+            If StrInputBox("Indique la denominación de la nueva tabla:", Tabla, False, False, "", False, False, False, False) Then
                 Tabla = Tabla.Replace(" ", "_")
 
                 ' A name without an owner gets "dbo.", so "Mis Datos" becomes "dbo.Mis_Datos".
@@ -21,13 +21,13 @@ Partial Public Class FDiccionario
                 ' ObjetoCompleto keeps the full owner-qualified name captured before VCad runs.
                 ' The message and the list box match use that name.
                 ObjetoCompleto = Tabla
-                Propietario = Datos.VCad(Tabla, ".")
+                Propietario = EVROLIN.Datos.VCad(Tabla, ".")
                 If z_Diccionario.Existe(Propietario, Tabla) Then
                     MsgBox("Ya existe el objeto " & ObjetoCompleto)
                     Exit Sub
                 End If
 
-                NTabla = New Datos.DB.ClDiccionario.DiccTabla
+                NTabla = New EVROLIN.__Diccionario.DiccTabla
                 NTabla.Propietario = Propietario
                 NTabla.Tabla = Tabla
                 NTabla.FechaCreacion = Now
@@ -51,13 +51,13 @@ Partial Public Class FDiccionario
 
     Private Sub TSB_VistaNueva_Click(sender As Object, e As EventArgs) Handles TSB_VistaNueva.Click
         Dim Vista As String
-        Dim NVista As Datos.DB.ClDiccionario.DiccVista
+        Dim NVista As EVROLIN.__Diccionario.DiccVista
         Dim ObjetoCompleto As String
         Dim Propietario As String
         Dim I As Integer
         Try
             Vista = ""
-            If Windows.StrInputBox("Indique la denominación de la nueva vista:", Vista, False, False, "", False, False, False, False) Then
+            If StrInputBox("Indique la denominación de la nueva vista:", Vista, False, False, "", False, False, False, False) Then
                 Vista = Vista.Replace(" ", "_")
 
                 ' Same owner rule as for tables: a view without a dot gets "dbo.".
@@ -65,13 +65,13 @@ Partial Public Class FDiccionario
                     Vista = "dbo." & Vista
                 End If
                 ObjetoCompleto = Vista
-                Propietario = Datos.VCad(Vista, ".")
+                Propietario = EVROLIN.Datos.VCad(Vista, ".")
                 If z_Diccionario.Existe(Propietario, Vista) Then
                     MsgBox("Ya existe el objeto " & ObjetoCompleto)
                     Exit Sub
                 End If
 
-                NVista = New Datos.DB.ClDiccionario.DiccVista
+                NVista = New EVROLIN.__Diccionario.DiccVista
                 NVista.Propietario = Propietario
                 NVista.Vista = Vista
                 NVista.FechaCreacion = Now
@@ -93,7 +93,7 @@ Partial Public Class FDiccionario
     End Sub
 
     Private Sub TSB_TablaBorrar_Click(sender As Object, e As EventArgs) Handles TSB_TablaBorrar.Click
-        Dim Tabla As Datos.DB.ClDiccionario.DiccTabla
+        Dim Tabla As EVROLIN.__Diccionario.DiccTabla
         Dim NTabla As String
 
         Try
@@ -118,7 +118,7 @@ Partial Public Class FDiccionario
     End Sub
 
     Private Sub TSB_VistaBorrar_Click(sender As Object, e As EventArgs) Handles TSB_VistaBorrar.Click
-        Dim Vista As Datos.DB.ClDiccionario.DiccVista
+        Dim Vista As EVROLIN.__Diccionario.DiccVista
         Dim NVista As String
 
         Try
@@ -144,7 +144,7 @@ Partial Public Class FDiccionario
         Try
             ' The current dictionary is replaced only when Cerrar returns True.
             If Cerrar() Then
-                z_Diccionario = New Datos.DB.ClDiccionario
+                z_Diccionario = New EVROLIN.__Diccionario
                 Rellenar()
             End If
 
@@ -199,7 +199,7 @@ Partial Public Class FDiccionario
             Dim ActualM As String
             ActualM = LArchivo.Text
             ' The current file label is offered as the default path.
-            Archivo = Windows.FormGuardarArchivo("Guardar archivo", ActualM, "Archivo de diccionario|*.XmlDiccionario")
+            Archivo = FormGuardarArchivo("Guardar archivo", ActualM, "Archivo de diccionario|*.XmlDiccionario")
             If Not Archivo = "" Then
                 z_Diccionario.Archivo = Archivo
                 LArchivo.Text = Archivo
@@ -214,7 +214,7 @@ Partial Public Class FDiccionario
             MsgBox("No está conectado a un origen de datos")
         Else
             If Cerrar() Then
-                z_Diccionario = New Datos.DB.ClDiccionario
+                z_Diccionario = New EVROLIN.__Diccionario
                 ' Imports into a brand-new dictionary with the second argument False.
                 ' TSB_ImportarSobreActual_Click passes True and loads onto the open dictionary.
                 z_Diccionario.CargarDiccionario(z_StrDb, False)
@@ -310,7 +310,7 @@ Partial Public Class FDiccionario
                     Case 19
                         _Campo.MaestroTabla = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
                     Case 20
-                        _Campo.MaestroCampo = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
+                        _Campo.MaestroCampoCodigo = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
                     Case 21
                         _Campo.MaestroCampoDescripcion = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
                     Case 22
@@ -320,7 +320,7 @@ Partial Public Class FDiccionario
                     Case 24
                         _Campo.TipoEditor = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
                     Case 25 'Versión
-                        _Campo.Version = Utils.Version(StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex))
+                        _Campo.Version = EVROLIN.Datos.Version(StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex))
                     Case 26 'Observación
                         _Campo.Observacion = StrGrCampos.StrGr.Texto(e.ColumnIndex, e.RowIndex)
                     Case 27 'Fecha creación
@@ -375,7 +375,7 @@ Partial Public Class FDiccionario
     Private Sub BCamposMas_Click(sender As Object, e As EventArgs) Handles BCamposMas.Click
         Dim I As Integer
         Dim Campo As String
-        Dim NCampo As EVROLIN.Datos.DB.ClDiccionario.DiccTabla.DiccCampo
+        Dim NCampo As EVROLIN.__Diccionario.DiccTabla.DiccCampo
         Dim Titulo As String
         Dim Descripcion As String
         Dim Tipo As String
@@ -400,7 +400,7 @@ Partial Public Class FDiccionario
                     Continue While
                 End If
 
-                NCampo = New Datos.DB.ClDiccionario.DiccTabla.DiccCampo
+                NCampo = New EVROLIN.__Diccionario.DiccTabla.DiccCampo
                 NCampo.Campo = Campo
 
                 Titulo = Campo
@@ -494,7 +494,9 @@ Partial Public Class FDiccionario
             FLista = New FListaMensajes
             ' ComprobarEstructura writes its findings into the list of FListaMensajes, which is
             ' then shown modally.
-            z_Diccionario.ComprobarEstructura(z_StrDb, FLista.Lista)
+            Dim Log() As String = Nothing
+            z_Diccionario.ComprobarEstructura(z_StrDb, Log)
+            If Log IsNot Nothing Then FLista.Lista.Items.AddRange(Log)
             FLista.ShowDialog()
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -512,14 +514,14 @@ Partial Public Class FDiccionario
             ConStr = ""
             If z_StrDb Is Nothing Then
                 ' Without a connection the shared server dialog is used. With one, the dialog is
-                ' opened from the existing z_StrDb. Both paths build a new Datos.DB only when the
+                ' opened from the existing z_StrDb. Both paths build a new __DB only when the
                 ' dialog returns True.
-                If Datos.DB.WPantalla_ServidorSql_SH(ConStr, "") Then
-                    z_StrDb = New Datos.DB(Datos.DB.TiposConexion.SQL, ConStr, "", 45, Nothing, "", "", "")
+                If MITEVEX.__DB.__WPantalla_ServidorSql(ConStr, "") Then
+                    z_StrDb = New MITEVEX.__DB(MITEVEX.__DB.TiposConexion.SQL, ConStr, "", Nothing, "", "", 45, "")
                 End If
             Else
                 If z_StrDb.WPantalla_ServidorSql(ConStr, False) Then
-                    z_StrDb = New Datos.DB(Datos.DB.TiposConexion.SQL, ConStr, "", 45, Nothing, "", "", "")
+                    z_StrDb = New MITEVEX.__DB(MITEVEX.__DB.TiposConexion.SQL, ConStr, "", Nothing, "", "", 45, "")
                 End If
             End If
             If Not z_StrDb Is Nothing Then
@@ -545,9 +547,9 @@ Partial Public Class FDiccionario
         Try
             ' A fresh dictionary is created before reading, so a failed Leer leaves an empty
             ' dictionary in z_Diccionario, not the earlier one.
-            z_Diccionario = New Datos.DB.ClDiccionario
+            z_Diccionario = New EVROLIN.__Diccionario
             LInfo.Visible = True
-            If z_Diccionario.Leer(Archivo, LInfo) Then
+            If z_Diccionario.Leer(Archivo) Then
                 Return Rellenar()
             Else
                 Return False
@@ -565,7 +567,7 @@ Partial Public Class FDiccionario
     Private Sub ArchivoAbrirMenuItem_Click(sender As Object, e As EventArgs) Handles ArchivoAbrirMenuItem.Click
         Try
             Dim Archivo As String
-            Archivo = Windows.FormAbrirArchivo("Abrir archivo", "", "Archivo de diccionario|*.XmlDiccionario", False)
+            Archivo = FormAbrirArchivo("Abrir archivo", "", "Archivo de diccionario|*.XmlDiccionario", False)
             If Not Archivo = "" Then
                 ' The file is picked before Cerrar runs. Cancelling the dialog therefore leaves
                 ' the current dictionary open. Abrir runs only when Cerrar returns True.
@@ -595,7 +597,7 @@ Partial Public Class FDiccionario
                 Exit Sub
             End If
 
-            Archivo = Windows.FormAbrirArchivo("Archivo con el complemento", "", "Diccionario|*.XmlDiccionario", False)
+            Archivo = FormAbrirArchivo("Archivo con el complemento", "", "Diccionario|*.XmlDiccionario", False)
             If Not Archivo = "" Then
                 ' The complement is merged into the open dictionary. The lists are refilled
                 ' whether or not errors are reported.
@@ -621,7 +623,7 @@ Partial Public Class FDiccionario
                 Exit Sub
             End If
 
-            Archivo = Windows.FormGuardarArchivo("Archivo destino", "", "Diccionario|*.XmlDiccionario")
+            Archivo = FormGuardarArchivo("Archivo destino", "", "Diccionario|*.XmlDiccionario")
             If Not Archivo = "" Then
                 ' The overwrite question is asked here. Any answer other than No goes on to
                 ' export.

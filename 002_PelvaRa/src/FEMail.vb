@@ -47,13 +47,12 @@ Public Class FEMail
 
     Private Function Enviar() As Boolean
         Try
-            Dim Email As New Utils.Email
             Dim MsgError As String
             Dim R As Boolean
             MsgError = ""
             Me.Cursor = Cursors.WaitCursor
             If ClienteSmtp Is Nothing Then
-                Dim PuertoSmtp As Integer = EVROLIN.Datos.A_Integer(TSmtpPuerto.Text)
+                Dim PuertoSmtp As Integer = A_Integer(TSmtpPuerto.Text)
                 Dim Usuario As String = ""
                 Dim Password As String = ""
                 If ChSmtpIdAnonimo.Checked = True Then
@@ -65,9 +64,9 @@ Public Class FEMail
                         Password = Me.TSmtpPassword.Text
                     End If
                 End If
-                R = Email.Enviar(Me.TSmtpServidor.Text, TDe.Text, TPara.Text, TAsunto.Text, TCuerpo.Text, TCC.Text, TCCO.Text, TArchivos.Text, False, System.Text.Encoding.Default, False, PuertoSmtp, Me.ChSmtpIdAnonimo.Checked, Usuario, Password, ChSmtpUsarSSL.Checked)
+                R = EVROLIN.__Email.__Enviar(Me.TSmtpServidor.Text, TDe.Text, TPara.Text, TAsunto.Text, TCuerpo.Text, TCC.Text, TCCO.Text, TArchivos.Text, False, System.Text.Encoding.Default, False, PuertoSmtp, Me.ChSmtpIdAnonimo.Checked, Usuario, Password, ChSmtpUsarSSL.Checked)
             Else
-                R = Email.Enviar(Me.ClienteSmtp, TDe.Text, TPara.Text, TAsunto.Text, TCuerpo.Text, TCC.Text, TCCO.Text, TArchivos.Text, False, System.Text.Encoding.Default, False)
+                R = EVROLIN.__Email.__Enviar(Me.ClienteSmtp, TDe.Text, TPara.Text, TAsunto.Text, TCuerpo.Text, TCC.Text, TCCO.Text, TArchivos.Text, False, System.Text.Encoding.Default, False)
             End If
             If R = True Then
                 Me.Cursor = Cursors.Default
@@ -94,7 +93,7 @@ Public Class FEMail
     Private Sub BArchivos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BArchivos.Click
         Dim Ar As String
         Try
-            Ar = Windows.FormAbrirArchivo("Archivo adjunto", "", "", True)
+            Ar = FormAbrirArchivo("Archivo adjunto", "", "", True)
             If Ar <> "" Then
                 If TArchivos.Text <> "" Then
                     TArchivos.Text &= ","
@@ -175,9 +174,9 @@ Public Class FEMail
                                 Case "EMAIL" : TSmtpEmail.Text = Linea
                                 Case "SERVER" : TSmtpServidor.Text = Linea
                                 Case "PORT" : TSmtpPuerto.Text = Linea
-                                Case "SSL" : ChSmtpUsarSSL.Checked = EVROLIN.Datos.A_Boolean(Linea)
-                                Case "ANONYMOUS" : ChSmtpIdAnonimo.Checked = EVROLIN.Datos.A_Boolean(Linea)
-                                Case "DEFAULT_ID" : ChSmtpIdDefecto.Checked = EVROLIN.Datos.A_Boolean(Linea)
+                                Case "SSL" : ChSmtpUsarSSL.Checked = A_Boolean(Linea)
+                                Case "ANONYMOUS" : ChSmtpIdAnonimo.Checked = A_Boolean(Linea)
+                                Case "DEFAULT_ID" : ChSmtpIdDefecto.Checked = A_Boolean(Linea)
                                 Case "USER" : TSmtpUsuario.Text = Linea
                                 Case "PASSWORD" : TSmtpPassword.Text = Cifrado.DescifrarTexto(Linea, 7)
                             End Select

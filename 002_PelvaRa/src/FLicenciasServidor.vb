@@ -94,7 +94,7 @@ Friend Class FLicenciasServidor
                 Dim cHash As String
                 Dim cCodigoHash As String
                 cHash = Me.TCodigo.Text
-                cCodigoHash = Cifrado.StrHash(cHash, "CLAVE_PRIVADA")
+                cCodigoHash = STR_Hash(cHash, "CLAVE_PRIVADA")
                 If TPassword.Text = cCodigoHash Then
                     b_WstpOk = True
                 End If
@@ -144,7 +144,7 @@ Friend Class FLicenciasServidor
     Private Sub TSB_Borrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Borrar.Click
         Try
             Dim c_Id As String
-            c_Id = Windows.Controles.Lv.SeleccionId(LV, True)
+            c_Id = MITEVEX.Form.Control.LV.SeleccionId(LV, True)
             If IsNumeric(c_Id) Then
                 If MsgBox("¿Está seguro de que desea desconectar al usuario seleccionado?" & vbCrLf & c_Id, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Dim i_Id As Integer = CInt(c_Id)
@@ -165,7 +165,7 @@ Friend Class FLicenciasServidor
         Try
             If MsgBox("¿Está seguro de que desea eliminar los registros de licencia de la aplicación " & Me.TPrograma.Text & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim c_Password As String = "NORVEX"
-                Dim B_Ok As Boolean = Windows.StrInputBox("Clave NORVEX", c_Password, False, False, "", False, False, False, True)
+                Dim B_Ok As Boolean = StrInputBox("Clave NORVEX", c_Password, False, False, "", False, False, False, True)
                 If B_Ok Then
                     Dim c_clave As String = c_Password
                     Dim b_Ok2a As Boolean
@@ -232,7 +232,7 @@ Friend Class FLicenciasServidor
                 Dim cHash As String
                 Dim cCodigoHash As String
                 cHash = Me.TCodigo.Text
-                cCodigoHash = Cifrado.StrHash(cHash, "CLAVE_PRIVADA")
+                cCodigoHash = STR_Hash(cHash, "CLAVE_PRIVADA")
                 TPassword.Text = cCodigoHash
             Else
                 MsgBox("NORVEXdd+1_HoraZulu")
@@ -245,7 +245,7 @@ Friend Class FLicenciasServidor
 
     Private Sub TSB_TerminalServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_TerminalServer.Click
         Try
-            Sistema.ClTerminalServer.WinPantalla(Nothing)
+            MITEVEX.Sistema.__TerminalServer.__WinPantalla(Nothing)
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try

@@ -82,7 +82,7 @@ Friend Class FLog
     Private Sub TSB_Imprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles TSB_Imprimir.Click
 
-        Windows.Controles.DataGr.Imprimir(Me.StrGr.StrGr.DataGr, "Log", "", "", Nothing)
+        MITEVEX.Form.Control.__DataGr.__Imprimir(Me.StrGr.StrGr.DataGr, "Log", "", "", Nothing)
 
     End Sub
 
@@ -183,17 +183,17 @@ Friend Class FLog
 
             Dim St_Where As String
 
-            St_Where = Me.z_Log.StrDB.iSql.CondicionFechas("L.FECHA", Me.TFechaDesde.Text, Me.TFechaHasta.Text, False, False, "")
+            St_Where = Me.z_Log.StrDB.SQL.CondicionFechas("L.FECHA", Me.TFechaDesde.Text, Me.TFechaHasta.Text, False, False)
 
-            St_Where &= Me.z_Log.StrDB.iSql.DimeFiltroSucesivo("L", "USUARIO", Me.TUsuario.Text, False, False, ";")
+            St_Where &= Me.z_Log.StrDB.SQL.DimeFiltroSucesivo("L", "USUARIO", Me.TUsuario.Text, False, False, ";")
 
-            St_Where &= Me.z_Log.StrDB.iSql.DimeFiltroSucesivo("L", "MAQUINA", Me.TMaquina.Text, False, False, ";")
+            St_Where &= Me.z_Log.StrDB.SQL.DimeFiltroSucesivo("L", "MAQUINA", Me.TMaquina.Text, False, False, ";")
 
-            St_Where &= Me.z_Log.StrDB.iSql.DimeFiltroSucesivo("L", "ELEMENTO", Me.CoElemento.Text, False, False, ";")
+            St_Where &= Me.z_Log.StrDB.SQL.DimeFiltroSucesivo("L", "ELEMENTO", Me.CoElemento.Text, False, False, ";")
 
-            St_Where &= Me.z_Log.StrDB.iSql.DimeFiltroSucesivo("L", "ID", Me.TId.Text, False, False, ";")
+            St_Where &= Me.z_Log.StrDB.SQL.DimeFiltroSucesivo("L", "ID", Me.TId.Text, False, False, ";")
 
-            St_Where &= Me.z_Log.StrDB.iSql.DimeFiltroSucesivo("L", "ACCION", Me.CoAccion.Text, False, False, ";")
+            St_Where &= Me.z_Log.StrDB.SQL.DimeFiltroSucesivo("L", "ACCION", Me.CoAccion.Text, False, False, ";")
 
             St_Where = St_Where.Trim
 

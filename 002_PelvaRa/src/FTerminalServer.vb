@@ -16,7 +16,7 @@ Public Class FTerminalServer
                 Me.LvSesiones.Columns.Add("Estado")
             End If
             Me.LvSesiones.Items.Clear()
-            Dim LS As List(Of Sistema.ClTerminalServer.Sesiones) = Sistema.ClTerminalServer.ListaSesiones
+            Dim LS As List(Of MITEVEX.Sistema.__TerminalServer.Sesiones) = MITEVEX.Sistema.__TerminalServer.__ListaSesiones
             If Not LS Is Nothing Then
                 For Each s In LS
                     Dim Item As New ListViewItem(s.IdSesion.ToString)
@@ -52,13 +52,13 @@ Public Class FTerminalServer
             ' Stays -1 when the box is empty. A non-empty value goes through A_Integer without
             ' checks here.
             Dim IdSesion As Integer = -1
-            If Me.TIdSesion.Text <> "" Then IdSesion = EVROLIN.Datos.A_Integer(Me.TIdSesion.Text)
+            If Me.TIdSesion.Text <> "" Then IdSesion = A_Integer(Me.TIdSesion.Text)
             Dim ExcluirIdSesion As Integer = -1
             ' The current session is excluded only while the box is checked. Otherwise -1 is
             ' passed.
-            If Me.ChExcluirActual.Checked = True Then ExcluirIdSesion = Sistema.ClTerminalServer.IdSesion
+            If Me.ChExcluirActual.Checked = True Then ExcluirIdSesion = MITEVEX.Sistema.__TerminalServer.__IdSesion
 
-            Dim Lp As List(Of Sistema.ClTerminalServer.Procesos) = Sistema.ClTerminalServer.ListaProcesos(Me.TProceso.Text, IdSesion, ExcluirIdSesion)
+            Dim Lp As List(Of MITEVEX.Sistema.__TerminalServer.Procesos) = MITEVEX.Sistema.__TerminalServer.__ListaProcesos(Me.TProceso.Text, IdSesion, ExcluirIdSesion)
 
 
             ' A Nothing result leaves the view empty and the label at "0 procesos".
@@ -99,11 +99,11 @@ Public Class FTerminalServer
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Windows.Controles.Lv.Evento_MouseDown_PopUpMenuCopiar(Me.LvSesiones)
-            Windows.Controles.Lv.Evento_MouseDown_PopUpMenuCopiar(Me.LvProcesos)
+            MITEVEX.Form.Control.LV.Evento_MouseDown_PopUpMenuCopiar(Me.LvSesiones)
+            MITEVEX.Form.Control.LV.Evento_MouseDown_PopUpMenuCopiar(Me.LvProcesos)
 
             ' The session ID label is set once at load and is not updated by refresh.
-            Me.LIdSesion.Text = "ID Sesión=" & Sistema.ClTerminalServer.IdSesion.ToString
+            Me.LIdSesion.Text = "ID Sesión=" & MITEVEX.Sistema.__TerminalServer.__IdSesion.ToString
             Call RehacerLista()
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -116,7 +116,7 @@ Public Class FTerminalServer
             Dim Numerico As Boolean
             ' Column 0 is the process name, so it is the only column sorted as text.
             If e.Column > 0 Then Numerico = True Else Numerico = False
-            Windows.Controles.Lv.Ordenar(Me.LvProcesos, e.Column, Numerico, "")
+            MITEVEX.Form.Control.LV.Ordenar(Me.LvProcesos, e.Column, Numerico, "")
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
@@ -124,14 +124,14 @@ Public Class FTerminalServer
     End Sub
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
-        Sistema.ClTerminalServer.ListaSesiones()
+        MITEVEX.Sistema.__TerminalServer.__ListaSesiones()
     End Sub
 
     Private Sub BNumeroProcesos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNumeroProcesos.Click
         Try
             ' This repeats the guard that keeps the button disabled while the box is empty.
             If Me.TProceso.Text <> "" Then
-                Dim NProcesos As Integer = Sistema.ClTerminalServer.NumeroProcesos(Me.TProceso.Text, Me.ChExcluirActual.Checked, True)
+                Dim NProcesos As Integer = MITEVEX.Sistema.__TerminalServer.__NumeroProcesos(Me.TProceso.Text, Me.ChExcluirActual.Checked, True)
                 Dim Msg = "Existen " & CStr(NProcesos) & " sesiones usando el proceso " & Me.TProceso.Text
                 If Me.ChExcluirActual.Checked = True Then
                     Msg &= vbCrLf & "excluyendo la sesión actual"

@@ -1,6 +1,6 @@
 Public Class FVinculo
 
-    Public z_Vinculo As Windows.Vinculos
+    Public z_Vinculo As Vinculos
 
     Private Sub BRuta_Click(sender As System.Object, e As System.EventArgs) Handles BRuta.Click
         Try
@@ -11,7 +11,7 @@ Public Class FVinculo
                 End If
             Else
                 Dim fichero As String
-                fichero = Windows.FormAbrirArchivo("Archivo:", "*.*", "*.*|*.*", False)
+                fichero = FormAbrirArchivo("Archivo:", "*.*", "*.*|*.*", False)
                 ' An empty result leaves the current path unchanged.
                 If Not fichero = "" Then
                     TRuta.Text = fichero
@@ -77,7 +77,7 @@ Public Class FVinculo
                 Exit Sub
             End If
             Dim nombre As String
-            Dim tipo As Windows.Vinculos.TiposVinculos
+            Dim tipo As Vinculos.TiposVinculos
             nombre = TNombre.Text
             If nombre = "" Then
                 If RaArchivo.Checked Then
@@ -92,9 +92,9 @@ Public Class FVinculo
             ' The type comes from the radio buttons at save time, not at browse time, so it may
             ' not match how the path was chosen.
             If RaCarpeta.Checked Then
-                tipo = Windows.Vinculos.TiposVinculos.Carpeta
+                tipo = Vinculos.TiposVinculos.Carpeta
             Else
-                tipo = Windows.Vinculos.TiposVinculos.Archivo
+                tipo = Vinculos.TiposVinculos.Archivo
             End If
             ' The dialog closes with OK only when the save succeeds; otherwise it stays open.
             If z_Vinculo.GuardarNuevoVinculo(nombre, TRuta.Text, tipo) Then

@@ -9,8 +9,8 @@ Imports Datos.DB
 Public Class Logs
     Property TablaLog As String
     Property TablaCfg As String
-    Property StrDB As Datos.DB
-    Sub New(ByRef Db As Datos.DB)
+    Property StrDB As __DB
+    Sub New(ByRef Db As __DB)
         Try
             TablaLog = "G_LOG"
             TablaCfg = "G_LOG_CFG"
@@ -26,9 +26,9 @@ Public Class Logs
     Function ComprobarEstructura() As Boolean
         Try
             If StrDB.Conectar Then
-                Dim oEstructura As New Datos.DB.Estructura()
+                Dim oEstructura As New EVROLIN.__Estructura()
                 Dim Propietario As String = "dbo"
-                If (Propietario = "" AndAlso (StrDB.TipoConexion = TiposConexion.SQL Or StrDB.TipoConexion = TiposConexion.StrWS)) Then Propietario = "dbo"
+                If (Propietario = "" AndAlso (StrDB.TipoConexion = __DB.TiposConexion.SQL Or StrDB.TipoConexion = __DB.TiposConexion.StrWS)) Then Propietario = "dbo"
                 With oEstructura.IncrementarTablas(StrDB.Info.Database, Propietario, TablaLog, "CODIGO", "")
                     .IncrementarCampos(StrDB.TipoConexion, "CODIGO", "INT", , , , True, , False, True)
                     .IncrementarCampos(StrDB.TipoConexion, "FECHA", "DATETIME", , , , False, , True)
@@ -72,13 +72,13 @@ Public Class Logs
             If Maquina.Length > 50 Then Maquina = Maquina.Substring(0, 50)
             ' Empty column list skeleton filled by ColocarCampoINSERT. CODIGO is never given here.
             Dim Sql As String = "INSERT INTO " & _TablaLog & "() VALUES ()"
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "FECHA", StrDB.iSql.A_Fecha(Now(), True))
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "ELEMENTO", Elemento, True)
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "ID", Id, True)
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "ACCION", Accion, True)
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "USUARIO", Usuario, True)
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "MAQUINA", Maquina, True)
-            Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "OBSERVACION", Observacion, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "FECHA", StrDB.SQL.A_Fecha(Now(), True))
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "ELEMENTO", Elemento, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "ID", Id, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "ACCION", Accion, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "USUARIO", Usuario, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "MAQUINA", Maquina, True)
+            Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "OBSERVACION", Observacion, True)
             If StrDB.EjecutarSql(Sql) <> 0 Then
                 Return True
             Else
@@ -106,9 +106,9 @@ Public Class Logs
                 N.z_NumeroRegistros = NumeroRegistros
                 If N.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim Sql As String = "UPDATE " & _TablaCfg & " SET"
-                    Sql = Sql & " DIAS=" & Dias.ToString
-                    Sql = Sql & ",NUM_REGISTROS=" & NumeroRegistros.ToString
-                    Sql = Sql & " WHERE CODIGO=" & StrDB.iSql.PonComillas("1")
+                    Sql = Sql & " DIAS=" & N.z_Dias.ToString
+                    Sql = Sql & ",NUM_REGISTROS=" & N.z_NumeroRegistros.ToString
+                    Sql = Sql & " WHERE CODIGO=" & StrDB.SQL.PonComillas("1")
                     If StrDB.EjecutarSql(Sql) <> 0 Then
                         Return True
                     Else
@@ -146,13 +146,13 @@ Public Class Logs
         Try
             Dim Tabla As String = _TablaCfg
             Dim Sql As String = "SELECT DIAS,NUM_REGISTROS FROM " & _TablaCfg
-            Sql = Sql & " WHERE CODIGO=" & StrDB.iSql.PonComillas("1")
+            Sql = Sql & " WHERE CODIGO=" & StrDB.SQL.PonComillas("1")
             Dim Regs() As Object = StrDB.DimeValorCampos(Sql)
             If Regs Is Nothing Then
                 Sql = "INSERT INTO " & _TablaCfg & " () VALUES ()"
-                Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "CODIGO", "1", True)
-                Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "DIAS", "90")
-                Sql = StrDB.iSql.ColocarCampoINSERT(Sql, "NUM_REGISTROS", "10000")
+                Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "CODIGO", "1", True)
+                Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "DIAS", "90")
+                Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "NUM_REGISTROS", "10000")
                 If StrDB.EjecutarSql(Sql) <> 0 Then
                     Dias = 90
                     NumRegistros = 0
@@ -184,7 +184,7 @@ Public Class Logs
             If Dias < 30 Then Dias = 30
             Dim Fecha As Date = DateAdd(DateInterval.Day, -Dias, Now)
             Dim Sql As String = "SELECT COUNT(CODIGO) FROM " & _TablaLog
-            Sql = Sql & " WHERE FECHA>" & StrDB.iSql.A_Fecha(Fecha)
+            Sql = Sql & " WHERE FECHA>" & StrDB.SQL.A_Fecha(Fecha)
             Dim Regs() As Object = StrDB.DimeValorCampos(Sql)
             Dim NumeroRegistrosActuales As Integer
             ' A null result leaves the count at 0, which always takes the CODIGO branch.
@@ -193,11 +193,12 @@ Public Class Logs
                 NumeroRegistrosActuales = StrDB.A_Integer(Regs(0))
             End If
             If NumeroRegistrosActuales > NumeroRegistros Then
-                Sql = "DELETE FROM " & _TablaLog & " WHERE FECHA<" & StrDB.iSql.A_Fecha(Fecha)
+                Sql = "DELETE FROM " & _TablaLog & " WHERE FECHA<" & StrDB.SQL.A_Fecha(Fecha)
             Else
                 Dim Cod As Integer = 0
-                ' TOP(n) is SQL Server syntax.
+                ' TOP(n) is SQL Server syntax; MySQL/MariaDB and SQLite take LIMIT n.
                 Sql = "SELECT TOP(" & NumeroRegistros & ") CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC"
+                If StrDB.TipoConexion = __DB.TiposConexion.MySql OrElse StrDB.TipoConexion = __DB.TiposConexion.SQLite Then Sql = "SELECT CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC LIMIT " & NumeroRegistros
                 Dim Tb As DataTable = StrDB.DataTable(Sql)
                 ' An empty log deletes nothing and returns False.
                 If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return False

@@ -10,7 +10,7 @@ Public Class Utils
     Public Shared Function RegistroUsoAplicacion(programa As String, producto As String, Optional version As Integer = 0, Optional revision As Integer = 0) As Boolean
         Try
             If My.Computer.Network.IsAvailable Then
-                Dim ServicioDatos As New WS_STR.WS_StrDatos
+                Dim ServicioDatos As New EVROLIN.WS_STR.WS_StrDatos
                 Dim RespError As String = ""
                 Dim Usuario As String = My.User.Name
                 ' An empty user name is sent as ".".

@@ -5,7 +5,7 @@ Public Class Usuario
     Private _Usuario As String
     Private _Password As String
     'DATOS DE CONEXION
-    Public z_DB As Datos.DB
+    Public z_DB As __DB
     'DATOS PARAMETRIZADOS
     Public Property UsuarioAdministrador As String
     Public Property CodificarPassword As Boolean
@@ -40,7 +40,7 @@ Public Class Usuario
             _Usuario = value
         End Set
     End Property
-    Public Function IniciarVariables(ByVal DB As Datos.DB, ByVal NombreApp As String, ByVal DescripcionApp As String, ByVal EjecutableApp As String,
+    Public Function IniciarVariables(ByVal DB As __DB, ByVal NombreApp As String, ByVal DescripcionApp As String, ByVal EjecutableApp As String,
                           ByVal CodUsuario As String, ByVal TablaUsu As String, ByVal CampoUsu As String, ByVal CampoPassW As String,
                            ByVal CampoDescrip As String, ByVal UsuAdministrador As String, ByVal Codificar As Boolean, ByVal NombreCampoPIN As String) As Boolean
         Try
@@ -81,7 +81,7 @@ Public Class Usuario
             End If
             'Buscar el campo
             Dim sSql As String = "SELECT " & Campo & " FROM " & _TablaUsuarios
-            sSql = sSql & " WHERE " & _CampoUsuario & "=" & z_DB.iSql.PonComillas(u)
+            sSql = sSql & " WHERE " & _CampoUsuario & "=" & z_DB.SQL.PonComillas(u)
             Dim Valores As Object() = z_DB.DimeValorCampos(sSql)
             If Valores Is Nothing Then
                 Return ""
@@ -99,12 +99,12 @@ Public Class Usuario
                     Return False
                 End If
                 Dim Valores As Object() = z_DB.DimeValorCampos("SELECT " & _CampoPassword & " FROM " & _TablaUsuarios &
-                                                               " WHERE " & _CampoUsuario & "=" & z_DB.iSql.PonComillas(u))
+                                                               " WHERE " & _CampoUsuario & "=" & z_DB.SQL.PonComillas(u))
                 If Valores Is Nothing Then
                     If u = _UsuarioAdministrador Then
-                        Dim Sql As String = "INSERT INTO " & _TablaUsuarios & " (" & _CampoUsuario & ") VALUES (" & z_DB.iSql.PonComillas(_UsuarioAdministrador) & ")"
+                        Dim Sql As String = "INSERT INTO " & _TablaUsuarios & " (" & _CampoUsuario & ") VALUES (" & z_DB.SQL.PonComillas(_UsuarioAdministrador) & ")"
                         If _CampoDescripcion <> "" Then
-                            Sql = z_DB.iSql.ColocarCampoINSERT(Sql, _CampoDescripcion, "Administrador", True)
+                            Sql = z_DB.SQL.ColocarCampoINSERT(Sql, _CampoDescripcion, "Administrador", True)
                         End If
                         If z_DB.EjecutarSql(Sql) Then
                             If PantallaCambiarPassword() Then
@@ -150,7 +150,7 @@ Public Class Usuario
         For i = 1 To 8
             caracter = PinSinCodificar.Substring(i - 1, 1)
             Valor = Asc(caracter)
-            If EVROLIN.Datos.EsPar(i) Then
+            If STR_EsPar(i) Then
                 Valor = Valor + 2 + i
             Else
                 Valor = Valor + 3 + i
@@ -172,7 +172,7 @@ Public Class Usuario
         For i = 1 To 8
             caracter = PinCodificado.Substring(i - 1, 1)
             Valor = Asc(caracter)
-            If EVROLIN.Datos.EsPar(i) Then
+            If STR_EsPar(i) Then
                 Valor = Valor - 2 - i
             Else
                 Valor = Valor - 3 - i
@@ -188,7 +188,7 @@ Public Class Usuario
                 'CLAVE usuario-empresa
                 Usuario = Usuario.ToUpper
                 Password = Password.ToUpper
-                Return EVROLIN.Datos.Cifrado.StrHash(Password, NombreAplicacion & "-" & Usuario)
+                Return STR_Hash(Password, NombreAplicacion & "-" & Usuario)
             End If
 
             Return ""
@@ -208,8 +208,8 @@ Public Class Usuario
                 'CREAR CODIGO
                 Pin = PinCodificado(Pin)
                 If Pin <> "" Then
-                    If z_DB.EjecutarSql("UPDATE " & TablaUsuarios & " SET " & CampoPin & "=" & z_DB.iSql.PonComillas(Pin) &
-                              " WHERE " & CampoUsuario & "=" & z_DB.iSql.PonComillas(u)) Then
+                    If z_DB.EjecutarSql("UPDATE " & TablaUsuarios & " SET " & CampoPin & "=" & z_DB.SQL.PonComillas(Pin) &
+                              " WHERE " & CampoUsuario & "=" & z_DB.SQL.PonComillas(u)) Then
                         Return True
                     End If
                     MsgBox("No se ha podido actualizar el PIN del usuario: " & u)
@@ -230,8 +230,8 @@ Public Class Usuario
                 Password = PasswordCodificada("m1", NombreAplicacion, NombreUsuario, Password)
             End If
             If Password <> "" Then
-                If z_DB.EjecutarSql("UPDATE " & TablaUsuarios & " SET " & CampoPassword & "=" & z_DB.iSql.PonComillas(Password) &
-                          " WHERE " & CampoUsuario & "=" & z_DB.iSql.PonComillas(NombreUsuario)) Then
+                If z_DB.EjecutarSql("UPDATE " & TablaUsuarios & " SET " & CampoPassword & "=" & z_DB.SQL.PonComillas(Password) &
+                          " WHERE " & CampoUsuario & "=" & z_DB.SQL.PonComillas(NombreUsuario)) Then
                     Return True
                 End If
                 MsgBox("No se ha podido actualizar la contraseña del usuario: " & NombreUsuario)
@@ -249,7 +249,7 @@ Public Class Usuario
     Public Function PantallaCambiarPin() As Boolean
         Try
             Dim NewPin As String = ""
-            If Datos.DB.WPantalla_RestaurarPin_SH(u, NewPin) Then
+            If __DB.__WPantalla_RestaurarPin(u, NewPin) Then
                 'REESTABLECER
                 If ReestablecerPin(NewPin) Then
                     Return True
@@ -266,7 +266,7 @@ Public Class Usuario
         Try
             'PEDIR CONTRASEÑA
             Dim NewPassword As String = ""
-            If Datos.DB.WPantalla_RestaurarPassword_SH(u, NewPassword) Then
+            If __DB.__WPantalla_RestaurarPassword(u, NewPassword) Then
                 'REESTABLECER
                 If ReestablecerPassword(u, NewPassword) Then
                     Return True
@@ -287,7 +287,7 @@ Public Class Usuario
             If CodigoUsuario = "" OrElse CodigoUsuario.ToUpper = "SOPORTE" OrElse CodigoUsuario.ToUpper = "SYSTEM" Then
                 Return ""
             End If
-            Return CodigoUsuario & ":" & EVROLIN.Datos.Cifrado.StrHash(CodigoUsuario, Clave)
+            Return CodigoUsuario & ":" & STR_Hash(CodigoUsuario, Clave)
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)
             Return ""
@@ -311,14 +311,14 @@ Public Class Usuario
         Return PIN_AnularFirma(z_DB, Operacion, Documento, Codigo, Motivo, _TablaPin)
     End Function
 
-    Public Shared Function PIN_AnularFirma(ByVal DB As Datos.DB, ByVal Operacion As String, ByVal Documento As String,
+    Public Shared Function PIN_AnularFirma(ByVal DB As __DB, ByVal Operacion As String, ByVal Documento As String,
                                     ByVal Codigo As String, ByVal Motivo As String, Optional ByVal TablaPin As String = "S_PIN") As Boolean
 
-        Dim Condicion As String = "Operacion=" & DB.iSql.PonComillas(Operacion)
+        Dim Condicion As String = "Operacion=" & DB.SQL.PonComillas(Operacion)
         Return PIN_AnularFirma(DB, Condicion, Motivo, TablaPin)
 
     End Function
-    Public Shared Function PIN_AnularFirma(ByVal DB As Datos.DB, ByVal Condicion As String, ByVal Motivo As String, Optional ByVal TablaPin As String = "S_PIN") As Boolean
+    Public Shared Function PIN_AnularFirma(ByVal DB As __DB, ByVal Condicion As String, ByVal Motivo As String, Optional ByVal TablaPin As String = "S_PIN") As Boolean
         'PARTIENDO DE QUE PUEDE SER MÁS DE UNA
 
 
@@ -339,7 +339,7 @@ Public Class Usuario
                 If Validada Then
                     Dim Sql As String = "UPDATE " & TablaPin & " SET"
                     Sql = Sql & " Valida=0,FechaValidacion=GETDATE(),HuellaDigital=NULL"
-                    Sql = Sql & ",Observacion=" & DB.iSql.PonComillas(Observacion)
+                    Sql = Sql & ",Observacion=" & DB.SQL.PonComillas(Observacion)
                     Sql = Sql & " WHERE Id=" & Id.ToString
                     If DB.EjecutarSql(Sql) Then
                         TotOK = TotOK + 1
@@ -358,7 +358,7 @@ Public Class Usuario
         End If
         Return False
     End Function
-    Public Shared Function PIN_AnularFirma(ByVal DB As Datos.DB, ByVal Id As Integer, ByVal Motivo As String, Optional ByVal TablaPin As String = "S_PIN") As Boolean
+    Public Shared Function PIN_AnularFirma(ByVal DB As __DB, ByVal Id As Integer, ByVal Motivo As String, Optional ByVal TablaPin As String = "S_PIN") As Boolean
 
         Dim Condicion As String = "Id=" & Id.ToString
         Return PIN_AnularFirma(DB, Condicion, Motivo, TablaPin)
@@ -368,7 +368,7 @@ Public Class Usuario
     '/////////////////////////////////////////////////////////////////////////////////////////////////
     '/////FUNCIONES ESTATICAS DE MANEJO DE HUELLAS DIGITALES PARA VALIDAR OPERACIONES DE SEGURIDAD/////
     '////////////////////////////////////////////////////////////////////////////////////////////////
-    Public Shared Function PIN_ComprobarHuellaDigital(ByVal DB As Datos.DB, ByVal Id As Integer, Optional ByVal TablaPin As String = "S_PIN") As Boolean
+    Public Shared Function PIN_ComprobarHuellaDigital(ByVal DB As __DB, ByVal Id As Integer, Optional ByVal TablaPin As String = "S_PIN") As Boolean
         'comprobar si tiene huella digital
         Dim RS As DataRow = DB.DimeDataRow("SELECT * FROM " & TablaPin & " WHERE Id=" & Id.ToString)
         If RS IsNot Nothing Then
@@ -384,7 +384,7 @@ Public Class Usuario
             'DAR EL VALOR A HuellaDigitalComparar
             If Valida Then
                 If Operacion <> "" And Documento <> "" And Codigo <> "" And Usuario <> "" And Perfil <> "" Then
-                    HuellaDigitalComparar = EVROLIN.Datos.Cifrado.StrHash(Operacion & Documento & Codigo & Usuario & Perfil, "HASH_KEY_PLACEHOLDER")
+                    HuellaDigitalComparar = STR_Hash(Operacion & Documento & Codigo & Usuario & Perfil, "HASH_KEY_PLACEHOLDER")
                     'SI EXISTE EL VALOR COMPRARALO
                     If HuellaDigital <> "" And HuellaDigital <> "00000000000000000000" Then
                         If HuellaDigital = HuellaDigitalComparar Then
@@ -399,7 +399,7 @@ Public Class Usuario
         End If
         Return False
     End Function
-    Private Shared Function PIN_ColocarHuellaDigital(ByVal DB As Datos.DB, ByVal Id As Integer, Optional ByVal TablaPin As String = "S_PIN") As Boolean
+    Private Shared Function PIN_ColocarHuellaDigital(ByVal DB As __DB, ByVal Id As Integer, Optional ByVal TablaPin As String = "S_PIN") As Boolean
         If PIN_ComprobarHuellaDigital(DB, Id, TablaPin) Then Return True
 
         Dim RS As DataRow = DB.DimeDataRow("SELECT * FROM " & TablaPin & " WHERE Id=" & Id.ToString)
@@ -413,9 +413,9 @@ Public Class Usuario
             'DAR EL VALOR A HuellaDigital
             Dim HuellaDigital As String
             If Operacion <> "" And Documento <> "" And Codigo <> "" And Usuario <> "" And Perfil <> "" Then
-                HuellaDigital = EVROLIN.Datos.Cifrado.StrHash(Operacion & Documento & Codigo & Usuario & Perfil, "HASH_KEY_PLACEHOLDER")
+                HuellaDigital = STR_Hash(Operacion & Documento & Codigo & Usuario & Perfil, "HASH_KEY_PLACEHOLDER")
                 If HuellaDigital <> "" And HuellaDigital <> "00000000000000000000" Then
-                    Dim Sql As String = "UPDATE " & TablaPin & " SET FechaValidacion=GETDATE(),Valida=1,HuellaDigital=" & DB.iSql.PonComillas(HuellaDigital) &
+                    Dim Sql As String = "UPDATE " & TablaPin & " SET FechaValidacion=GETDATE(),Valida=1,HuellaDigital=" & DB.SQL.PonComillas(HuellaDigital) &
                     " WHERE Id=" & Id.ToString
                     If DB.EjecutarSql(Sql) Then
                         'ok
@@ -427,18 +427,18 @@ Public Class Usuario
         Return False
 
     End Function
-    Public Shared Function ComprobarEstructuraPin(ByVal DB As Datos.DB, Optional ByVal TablaPin As String = "S_PIN") As Boolean
+    Public Shared Function ComprobarEstructuraPin(ByVal DB As __DB, Optional ByVal TablaPin As String = "S_PIN") As Boolean
         If DB.Conectar Then
 
-            Dim St As New Datos.DB.Estructura
+            Dim St As New EVROLIN.__Estructura
             St.NumeroTablas = 0
             St.NumeroVistas = 0
             Dim Owner As String = ""
-            If DB.TipoConexion = Datos.DB.TiposConexion.SQL Then
+            If DB.TipoConexion = __DB.TiposConexion.SQL Then
                 Owner = "dbo"
             End If
             Dim BD As String = DB.Info.Database
-            Dim TC As Datos.DB.TiposConexion = DB.TipoConexion
+            Dim TC As __DB.TiposConexion = DB.TipoConexion
             With St.IncrementarTablas(BD, Owner, TablaPin, "Id")
                 .IncrementarCampos(TC, "Id", "INT", 0, 0, 0, True, "", False, True)
                 .IncrementarCampos(TC, "Fecha", "DATETIME", 0, 0, 0, False, "", True)
@@ -508,7 +508,7 @@ Public Class Usuario
                             ValoresD(5) = Perfil
                             Valores(6) = "FechaSql"
                             ValoresD(6) = "GETDATE()"
-                            Dim Id As Integer = z_DB.NuevoRegistro(_TablaPin, Valores, ValoresD, "Id")
+                            Dim Id As Integer = z_DB.NuevoRegistro(_TablaPin, "Id", Valores, ValoresD)
                             If Id <> 0 AndAlso PIN_ColocarHuellaDigital(Id) Then
                                 OK = OK + 1
                             Else
