@@ -27,6 +27,13 @@ Public Class StrPrint
         Archivo
         DXF
         Imagen
+        ' Nombres anteriores de los dispositivos (STR): cada uno es el dispositivo que hace ese trabajo
+        Winstrlib = SelraTra
+        Pantalla_pag_cm = VistaPrevia
+        Pantalla_pag_pix = SuperficieDibujo
+        ImageFromScreenCopy = Imagen
+        ClipBoard = Imagen
+        PDF = Impresora
     End Enum
 
     Private mvarDispositivo As TiposDispositivos
@@ -329,7 +336,7 @@ Public Class StrPrint
             End If
             Select Case mvarDispositivo
                 Case TiposDispositivos.Impresora, TiposDispositivos.VistaPrevia
-                    Dib = New EVROLIN.Dibujo.__Dibujo
+                    Dib = New EVROLIN.Dibujo.__Dibujo(Nothing)
                     pd = New PrintDocument
                     'asignamos una función controladora del evento de impresión
                     AddHandler pd.PrintPage, AddressOf Pd_ImprimirPagina
@@ -351,7 +358,7 @@ Public Class StrPrint
                     End If
                     Resp = True
                 Case TiposDispositivos.SelraTra
-                    Dib = New EVROLIN.Dibujo.__Dibujo
+                    Dib = New EVROLIN.Dibujo.__Dibujo(Nothing)
                     SelraTra.IniciarEditor()
                     ' Fixed bottom limit for the editor, since there is no page size to read here.
                     mvarYmm_Maxima = 290
@@ -373,6 +380,7 @@ Public Class StrPrint
                         MsgBox("Superficie de dibujo mal definida")
                     Else
                         Pd_ImprimirPagina(Nothing, Nothing)
+                        Resp = True
                     End If
                 Case TiposDispositivos.Archivo
 
@@ -384,7 +392,7 @@ Public Class StrPrint
             PaginaActual = 0
             Return Resp
         Catch ex As Exception
-            RespError = "IniciaImpresion:" & vbCrLf & RespError
+            RespError = "IniciaImpresion:" & vbCrLf & ex.Message
         Finally
             Try
                 If RespBarra Then BarraInfo.Visible = False
@@ -626,7 +634,11 @@ Public Class StrPrint
                             If Y_mm = -1 Then Y_mm = YmmActual_Texto
                             Select Case mvarDispositivo
                                 Case TiposDispositivos.Impresora, TiposDispositivos.VistaPrevia, TiposDispositivos.SuperficieDibujo, TiposDispositivos.Imagen
-                                    Dib.Imagen(X_mm, Y_mm, Elem.Texto)
+                                    If Elem.Imagen Is Nothing Then
+                                        Dib.Imagen(X_mm, Y_mm, Elem.Texto)
+                                    Else
+                                        EVROLIN.Dibujo.DibujaImagen(Dib.Superficie, X_mm, Y_mm, Elem.Imagen)
+                                    End If
                                 Case TiposDispositivos.SelraTra
                                     Dim Pto As New Point(X_mm, Y_mm)
                                     Dim Imagen As Bitmap

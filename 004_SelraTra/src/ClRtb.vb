@@ -31,6 +31,12 @@ Public Class ClRtb
         If Me._CabeceraPagina <> "" Then
             Incremento += 25
         End If
+        ' Fuera de Windows no hay EM_FORMATRANGE: el texto se mide y se dibuja con Graphics.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+            Dim siguiente As Integer = ImprimirTexto(charFrom, charTo, e, Incremento)
+            If ColocarCabecera = True Then ImprimirMarco(e, NumeroPagina, 0)
+            Return siguiente
+        End If
         Dim cr As CHARRANGE
         cr.cpMin = charFrom
         cr.cpMax = charTo
@@ -73,6 +79,34 @@ Public Class ClRtb
             ImprimirMarco(e, NumeroPagina, 0)
         End If
         Return res.ToInt32
+    End Function
+    ''' <summary>
+    ''' Dibuja el texto desde charFrom, línea a línea con la fuente del control, entre Incremento y el
+    ''' margen inferior. Un salto de página (form feed o una línea "&lt;PAGE&gt;") termina la página.
+    ''' Devuelve el primer carácter que no se ha impreso, como EM_FORMATRANGE.
+    ''' </summary>
+    Private Function ImprimirTexto(ByVal charFrom As Integer, ByVal charTo As Integer, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal Incremento As Integer) As Integer
+        Dim Texto As String = Me.Text
+        If charTo > Texto.Length Then charTo = Texto.Length
+        Dim Y As Single = Incremento
+        Dim Ancho As Single = e.MarginBounds.Width
+        Dim pos As Integer = charFrom
+        Do While pos < charTo
+            Dim fin As Integer = Texto.IndexOfAny(New Char() {ControlChars.Lf, ControlChars.FormFeed}, pos, charTo - pos)
+            If fin < 0 Then fin = charTo
+            Dim Linea As String = Texto.Substring(pos, fin - pos).TrimEnd(ControlChars.Cr)
+            Dim SaltoPagina As Boolean = (Linea.Trim = "<PAGE>") Or (fin < charTo AndAlso Texto(fin) = ControlChars.FormFeed)
+            If Linea.Trim <> "<PAGE>" Then
+                Dim Alto As Single = e.Graphics.MeasureString(Linea & " ", Me.Font, CInt(Ancho)).Height
+                ' Una línea que no cabe pasa a la página siguiente, salvo si es la primera de la página
+                If Y + Alto > e.MarginBounds.Bottom And Y > Incremento Then Return pos
+                e.Graphics.DrawString(Linea, Me.Font, System.Drawing.Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, Ancho, Alto))
+                Y += Alto
+            End If
+            pos = fin + 1
+            If SaltoPagina And Y > Incremento Then Exit Do
+        Loop
+        Return Math.Min(pos, charTo)
     End Function
     ''' <summary>
     ''' Returns True when everything is drawn. If anything throws, it shows the error and returns
@@ -178,7 +212,7 @@ Public Class ClRtb
                 End Select
                 If TextoCabecera <> "" Then
                     TextoCabecera = TextoCabecera.Replace("#NP#", NumeroPagina.ToString)
-                    Dim pX As Single = (Left + Right) - EVROLIN.Dibujo.Convertir.mm_a_SD(36, ev.Graphics)
+                    Dim pX As Single = (Left + Right) - EVROLIN.Dibujo.Convertir.mm_a_SD(36, ev.Graphics, True)
                     Dim pY As Single = Top + 3 + (altofuente * i)
                     ev.Graphics.DrawString(TextoCabecera, fuente, System.Drawing.Brushes.Black, pX, pY)
                 End If
@@ -209,7 +243,7 @@ Public Class ClRtb
                 Dim oldClip As Object = Clipboard.GetDataObject
                 Clipboard.SetImage(bmp)
                 MyBase.Paste()
-                Clipboard.SetDataObject(oldClip)
+                If oldClip IsNot Nothing Then Clipboard.SetDataObject(oldClip)
                 Return True
             End If
         Catch ex As Exception
@@ -223,7 +257,7 @@ Public Class ClRtb
                 Dim oldClip As Object = Clipboard.GetDataObject
                 Clipboard.SetImage(bmp)
                 MyBase.Paste()
-                Clipboard.SetDataObject(oldClip)
+                If oldClip IsNot Nothing Then Clipboard.SetDataObject(oldClip)
                 Return True
             End If
         Catch ex As Exception

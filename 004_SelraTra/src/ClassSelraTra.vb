@@ -139,7 +139,7 @@ Public Class ClassSelraTra
         'Mandar la ultima fecha del usuario...
         Try
             ' If reading fails, the message is shown and the default Date value is returned.
-            Return Sistema.ultimaFechaPC
+            Return EVROLIN.Sistema.ultimaFechaPC
         Catch ex As Exception
             MsgBox(ex.ToString())
         End Try

@@ -272,7 +272,7 @@ Public Class __Registro
                     sql = "UPDATE STR.dbo.GL_LicenciasEquipo SET" _
                      & " NOMBRE_MAQUINA=" & NombreEquipo.SQL_EntreComillas("'") _
                      & ",N_LICENCIAS=" & Format(NLicencias, "") _
-                     & ",FECHA_ACTUALIZACION=" & Now.FechaLiteralSql_SH(True, "") _
+                     & ",FECHA_ACTUALIZACION=" & ClSql.FechaLiteralSql_SH(Now, True, "") _
                      & ",FECHA_BAJA=NULL" _
                      & ",VERSION=" & Format(versionLicencias, "") _
                      & " WHERE CIF=" & Cif.SQL_EntreComillas("'") _
@@ -285,14 +285,14 @@ Public Class __Registro
                     End If
                     sql = "INSERT INTO STR.dbo.GL_LicenciasEquipo () VALUES ()"
 
-                    sql = sql.ColocarCampoINSERT_SH("CIF", Cif, True, "")
-                    sql = sql.ColocarCampoINSERT_SH("PROGRAMA", Programa, True, "")
-                    sql = sql.ColocarCampoINSERT_SH("CODIGO_MAQUINA", CodigoEquipo, True, "")
-                    sql = sql.ColocarCampoINSERT_SH("NOMBRE_MAQUINA", NombreEquipo, True, "")
-                    sql = sql.ColocarCampoINSERT_SH("N_LICENCIAS", Format(NLicencias, ""), False, "")
-                    sql = sql.ColocarCampoINSERT_SH("VERSION", Format(versionLicencias, ""), False, "")
-                    sql = sql.ColocarCampoINSERT_SH("FECHA_ALTA", Now.FechaLiteralSql_SH(True, ""), False, "")
-                    sql = sql.ColocarCampoINSERT_SH("FECHA_ACTUALIZACION", Now.FechaLiteralSql_SH(True, ""), False, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "CIF", Cif, True, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "PROGRAMA", Programa, True, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "CODIGO_MAQUINA", CodigoEquipo, True, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "NOMBRE_MAQUINA", NombreEquipo, True, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "N_LICENCIAS", Format(NLicencias, ""), False, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "VERSION", Format(versionLicencias, ""), False, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "FECHA_ALTA", ClSql.FechaLiteralSql_SH(Now, True, ""), False, "")
+                    sql = ClSql.ColocarCampoINSERT_SH(sql, "FECHA_ACTUALIZACION", ClSql.FechaLiteralSql_SH(Now, True, ""), False, "")
                 End If
                 If GenerarArchivoRegistro(Cif, CodigoEquipo, Programa, versionLicencias, fechaLimite, NLicencias) Then
                     Dim s As String = StrWS.STRDB_EjecutarSql(sql, 2, _CadenaConexion, "", "", "", "")
@@ -324,7 +324,7 @@ Public Class __Registro
             'Comprobamos que exista
             If DimeDatosEquipo(cif, programa, CodigoMaquina) Then
                 Dim sql As String = "UPDATE STR.dbo.GL_LicenciasEquipo SET" _
-                 & " FECHA_BAJA=" & Now.FechaLiteralSql_SH(True, "") _
+                 & " FECHA_BAJA=" & ClSql.FechaLiteralSql_SH(Now, True, "") _
                  & " WHERE CIF=" & cif.SQL_EntreComillas("'") _
                  & " AND PROGRAMA=" & programa.SQL_EntreComillas("'") _
                  & " AND CODIGO_MAQUINA=" & CodigoMaquina.SQL_EntreComillas("'")
@@ -382,13 +382,13 @@ Public Class __Registro
             sTexto &= vbCrLf & "·VERSION=" & version.ToString
             sTexto &= vbCrLf & "·NºLICENCIAS=" & numeroLicencias.ToString
             If IsDate(fechaLimite) AndAlso fechaLimite.Year > 2000 Then
-                sfl = Format(fechaLimite, "dd/MM/yyyy")
+                sfl = fechaLimite.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             Else
                 sfl = "NULL"
             End If
             sTexto &= vbCrLf & "·FECHA_LIMITE=" & sfl
             sTexto &= vbCrLf & "·HASH=" & sTexto.STR_Hash(codigoMaquina, 20)
-            sTexto &= vbCrLf & "·FECHA=" & Format(Now, "dd/MM/yyyy HH:mm:ss")
+            sTexto &= vbCrLf & "·FECHA=" & Now.ToString("dd/MM/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             If IO.File.Exists(rutaArchivo) Then IO.File.Delete(rutaArchivo)
             If Archivo.GrabarTexto(rutaArchivo, sTexto, False, Nothing) Then Return True
         Catch ex As Exception
@@ -401,8 +401,8 @@ Public Class __Registro
             'Devuelve la ruta del archivo .CryptoKey en la carpeta comun de datos de aplicaciones
             Dim archivo As String
 
-            RespCarpetaRegistro = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\CryptoKey"
-            archivo = RespCarpetaRegistro & "\" & Programa & ".CryptoKey"
+            RespCarpetaRegistro = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "CryptoKey")
+            archivo = IO.Path.Combine(RespCarpetaRegistro, Programa & ".CryptoKey")
             If Not IO.Directory.Exists(RespCarpetaRegistro) Then
                 IO.Directory.CreateDirectory(RespCarpetaRegistro)
                 If Not IO.Directory.Exists(RespCarpetaRegistro) Then
@@ -418,6 +418,14 @@ Public Class __Registro
         End Try
     End Function
 
+
+    ''' <summary>
+    ''' Lee una fecha del archivo de registro, que se escribe siempre como dd/MM/yyyy [HH:mm:ss].
+    ''' </summary>
+    Private Shared Function LeerFechaRegistro(texto As String, ByRef fecha As Date) As Boolean
+        Return Date.TryParseExact(texto.Trim, {"dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy"}, Globalization.CultureInfo.InvariantCulture,
+                                  Globalization.DateTimeStyles.None, fecha)
+    End Function
 
     Public Function EnviarCorreoClave(Cif As String) As Boolean
         '«
@@ -665,8 +673,8 @@ Public Class __Registro
                 'Comprobamos fecha de modif
                 s2 = s
                 s = VCad(s2, vbCrLf & "·FECHA=")
-                If IsDate(s2) Then
-                    Dim fechaRegistro As Date = CDate(s2)
+                Dim fechaRegistro As Date
+                If LeerFechaRegistro(s2, fechaRegistro) Then
                     If Math.Abs(DateDiff(DateInterval.Second, fechaRegistro, fechaArchivo)) > 10 Then
                         MsgBox(mensaje & "El archivo de registro fue editado o modificado" & vbCrLf & _
                                 "Registro:" & Format(fechaRegistro, "yyyyMMdd HHmmss") & "-Archivo:" & Format(fechaArchivo, "d HHmmss"))
@@ -682,8 +690,7 @@ Public Class __Registro
                         Dim nl As String = VCad(nv, "·FECHA_LIMITE=")
                         nv = nv.Trim
 
-                        If IsDate(nv) Then
-                            respFechaLimiteRegistrada = CDate(nv)
+                        If LeerFechaRegistro(nv, respFechaLimiteRegistrada) Then
                             tieneFechaLimite = True
                         Else
                             respFechaLimiteRegistrada = CDate("01/01/2099")
@@ -711,7 +718,7 @@ Public Class __Registro
                             'Actualizamos el checksum del archivo
                             s &= vbCrLf & "·HASH=" & s2
                             Dim Fa As Date = Now
-                            s &= vbCrLf & "·FECHA=" & Format(Fa, "dd/MM/yyyy HH:mm:ss")
+                            s &= vbCrLf & "·FECHA=" & Fa.ToString("dd/MM/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
                             If IO.File.Exists(archivoRegistro) Then IO.File.Delete(archivoRegistro)
                             If Archivo.GrabarTexto(archivoRegistro, s, False, Nothing) Then updateFecha = True
                         End If
