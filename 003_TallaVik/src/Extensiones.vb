@@ -501,6 +501,7 @@ Public Module Extensiones
     ''' <summary>Convierte un string en Booleano. Ponemos MAS impotancia al resultado que se produce al convertir un texto en Número.
     ''' Si un TEXTO su valor numérico es mayor que 0 -> TRUE. 
     ''' Si un TEXTO su valor numérico es 0 o menor -> FALSE</summary>
+    <Extension()>
     Function A_Boolean(ByVal valor As String) As Boolean
         If valor Is Nothing Then Return Nothing
         If IsNumeric(valor) Then Return CType(valor, Boolean)

@@ -1,6 +1,6 @@
 Imports System.IO        '.File
 Imports EVROLIN
-Imports SL.__DB
+Imports EVROLIN.__DB
 
 ''' <summary>
 ''' Dialog that lists saved database connections and returns the chosen one through the z_ fields
@@ -26,7 +26,7 @@ Public Class FDbSeleccionarCnx
     Private Sub FDbSeleccionarCnx_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Me.LeerConexiones()
-            LV.Evento_MouseDown_PopUpMenuCopiar()
+            Form.Control.LV.Evento_MouseDown_PopUpMenuCopiar(LV)
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
@@ -299,7 +299,7 @@ Public Class FDbSeleccionarCnx
     End Sub
 
     Private Sub LV_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles LV.ColumnClick
-        LV.Ordenar(e.Column, False, "")
+        Form.Control.LV.Ordenar(LV, e.Column, False, "")
     End Sub
 
     Private Sub LV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles LV.KeyDown

@@ -101,7 +101,7 @@ Public Class FDbSeleccionarConexion
                             ' returns False.
                             If frm._CadenaConexion <> "" Then
                                 .CadenaConexion = frm._CadenaConexion
-                                If p = 0 Then Grabar = False
+                                If p = 0 Then Grabar = True
                             Else
                                 MostrarError(New Exception("Datos de conexión sin definir"),
                                              "Cadena de conexión sin definir")

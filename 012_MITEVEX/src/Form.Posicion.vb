@@ -8,7 +8,7 @@ Partial Class Form
         ''' </summary>
         Private Shared Function ArchivoPosicion(ByRef formulario As System.Windows.Forms.Form, Optional ByVal sufijo As String = "") As String
             Try
-                Return Sistema.Carpeta.datosUsuario & "\FormPosition_" & formulario.Name & sufijo & ".xml"
+                Return EVROLIN.Sistema.Carpeta.datosUsuario & "\FormPosition_" & formulario.Name & sufijo & ".xml"
             Catch ex As Exception
                 Return ""
             End Try

@@ -65,6 +65,9 @@ Partial Public Class Form
         ' unchanged.
         If Not f.ControlBox Then Return False
         If f.IsMdiChild Then Return False
+        ' The system menu lives in user32, which only Windows has: elsewhere (Mono) the extra
+        ' entries are skipped and the form opens as usual.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Return False
         Dim Handle = f.Handle.ToInt32
 
         ' Command ids 1001–1006 identify each entry in the system menu and must not repeat.

@@ -1,6 +1,6 @@
 Imports System.Net.Mime.MediaTypeNames
 Imports DevExpress.Utils.Menu
-Imports SL.__Diccionario
+Imports EVROLIN.__Diccionario
 Imports DevExpress.Utils.Frames
 Imports SL.__System
 Imports TelreVia
@@ -197,5 +197,15 @@ Partial Public Class FrmDiccionario
     ''' starts as Nothing.
     ''' </summary>
     Dim _Campo As DiccTabla.DiccCampo
+
+    ''' <summary>
+    ''' The connection and the dictionary that __Diccionario.__W_Mostrar hands over; either may be
+    ''' Nothing.
+    ''' </summary>
+    Public Sub New(ByVal db As __DB, ByVal diccionario As __Diccionario)
+        InitializeComponent()
+        _db = db
+        _diccionario = diccionario
+    End Sub
 
 End Class

@@ -70,10 +70,8 @@ Public Class FrmPdfCombinar
 
 			Dim grande = New Size(20, 20)
 
-			With __Imagenes.ClavesSvgStr
-				__ColocarImagenSvg(BAceptar, .Ok, , grande)
-				__ColocarImagenSvg(BCancelar, .Cancel, , grande)
-			End With
+			__ColocarImagenSvg(BAceptar, __Imagenes.ClavesSvgStr.Ok, , grande)
+			__ColocarImagenSvg(BCancelar, __Imagenes.ClavesSvgStr.Cancel, , grande)
 			Posicion.Recuperar(Me)
 
 			'----------------------------------------------

@@ -572,28 +572,28 @@ Public Class FrmPdfExtraerPaginas
 
                 Else
 
-                    Me.TCampo1.Text = nPlantilla.Campo1.Pancarta(True)
+                    Me.TCampo1.Text = nPlantilla.Campo1.CoordenadasPuntoComa(True)
                 End If
 
                 If nPlantilla.Campo2 Is Nothing Then
                     TCampo2.Text = ""
 
                 Else
-                    TCampo2.Text = nPlantilla.Campo2.Pancarta(True)
+                    TCampo2.Text = nPlantilla.Campo2.CoordenadasPuntoComa(True)
                 End If
 
                 If nPlantilla.Campo3 Is Nothing Then
                     TCampo3.Text = ""
 
                 Else
-                    TCampo3.Text = nPlantilla.Campo3.Pancarta(True)
+                    TCampo3.Text = nPlantilla.Campo3.CoordenadasPuntoComa(True)
                 End If
 
                 If nPlantilla.Campo4 Is Nothing Then
                     TCampo4.Text = ""
 
                 Else
-                    TCampo4.Text = nPlantilla.Campo4.Pancarta(True)
+                    TCampo4.Text = nPlantilla.Campo4.CoordenadasPuntoComa(True)
                 End If
 
                 TCarpeta.Text = nPlantilla.NombreCarpeta

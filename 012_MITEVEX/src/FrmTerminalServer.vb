@@ -10,7 +10,7 @@ Public Class FrmTerminalServer
             Form.Posicion.Recuperar(Me, "", True)
             LIdSesion.Text = "ID Sesión=" & Sistema.__TerminalServer.__IdSesion.ToString
             LProcesoActual.Text = "Proceso actual: " & Sistema.__TerminalServer.__ProcesoActual_Nombre
-            BSI_Bits.Caption = Sistema.Bits.ToString & " bits"
+            BSI_Bits.Caption = EVROLIN.Sistema.Bits.ToString & " bits"
             RehacerLista()
         Catch ex As Exception
             Util.MostrarError(ex, "")

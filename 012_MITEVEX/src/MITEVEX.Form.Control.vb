@@ -1,6 +1,6 @@
 Imports System.IO
-Imports SL.Datos
-Imports SL.Dibujo
+Imports EVROLIN.Datos
+Imports EVROLIN.Dibujo
 
 Partial Public Class Form
   Partial Public Class Control

@@ -42,7 +42,7 @@ Public Class __ColPlantillaExtraerPaginas
     End Property
 
     Public Function GuardarConfiguracion() As Boolean
-        Dim serializer As New Xml.Serialization.XmlSerializer(Me.GetType)
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(Me.GetType)
         ' Overwrites any existing file. Write errors propagate, so True is returned only after a
         ' full write.
         Using writer As New IO.StreamWriter(ArchivoConfiguracion)
@@ -65,7 +65,7 @@ Public Class __ColPlantillaExtraerPaginas
                 Dim result As New __ColPlantillaExtraerPaginas
 
                 'Se define un serializador de tipo del objeto
-                Dim serializer As New Xml.Serialization.XmlSerializer(result.GetType)
+                Dim serializer As New System.Xml.Serialization.XmlSerializer(result.GetType)
                 'Se lee el archivo XML de configuracion
                 Using fs As New IO.FileStream(archivo, IO.FileMode.Open)
                     ' The new instance built above is used only for its type and is replaced by

@@ -169,7 +169,12 @@ Public Class Sistema
 
         ' ShellExecute returns a value above 32 on success and 32 or less on error. An hWnd of 0
         ' means no owner window.
-        iResultado = ShellExecute(parentWindow_hWnd, operation, rutaArchivo, parametros, carpeta, estilo)
+        Try
+            iResultado = ShellExecute(parentWindow_hWnd, operation, rutaArchivo, parametros, carpeta, estilo)
+        Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException
+            ' Without shell32 (Mono) the file or link is opened through Process.Start.
+            Return EjecutarArchivoNet(rutaArchivo, parametros, carpeta, estiloVentana)
+        End Try
 
         ' Negative results and any code not listed are reported as success. Only 0, 2, 3, 5, 11
         ' and 27 throw.
@@ -336,7 +341,7 @@ Public Class Sistema
                 ' The write timeout is fixed at 500 ms, and timeOut_ms becomes the read wait.
                 ' Because the end character defaults to CR, Enviar returns as soon as a CR is
                 ' received.
-                Using puertoCom As New PuertoSerieNet(puertoSerie, configuracion, 500, timeOut_ms, numeroBytesLecturas, controlInfo:=controlInfo)
+                Using puertoCom As New PuertoSerieNet(puertoSerie, configuracion, 500, timeOut_ms, numeroBytesLecturas, controlInfo_:=controlInfo)
                     puertoCom.Enviar(mensaje)
                     ' When no reply is awaited, respuesta keeps the caller's value, and that value
                     ' is what gets logged.
@@ -2027,7 +2032,8 @@ Public Class Sistema
         ''' <returns></returns>
         Public Shared Function __NumeroProcesos(ByVal proceso As String, Optional ByVal ExcluirSesionActual As Boolean = True, Optional ByVal contarSoloUnoPorSesion As Boolean = True) As Integer
             ' The choice between __TerminalServer32 and __TerminalServer64 rests on
-            ' SL.Sistema.Es32bits.
+            ' SL.Sistema.Es32bits. Without wtsapi32 (Mono) the count comes from __ListaProcesos.
+            If Not __HayWtsApi() Then Return __NumeroProcesos_old(proceso, ExcluirSesionActual, contarSoloUnoPorSesion)
             If EVROLIN.Sistema.Es32bits Then
                 Return __TerminalServer32.__NumeroProcesos(proceso, ExcluirSesionActual, contarSoloUnoPorSesion)
             Else
@@ -2079,6 +2085,7 @@ Public Class Sistema
         ''' <param name="IdSesionExcluir"></param>
         ''' <returns></returns>
         Public Shared Function __ListaProcesos(Optional ByVal proceso As String = "", Optional ByVal idSesionIncluir As Integer = -1, Optional ByVal idSesionExcluir As Integer = -1) As List(Of Procesos)
+            If Not __HayWtsApi() Then Return __ListaProcesosNet(proceso, idSesionIncluir, idSesionExcluir)
             If EVROLIN.Sistema.Es32bits Then
                 Return __TerminalServer32.ListaProcesos(proceso, idSesionIncluir, idSesionExcluir)
             Else
@@ -2193,7 +2200,47 @@ Public Class Sistema
             Return Process.GetCurrentProcess.SessionId
         End Function
 
+        ''' <summary>
+        ''' wtsapi32 exists only on Windows.
+        ''' </summary>
+        Private Shared Function __HayWtsApi() As Boolean
+            Return Environment.OSVersion.Platform = PlatformID.Win32NT
+        End Function
+
+        ''' <summary>
+        ''' The processes of this machine through System.Diagnostics, with the same filters as the
+        ''' wtsapi32 lists. A name is matched with or without its ".exe".
+        ''' </summary>
+        Private Shared Function __ListaProcesosNet(proceso As String, idSesionIncluir As Integer, idSesionExcluir As Integer) As List(Of Procesos)
+            Dim lista As New List(Of Procesos)
+            For Each p As Process In Process.GetProcesses()
+                Try
+                    If idSesionIncluir >= 0 AndAlso p.SessionId <> idSesionIncluir Then Continue For
+                    If idSesionExcluir >= 0 AndAlso p.SessionId = idSesionExcluir Then Continue For
+                    If proceso <> "" AndAlso Not (String.Equals(proceso, p.ProcessName, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(proceso, p.ProcessName & ".exe", StringComparison.OrdinalIgnoreCase)) Then Continue For
+                    Dim datos As Procesos
+                    datos.IdSesion = p.SessionId
+                    datos.IdProceso = p.Id
+                    datos.NombreProceso = p.ProcessName
+                    datos.sIdUsuario = ""
+                    lista.Add(datos)
+                Catch ex As Exception
+                    ' A process that ends while the list is read is left out.
+                End Try
+            Next
+            If lista.Count = 0 Then Return Nothing
+            Return lista
+        End Function
+
         Public Shared Function __ListaSesiones() As List(Of Sesiones)
+            If Not __HayWtsApi() Then
+                ' Without wtsapi32 (Mono) only this machine's own session is known.
+                Dim ses As New Sesiones
+                ses.IdSesion = __IdSesion()
+                ses.Estado = WTS_CONNECTSTATE_CLASS.WTSActive
+                ses.NombreEstacion = Environment.MachineName
+                Return New List(Of Sesiones) From {ses}
+            End If
             If EVROLIN.Sistema.Es32bits Then
                 Return __TerminalServer32.ListaSesiones
             Else
@@ -2250,7 +2297,7 @@ Public Class Sistema
         ''' When FormPadre is given it must be an MDI container, otherwise setting MdiParent throws.
         ''' Without it the form is shown modally.
         ''' </summary>
-        Public Shared Function __WinPantalla(Optional ByVal FormPadre As Form = Nothing) As Boolean
+        Public Shared Function __WinPantalla(Optional ByVal FormPadre As System.Windows.Forms.Form = Nothing) As Boolean
             Try
 
                 Dim f As New FrmTerminalServer

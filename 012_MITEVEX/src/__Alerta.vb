@@ -9,7 +9,7 @@ Public Class __Alerta
 
     Private _controlAlerta As AlertControl
     Private _imagen As Image
-    Private _formulario As Form
+    Private _formulario As System.Windows.Forms.Form
     Private _titulo As String
     Private _texto As String
     Private _hotText As String
@@ -46,7 +46,7 @@ Public Class __Alerta
     ''' <summary>
     ''' Builds a temporary instance, shows it once and returns the result of Mostrar.
     ''' </summary>
-    Public Shared Function __Mostrar(formulario As Form, titulo As String, texto As String, Optional hotText As String = "",
+    Public Shared Function __Mostrar(formulario As System.Windows.Forms.Form, titulo As String, texto As String, Optional hotText As String = "",
                                      Optional imagen As Image = Nothing, Optional sub_Click As AlertClickEventHandler = Nothing,
                                      Optional miliSegundos As Integer = 7000, Optional posicion As AlertFormLocation = AlertFormLocation.BottomRight,
                                      Optional pinned As Boolean = False) As Boolean
@@ -55,7 +55,7 @@ Public Class __Alerta
         End Using
     End Function
 
-    Public Sub New(formulario_ As Form, titulo_ As String, texto_ As String, Optional hotText_ As String = "",
+    Public Sub New(formulario_ As System.Windows.Forms.Form, titulo_ As String, texto_ As String, Optional hotText_ As String = "",
                    Optional imagen_ As Image = Nothing, Optional sub_Click As AlertClickEventHandler = Nothing,
                    Optional miliSegundos As Integer = 7000, Optional posicion As AlertFormLocation = AlertFormLocation.BottomRight,
                    Optional pinned As Boolean = False)

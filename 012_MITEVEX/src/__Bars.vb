@@ -101,7 +101,7 @@ Partial Public Class __DX
         ''' Checks only f and its immediate ParentForm, so a container further up is not found. f
         ''' must not be Nothing.
         ''' </summary>
-        Public Shared Function __FindMdiParentForm(f As Form) As Form
+        Public Shared Function __FindMdiParentForm(f As System.Windows.Forms.Form) As System.Windows.Forms.Form
             If (f.IsMdiContainer) Then Return f
             If (f.ParentForm IsNot Nothing) Then
                 If (f.ParentForm.IsMdiContainer()) Then
@@ -113,11 +113,11 @@ Partial Public Class __DX
                 Return Nothing
             End If
         End Function
-        Public Shared Function __FindMdiParentForm(rbm As RibbonBarManager) As Form
+        Public Shared Function __FindMdiParentForm(rbm As RibbonBarManager) As System.Windows.Forms.Form
             Dim f = __FindForm(rbm)
             Return __FindMdiParentForm(f)
         End Function
-        Public Shared Function __FindMdiParentForm(bm As BarManager) As Form
+        Public Shared Function __FindMdiParentForm(bm As BarManager) As System.Windows.Forms.Form
             Dim f = __FindForm(bm)
             Return __FindMdiParentForm(f)
         End Function
@@ -125,17 +125,17 @@ Partial Public Class __DX
         ''' The manager's Form may be a child control rather than the form itself, in which case
         ''' FindForm walks up to the containing form. Nothing in gives Nothing out.
         ''' </summary>
-        Public Shared Function __FindForm(rbm As RibbonBarManager) As Form
+        Public Shared Function __FindForm(rbm As RibbonBarManager) As System.Windows.Forms.Form
             If rbm IsNot Nothing Then
-                If (TypeOf rbm.Form Is Form) Then Return CType(rbm.Form, Form)
+                If (TypeOf rbm.Form Is System.Windows.Forms.Form) Then Return CType(rbm.Form, System.Windows.Forms.Form)
                 Return rbm.Form.FindForm
             Else
                 Return Nothing
             End If
         End Function
-        Public Shared Function __FindForm(bm As BarManager) As Form
+        Public Shared Function __FindForm(bm As BarManager) As System.Windows.Forms.Form
             If bm IsNot Nothing Then
-                If (TypeOf bm.Form Is Form) Then Return CType(bm.Form, Form)
+                If (TypeOf bm.Form Is System.Windows.Forms.Form) Then Return CType(bm.Form, System.Windows.Forms.Form)
                 Return bm.Form.FindForm
             Else
                 Return Nothing

@@ -10,8 +10,8 @@ Imports DevExpress.XtraEditors
 Imports System.ComponentModel
 Imports TallaVik.Extensiones
 Imports System.Data.SQLite
-Imports SL.Datos
-Imports SL.Sistema.Archivo.Configuracion
+Imports EVROLIN.Datos
+Imports EVROLIN.Sistema.Archivo.Configuracion
 
 <Serializable()>
 Public Class __DB : Inherits EVROLIN.__DB
@@ -472,7 +472,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 Case 1
                     Return TiposConexion.OleDB
                 Case 2
-                    Return TiposConexion.SqlServer
+                    Return TiposConexion.SQL
                 Case 3
                     Return TiposConexion.ODBC
                 Case 4
@@ -484,11 +484,11 @@ Public Class __DB : Inherits EVROLIN.__DB
                 Case 7
                     Return TiposConexion.SQLite
                 Case Else
-                    Return TiposConexion.Ninguna
+                    Return TiposConexion.SinDefinir
             End Select
         Catch ex As Exception
             MostrarError(ex, "")
-            Return TiposConexion.Ninguna
+            Return TiposConexion.SinDefinir
         End Try
     End Function
     Public Overloads Function Conectar(ByVal tipoConexion_ As EVROLIN.__DB.TiposConexion, ByVal cadenaDeConexion As String, Optional ByVal usuarioCnx As String = "", Optional ByVal passwordCnx As String = "") As Boolean
@@ -519,7 +519,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 Case 1
                     Return TiposConexion.OleDB
                 Case 2
-                    Return TiposConexion.SqlServer
+                    Return TiposConexion.SQL
                 Case 3
                     Return TiposConexion.ODBC
                 Case 4
@@ -535,7 +535,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                         Case "OLEDB"
                             Return TiposConexion.OleDB
                         Case "SQL", "SQL SERVER"
-                            Return TiposConexion.SqlServer
+                            Return TiposConexion.SQL
                         Case "ODBC"
                             Return TiposConexion.ODBC
                         Case "ORACLE"
@@ -547,11 +547,11 @@ Public Class __DB : Inherits EVROLIN.__DB
                         Case "SQLITE"
                             Return TiposConexion.SQLite
                     End Select
-                    Return TiposConexion.SqlServer
+                    Return TiposConexion.SQL
             End Select
         Catch ex As Exception
             MostrarError(ex, "")
-            Return TiposConexion.Ninguna
+            Return TiposConexion.SinDefinir
         End Try
     End Function
     Public Shared Function __ComboRellenarTipoConexion(ByVal combo As ComboBox, Optional ByVal ignorarSiYaEstaRelleno As Boolean = True) As Boolean
@@ -728,7 +728,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 NuevoValor = ValorDado
             Else
                 NuevoValor = ValorDefecto
-                If StrInputBox("Nuevo valor de " & DenominacionCampo & ":" & vbCrLf & "(NULL para asignar un valor nulo)", NuevoValor, tcampo = EVROLIN.Datos.TiposBasicos.Numerico, tcampo = EVROLIN.Datos.TiposBasicos.MomentoConHoras) = False Then
+                If StrInputBox("Nuevo valor de " & DenominacionCampo & ":" & vbCrLf & "(NULL para asignar un valor nulo)", NuevoValor, tcampo = EVROLIN.Datos.TiposBasicos.Numero, tcampo = EVROLIN.Datos.TiposBasicos.Fecha) = False Then
                     Util.DarMensaje("Cancelado")
                     Return ""
                 End If
@@ -737,7 +737,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 ConfirmarCambio = True
                 '20250218 omito comillas
             Else
-                If tcampo = EVROLIN.Datos.TiposBasicos.MomentoConHoras Then
+                If tcampo = EVROLIN.Datos.TiposBasicos.Fecha Then
                     If Not IsDate(NuevoValor) Then
                         MsgBox(NuevoValor & " es una fecha incorrecta." & vbCrLf & "Debe indicar un valor de fecha correcto")
                         Return ""
@@ -749,7 +749,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                         conHoras = False
                     End If
                     NuevoValor = SQL.A_Fecha(CType(NuevoValor, Date), conHoras)
-                ElseIf tcampo = EVROLIN.Datos.TiposBasicos.Numerico Or tcampo = EVROLIN.Datos.TiposBasicos.LogicoTrueFalse Then
+                ElseIf tcampo = EVROLIN.Datos.TiposBasicos.Numero Or tcampo = EVROLIN.Datos.TiposBasicos.Boleano Then
                     If Not IsNumeric(NuevoValor) Then
                         MsgBox(NuevoValor & " no es un número correcto." & vbCrLf & "Debe indicar un valor numérico")
                         Return ""
@@ -758,7 +758,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                         ConfirmarCambio = True
                     End If
                     NuevoValor = SQL.A_Numero(CDbl(NuevoValor))
-                ElseIf tcampo = EVROLIN.Datos.TiposBasicos.TextoLargo Then
+                ElseIf tcampo = EVROLIN.Datos.TiposBasicos.Unicode Then
                     NuevoValor = SQL.PonComillas(NuevoValor)
                     If NuevoValor = "NULL" Then
                     Else
@@ -851,7 +851,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                                 If sql <> "" Then
                                     sql = sql & ","
                                 End If
-                                sql = sql & __SQL.__CampoIgualValor(campo, tipoCampo, valor, "=", TiposConexion.SqlServer)
+                                sql = sql & __SQL.__CampoIgualValor(campo, tipoCampo, valor, "=", TiposConexion.SQL)
                                 HayDiferencias = True
                             Next
                             If HayDiferencias Then
@@ -1004,7 +1004,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                         DrOleDb.Close()
                         CnxOleDb.Close()
                     End Using
-                Case TiposConexion.SqlServer
+                Case TiposConexion.SQL
                     Using CnxSql As New SqlConnection(CnxCadenaCompleta)
                         CnxSql.Open()
                         Dim DrSql As IDataReader = __DimeDataReader(instruccionSql, CnxSql, CommandBehavior.Default, CnxTimeOut_s)
@@ -1133,13 +1133,13 @@ Public Class __DB : Inherits EVROLIN.__DB
                         Dim esClave As Boolean = False
                         Dim tieneIndice As Boolean = False
                         Info.DimeDataType(tablaDestino, campo, tcampo, longitud, sDtTable, condicion, longitudUtil, sepDecimal, esAutonumerico, esNotNull, esClave, tieneIndice)
-                        If tcampo = EVROLIN.Datos.TiposBasicos.Numerico Then
+                        If tcampo = EVROLIN.Datos.TiposBasicos.Numero Then
                             If sepDec <> "." Then
                                 If InStr(valor, ".") > 0 And InStr(valor, sepDec) = 0 Then
                                     valor = valor.Replace(".", sepDec)
                                 End If
                             End If
-                        ElseIf tcampo = EVROLIN.Datos.TiposBasicos.LogicoTrueFalse Then
+                        ElseIf tcampo = EVROLIN.Datos.TiposBasicos.Boleano Then
                             Dim VF As String = valor.ToUpper
                             Select Case VF
                                 Case "VERDAD", "TRUE", "T", "V", "S", "SI"
@@ -1147,9 +1147,9 @@ Public Class __DB : Inherits EVROLIN.__DB
                                 Case "FALSO", "FALSE", "F", "N", "NO"
                                     valor = "0"
                             End Select
-                        ElseIf tcampo = EVROLIN.Datos.TiposBasicos.LogicoYesNo Then
+                        ElseIf tcampo = EVROLIN.Datos.TiposBasicos.Boleano Then
                         End If
-                        If tcampo = EVROLIN.Datos.TiposBasicos.TextoCorto Or tcampo = EVROLIN.Datos.TiposBasicos.TextoLargo Then
+                        If tcampo = EVROLIN.Datos.TiposBasicos.Texto Or tcampo = EVROLIN.Datos.TiposBasicos.Unicode Then
                             If valor <> "" Then
                                 If valor.Length > longitud And longitud > 0 Then valor = valor.Substring(0, longitud)
                             End If
@@ -1194,15 +1194,15 @@ Public Class __DB : Inherits EVROLIN.__DB
     'Importa los datos de un XML generado con XML_ExportarDatos
     Public Function XML_ImportarDatos(ByVal DatosXml As String, Optional ByVal SchemaXml As String = "") As Boolean
         Dim ds As New Data.DataSet
-        Dim ajustes As New Xml.XmlReaderSettings
-        ajustes.DtdProcessing = Xml.DtdProcessing.Prohibit
+        Dim ajustes As New System.Xml.XmlReaderSettings
+        ajustes.DtdProcessing = System.Xml.DtdProcessing.Prohibit
         ajustes.XmlResolver = Nothing
         If SchemaXml <> "" Then
-            Using lectorEsquema As Xml.XmlReader = Xml.XmlReader.Create(New IO.StringReader(SchemaXml), ajustes)
+            Using lectorEsquema As System.Xml.XmlReader = System.Xml.XmlReader.Create(New IO.StringReader(SchemaXml), ajustes)
                 ds.ReadXmlSchema(lectorEsquema)
             End Using
         End If
-        Using lectorDatos As Xml.XmlReader = Xml.XmlReader.Create(New IO.StringReader(DatosXml), ajustes)
+        Using lectorDatos As System.Xml.XmlReader = System.Xml.XmlReader.Create(New IO.StringReader(DatosXml), ajustes)
             ds.ReadXml(lectorDatos)
         End Using
         Dim ds1 As DataSet = ds.GetChanges
@@ -1226,7 +1226,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 DS = New DataSet
                 DA.Fill(DS)
                 DataGr.Tag = DA
-            Case TiposConexion.SqlServer
+            Case TiposConexion.SQL
                 Dim DA As New SqlDataAdapter(SSQL, CnxCadenaCompleta)
                 DA.SelectCommand.CommandTimeout = CnxTimeOut_s
                 DS = New DataSet
@@ -1250,7 +1250,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 DA.Fill(DS)
                 DataGr.Tag = DA
             Case TiposConexion.StrWS
-                Dim DT As DataTable = WS.STRDB_DimeDT(SSQL, EVROLIN.StringDB_Ws.Modo.Ninguno, CnxCadenaCompleta)
+                Dim DT As DataTable = WS.STRDB_DimeDT(SSQL, TiposConexion.SQL, CnxCadenaCompleta)
                 DT.TableName = "Table"
                 DS = New DataSet
                 DS.Tables.Add(DT)
@@ -1272,7 +1272,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 DS = New DataSet
                 DA.Fill(DS)
                 DataGr.Tag = DA
-            Case TiposConexion.SqlServer
+            Case TiposConexion.SQL
                 Dim DA As New SqlDataAdapter(SSQL, CnxCadenaCompleta)
                 DS = New DataSet
                 DA.Fill(DS)
@@ -1293,7 +1293,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 DA.Fill(DS)
                 DataGr.Tag = DA
             Case TiposConexion.StrWS
-                Dim DT As DataTable = WS.STRDB_DimeDT(SSQL, EVROLIN.StringDB_Ws.Modo.Ninguno, CnxCadenaCompleta)
+                Dim DT As DataTable = WS.STRDB_DimeDT(SSQL, TiposConexion.SQL, CnxCadenaCompleta)
                 DT.TableName = "Table"
                 DS = New DataSet
                 DS.Tables.Add(DT)
@@ -1467,7 +1467,7 @@ Public Class __DB : Inherits EVROLIN.__DB
             Dim valorCampo As Object = DrOrigen(CampoOrigen)
             Dim tipoCampo As String = dc.DataType.ToString
             '20200825 ponia "", Creo que estaba mal
-            Dim valorCampoSql As String = __SQL.__A_SQL(tipoCampo, valorCampo, TiposConexion.SqlServer)
+            Dim valorCampoSql As String = __SQL.__A_SQL(tipoCampo, valorCampo, TiposConexion.SQL)
             '20230126 correcciones para reemplazar con las comillas actuales
             'En formato TABultimoValorTABvalor (si uiltimoValor va con comillas habrá que escribirle comillas a TABvalorTAB)
             Dim resto As String = ReemplazaCampoTABiniTABfin_con_comillas
@@ -1530,7 +1530,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                     DA.Fill(DS, registroIni, registroFin, srcTable)
                     CnxOleDB.Close()
                 End Using
-            Case TiposConexion.SqlServer
+            Case TiposConexion.SQL
                 Using CnxSQL As New SqlConnection(CnxCadenaCompleta)
                     CnxSQL.Open()
                     Dim DA As New SqlDataAdapter(instruccionSql, CnxSQL)
@@ -1559,7 +1559,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                     CnxMySql.Close()
                 End Using
             Case TiposConexion.StrWS
-                Return WS.STRDB_DimeDT(instruccionSql, EVROLIN.StringDB_Ws.Modo.Ninguno, CnxCadenaCompleta)
+                Return WS.STRDB_DimeDT(instruccionSql, TiposConexion.SQL, CnxCadenaCompleta)
             Case TiposConexion.SQLite
                 Using CnxSQLite As New SQLiteConnection(CnxCadenaCompleta)
                     CnxSQLite.Open()
@@ -1576,14 +1576,14 @@ Public Class __DB : Inherits EVROLIN.__DB
         Try
             Dim F As New FDbServidorSql
             Dim CadenaConexion_ As String = RespCadenaConexion
-            If Me.TipoConexion = TiposConexion.SqlServer AndAlso CadenaConexion_ = "" Then CadenaConexion_ = CnxCadena
+            If Me.TipoConexion = TiposConexion.SQL AndAlso CadenaConexion_ = "" Then CadenaConexion_ = CnxCadena
             F._CadenaConexion = CadenaConexion_
             F._Usuario = CnxUsuario
             F._Password = CnxPassword
             If F.ShowDialog = DialogResult.OK Then
                 RespCadenaConexion = F._CadenaConexion
                 If ReconectarSql Then
-                    TipoConexion = TiposConexion.SqlServer
+                    TipoConexion = TiposConexion.SQL
                     CnxCadena = RespCadenaConexion
                     Return Conectar()
                 End If
@@ -2016,7 +2016,7 @@ Public Class __DB : Inherits EVROLIN.__DB
             Dim empresa As String = LeerParametro("Empresa")
             Dim usuario As String = LeerParametro("Usuario")
             Dim nombre As String = LeerParametro("NombreConexion")
-            Dim tipo As __DB.TiposConexion = __DB.__DimeTipoConexion(A_Integer(LeerParametro("TipoConexion")))
+            Dim tipo As __DB.TiposConexion = __DB.__DimeTipoConexion(TallaVik.Extensiones.A_Integer(LeerParametro("TipoConexion")))
             Dim cadena As String = LeerParametro("CadenaConexion")
             Dim Cnx(0) As DefConexion
             With Cnx(0)

@@ -34,7 +34,17 @@ Public Class __Inactividad
 
 
 	Private Sub TimerOnTick(sender As Object, e As EventArgs)
-		GetLastInputInfo(_input)
+		Try
+			GetLastInputInfo(_input)
+		Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException
+			' Without user32 (Mono) the last input is the last key or mouse message this program
+			' received, recorded by a message filter.
+			If _filtro Is Nothing Then
+				_filtro = New FiltroEntrada
+				Application.AddMessageFilter(_filtro)
+			End If
+			_input.dwTime = _filtro.UltimaEntrada
+		End Try
 
 		Dim ticks As Integer = Environment.TickCount
 		' Both values are milliseconds since system start, e.g. 125000 - 120000 = 5000 ms idle.
@@ -56,5 +66,19 @@ Public Class __Inactividad
 	End Sub
 
 	Dim _lastConsumedTime As Integer
+
+	Private _filtro As FiltroEntrada
+
+	Private Class FiltroEntrada
+		Implements IMessageFilter
+		Public UltimaEntrada As Integer = Environment.TickCount
+		Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+			Select Case m.Msg
+				Case &H100 To &H109, &H200 To &H20E 'WM_KEY*, WM_MOUSE*
+					UltimaEntrada = Environment.TickCount
+			End Select
+			Return False
+		End Function
+	End Class
 
 End Class

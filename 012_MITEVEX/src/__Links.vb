@@ -187,12 +187,12 @@ Imports TallaVik
         ' For SQL Server an empty owner becomes dbo and an empty database becomes the
         ' connected one. Both are stored back, so the ...IncluyendoBBDD names become
         ' three-part names.
-        If Propietario = "" AndAlso _Db.TipoConexion = __DB.TiposConexion.SQLServer Then
+        If Propietario = "" AndAlso _Db.TipoConexion = __DB.TiposConexion.SQL Then
             Propietario = "dbo"
             BBDD_Propietario = Propietario
         End If
         Dim NombreBBDD As String = BBDD_Nombre
-        If NombreBBDD = "" AndAlso _Db.TipoConexion = __DB.TiposConexion.SQLServer Then
+        If NombreBBDD = "" AndAlso _Db.TipoConexion = __DB.TiposConexion.SQL Then
             NombreBBDD = _Db.Info.Database
             BBDD_Nombre = NombreBBDD
         End If

@@ -2,7 +2,7 @@ Imports DevExpress.Pdf
 Imports System.IO
 Imports DevExpress.XtraEditors
 Imports TallaVik
-Imports SL.Datos
+Imports EVROLIN.Datos
 
 ''' <summary>
 ''' Wraps one PDF file at Archivo. Every editing method writes the result back to that path at

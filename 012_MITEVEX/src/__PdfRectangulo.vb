@@ -4,7 +4,7 @@ Imports DevExpress.XtraPdfViewer
 Imports DevExpress.Pdf
 Imports DevExpress.Pdf.Native
 Imports System.Drawing
-Imports SL.Datos
+Imports EVROLIN.Datos
 Imports TallaVik
 
 Public Class __PdfRectangulo

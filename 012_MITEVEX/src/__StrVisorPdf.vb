@@ -14,8 +14,8 @@ Public Class __StrVisorPdf
         RaiseEvent NuevaSeleccion(Me, e)
     End Sub
 
-    Public Event FirmaRealizada(pdfOrigen As String, pdfFirmado As String, f As __PdfFirma.DefinicionFirmas, metodo As DevExpress.Pdf.__PdfSignSetup.MetodosFirma)
-    Private Sub _pdfFirma_FirmaRealizada(pdfOrigen As String, pdfFirmado As String, f As __PdfFirma.DefinicionFirmas, metodo As DevExpress.Pdf.__PdfSignSetup.MetodosFirma)
+    Public Event FirmaRealizada(pdfOrigen As String, pdfFirmado As String, f As __PdfFirma.DefinicionFirmas, metodo As __PdfSignSetup.MetodosFirma)
+    Private Sub _pdfFirma_FirmaRealizada(pdfOrigen As String, pdfFirmado As String, f As __PdfFirma.DefinicionFirmas, metodo As __PdfSignSetup.MetodosFirma)
         RaiseEvent FirmaRealizada(pdfOrigen, pdfFirmado, f, metodo)
     End Sub
 
