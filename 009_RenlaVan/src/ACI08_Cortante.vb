@@ -481,12 +481,12 @@ Public Class ACI08_Cortante
         Dim F As New FCortanteAci
         Dim material As BelreMex.CMaterial
         If EsPretensado Then
-            material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Pretensado, "kN", "m", BelreMex.CMaterial.Normativas.EHE_08)
+            material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonPretensado, "kN", "m", BelreMex.CMaterial.Normativas.Aci08)
             ' The material takes no fpu directly, so fpu is stored as a ratio to the active
             ' steel's fyk.
             CType(material.AceroActivo, BelreMex.EHE08.Acero).CoefFmaxFy = fpu_Nmm2 / CType(material.AceroActivo, BelreMex.EHE08.Acero).fyk_Nmm2
         Else
-            material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigónArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE_08)
+            material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.Aci08)
         End If
 
         ' These values overwrite the defaults the material constructor set.

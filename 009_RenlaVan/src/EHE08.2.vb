@@ -29,7 +29,7 @@ Partial Public Class EHE08
                     Select Case Seccion.TipoContorno
                         Case JaldaFen.ClContorno.TiposContorno.Rectangular
                             CalculaR(MdNeg_mKN, NSup, NInf, As_Sup, As_Inf, CantoUtil)
-                        Case JaldaFen.ClContorno.TiposContorno.Doble_T
+                        Case JaldaFen.ClContorno.TiposContorno.T
                             CalculaT(MdNeg_mKN, NSup, NInf, As_Sup, As_Inf, CantoUtil)
                         Case JaldaFen.ClContorno.TiposContorno.I
                             CalculaI(MdNeg_mKN, NSup, NInf, As_Sup, As_Inf, CantoUtil)
@@ -73,7 +73,7 @@ Partial Public Class EHE08
                             ' unknown section type leaves n, m, CU and Cu_Comp at 0, so the Max
                             ' merges below keep the earlier values.
                             CalculaR(MdPos_mKN, n, m, CU, Cu_Comp, CantoUtil)
-                        Case JaldaFen.ClContorno.TiposContorno.Doble_T
+                        Case JaldaFen.ClContorno.TiposContorno.T
                             CalculaT(MdPos_mKN, n, m, CU, Cu_Comp, CantoUtil)
                         Case JaldaFen.ClContorno.TiposContorno.I
                             CalculaI(MdPos_mKN, n, m, CU, Cu_Comp, CantoUtil)
@@ -664,11 +664,11 @@ Partial Public Class EHE08
                     RespChi = EHE08.Chi(CantoUtil_m, 2)
 
                     'Cortante último en materiales de referencia "trd"
-                    RespTrd_Nmm2 = EHE08.Punzonamiento.Trd_Nmm2(EHE_Mat, Situacion, RespChi, Cuantia)
-                    RespFrd_kN = EHE08.Punzonamiento.Frd_kN(RespTrd_Nmm2, CantoUtil_m, u1_m)
+                    RespTrd_Nmm2 = EHE08.ELU.Punzonamiento.Trd_Nmm2(EHE_Mat, Situacion, RespChi, Cuantia)
+                    RespFrd_kN = EHE08.ELU.Punzonamiento.Frd_kN(RespTrd_Nmm2, CantoUtil_m, u1_m)
 
 
-                    RespTsd_Nmm2 = EHE08.Punzonamiento.Tsd_Nmm2(Fsdef_kN, u1_m, CantoUtil_m)
+                    RespTsd_Nmm2 = EHE08.ELU.Punzonamiento.Tsd_Nmm2(Fsdef_kN, u1_m, CantoUtil_m)
                     If RespTsd_Nmm2 <> 0 Then
                         ' Frd and Tsd both use u1·d, so this stress ratio equals RespFrd_kN /
                         ' Fsdef_kN.

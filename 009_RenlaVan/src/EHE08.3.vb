@@ -540,7 +540,7 @@ Partial Public Class EHE08
 
                 ' Only a single column on a rectangular plan is repositioned; otherwise the column
                 ' coordinates are left as they are.
-                If _PilaresZapata.Count = 1 And GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangulo Then
+                If _PilaresZapata.Count = 1 And GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangular Then
                     Dim LargoZapata As Double = GeometriaPlanta.ColContornos(1).D(2)
                     Dim AnchoZapata As Double = GeometriaPlanta.ColContornos(1).D(1)
                     Dim LargoPilar As Double = PilaresZapata(1).LargoU

@@ -1,7 +1,6 @@
 Partial Public Class EHE08
     Partial Public Class Zapata
 
-        Public Property GeometriaPlanta As JaldaFen.ClSeccion
         Private _PilaresZapata As ColPilaresZapata
         Private _Hipotesis As ColHipotesisZapata
 
@@ -150,7 +149,7 @@ Partial Public Class EHE08
                 Try
                     ' Only the first contour decides the shape. If the geometry or that contour is
                     ' missing, the Catch below returns "".
-                    If Me.GeometriaPlanta.ColContornos(1).TipoContorno = JaldaFen.ClContorno.TiposContorno.Poligono Then
+                    If Me.GeometriaPlanta.ColContornos(1).TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangular Then
                         If Cuadrada Then Return "Cuadrada"
                         ' This is exact Double equality, so dimensions of 2.0 and 2.0000001 give
                         ' "Rectangular".

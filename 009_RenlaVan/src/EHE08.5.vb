@@ -704,7 +704,7 @@ Partial Public Class EHE08
                     'Los estribos verticales se han de calcular en función de la carga vertical que resiste la zapata
                     Select Case TipoConexion
                         Case TipoDeConexion.CalizInterior
-                            FCaliz = Me.F2(IHipo)            'F2: Carga resultante máxima tangencial
+                            FCaliz = Me.Res_Caliz_F2(IHipo)            'F2: Carga resultante máxima tangencial
 
                         Case TipoDeConexion.CalizExterior
                             ' Raises F2 when the embedded depth exceeds the column's largest side
@@ -716,7 +716,7 @@ Partial Public Class EHE08
                             If Coef > 1 Then Coef = 1
 
 
-                            FCaliz = Me.F2(IHipo) / Coef            'F2: Carga resultante máxima tangencial; Afecta la longitud que empotra
+                            FCaliz = Me.Res_Caliz_F2(IHipo) / Coef            'F2: Carga resultante máxima tangencial; Afecta la longitud que empotra
                     End Select
 
                     'Comprobamos

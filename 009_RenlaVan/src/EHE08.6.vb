@@ -21,7 +21,7 @@ Partial Public Class EHE08
                 ' one.
                 If ReiniciarDimensiones Then
                     ' Poner todas las zapatas al mín
-                    For Each zap As EHE08.Zapata In ListaZap
+                    For Each zap As EHE08.Zapata In ListaZap.Zapatas
                         zap.AsignarDimensionMinima(ListaZap.LargoMin_m, ListaZap.AnchoMin_m, ListaZap.CantoMin_m, ListaZap.LargoCanto)
                     Next
                 End If
@@ -408,6 +408,7 @@ Partial Public Class EHE08
                 Next
                 EzN.TensionAdm_kg_cm2 = TensionAdm_kg_cm2
                 EzN.TipoConexion = TipoConexion
+                EzN.ProfundidadCalizForzado_m = ProfundidadCalizForzado_m
                 EzN.TipoZapata = TipoZapata
                 EzN.UMuro = UMuro
 

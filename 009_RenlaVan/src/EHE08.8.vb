@@ -153,6 +153,18 @@ Partial Public Class EHE08
                 End Get
             End Property
 
+            ''' <summary>
+            ''' Posiciones 1 a Count de los pilares, para recorrerlos con Item(posición).
+            ''' </summary>
+            Public ReadOnly Property Keys() As List(Of Integer)
+                Get
+                    Dim L As New List(Of Integer)
+                    For i As Integer = 1 To mCol.Count
+                        L.Add(i)
+                    Next
+                    Return L
+                End Get
+            End Property
 
 
             Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -667,17 +679,17 @@ Partial Public Class EHE08
             ' If any step fails, the error is shown and the remaining fields keep their type
             ' defaults (0, False, Nothing).
             Try
-                ' The plan geometry starts with one polygonal contour, so DibujarPlanta has an
+                ' The plan geometry starts with one 1 x 1 rectangular contour, so DibujarPlanta has an
                 ' outline object from the first call.
                 _GeometriaPlanta = New ClSeccion
                 _GeometriaPlanta.ColContornos.Add("-", False,
-                                                  ClContorno.TiposContorno.poligonal,
+                                                  ClContorno.TiposContorno.Rectangular,
                                                   1,
                                                   1,
                                                   0, 0, 0, 0, Nothing, _GeometriaPlanta.UdLon, Nothing, "")
                 ' The material uses kN and m, so Canto is in metres. Bar diameters carry mm in
                 ' their names.
-                _EHE_Mat = New CMaterial(CMaterial.TipoMaterial.Hormigon, "kN", "m",
+                _EHE_Mat = New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m",
                                          CMaterial.Normativas.EHE08)
                 ' A new footing gets a characteristic strength of 25 N/mm², exposure class IIa,
                 ' and a cover of 50 mm minimum plus a 10 mm margin. EHE-08 adds these to give a

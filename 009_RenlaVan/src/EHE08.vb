@@ -535,7 +535,7 @@ Partial Public Class EHE08
                     RespK = Cortante.Calcula_K(Nd, AsPrimaNecesaria, EHE_Mat, Situacion, AreaBruta_m2, RespSigmacd_Nmm2)
                     ' Vu1 = K·f1cd·b·d·(cotθ + cotα)/(1 + cot²θ). With the default angles this
                     ' reduces to 0.5·K·f1cd·b·d.
-                    RespVu1 = RespK * fcd * AreaBruta_cm2 * (Teta + Alfa) / (1 + Teta ^ 2)
+                    RespVu1 = RespK * fcd * AreaBruta_m2 * (Teta + Alfa) / (1 + Teta ^ 2)
 
                     Dim fck As Double = EHE_Mat.Hormigon.fck_Nmm2
                     ' fck above 100 N/mm² is treated as 100 in the shear formulas only. Calcula_K
@@ -549,7 +549,7 @@ Partial Public Class EHE08
                         If TetaE <= Teta Then RespBeta = (Teta - 2) / (TetaE - 2)
                         ' The concrete contribution is clipped at zero so that a high compressive
                         ' stress term cannot produce negative capacity.
-                        RespVcu = ((0.15 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * fck * RespRo1) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_cm2 * RespBeta
+                        RespVcu = ((0.15 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * fck * RespRo1) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_m2 * RespBeta
                         RespVcu = Math.Max(RespVcu, 0)
                         RespVsuNecesario = Vrd - RespVcu
                         RespVsuNecesario = Math.Max(RespVsuNecesario, 0)
@@ -564,7 +564,7 @@ Partial Public Class EHE08
                             Dim mvarNe As Double = 1
                             RespVu2 = ((mvarIc * Ancho_m) / mvarAreaH) * (mvarFctd ^ 2 - mvarNe * RespSigmacd_Nmm2 * 1000 * mvarFctd) ^ 0.5
                         Else
-                            RespVu2 = ((0.18 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * RespRo1 * fck) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_cm2
+                            RespVu2 = ((0.18 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * RespRo1 * fck) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_m2
                         End If
                         ' When concrete alone resists Vrd, members deeper than 0.8 m still keep
                         ' ArmaduraNecesaria = True. Their Vsu is then zero or negative, so only

@@ -51,6 +51,8 @@ Partial Public Class FCortante
     End Function
     Private Sub FCortante_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
+            ' Quien no pasa material (el muro) calcula con el hormigón armado por defecto.
+            If EHE_Mat Is Nothing Then EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.Ehe08)
             BelreMex.EHE08.RellenaComboTiposSituacion(CoSituacion)
             ModFunciones.RellenaComboRedondosArmado(CoFiMax)
             ModFunciones.RellenaComboRedondosArmado(CoFiMin)
@@ -497,7 +499,7 @@ ASmindefinitivo)
             Dim Sec As New JaldaFen.ClSeccion
             ' A plain rectangle of depth by width is built only to pass to the element-type
             ' dialog.
-            Sec.ColContornos.Add("-", False, JaldaFen.ClContorno.TiposContorno.Rectangulo, Canto_m, Ancho_m, 0, 0, 0, 0, Nothing, Sec.UdLon, Nothing, "")
+            Sec.ColContornos.Add("-", False, JaldaFen.ClContorno.TiposContorno.Rectangular, Canto_m, Ancho_m, 0, 0, 0, 0, Nothing, Sec.UdLon, Nothing, "")
             Sec.CalcularPropiedades()
 
             Dim Elem As BelreMex.EHE08.TipoElemento

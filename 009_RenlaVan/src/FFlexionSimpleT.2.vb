@@ -350,7 +350,7 @@ Partial Public Class FFlexionSimpleT
             RellenaComboRedondosArmado(CoDiametroCercos)
 
             If Material Is Nothing Then
-                EHE_Mat = New CMaterial(CMaterial.TipoMaterial.Hormigon, "kN", "m", CMaterial.Normativas.EHE08)
+                EHE_Mat = New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", CMaterial.Normativas.EHE08)
             Else
                 EHE_Mat = Material
             End If

@@ -254,7 +254,7 @@ Partial Public Class FFlexionSimpleT
                 _Seccion.Centrar(AreaDibujo, _Vista)
             End If
 
-            _Seccion.DibujarSeccion(SD, , _Vista, z_TipoElemento)
+            _Seccion.DibujarSeccion(SD, 1, _Vista, z_TipoElemento, True, 0)
 
             Dim NumBarrasT As Integer
             Dim NumBarrasC As Integer

@@ -56,9 +56,9 @@ Partial Public Class FFlexionSimpleT
             Dim z_Superior As Boolean
             ' z_Superior is True only for CoronacionPilote, ZapBiPil and Pantalla.
             Select Case z_TipoElemento
-                Case EHE08.TipoElemento.CoronacionPilote,
-                        EHE08.TipoElemento.ZapBiPil,
-                        EHE08.TipoElemento.Pantalla
+                Case BelreMex.EHE08.TipoElemento.CoronacionPilote,
+                        BelreMex.EHE08.TipoElemento.ZapBiPil,
+                        BelreMex.EHE08.TipoElemento.Pantalla
                     z_Superior = True
                 Case Else
                     z_Superior = False
@@ -70,7 +70,7 @@ Partial Public Class FFlexionSimpleT
             If P_As2.Text.A_Double > 0 Then z_DiamComprimida = CoDiametroC.Text.A_Double
 
             Dim z_Cort As New FCortante
-            z_Cort.IniciarFormulario(z_AnchoAlma, z_Canto, EHE_Mat,   ,,
+            z_Cort.IniciarFormulario(z_AnchoAlma, z_Canto, EHE_Mat, 0, 0,
                                  z_Canto_util, z_Estribo,
                                  z_TipoElemento, 2, , z_Superior, z_DiamComprimida)
 
@@ -133,7 +133,7 @@ Partial Public Class FFlexionSimpleT
             If CoUds.SelectedIndex = 1 Then z_SegundoOrden = True
 
             ' The diagram always uses the persistent situation, whatever CoSituacion holds.
-            _Seccion.PantallaSolicitacionesNormales(z_Materiales, z_Solicitaciones, EHE08.TiposSituacion.Persistente,
+            _Seccion.PantallaSolicitacionesNormales(z_Materiales, z_Solicitaciones, BelreMex.EHE08.TiposSituacion.Persistente,
                                                     z_SegundoOrden, )
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)

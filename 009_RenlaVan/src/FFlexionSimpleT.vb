@@ -29,6 +29,11 @@ Partial Public Class FFlexionSimpleT
     ''' </summary>
     Private _FormularioIniciado As Boolean
 
+    ''' <summary>
+    ''' True once IniciarFormulario has filled the combos and the units; later calls return at once.
+    ''' </summary>
+    Private b As Boolean
+
 #Region "Niveles de control"
 
     ''' <summary>

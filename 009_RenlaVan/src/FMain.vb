@@ -63,10 +63,10 @@ Public Class FMain
             BelreMex.EHE08.RellenaComboTiposSituacion(CoSituacion)
             ' Must come before any selection change on CoSituacion, because its
             ' SelectedIndexChanged handler reads Material.AceroPasivo.
-            Material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Acero,
+            Material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado,
                                                     "kN",
                                                     "m",
-                                                    BelreMex.CMaterial.Normativas.EHE_08)
+                                                    BelreMex.CMaterial.Normativas.Ehe08)
             ' If the index changes, the handler fills P_Fyd before the bar table is built.
             ' RellenaLvRedondosArmado reads fyd from that label.
             CoSituacion.SelectedIndex = 0
@@ -176,10 +176,10 @@ Public Class FMain
         Try
             ' A new kN/m EHE-08 steel material is made for each dialog, so edits to the main
             ' form's Material are not passed on.
-            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Acero,
+            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado,
                                                     "kN",
                                                     "m",
-                                                    BelreMex.CMaterial.Normativas.EHE_08)
+                                                    BelreMex.CMaterial.Normativas.Ehe08)
 
             Dim B As New FCortante
             B.EHE_Mat = Mat
@@ -394,10 +394,10 @@ Public Class FMain
 
     Private Sub BPunzonamiento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPunzonamiento.Click
         Try
-            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Acero,
+            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado,
                                                     "kN",
                                                     "m",
-                                                    BelreMex.CMaterial.Normativas.EHE_08)
+                                                    BelreMex.CMaterial.Normativas.Ehe08)
 
             Dim B As New FPunzonamiento
             B.EHE_Mat = Mat
@@ -477,7 +477,7 @@ Public Class FMain
     Private Sub ArmaduraMínimaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArmaduraMínimaToolStripMenuItem.Click, BArmaduraMinima.Click
         Try
             Dim m As New JaldaFen.FArmaduraMinima
-            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Acero, "kN", "m", BelreMex.CMaterial.Normativas.EHE_08)
+            Dim Mat As New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.Ehe08)
             m.EHE_Mat = Mat
             m.ShowDialog()
         Catch ex As Exception
@@ -558,11 +558,36 @@ Public Class FMain
     Private Sub TSB_ProyectoNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_ProyectoNuevo.Click, NuevoProyectoToolStripMenuItem.Click
         Try
             Dim F As New FProyecto
-            F.ShowDialog()
+            If F.ShowDialog() = DialogResult.OK Then _Proyecto = F.z_Proyecto
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Proyecto actual: lo crea Nuevo proyecto, lo abre Abrir proyecto y lo edita Propiedades.
+    ''' </summary>
+    Private _Proyecto As RenlaVanProyecto
+
+    Private Sub AbrirProyecto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbrirProyectoToolStripMenuItem.Click, ToolStripButton1.Click
+        Try
+            Dim P As New RenlaVanProyecto
+            P.LeerArchivo()
+            _Proyecto = P
+        Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    Private Sub PropiedadesProyecto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PropiedadesToolStripMenuItem.Click, ToolStripButton2.Click
+        Try
+            Dim F As New FProyecto
+            F.z_Proyecto = _Proyecto
+            If F.ShowDialog() = DialogResult.OK Then _Proyecto = F.z_Proyecto
+        Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
+        End Try
     End Sub
 
     Private Sub BZapata_Click(sender As Object, e As EventArgs) Handles BZapata.Click

@@ -138,7 +138,7 @@ Public Class FMensulaCorta
 		Try
 			' A caller may assign EHE_Mat before the form loads. A default material in kN and m is
 			' created only when none was given.
-			If EHE_Mat Is Nothing Then EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Hormigon, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
+			If EHE_Mat Is Nothing Then EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
             BelreMex.EHE08.RellenaComboTiposSituacion(CoSituacion)
             RellenaComboRedondosArmado(CoDiametroP)
 			RellenaComboRedondosArmado(CoDiametroS)

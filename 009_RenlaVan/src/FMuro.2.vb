@@ -24,11 +24,11 @@ Partial Public Class FMuro
 
         'Introducción de datos
         CLP.SelraTra.TituloDescripcion = Titulo
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "  ——————")
         CLP.DibujaTexto("N", "  DATOS:")
         CLP.DibujaTexto("N", "  ——————")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "      Altura de muro              = " & t_hm.Text & " m")
         CLP.DibujaTexto("N", "      Espesor del muro en cabeza  = " & t_em.Text & " m")
         CLP.DibujaTexto("N", "      Inc. espesor a la derecha   = " & t_ed.Text & " m")
@@ -37,7 +37,7 @@ Partial Public Class FMuro
         CLP.DibujaTexto("N", "      Longitud de zapata          = " & t_lz.Text & " m")
         CLP.DibujaTexto("N", "      Canto de la zapata          = " & t_hz.Text & " m")
         CLP.DibujaTexto("N", "      Excentricidad del muro      = " & t_e.Text & " m")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         ' Soil data is printed only when ChTierras is ticked. Any values left in those boxes are
         ' otherwise omitted.
         If ChTierras.Checked Then
@@ -50,14 +50,14 @@ Partial Public Class FMuro
             CLP.DibujaTexto("N", "      Sobrecarga en el terreno            = " & t_q.Text & " t/m²")
         End If
         ' This blank line is printed whether or not the soil section appeared.
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         If ChLiquido.Checked Then
             Liquido = " Líquido + "
             CLP.DibujaTexto("N", "      Densidad del líquido                = " & t_dl.Text & " t/m³")
             CLP.DibujaTexto("N", "      Altura de líquido sobre el arranque = " & t_hl.Text & " m")
-            CLP.DibujaTexto("N")
+            CLP.DibujaTexto("N", "")
         End If
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         If ChAccionesExt.Checked Then
             Liquido += " Acciones puntuales exteriores + "
             Tierras += " Acciones puntuales exteriores + "
@@ -72,14 +72,14 @@ Partial Public Class FMuro
         Tierras += " Peso proPIo "
 
         'Resultados
-        CLP.DibujaTexto("N")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "  ———————————")
         CLP.DibujaTexto("N", "  RESULTADOS:")
         CLP.DibujaTexto("N", "  ———————————")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "      HIPÓTESIS I:  (sin mayorar)   " & Liquido)
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "            N arranque = " & LN1.Text & " t")
         CLP.DibujaTexto("N", "            Q arranque = " & LQ1.Text & " t")
         CLP.DibujaTexto("N", "            M arranque = " & LM1.Text & " mt")
@@ -87,9 +87,9 @@ Partial Public Class FMuro
         CLP.DibujaTexto("N", "            CDS vuelco        = " & LVuelco1.Text)
         CLP.DibujaTexto("N", "            CDS punzonamiento = " & LPunz1.Text)
         CLP.DibujaTexto("N", "            Tensión máxima    = " & LTension1.Text & " kp/cm²")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "      HIPÓTESIS II:  (sin mayorar)   " & Tierras)
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "            N arranque = " & LN2.Text & " t")
         CLP.DibujaTexto("N", "            Q arranque = " & LQ2.Text & " t")
         CLP.DibujaTexto("N", "            M arranque = " & LM2.Text & " mt")
@@ -97,9 +97,9 @@ Partial Public Class FMuro
         CLP.DibujaTexto("N", "            CDS vuelco        = " & LVuelco2.Text)
         CLP.DibujaTexto("N", "            CDS punzonamiento = " & LPunz2.Text)
         CLP.DibujaTexto("N", "            Tensión máxima    = " & LTension2.Text & " kp/cm²")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "      HIPÓTESIS III:  (sin mayorar)    Todas las acciones")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
         CLP.DibujaTexto("N", "            N arranque = " & LN3.Text & " t")
         CLP.DibujaTexto("N", "            Q arranque = " & LQ3.Text & " t")
         CLP.DibujaTexto("N", "            M arranque = " & LM3.Text & " mt")
@@ -107,7 +107,7 @@ Partial Public Class FMuro
         CLP.DibujaTexto("N", "            CDS vuelco        = " & LVuelco3.Text)
         CLP.DibujaTexto("N", "            CDS punzonamiento = " & LPunz3.Text)
         CLP.DibujaTexto("N", "            Tensión máxima    = " & LTension3.Text & " kp/cm²")
-        CLP.DibujaTexto("N")
+        CLP.DibujaTexto("N", "")
 
         'Fin
         IniciaImpresionDoc(CLP)

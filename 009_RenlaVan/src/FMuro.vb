@@ -385,7 +385,7 @@ Partial Public Class FMuro
 
     End Sub
 
-    Private Sub BFlexion1_Click(sender As Object, e As EventArgs) Handles BFlexion1.Click
+    Private Sub BFlexion1_Click(sender As Object, e As EventArgs) Handles BFlexion1.Click, BFlexion2.Click, BFlexion3.Click
         Try
             Dim b As Double = t_hm.Text.A_Double
             Dim a As Double = t_em.Text.A_Double
@@ -408,6 +408,10 @@ Partial Public Class FMuro
 
             End Select
 
+            ' Flexión simple de un metro de muro con el canto de la sección y el momento mayorado.
+            Dim EF As New FFlexionSimpleT
+            EF.IniciarFormulario(BelreMex.EHE08.TipoElemento.Muros, Nothing, 1, total, Abs(md1), False)
+            EF.ShowDialog()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -432,7 +436,7 @@ Partial Public Class FMuro
         End Try
     End Sub
 
-    Private Sub BZapata1_Click(sender As Object, e As EventArgs) Handles BZapata1.Click
+    Private Sub BZapata1_Click(sender As Object, e As EventArgs) Handles BZapata1.Click, BZapata2.Click, BZapata3.Click
         Try
             Dim Index As Integer
 

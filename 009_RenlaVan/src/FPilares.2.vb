@@ -32,7 +32,7 @@ Partial Friend Class FPilares
             Secciones = New JaldaFen.ColSecciones(gl_OmitirHA)
             Seccion = Secciones.NuevaSeccionRectangular(0.3, 0.3)
             Secc = 1
-            Dim Material As New CMaterial(CMaterial.TipoMaterial.Hormigon_Armado, "kN", "m", CMaterial.Normativas.EHE08)
+            Dim Material As New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", CMaterial.Normativas.EHE08)
 
             Secciones.Materiales.Add(Material, "")
             Seccion.Material = Material

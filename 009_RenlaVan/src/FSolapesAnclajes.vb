@@ -87,7 +87,7 @@ Partial Public Class FSolapesAnclajes
 
     Private Sub FSolapesAnclajes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            If EHE_Mat Is Nothing Then EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Hormigon_Armado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
+            If EHE_Mat Is Nothing Then EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
             RellenaComboRedondosArmado(CoDiametro)
             ' A zero or negative default diameter becomes 12 mm.
             If DiametroPorDefecto <= 0 Then DiametroPorDefecto = 12

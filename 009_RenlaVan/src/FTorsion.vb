@@ -119,7 +119,7 @@ Public Class FTorsion
             Dim f1cd As Double = EHE_Mat.Hormigon.f1cd(_Situacion)
             LF1cd.Text = Format(f1cd, "0.00")
 
-            Dim fytd As Double = CType(EHE_Mat.AceroPasivo, EHE08.Acero).fytd_Nmm2(_Situacion)
+            Dim fytd As Double = CType(EHE_Mat.AceroPasivo, BelreMex.EHE08.Acero).fytd_Nmm2(_Situacion)
             LFytd.Text = Format(fytd, "0.00")
 
             'TORSOR AGOTAMIENTO BIELAS COMPRIMIDAS
@@ -364,7 +364,7 @@ Public Class FTorsion
             ' The material and the situation combo are set up only when the caller has not already
             ' assigned EHE_Mat.
             If EHE_Mat Is Nothing Then
-                EHE_Mat = New CMaterial(CMaterial.TipoMaterial.Hormigon, "kN", "m")
+                EHE_Mat = New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", CMaterial.Normativas.Ehe08)
                 RellenaComboTiposSituacion(CoSituacion)
                 CoSituacion.SelectedIndex = 0
             End If
@@ -471,7 +471,7 @@ Public Class FTorsion
             ' contour area, so negative (void) areas do not win.
             For i = 1 To _Seccion.ColContornos.Count
                 'Excluimos las áreas negativas
-                Dim Area = _Seccion.ColContornos(i).get_AreaSubContorno(1)
+                Dim Area = _Seccion.ColContornos(i).AreaSubContorno(1)
                 If _Seccion.ColContornos(i).Circular Then
                     Area = PI * _Seccion.ColContornos(i).ColVertices(1).radio ^ 2
                 Else
@@ -616,7 +616,7 @@ Public Class FTorsion
 
             ' Changing the situation updates the material labels but does not recalculate the
             ' results.
-            _Situacion = EHE08.TipoSituacionDelCombo(CoSituacion)
+            _Situacion = BelreMex.EHE08.TipoSituacionDelCombo(CoSituacion)
             PonMaterial(EHE_Mat, BHormigon, BAcero, LFcd, LFyd, _Situacion)
 
         Catch ex As Exception

@@ -139,7 +139,7 @@ Partial Public Class FVigas
         Dim ERRORES As Boolean = True
 
         Try
-            Dim Dib As New EVROLIN.Dibujo.__Dibujo(SD, Nothing, EVROLIN.Dibujo.__Dibujo.Dispositivos.Pantalla)
+            Dim Dib As New EVROLIN.Dibujo.__Dibujo(SD, Nothing, EVROLIN.Dibujo.__Dibujo.Dispositivos.control)
             If Device = 3 Then Dib.EsDxf = True
             Dim SepMax As Double = 0
             If c_sep_max.Checked Then SepMax = t_sep_max.Text.A_Double(False)
@@ -158,7 +158,7 @@ Partial Public Class FVigas
             LMax = 0
             ' A missing view or a zero scale is replaced by a default view at scale 100.
             If _Vista Is Nothing OrElse _Vista.EscalaX = 0 OrElse _Vista.EscalaZ = 0 Then
-                _Vista = New __Vista("Defecto", __Vista.TiposVista.Alzado, 20, 80)
+                _Vista = New __Vista("Defecto", __Vista.TiposVista.AlzadoXZ, 20, 80)
                 _Vista.EscalaX = 100
                 _Vista.EscalaZ = 100
             End If
@@ -210,10 +210,10 @@ Partial Public Class FVigas
                 If K_MAX = 0 Then Return CampoRetorno
 
                 Dim NSec As Integer = Barras(K_MAX).NSeccion
-                ' Only circular, irregular and polygonal contours are accepted. If the user picks
-                ' a replacement, the bar's section, width and depth are overwritten permanently.
-                ' Cancelling ends the pass with 0.
-                If Secciones(NSec).TipoContorno <> TiposContorno.Circular And Secciones(NSec).TipoContorno <> TiposContorno.Irregular And Secciones(NSec).TipoContorno <> TiposContorno.Poligonal Then
+                ' Circular and free (by coordinates) contours cannot be designed here. If the user
+                ' picks a replacement, the bar's section, width and depth are overwritten
+                ' permanently. Cancelling ends the pass with 0.
+                If Secciones(NSec).TipoContorno = TiposContorno.Circular Or Secciones(NSec).TipoContorno = TiposContorno.PorCoordenadas Then
                     System.Windows.Forms.Cursor.Current = Cursors.Default
                     MsgBox("Tipo de sección no permitido Barra:" & BPos & "   Seccion:" & NSec)
                     NSec = Secciones.SeleccionarElemento()
@@ -335,7 +335,7 @@ Partial Public Class FVigas
                     M_max_mg *= 9.80665
                     M_min_mg *= 9.80665
                 End If
-                Calc_Punto(YY, Barras(Pos_i).NSeccion, Barras(Pos_i).QdpMax(r), Barras(Pos_i).QdPMin(r), Barras(Pos_i).MdpMax(r), Barras(Pos_i).MdpMin(r), Codigo_D, NRedTrac, NRedComp, A_Inf, A_Sup)
+                Calc_Punto(YY, Barras(Pos_i).NSeccion, Barras(Pos_i).QdpMax(r), Barras(Pos_i).QdPMin(r), M_max_mg, M_min_mg, Codigo_D, NRedTrac, NRedComp, A_Inf, A_Sup)
                 Barras(Pos_i).AsInf(r) = A_Inf
                 ' Top steel is stored negated.
                 Barras(Pos_i).AsSup(r) = -A_Sup

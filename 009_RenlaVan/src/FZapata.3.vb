@@ -30,7 +30,7 @@ Partial Public Class FZapata
                 ' pairing BDefinirForma_Click uses.
                 TAncho.Text = z_Zapata.GeometriaPlanta.CantoMax(0, 0, 0).ToString()
                 TLargo.Text = z_Zapata.GeometriaPlanta.AnchoMax(0, 0, 0).ToString()
-                If z_Zapata.GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangulo Then
+                If z_Zapata.GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangular Then
                     RaRectangular.Checked = True
                     If z_Zapata.Cuadrada Then ChCuadrada.Checked = True
                 Else
@@ -95,9 +95,9 @@ Partial Public Class FZapata
 
     Private Sub FZapata_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
-            ' z_Tipos picks whether the footing comes from TiposZapatas or from z_Zapatas.h. Both
+            ' z_Tipos picks whether the footing comes from TiposZapatas or from z_Zapatas.Zapatas. Both
             ' are indexed by z_NumeroZapata.
-            If z_Tipos Then z_Zapata = z_Zapatas.TiposZapatas(z_NumeroZapata) Else z_Zapata = z_Zapatas.h(z_NumeroZapata)
+            If z_Tipos Then z_Zapata = z_Zapatas.TiposZapatas(z_NumeroZapata) Else z_Zapata = z_Zapatas.Zapatas(z_NumeroZapata)
 
             _Eventos.KeyPress_CorrigeComa(Me, False)
 
@@ -240,7 +240,7 @@ Partial Public Class FZapata
 
             i = TLargo.Text.A_Double(False)
 
-            T = JaldaFen.ClContorno.TiposContorno.Rectangulo
+            T = JaldaFen.ClContorno.TiposContorno.Rectangular
             ' The origin at V = -d/2 centres the width on V = 0. For d = 2 the plan spans V from
             ' -1 to 1.
             z_Zapata.GeometriaPlanta.ColContornos.Add("R", False, T, d, i, 0, 0, 0, 0, Nothing, z_Zapata.GeometriaPlanta.UdLon, New JaldaFen.__Sistema2D(0, -d / 2, 0), "")
@@ -348,7 +348,7 @@ Partial Public Class FZapata
             TLargo.Text = z_Zapata.GeometriaPlanta.AnchoMax(0, 0, 0).ToString()
             ' Checking RaRectangular only raises its handler if it was unchecked. That handler
             ' rebuilds the contour through PlantaRectangular from the sizes written just above.
-            If z_Zapata.GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangulo Then RaRectangular.Checked = True
+            If z_Zapata.GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangular Then RaRectangular.Checked = True
             Redibujar()
 
         Catch ex As Exception

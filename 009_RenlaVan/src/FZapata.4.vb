@@ -44,7 +44,7 @@ Partial Public Class FZapata
                 ' MU (MV comes before QV), and StrGrAccionesPilares_CellEndEdit relies on this
                 ' same order.
                 StrGrAccionesPilares.StrGr.Item(0, i - 1).Value = z_Zapata.PilaresZapata(i).Nombre
-                StrGrAccionesPilares.StrGr.Item(1, i - 1).Value = z_Zapata.Hipotesis(NumH).N_Pilar(i)
+                StrGrAccionesPilares.StrGr.Item(1, i - 1).Value = z_Zapata.Hipotesis(NumH).Pilar_N(i)
                 StrGrAccionesPilares.StrGr.Item(2, i - 1).Value = z_Zapata.Hipotesis(NumH).Pilar_QU(i)
                 StrGrAccionesPilares.StrGr.Item(3, i - 1).Value = z_Zapata.Hipotesis(NumH).Pilar_MV(i)
                 StrGrAccionesPilares.StrGr.Item(4, i - 1).Value = z_Zapata.Hipotesis(NumH).Pilar_QV(i)
@@ -283,7 +283,7 @@ Partial Public Class FZapata
             EVROLIN.Dibujo.DibujaLineaR(e.Graphics, Lapiz, 25, AltoM - 7, 175, 0)
 
             Dim VD As EVROLIN.Dibujo.__Vista
-            VD = New EVROLIN.Dibujo.__Vista
+            VD = New EVROLIN.Dibujo.__Vista("")
             ' A clone is used so that centring the printed 3D view does not move or rescale the
             ' on-screen view.
             VD = _VistaPe.Clonar()
@@ -296,8 +296,8 @@ Partial Public Class FZapata
 
             If ChOmitirPlanta.Checked = False Then
                 '== Planta ==
-                Dim VP As New EVROLIN.Dibujo.__Vista
-                VP.tipo = EVROLIN.Dibujo.__Vista.TiposVista._2D
+                Dim VP As New EVROLIN.Dibujo.__Vista("Planta")
+                VP.tipo = EVROLIN.Dibujo.__Vista.TiposVista.Planta
                 VP.Calcular()
 
                 Dim Ventana As RectangleF
@@ -434,7 +434,7 @@ Partial Public Class FZapata
                     ' RowIndex + 1 turns the grid row back into the 1-based column index. Each
                     ' case must match the column order used in RellenaAcciones. Column 0 (the
                     ' name) is never written back.
-                    z_Zapata.Hipotesis(NumH).N_Pilar(e.RowIndex + 1) = StrGrAccionesPilares.ValorD(e.ColumnIndex, e.RowIndex)
+                    z_Zapata.Hipotesis(NumH).Pilar_N(e.RowIndex + 1) = StrGrAccionesPilares.ValorD(e.ColumnIndex, e.RowIndex)
                 Case 2
                     z_Zapata.Hipotesis(NumH).Pilar_QU(e.RowIndex + 1) = StrGrAccionesPilares.ValorD(e.ColumnIndex, e.RowIndex)
                 Case 3

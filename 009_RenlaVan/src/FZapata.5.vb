@@ -2,7 +2,7 @@ Option Explicit On
 
 Imports BelreMex
 Imports BelreMex.EHE08
-Imports EHE08
+Imports RenlaVan.EHE08
 Imports JaldaFen
 Imports SelraTra
 Imports MITEVEX

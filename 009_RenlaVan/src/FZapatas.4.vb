@@ -491,7 +491,7 @@ Partial Public Class FZapatas
             SepararCargasPermanenteVariableMenuItem.Checked = False
             ' The material is created before the text fields are filled. Filling T_Fi and t_kah
             ' already triggers Calcula_Zapata through their change handlers.
-            EHE_Mat = New CMaterial(TipoMaterial.HORMIGON, "kN", "m", Normativas.EHE_08)
+            EHE_Mat = New CMaterial(TipoMaterial.HormigonArmado, "kN", "m", Normativas.Ehe08)
             T_Fi.Text = Format(0.6, "")
             t_densidad.Text = Format(2.5, "")
 

@@ -3,7 +3,7 @@ Option Strict On
 
 Imports MITEVEX
 Imports EVROLIN
-Imports EHE08
+Imports RenlaVan.EHE08
 Imports TallaVik.Extensiones
 
 ''' <summary>
@@ -29,10 +29,10 @@ Public Class FZapatasLista
         Try
             ' The new footing is appended, so its 1-based position is Count + 1. The "Z" tag uses
             ' that position so PantallaZapata finds this same window later.
-            Dim Numero As Integer = z_Zap.h.Count + 1
+            Dim Numero As Integer = z_Zap.Zapatas.Count + 1
             Dim ID As String = "Z" & Numero.ToString
             ' Plan dimensions and depth start at the project minimums.
-            With z_Zap.h.Add(ID, "")
+            With z_Zap.Zapatas.Add(ID, "")
                 .GeometriaPlanta.ColContornos(1).D(1) = z_Zap.LargoMin_m
                 .GeometriaPlanta.ColContornos(1).D(2) = z_Zap.AnchoMin_m
                 .Canto = z_Zap.CantoMin_m
@@ -52,7 +52,7 @@ Public Class FZapatasLista
     Private Sub ParametrosGeneralesMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ParametrosGeneralesMenuItem.Click
         Try
             ' Reuse an open parameters window rather than opening a second one.
-            For Each Ventana As Form In Me.MdiChildren
+            For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
                 If Ventana.Tag IsNot Nothing Then
                     If Ventana.Tag.ToString = "PG" Then
                         Ventana.Show()
@@ -70,7 +70,7 @@ Public Class FZapatasLista
     Private Sub FZapatasLista_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Children are closed first; they share z_Zap with this form.
-            For Each Ventana As Form In Me.MdiChildren
+            For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
                 Ventana.Close()
             Next
         Catch ex As Exception
@@ -115,9 +115,9 @@ Public Class FZapatasLista
     Private Function RellenaListaZapatas() As Boolean
         Try
             ListaZapatas.Items.Clear()
-            Dim N_Zapatas As Integer = z_Zap.h.Count
+            Dim N_Zapatas As Integer = z_Zap.Zapatas.Count
             For N As Integer = 1 To N_Zapatas
-                ListaZapatas.Items.Add(Format(N, "").STR_PonEspacios(3, True, False) & "-" & z_Zap.h(N).Nombre)
+                ListaZapatas.Items.Add(Format(N, "").STR_PonEspacios(3, True, False) & "-" & z_Zap.Zapatas(N).Nombre)
             Next
             Return True
         Catch ex As Exception
@@ -135,7 +135,7 @@ Public Class FZapatasLista
             If Tipos Then Clave = "T" Else Clave = "Z"
             Dim ID As String = Clave & Numero.ToString
 
-            For Each Ventana As Form In Me.MdiChildren
+            For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
                 If Ventana.Tag IsNot Nothing Then
                     If Ventana.Tag.ToString = ID Then
                         Ventana.Show()
@@ -198,7 +198,7 @@ Public Class FZapatasLista
             Dim Numero As Integer = DimeIndiceZapata(False)
             If Numero > 0 Then
                 If MsgBox("¿Está seguro de que desea borrar la zapata " & Numero.ToString & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    z_Zap.h.Remove(Numero)
+                    z_Zap.Zapatas.Remove(Numero)
                 End If
             End If
             ' Rebuilt even when deletion is declined, so the shown numbers again run from 1 to
@@ -222,6 +222,33 @@ Public Class FZapatasLista
         End Try
     End Sub
 
+    Private Sub ArchivoGrabarComoMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ArchivoGrabarComoMenuItem.Click
+        Try
+            z_Zap.ArchivoGrabar(_Archivo, True)
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Nuevo y Cerrar archivo dejan el proyecto sin zapatas ni tipos y sin archivo; los parámetros
+    ''' generales se mantienen.
+    ''' </summary>
+    Private Sub ArchivoNuevoMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ArchivoNuevoMenuItem.Click, ArchivoCerrarMenuItem.Click
+        Try
+            For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
+                Ventana.Close()
+            Next
+            z_Zap.Zapatas = New ColZapatas
+            z_Zap.TiposZapatas = New ColZapatas
+            _Archivo = ""
+            RellenaListaZapatas()
+            RellenaTiposZapatas()
+        Catch ex As Exception
+            Util.MostrarError(ex, "")
+        End Try
+    End Sub
+
     Private Sub ArchivoAbrirMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ArchivoAbrirMenuItem.Click
         Try
             Dim Archivo As String = ""
@@ -236,7 +263,7 @@ Public Class FZapatasLista
         Try
             ' Open windows hold footing or type numbers. They are closed so none keeps showing
             ' pre-sizing data.
-            For Each Ventana As Form In Me.MdiChildren
+            For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
                 Ventana.Close()
             Next
             ' The option decides whether footings are first reduced to the minimum size.
@@ -312,7 +339,7 @@ Public Class FZapatasLista
             Dim Lista As ListBox = Nothing
             Select Case Me.CoResultados.SelectedIndex
                 Case 0
-                    Zapatas = Me.z_Zap.h
+                    Zapatas = Me.z_Zap.Zapatas
                     Lista = Me.ListaZapatas
                 Case 1
                     Zapatas = Me.z_Zap.TiposZapatas

@@ -82,7 +82,7 @@ Public Class FZapatasParametros
             Else
                 ' A default EHE-08 concrete material in kN and m is created when none exists, so
                 ' PonMaterial_K and the material buttons always have an object to work on.
-                If Z_Zap.EHE_Mat Is Nothing Then Z_Zap.EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Hormigon, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
+                If Z_Zap.EHE_Mat Is Nothing Then Z_Zap.EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
             End If
 
             'Proyecto
@@ -475,5 +475,16 @@ Public Class FZapatasParametros
     ''' </summary>
     Private Sub TTensionAdmisible_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TTensionAdmisible.TextChanged, TTensionAdmisible_MPa.TextChanged
         ColocaTensiones(sender)
+    End Sub
+    Private Sub BKa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BKa.Click
+        Try
+            ' Calculadora del coeficiente de empuje activo; su valor pasa a Kah.
+            Dim F As New FKa
+            F.ShowDialog()
+            If F.Ka > 0 Then TKa.Text = Format(F.Ka, "")
+            F.Dispose()
+        Catch ex As Exception
+            MostrarError(ex, "")
+        End Try
     End Sub
 End Class

@@ -478,7 +478,7 @@ Partial Public Class EHE08
                 Dim H As Double
                 Dim NX As Integer
                 Try
-                    If Seccion.TipoContorno <> JaldaFen.ClContorno.TiposContorno.ARectangular Then MsgBox("La sección no es rectangular") : Exit Sub
+                    If Seccion.TipoContorno <> JaldaFen.ClContorno.TiposContorno.Rectangular Then MsgBox("La sección no es rectangular") : Exit Sub
                     H = Seccion.ColContornos.Item(1).D(1)
                     Bc = Seccion.ColContornos.Item(1).D(2)
                     If Bc = 0 Or H = 0 Then Exit Sub

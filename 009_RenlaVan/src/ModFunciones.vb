@@ -354,7 +354,7 @@ Module ModFunciones
             ' Reads keys Redondo_0 to Redondo_20. The array grows to the highest non-empty index,
             ' and skipped indexes stay 0.
             For i As Integer = 0 To 20
-                Dim DatoStr As String = Sistema.Archivo.Configuracion.LeerParametro("Redondo_" & i)
+                Dim DatoStr As String = EVROLIN.Sistema.Archivo.Configuracion.LeerParametro("Redondo_" & i)
                 If DatoStr <> "" Then
                     ' Each text is converted to Double by the current culture. A non-numeric entry
                     ' throws, which stops reading the remaining keys.
@@ -405,7 +405,7 @@ Module ModFunciones
 
                 ' Depth 0.50 and width 0.30 give the name "R50x30".
                 Seccion.Nombre = "R" & (Canto * 100) & "x" & (Ancho * 100)
-                Seccion.CalcularPropiedades(JaldaFen.ClSeccion.TiposCalculo.Exacta_contornos, 0, 0, 0, 0, 0, 0, 0, 0, False, False, Nothing, 0, 0)
+                Seccion.CalcularPropiedades(JaldaFen.ClSeccion.TiposCalculo.SinEsfuerzo, 0, 0, 0, 0, 0, 0, 0, 0, False, False, Nothing, 0, 0)
             End If
         Catch Excep As Exception
             Util.MostrarError(Excep, "")
@@ -518,9 +518,9 @@ Module ModFunciones
         ' The three licence values are always read and returned, even outside evaluation mode.
         Try
             'Cargo los datos de licencia de TODOS LOS PROGRAMAS
-            RespLicenciaNumero = Sistema.Archivo.Configuracion.LeerParametro(("LicenciaNumero"))
-            RespLicenciaNombre = Sistema.Archivo.Configuracion.LeerParametro(("LicenciaNombre"))
-            RespLicenciaEmpresa = Sistema.Archivo.Configuracion.LeerParametro(("LicenciaEmpresa"))
+            RespLicenciaNumero = EVROLIN.Sistema.Archivo.Configuracion.LeerParametro(("LicenciaNumero"))
+            RespLicenciaNombre = EVROLIN.Sistema.Archivo.Configuracion.LeerParametro(("LicenciaNombre"))
+            RespLicenciaEmpresa = EVROLIN.Sistema.Archivo.Configuracion.LeerParametro(("LicenciaEmpresa"))
 
 
             ' In evaluation mode the name and company are replaced for printed output and True is

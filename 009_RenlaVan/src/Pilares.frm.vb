@@ -469,7 +469,7 @@ Partial Friend Class FPilares
 		' Errors while drawing are swallowed, so a bad section leaves the panel blank instead of
 		' raising a dialog on every repaint.
 		Try
-			DibujarSeccion(e.Graphics, Secciones, 1, 1, Nothing, BelreMex.EHE08.TipoElemento.Viga, True)
+			ModSecciones.DibujarSeccion(e.Graphics, Secciones, 1, 1, Nothing, BelreMex.EHE08.TipoElemento.Viga, True)
 
 		Catch ex As Exception
 		End Try

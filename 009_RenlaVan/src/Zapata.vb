@@ -44,8 +44,8 @@ Partial Public Class EHE08
             ' Only the first plan contour decides the shape, and the collection is 1-based. With
             ' no contours, Item(1) throws and the report stops here.
             Select Case GeometriaPlanta.ColContornos.Item(1).TipoContorno
-                Case JaldaFen.ClContorno.TiposContorno.Ovalo
-                    ' An oval contour is reported as square or rectangular depending on Cuadrada.
+                Case JaldaFen.ClContorno.TiposContorno.Rectangular
+                    ' A rectangular contour is reported as square or rectangular depending on Cuadrada.
                     ' Other contour types print their enum name.
                     If Cuadrada Then StForma = "Zapata cuadrada" Else StForma = "Rectangular" 'Contorno 1 Óvalo (Cuadrado y rectangular)
                 Case Else
@@ -173,7 +173,7 @@ Partial Public Class EHE08
                 ' Column loads are indexed by the 1-based column number, so each hypothesis needs
                 ' one entry per column in PilaresZapata.
                 For j = 1 To Me.PilaresZapata.Count
-                    CLP.DibujaTexto("N", "     Acciones en pilar " & TallaVik.Extensiones.STR_PonEspacios(j.ToString, 2, False) & " N=" & TallaVik.Extensiones.STR_PonEspacios(Hipotesis.Item(i).Pilar_N_Zap(j).ToString, 6) & "kN" & _
+                    CLP.DibujaTexto("N", "     Acciones en pilar " & TallaVik.Extensiones.STR_PonEspacios(j.ToString, 2, False) & " N=" & TallaVik.Extensiones.STR_PonEspacios(Hipotesis.Item(i).Pilar_N(j).ToString, 6) & "kN" & _
                              "    QU=" & TallaVik.Extensiones.STR_PonEspacios(Hipotesis.Item(i).Pilar_QU(j).ToString, 6) & "kN" & _
                              "    QV=" & TallaVik.Extensiones.STR_PonEspacios(Hipotesis.Item(i).Pilar_QV(j).ToString, 6) & "kN" & _
                              "    MU=" & TallaVik.Extensiones.STR_PonEspacios(Hipotesis.Item(i).Pilar_MU(j).ToString, 6) & "m·kN" & _

@@ -239,7 +239,7 @@ Partial Public Class EHE08
         ''' With no path a file dialog is shown. A cancelled dialog or a file that does not exist
         ''' returns False.
         ''' </summary>
-        Public Function ArchivoLeer(Optional Archivo As String = "") As Boolean
+        Public Function ArchivoLeer(Optional ByRef Archivo As String = "") As Boolean
             Try
                 If Archivo = "" Then Archivo = FormAbrirArchivo("Archivo de zapatas", , "Zapatas (*.zap)|*.zap")
                 If Archivo <> "" Then
@@ -480,7 +480,7 @@ Partial Public Class EHE08
             Try
                 _Zapatas = New ColZapatas
 
-                _EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Hormigon, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
+                _EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
                 _EHE_Mat.Hormigon.fck_Nmm2 = 25
                 _EHE_Mat.Hormigon.AmbClaseGeneral = BelreMex.EHE08.Hormigon.TiposAmbiente.IIa
                 ' Concrete cover is set manually: a 50 mm minimum plus a 10 mm margin.
