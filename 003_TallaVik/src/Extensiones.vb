@@ -248,6 +248,7 @@ Public Module Extensiones
 
     End Function
     'Borra un valor en un array
+    <Extension()>
     Function Array_RemoveAt(Of T)(arr As T(), index As Integer) As T()
         Dim uBound As Integer = arr.GetUpperBound(0)
         Dim lBound As Integer = arr.GetLowerBound(0)
@@ -388,6 +389,7 @@ Public Module Extensiones
     ''' <summary>Dado un texo que R-> Recortamos el lactura a longitud
     ''' Si elUltimoEsUnEspacio grantizamos que siempre que se pase una longitud se mete un ESPACIO al final para que no se pegue a otro campo.
     ''' </summary>
+    <Extension()>
     Function AjustaLongitud(ByVal texto As String, longitud As Integer, Optional ByVal elUltimoEsUnEspacio As Boolean = False) As String
         If elUltimoEsUnEspacio And longitud > 0 Then
             Return STR_PonEspacios(texto, longitud - 1, False, True) & " "
@@ -480,6 +482,7 @@ Public Module Extensiones
 
 
 #Region "CheckSum"
+    <Extension()>
     Function STR_XOR_CheckSum(ByVal cadena As String) As String
         Dim sum As String = "", _
             sumAnt As String = ""

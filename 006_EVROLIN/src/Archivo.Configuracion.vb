@@ -29,7 +29,7 @@ Partial Public Class Sistema
                         CurrentAssembly = Reflection.Assembly.GetExecutingAssembly()
                         Dim _Location As String = CurrentAssembly.Location
                         Dim CurrentBasePath As String = IO.Path.GetDirectoryName(_Location)
-                        Return _Location & ".config"
+                        Return AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
                     Else
                         Return archivoExe & ".config"
                     End If
@@ -48,9 +48,9 @@ Partial Public Class Sistema
                 If archivoConfiguracion = "" Then archivoConfiguracion = archivoConfig(archivoExe)
                 Dim mostrarMensaje As Boolean
                 Dim fi As New FileInfo(archivoConfiguracion)
-                Dim xmldoc As New Xml.XmlDocument
+                Dim xmldoc As New System.Xml.XmlDocument
                 xmldoc.Load(fi.FullName)
-                Dim n As Xml.XmlNode
+                Dim n As System.Xml.XmlNode
                 For Each n In xmldoc("configuration")("appSettings")
                     If n.Name = "add" Then
                         'Si el atributo "key" del elemento "Add" es igual al parámetro a cambiar.
@@ -62,6 +62,7 @@ Partial Public Class Sistema
                 Next
                 If Not mostrarMensaje Then Throw New Exception("No se encontró el apartado: configuration - appSettings" & vbCrLf & archivoConfiguracion)
                 xmldoc.Save(fi.FullName)
+                ConfigurationManager.RefreshSection("appSettings")
                 Return True
             End Function
         End Class

@@ -324,9 +324,18 @@ Partial Public Class Sistema
                     For Each R As String In res
                         N += 1
                         If R.Trim <> "" Then
-                            Dim fecha As String = Datos.VCad(R, vbTab) ' 04/06/2009
-                            Dim hora As String = Datos.VCad(R, vbTab) ' 08:35PM
-                            Dim peso As String = Datos.VCad(R, vbTab) ' 1635 o <DIR>
+                            Dim fecha As String = Datos.VCad(R) ' 04/06/2009
+                            Dim hora As String = Datos.VCad(R) ' 08:35PM
+                            Dim peso As String = Datos.VCad(R) ' 1635 o <DIR>
+                            If fecha.Length = 10 AndAlso "-dl".Contains(fecha.Substring(0, 1)) Then
+                                ' Listado tipo Unix: permisos enlaces propietario grupo tamaño mes día hora|año nombre
+                                Datos.VCad(R)
+                                peso = Datos.VCad(R)
+                                If fecha.Substring(0, 1) = "d" Then peso = "<DIR>"
+                                fecha = Datos.VCad(R) & " " & Datos.VCad(R)
+                                hora = Datos.VCad(R)
+                                If InStr(hora, ":") > 0 Then fecha &= " " & Today.Year Else fecha &= " " & hora : hora = "00:00"
+                            End If
                             Dim fechaN As DateTime = DateTime.Parse(fecha & " " & hora,
                                                                 System.Globalization.CultureInfo.CreateSpecificCulture("en-US"),
                                                                 System.Globalization.DateTimeStyles.None)
@@ -452,9 +461,9 @@ Partial Public Class Sistema
                 Else
                     uriCarpetaOrigen &= "/"
                 End If
-                If rutaCarpetaLocal.Substring(rutaCarpetaLocal.Length - 1) = "\" Then
+                If rutaCarpetaLocal.Substring(rutaCarpetaLocal.Length - 1) = IO.Path.DirectorySeparatorChar Then
                 Else
-                    rutaCarpetaLocal &= "\"
+                    rutaCarpetaLocal &= IO.Path.DirectorySeparatorChar
                 End If
 
                 Dim ficherosFTP() As String = Nothing

@@ -152,7 +152,7 @@ Partial Public Class Sistema
                                                 optional byref rutaFinalArchivo as String="",
                                                 optional sobreescribirSiYaExiste As Boolean = False) As Boolean
             Dim nombre As String = IO.Path.GetFileName(rutaArchivo)
-            rutaFinalArchivo=carpetaDestino & "\" & nombre
+            rutaFinalArchivo=IO.Path.Combine(carpetaDestino, nombre)
 
             If System.IO.File.Exists(rutaFinalArchivo) Then
                 If sobreescribirSiYaExiste Then

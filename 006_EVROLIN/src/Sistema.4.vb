@@ -72,16 +72,16 @@ Partial Public Class Sistema
             Dim empresa As String = My.Application.Info.CompanyName
             Dim producto As String = My.Application.Info.ProductName
             If empresa = "" Then
-                EmpresaPrograma = rutaRaiz & "\" & producto
+                EmpresaPrograma = IO.Path.Combine(rutaRaiz, producto)
             Else
-                EmpresaPrograma = rutaRaiz & "\" & empresa & "\" & producto
+                EmpresaPrograma = IO.Path.Combine(rutaRaiz, empresa, producto)
             End If
 
             If crearSiNoExiste Then
                 Try
                     If My.Computer.FileSystem.DirectoryExists(EmpresaPrograma) = False Then
                         If empresa <> "" Then
-                            Dim rutaEmpresa As String = rutaRaiz & "\" & empresa
+                            Dim rutaEmpresa As String = IO.Path.Combine(rutaRaiz, empresa)
                             If My.Computer.FileSystem.DirectoryExists(rutaEmpresa) = False Then
                                 My.Computer.FileSystem.CreateDirectory(rutaEmpresa)
                             End If

@@ -9,7 +9,7 @@ Partial Public Class Sistema
         ''' </summary>
         ''' <returns></returns>
         Shared Function __ArchivoSetupEscaner() As String
-            Return Carpeta.datosUsuarioRaiz & "\StrScannerSetup.txt"
+            Return IO.Path.Combine(Carpeta.datosUsuarioRaiz, "StrScannerSetup.txt")
         End Function
 
         Shared Function __CambiarRutaCarpetaEscaner(mostrarEscaner As Boolean,

@@ -130,7 +130,7 @@ Partial Public Class __DB
                     ' The web service path ignores the transaction flag and CnxTimeOut_s. The
                     ' reply is text: a number is the row count, and any other non-empty text is
                     ' error detail.
-                    Dim ss As String = Me._WS.STRDB_EjecutarSql(InstruccionSql, 2, Me.CnxCadenaCompleta, "", "", "", "")
+                    Dim ss As String = Me.WS.STRDB_EjecutarSql(InstruccionSql, 2, Me.CnxCadenaCompleta, "", "", "", "")
 
                     If IsNumeric(ss) Then
                         idx = CType(ss, Integer)
@@ -186,7 +186,7 @@ Partial Public Class __DB
             ' The entry holds the culture's general date-time, the executed SQL, the message and
             ' the full exception text, between dashed separators.
             Dim sError As String = vbNewLine & Format(Now, "G") & " -------- Error ejecutando SQL:" & StrDup(50, "-") & vbNewLine & vbNewLine & InstruccionSql & vbNewLine & vbNewLine & ex.Message & vbNewLine & vbNewLine & ex.ToString & vbNewLine & StrDup(100, "-") & vbNewLine
-            Sistema.Archivo.InsertarTexto(Sistema.Carpeta.datosUsuario(True) & "\A_ErrorSql.txt", sError, 15000, Nothing)
+            Sistema.Archivo.InsertarTexto(IO.Path.Combine(Sistema.Carpeta.datosUsuario(True), "A_ErrorSql.txt"), sError, 15000, Nothing)
             ' Callers read HelpLink to get the field-length hints followed by the failing SQL.
             ex.HelpLink = sCampos & InstruccionSql
             Throw ex

@@ -395,7 +395,7 @@ Partial Public Class __DB
 
             ' Every failure is appended to A_ErrorSql.txt in the user data folder before it is
             ' rethrown.
-            Sistema.Archivo.InsertarTexto(Sistema.Carpeta.datosUsuario(True) & "\A_ErrorSql.txt", sError, 15000, Nothing)
+            Sistema.Archivo.InsertarTexto(IO.Path.Combine(Sistema.Carpeta.datosUsuario(True), "A_ErrorSql.txt"), sError, 15000, Nothing)
             ' HelpLink carries the list of too-long columns followed by the statement, so callers
             ' can show both.
             ex.HelpLink = sInfo & InstruccionSql

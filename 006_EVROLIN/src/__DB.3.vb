@@ -359,7 +359,7 @@ Partial Public Class __DB
                 End Using
 
             Case TiposConexion.StrWS
-                t = _WS.STRDB_DimeSchemaTable(2, CnxCadenaCompleta, InstruccionSql)
+                t = WS.STRDB_DimeSchemaTable(2, CnxCadenaCompleta, InstruccionSql)
 
         End Select
 

@@ -69,10 +69,14 @@ Partial Public Class __DB
                         ' as the INSERT.
                         cmd &= ";" & vbNewLine & "select last_insert_rowid()"
                         ok2 = True
+                    Case TiposConexion.MySql
+                        ' LAST_INSERT_ID() is per connection too, so it goes in the same command.
+                        cmd &= ";" & vbNewLine & "select last_insert_id()"
+                        ok2 = True
                 End Select
             End If
 
-            ' Only SQL Server, StrWS and SQLite read the new identity back from the database.
+            ' Only SQL Server, StrWS, SQLite and MySQL read the new identity back from the database.
             ' Other engines, and the identity-insert path, take it from DimeValorId over the
             ' supplied fields and values.
             If ok2 Then
@@ -164,7 +168,7 @@ Partial Public Class __DB
             Next i
 
             txt &= vbNewLine
-            Sistema.Archivo.InsertarTexto(Sistema.Carpeta.datosUsuario(True) & "\A_ErrorSql.txt", txt, 12000, Nothing)
+            Sistema.Archivo.InsertarTexto(IO.Path.Combine(Sistema.Carpeta.datosUsuario(True), "A_ErrorSql.txt"), txt, 12000, Nothing)
             Throw ex
         Finally
             NoPreguntarVariables = tmp

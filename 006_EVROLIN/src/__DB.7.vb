@@ -312,7 +312,7 @@ Partial Public Class __DB
         ''' and Unicode fields of known length, and skips empty values and the literal NULL.
         ''' Example: with length 5 and TrimEnd on, "abc  def" becomes "abc".
         ''' </summary>
-        Function FormateaValor(Tabla As String, Campo As String, ByRef Valor As String, RecortarTexto As Boolean, AplicarTrimEndAlRecortar As Boolean, Optional DT_Schema As DataTable = Nothing, Optional ByRef tipoBasico As TiposBasicos = TiposBasicos.Otro, Optional ByRef longitudCampo As Integer = 0) As String
+        Function FormateaValor(Tabla As String, Campo As String, ByRef Valor As String, Optional RecortarTexto As Boolean = False, Optional AplicarTrimEndAlRecortar As Boolean = False, Optional DT_Schema As DataTable = Nothing, Optional ByRef tipoBasico As TiposBasicos = TiposBasicos.Otro, Optional ByRef longitudCampo As Integer = 0) As String
             _db.Info.DimeDataType(Tabla, Campo, tipoBasico, longitudCampo, DT_Schema)
             If RecortarTexto Then
                 If tipoBasico = TiposBasicos.Texto OrElse tipoBasico = TiposBasicos.Unicode Then

@@ -11,7 +11,7 @@ Partial Public Class __DB
         ''' the order of tbl.Campos. The rest follow in the order they were asked for, with their
         ''' data read from the table schema. Returns Nothing when no field list can be obtained.
         ''' </summary>
-        Default Public ReadOnly Property CamposDefinicion(ByVal ListaCampos$, Tabla$, Optional dt_schema As DataTable = Nothing) As __Info.DefCampos()
+        Default Public Overloads ReadOnly Property CamposDefinicion(ByVal ListaCampos$, Tabla$, Optional dt_schema As DataTable = Nothing) As __Info.DefCampos()
             Get
                 Dim cmps$()
                 ' Option Compare Text makes the = and <> string comparisons in this file ignore

@@ -13,6 +13,7 @@ Partial Public Class __DB
 
     Public ReadOnly Property WS() As WS_StrDatos
         Get
+            If _WS Is Nothing Then _WS = New WS_StrDatos()
             Return _WS
         End Get
     End Property
@@ -111,7 +112,6 @@ Partial Public Class __DB
 
 
     'Variables que particularizan el nombre del campo y el tipo que hay que poner en CREAR_CAMPO
-    Private Property NoPreguntarVariables As Boolean
     Public ReadOnly Property UsarTiposOracle() As Boolean
         Get
             If Me.TipoConexion = TiposConexion.Oracle Then

@@ -126,6 +126,7 @@ Public Class __Email
                                          Optional SmtpUsarSSL As Boolean = False) As SmtpClient
         Dim servidor As SmtpClient
         servidor = New SmtpClient(servidorSmtp, smtpPuerto)
+        servidor.EnableSsl = SmtpUsarSSL
 
         If SmtpAnonimo = True Then
             servidor.UseDefaultCredentials = False
@@ -133,7 +134,6 @@ Public Class __Email
             If SmtpUsuario = "" Then
                 servidor.Credentials = System.Net.CredentialCache.DefaultNetworkCredentials
             Else
-                servidor.EnableSsl = SmtpUsarSSL
                 servidor.UseDefaultCredentials = False
                 servidor.Credentials = New Net.NetworkCredential(SmtpUsuario, SmtpPassword)
             End If
@@ -165,7 +165,7 @@ Public Class __Email
 #Region "Configuración"
 
     Public Shared Function __ArchivoIni() As String
-        Return Sistema.Carpeta.datosUsuario & "\Smtp.ini"
+        Return IO.Path.Combine(Sistema.Carpeta.datosUsuario, "Smtp.ini")
     End Function
     Public Function ArchivoIni() As String
         Return __Email.__ArchivoIni

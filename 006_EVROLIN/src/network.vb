@@ -22,7 +22,7 @@ Partial Public Class Sistema
         Public Shared Function IsPrivateIP(CheckIP As String) As Boolean
             'TRUE IF A REFERENCE IP IS WITHIN A PRIVATE IP RANGE, FALSE OTHERWISE
             Dim primeraParte As Integer = CInt(CheckIP.Substring(0, CheckIP.IndexOf("."))) 'RETURNS 172 IN 172.10.10.10
-            Dim segundaParte As Integer = CInt(CheckIP.Substring(CheckIP.IndexOf(".") + 1).Substring(0, CheckIP.IndexOf("."))) 'RETURNS 10 IN 172.10.10.10
+            Dim segundaParte As Integer = CInt(CheckIP.Split("."c)(1)) 'RETURNS 10 IN 172.10.10.10
             Select Case primeraParte
                 Case 10
                     Return True
