@@ -287,11 +287,13 @@ Namespace DevExpress.XtraPdfViewer
             MyBase.OnPaint(e)
         End Sub
 
-        Private Sub DibujarPagina(g As Graphics, n As Integer, marco As RectangleF)
+        Private Sub DibujarPagina(g As Graphics, n As Integer, marco As RectangleF, Optional enPantalla As Boolean = True)
             Dim v = Contenido(n)
             Dim escala = marco.Width / CSng(v.Ancho)
-            g.FillRectangle(Brushes.White, marco)
-            g.DrawRectangle(Pens.Black, marco.X, marco.Y, marco.Width, marco.Height)
+            If enPantalla Then
+                g.FillRectangle(Brushes.White, marco)
+                g.DrawRectangle(Pens.Black, marco.X, marco.Y, marco.Width, marco.Height)
+            End If
             Dim aCliente = Function(r As RectangleF) New RectangleF(marco.Left + r.Left * escala, marco.Top + (CSng(v.Alto) - r.Bottom) * escala, r.Width * escala, r.Height * escala)
             For Each i In v.Imagenes
                 Try
@@ -338,7 +340,7 @@ Namespace DevExpress.XtraPdfViewer
                                              Dim area = e.MarginBounds
                                              Dim esc = Math.Min(area.Width / v.Ancho, area.Height / v.Alto)
                                              Dim m As New RectangleF(area.Left, area.Top, CSng(v.Ancho * esc), CSng(v.Alto * esc))
-                                             DibujarPagina(e.Graphics, actual, m)
+                                             DibujarPagina(e.Graphics, actual, m, False)
                                              actual += 1
                                              e.HasMorePages = (actual <= hasta)
                                          End Sub
