@@ -45,10 +45,10 @@ Public Class CNudo
             ' The setters store expressions with "." as the decimal mark, but IsNumeric reads the
             ' current culture. Each copy is therefore converted back before testing. With "," as
             ' separator, the stored "2.5" is tested as "2,5".
-            If Sistema.SeparadorDecimal <> "." Then
-                mvarExprX = mvarExprX.Replace(".", Sistema.SeparadorDecimal).Trim
-                mvarExprY = mvarExprY.Replace(".", Sistema.SeparadorDecimal).Trim
-                mvarExprZ = mvarExprZ.Replace(".", Sistema.SeparadorDecimal).Trim
+            If EVROLIN.Sistema.SeparadorDecimal <> "." Then
+                mvarExprX = mvarExprX.Replace(".", EVROLIN.Sistema.SeparadorDecimal).Trim
+                mvarExprY = mvarExprY.Replace(".", EVROLIN.Sistema.SeparadorDecimal).Trim
+                mvarExprZ = mvarExprZ.Replace(".", EVROLIN.Sistema.SeparadorDecimal).Trim
             End If
 
             Select Case Coordenada
@@ -106,7 +106,7 @@ Public Class CNudo
         Set(ByVal value As String)
             ' Spring expressions are stored with "." as the decimal mark, the same as the
             ' coordinate expressions.
-            If Sistema.SeparadorDecimal <> "." Then value = value.Replace(Sistema.SeparadorDecimal, ".")
+            If EVROLIN.Sistema.SeparadorDecimal <> "." Then value = value.Replace(EVROLIN.Sistema.SeparadorDecimal, ".")
             _sK(Indice) = value
         End Set
     End Property
@@ -125,7 +125,7 @@ Public Class CNudo
         Set(value As String)
             ' The expression is stored with "." as the decimal mark whatever the system separator
             ' is. EsParametrico relies on this when it converts back.
-            If Sistema.SeparadorDecimal <> "." Then value = value.Replace(Sistema.SeparadorDecimal, ".")
+            If EVROLIN.Sistema.SeparadorDecimal <> "." Then value = value.Replace(EVROLIN.Sistema.SeparadorDecimal, ".")
 
             _ExprX = value
         End Set
@@ -135,7 +135,7 @@ Public Class CNudo
     End Property
     Public Property ExprY As String
         Set(value As String)
-            If Sistema.SeparadorDecimal <> "." Then value = value.Replace(Sistema.SeparadorDecimal, ".")
+            If EVROLIN.Sistema.SeparadorDecimal <> "." Then value = value.Replace(EVROLIN.Sistema.SeparadorDecimal, ".")
 
             _ExprY = value
         End Set
@@ -145,7 +145,7 @@ Public Class CNudo
     End Property
     Public Property ExprZ As String
         Set(value As String)
-            If Sistema.SeparadorDecimal <> "." Then value = value.Replace(Sistema.SeparadorDecimal, ".")
+            If EVROLIN.Sistema.SeparadorDecimal <> "." Then value = value.Replace(EVROLIN.Sistema.SeparadorDecimal, ".")
 
             _ExprZ = value
         End Set

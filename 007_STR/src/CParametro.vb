@@ -31,7 +31,7 @@ Public Class CParametro
         If Expresion Is Nothing Then Return 0
 
         Dim NuevaExpresion As String = CParametro.ReemplazarParametros(Expresion, ListaParametros, Iteracion)
-        Return NuevaExpresion.PA_Numero
+        Return PA_Numero(NuevaExpresion)
     End Function
 
     ''' <summary>

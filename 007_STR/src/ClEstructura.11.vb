@@ -137,7 +137,7 @@ Partial Public Class ClEstructura
                                         UN.Cuadrada = False
                                         EsRectangular = True
                                     Case 2
-                                        UN.GeometriaPlanta.ColContornos(1).TipoContorno = JaldaFen.ClContorno.TiposContorno.Circulo
+                                        UN.GeometriaPlanta.ColContornos(1).TipoContorno = JaldaFen.ClContorno.TiposContorno.Circular
                                 End Select
 
 

@@ -264,7 +264,7 @@ Partial Public Class ClEstructura
                         ' below loop over the same condition, so their values line up under these
                         ' headings.
                         For v As Integer = 1 To 6
-                            If Estr.TipoOrd(v) Then
+                            If Estr.OrdL(v) Then
                                 Select Case v
                                     Case 1 : sInfo = sInfo & STR_PonEspacios("Nx", 21) & " "
                                     Case 2 : sInfo = sInfo & STR_PonEspacios("Qy", 21) & " "
@@ -295,7 +295,7 @@ Partial Public Class ClEstructura
                             ' The first field is 22 wide to match ">" plus the 21-wide X heading.
                             sInfo = STR_PonEspacios(Format(l, Estr.Sesion.FmtDistancia), 22) & " "
                             For v As Integer = 1 To 6
-                                If Estr.TipoOrd(v) Then
+                                If Estr.OrdL(v) Then
                                     Estr.DimeValorEsfuerzoPunto(dz, pos, 0, Estado, v, j, l, 0, 0, 0, 0, 0)
                                     sInfo = sInfo & STR_PonEspacios(Format(dz, Estr.Sesion.FmtEsfuerzos), 21) & " "
                                 End If
@@ -327,7 +327,7 @@ Partial Public Class ClEstructura
                             For v As Integer = 1 To 6
                                 ' The same TipoOrd filter as the member force headings, repeated
                                 ' for the value row below so each reaction sits under its heading.
-                                If Estr.TipoOrd(v) <> 0 Then
+                                If Estr.OrdL(v) <> 0 Then
                                     Select Case v
                                         Case 1 : sInfo = sInfo & STR_PonEspacios("Rx", 21) & " "
                                         Case 2 : sInfo = sInfo & STR_PonEspacios("Ry", 21) & " "
@@ -342,7 +342,7 @@ Partial Public Class ClEstructura
 
                             sInfo = " "
                             For v As Integer = 1 To 6
-                                If Estr.TipoOrd(v) <> 0 Then
+                                If Estr.OrdL(v) <> 0 Then
                                     ' Global equation index of this node's component: (node - 1) *
                                     ' GDL + OrdG(v). For example, with GDL = 6, node 3 and OrdG(v)
                                     ' = 2 the index is 14.

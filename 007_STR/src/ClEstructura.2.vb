@@ -2,7 +2,6 @@ Imports SW.Util
 
 Partial Public Class ClEstructura
 
-    Private ReaccMatr(,) As Double
 
     Public Property Tolerancia2Orden() As Double
         Get
@@ -672,9 +671,6 @@ Partial Public Class ClEstructura
                 XN = X1 + (X2 - X1) * xLocal / L
                 YN = Y1 + (Y2 - Y1) * xLocal / L
                 ZN = Z1 + (Z2 - Z1) * xLocal / L
-                If Me.ColNudos(Me.ColBarras(Ib).NNeg)(0) OrElse Me.ColNudos(Me.ColBarras(Ib).NPos)(0) Then
-                Else
-                End If
                 Me.ColNudos.Add(EVROLIN.Datos.PA_Texto(XN), EVROLIN.Datos.PA_Texto(YN), EVROLIN.Datos.PA_Texto(ZN), Me, "", [IN])
                 ' The original bar is shortened to the new node, and a new bar runs from the new
                 ' node to the old positive end. It is appended last, so ColBarras.Count indexes it

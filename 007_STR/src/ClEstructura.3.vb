@@ -14,7 +14,6 @@ Partial Public Class ClEstructura
 
 #Region "Declaraciones"
 
-    Private EsfueMatr(,,,) As Double      'Almacena los esfuerzos calculados para cada nudo-barra-estado
 #End Region
 
 

@@ -426,11 +426,11 @@ Partial Public Class ClEstructura
             _FechaLimite = DateValue("1/1/2015")
             mvarUsarExcentricidadRotulas = True
 
-            mvarVA = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Vista3D, 0, 0)
+            mvarVA = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Axonometrica, 0, 0)
             mvarVA.EscalaX = 50
             mvarVA.EscalaZ = 50
             VA_Caballera()
-            mvarVO = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Vista3D, 0, 0)
+            mvarVO = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Axonometrica, 0, 0)
 
             mvarColSeccion = New JaldaFen.ColSecciones(ModGlobal.gl_OmitirHA)
             _ColEjes = New List(Of CEje)
@@ -613,7 +613,7 @@ Partial Public Class ClEstructura
         With CK
             .GDL = mvarGDL
             For I As Integer = 1 To 6
-                .Grado(I) = mvarOrdG(I)
+                .Orden(I) = mvarOrdG(I)
             Next
         End With
 
@@ -741,7 +741,7 @@ Partial Public Class ClEstructura
                                 .GDL = mvarGDL
                                 .E = 999 : .Rotula = 0 : .Mu = 0 : .G = 0
                                 For J = 1 To 6
-                                    .Grado(J) = mvarOrdG(J)
+                                    .Orden(J) = mvarOrdG(J)
                                 Next J
 
                                 'Determinar la dirección que une los dos nudos

@@ -7,16 +7,6 @@ Imports SL.BarrasDiseñoRedon
 Imports SL.BarasDiseñoPerfil
 
 Partial Public Class ClEstructura
-    Public LEY_XMIN As Boolean
-    Public LEY_YMAX As Boolean
-    Public LEY_YMIN As Boolean
-    Public LEY_ZMAX As Boolean
-    Public LEY_ZMIN As Boolean
-    Public VECT_XMIN(,) As Double
-    Public VECT_YMAX(,) As Double
-    Public VECT_YMIN(,) As Double
-    Public VECT_ZMAX(,) As Double
-    Public VECT_ZMIN(,) As Double
 
     ''' <summary>
     ''' Opens the calculation dialog at the given screen position. P-Delta iterations call this
@@ -169,7 +159,7 @@ Partial Public Class ClEstructura
             ' The log is copied out of FInfo before it is closed, because ListInf is filled from
             ' FInfo's list.
             For Each Mensaje As String In FInfo.LListInfo.Items
-                ListInf.NuevaLinea(Mensaje, False)
+                ListInf.NuevaLinea(Mensaje)
             Next
             FInfo.Close()
             ListInf.ShowDialog()
@@ -622,7 +612,7 @@ Partial Public Class ClEstructura
     ''' </summary>
     Public Function VA_AlzadoXZ() As Boolean
         Try
-            VA.tipo = __Vista.TiposVista.Alzado_XZ
+            VA.tipo = __Vista.TiposVista.AlzadoXZ
             ColNudos_Transforma_W3d_W2d(Nothing)
             Return True
         Catch ex As Exception
@@ -631,7 +621,7 @@ Partial Public Class ClEstructura
     End Function
     Public Function VA_AlzadoYZ() As Boolean
         Try
-            VA.tipo = __Vista.TiposVista.Alzado_YZ
+            VA.tipo = __Vista.TiposVista.AlzadoYZ
             ColNudos_Transforma_W3d_W2d(Nothing)
             Return True
         Catch ex As Exception

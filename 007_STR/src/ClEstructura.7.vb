@@ -403,7 +403,7 @@ Partial Public Class ClEstructura
                 ValorDefecto = ""
                 ' Values are passed as text through ToString, which formats with the current
                 ' culture's decimal separator.
-                ColEstados(Estado).ColCargasBarra.Add(Me, Barra, DireccionAdd, CCargaBarra.TiposCarga.Carga, R.ToString, valor1, xLocalCarga.ToString, valor2, 0, ValorDefecto)
+                ColEstados(Estado).ColCargasBarra.Add(Me, Barra, DireccionAdd, CCargaBarra.TiposCarga.Puntual, R.ToString, valor1, xLocalCarga.ToString, valor2, 0, ValorDefecto)
                 C = C + 1
             End If
             If MR <> 0 Then
@@ -412,7 +412,7 @@ Partial Public Class ClEstructura
                 valor1 = "0"
                 valor2 = "0"
                 ValorDefecto = ""
-                ColEstados(Estado).ColCargasBarra.Add(Me, Barra, DireccionAdd2, CCargaBarra.TiposCarga.Carga, MR.ToString, valor1, xLocalCarga.ToString, valor2, 0, ValorDefecto)
+                ColEstados(Estado).ColCargasBarra.Add(Me, Barra, DireccionAdd2, CCargaBarra.TiposCarga.Puntual, MR.ToString, valor1, xLocalCarga.ToString, valor2, 0, ValorDefecto)
                 C = C + 1
             End If
             ' Returns how many bar loads were added: 0, 1 or 2 for a direct call. On an exception

@@ -38,7 +38,7 @@ Partial Public Class ClEstructura
             For Ib = 1 To Me.ColBarras.Count
                 With Me.ColBarras(Ib)
                     If (Not SoloSeleccion) Or .Selected Then
-                        Dim nMat As Integer = .IdMaterial(Me)
+                        Dim nMat As Integer = .Material(Me)
 
                         ' Bars without a material or a section get no self-weight load.
                         If nMat > 0 Then
@@ -47,7 +47,7 @@ Partial Public Class ClEstructura
                             If (.Seccion > 0) Then
                                 A = ColSeccion.Item(.Seccion).A
 
-                                Me.ColEstados(Estado).ColCargasBarra.Add(Me, Ib, 9, CCargaBarra.TiposCarga.Variable, "D*A", "", "", "", 0, "")
+                                Me.ColEstados(Estado).ColCargasBarra.Add(Me, Ib, 9, CCargaBarra.TiposCarga.Uniforme, "D*A", "", "", "", 0, "")
                             End If
                         End If
                     End If

@@ -22,7 +22,6 @@ Partial Public Class ClEstructura
                 If Estr.ComprobarClave(True) = False Then Return False
 
                 Dim IndiceEnvoElem As IEnumerator(Of CEnvolElem)
-                Dim IndiceCargaBarraGE As IEnumerator(Of CEnvolCargaBarra)
                 Dim Cadena1 As String
                 Dim Linea As String
                 Dim i, m As Integer
@@ -34,7 +33,7 @@ Partial Public Class ClEstructura
                 Dim Longit As Integer
                 Dim OpePDelta As String
                 Dim io,Plan As String
-                Dim oPlanTrab As CPlanoTrabajo
+                Dim oPlanTrab As ClPlanoTrabajo
                 Dim oEstado As CEstado
                 Dim h As String
                 Dim k As Integer
@@ -100,7 +99,7 @@ Partial Public Class ClEstructura
                     ' CInt of a Boolean gives -1 for True and 0 for False in VB, so Math.Abs turns
                     ' each release flag into 1 or 0. The same pattern writes every Boolean in this
                     ' file as 1 or 0.
-                    Termino = Termino & STR_PonEspacios(Format(Math.Abs(CInt(Estr.Liberado(i))), ""), 5, True)
+                    Termino = Termino & STR_PonEspacios(Format(Math.Abs(CInt(Estr.OrdL(i))), ""), 5, True)
                 Next
                 ImprimeLinea(Cadena1, Termino)
 
@@ -148,7 +147,7 @@ Partial Public Class ClEstructura
                             With Estr.Parametros(i)
                                 ImprimeLinea(Cadena1, " " _
                                              & STR_PonEspacios(.Parametro, Longit, True) & " " _
-                                             & STR_PonEspacios(.Expresion, Longit, True), ConFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                             & STR_PonEspacios(.Expresion, Longit, True))
                             End With
                         Next
                         ImprimeLinea(Cadena1, "")
@@ -256,7 +255,7 @@ Partial Public Class ClEstructura
                                      & STR_PonEspacios(Format(i, ""), Longit, True) & " " _
                                      & STR_PonEspacios(io, Longit, True) & " " _
                                      & STR_PonEspacios(OpePDelta, Longit, True) & " " _
-                                     & STR_PonEspacios(Termino, Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                     & STR_PonEspacios(Termino, Longit, True))
                     Next i
 
                     ImprimeLinea(Cadena1, "")
@@ -321,7 +320,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Expresion(.sV1), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Direccion, ""), Longit, True) & " " _
-                                                             & STR_PonEspacios(Expresion(.sL1), Longit, True), ConFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Expresion(.sL1), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -342,7 +341,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Format(i, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sV1), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
-                                                             & STR_PonEspacios(Format(.Direccion, ""), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Format(.Direccion, ""), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -367,7 +366,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Direccion, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sL1), Longit, True) & " " _
-                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -394,7 +393,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Direccion, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sL1), Longit, True) & " " _
-                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -413,7 +412,7 @@ Partial Public Class ClEstructura
                                         ImprimeLinea(Cadena1, " " _
                                                              & STR_PonEspacios(Format(i, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sV1), Longit, True) & " " _
-                                                             & STR_PonEspacios(Format(.Barra, ""), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Format(.Barra, ""), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -444,7 +443,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Expresion(.sL1), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sL2), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sV1), Longit, True) & " " _
-                                                             & STR_PonEspacios(Expresion(.sV2), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Expresion(.sV2), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -465,7 +464,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Format(i, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sV1), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
-                                                             & STR_PonEspacios(Format(.Direccion, ""), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Format(.Direccion, ""), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -490,7 +489,7 @@ Partial Public Class ClEstructura
                                                              & STR_PonEspacios(Format(.Barra, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Format(.Direccion, ""), Longit, True) & " " _
                                                              & STR_PonEspacios(Expresion(.sL1), Longit, True) & " " _
-                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True), conFinLinea:=EVROLIN.CInterfazUsuario.Animaciones)
+                                                             & STR_PonEspacios(Expresion(.sL2), Longit, True))
                                     End If
                                 End With
                             Next k
@@ -810,7 +809,7 @@ Partial Public Class ClEstructura
                         For j = 1 To Estr.ColBarras.Count
                             m = 0
                             For k = 1 To 6
-                                If Estr.Liberado(k) = True Then
+                                If Estr.OrdL(k) = True Then
                                     m = m + 1
                                     ImprimeLinea(Cadena1, "     " _
                                        & Estr.EsfueMatr(1, m, j, i))

@@ -533,7 +533,7 @@ Partial Public Class ClEstructura
         Get
             ' The first read with no view creates a default perspective view, so VA is never
             ' Nothing after it is read.
-            If mvarVA Is Nothing Then mvarVA = New __Vista("Defecto", __Vista.TiposVista.Vista_W3d_HLR_tres_perspe, 0#, 0#)
+            If mvarVA Is Nothing Then mvarVA = New __Vista("Defecto", __Vista.TiposVista.Axonometrica, 0#, 0#)
             VA = mvarVA
         End Get
         Set(ByVal vData As __Vista)

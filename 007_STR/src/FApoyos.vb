@@ -37,7 +37,7 @@ Public Class FApoyos
             Me.l_k.Text = "K( " & Estr.Ud_Fza & "/" & Estr.Ud_Longitud & " ):"
             Me.l_d.Text = "D( " & Estr.Ud_Longitud & " ):"
 
-            If Estr.Sesion.Idioma = enumIdioma.Ingles Then
+            If Estr.Sesion.Idioma = Idioma.Ingles Then
                 Call Traduce(Me, 1)
             End If
 

@@ -180,7 +180,7 @@ Partial Public Class FArmadoSoportes
         Try
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             Dim EjeMy, EjeMz As Boolean
-            Dim K As Double
+            Dim K As Integer
             Excetricidad = True
             If Me.ChMyp.Checked Then EjeMy = True Else EjeMy = False
             If Me.ChMzp.Checked Then EjeMz = True Else EjeMz = False

@@ -99,10 +99,10 @@ Partial Public Class FArmadoSoportes
                 Dim Dimensionar As Boolean = False
 
                 ' Design only runs with the design option selected and a section of contour type
-                ' COrigen. Any other section is checked with the reinforcement and material it
+                ' Rectangular. Any other section is checked with the reinforcement and material it
                 ' already has.
                 If RaArmadoDimensionar.Checked Then
-                    If Sec.TipoContorno = ClContorno.TiposContorno.COrigen Then
+                    If Sec.TipoContorno = ClContorno.TiposContorno.Rectangular Then
                         Dimensionar = True
                         If idx >= 0 Then
                             Dim k As Integer = AsignarArmadoLinea(idx, True, Nothing)

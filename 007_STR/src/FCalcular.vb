@@ -488,7 +488,7 @@ Public Class FCalcular
                         End If
                     End If
 
-                    Dim m = .Mate(Me.Estr)
+                    Dim m = .Material(Me.Estr)
                     ' Valid material numbers run from 1 to Materiales.Count.
                     If (m = 0) Or (m > Estr.ColSeccion.Materiales.Count) Then
                         If l_error.Items.Count < 1000 Then

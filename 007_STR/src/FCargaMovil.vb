@@ -82,7 +82,7 @@ Public Class FCargaMovil
                     End If
                     If Ok = True Then
                         'Crear posición de estado
-                        Estr.ColEstados.Item(S).ColCargasBarra.Add(Estr, NED, EDT.BARRA, CCargaBarra.TiposCarga.PUNT_Y, Carga.ToString, "", NETF.ToString, "", 0, "")
+                        Estr.ColEstados.Item(S).ColCargasBarra.Add(Estr, NED, EDT.BARRA, CCargaBarra.TiposCarga.Puntual, Carga.ToString, "", NETF.ToString, "", 0, "")
                     Else
                         'Sale del bucle de ejes que forman la carga
                         Exit For

@@ -11,9 +11,9 @@ Partial Public Class FImprimir
         Try
             Dim txt As String = ""
             Select Case Estr.Sesion.Idioma
-                Case TIdioma.Ingles
+                Case Idioma.Ingles
                     txt = "GEOMETRY PROPERTIES FOR THE SECTIONS"
-                Case TIdioma.Español
+                Case Idioma.Español
                     txt = "PROPIEDADES GEOMETRICAS DE LAS SECCIONES"
             End Select
             Call Titulo(0)
@@ -104,7 +104,7 @@ Partial Public Class FImprimir
                     Next
 
                     Select Case Estr.Sesion.Idioma
-                        Case TIdioma.Ingles : comando = "MEMBER FORCES"
+                        Case Idioma.Ingles : comando = "MEMBER FORCES"
                         Case Else : comando = "ESFUERZOS A LO LARGO DE LAS BARRAS"
                     End Select
 
@@ -120,8 +120,8 @@ Partial Public Class FImprimir
                     Next
 
                     Select Case Estr.Sesion.Idioma
-                        Case TIdioma.Ingles : comando = "DISPLACEMENTS ALONG MEMBERS"
-                        Case TIdioma.Español : comando = "MOVIMIENTOS A LO LARGO DE LAS BARRAS"
+                        Case Idioma.Ingles : comando = "DISPLACEMENTS ALONG MEMBERS"
+                        Case Idioma.Español : comando = "MOVIMIENTOS A LO LARGO DE LAS BARRAS"
                     End Select
 
                 Case 2 'TENSIONES
@@ -137,7 +137,7 @@ Partial Public Class FImprimir
                     Next
 
                     Select Case Estr.Sesion.Idioma
-                        Case TIdioma.Ingles : comando = "STRESSES"
+                        Case Idioma.Ingles : comando = "STRESSES"
                         Case Else : comando = "TENSIONES A LO LARGO DE LAS BARRAS"
                     End Select
             End Select
@@ -167,7 +167,7 @@ Partial Public Class FImprimir
             End If
 
             Select Case Estr.Sesion.Idioma
-                Case TIdioma.Ingles
+                Case Idioma.Ingles
                     str = "Case: " : str1 = "Member" : str2 = "Combination: "
                     str7 = "Loading Cases Envelope  nº" : str8 = "Combinations Envelope  nº"
                 Case Else
@@ -342,7 +342,7 @@ Partial Public Class FImprimir
             ' choice, the title already carries MAX. or MIN.
             If _ChMaxMin_0.Checked And _ChMaxMin_1.Checked Then
                 Select Case Estr.Sesion.Idioma
-                    Case TIdioma.Ingles : txt_max = blanco & "(Max. values)" : txt_min = blanco & "(Min. values)"
+                    Case Idioma.Ingles : txt_max = blanco & "(Max. values)" : txt_min = blanco & "(Min. values)"
                     Case Else : txt_max = blanco & "(Valores máximos)" : txt_min = blanco & "(Valores mínimos)"
                 End Select
 
@@ -510,7 +510,7 @@ Partial Public Class FImprimir
             Dim Max_Min() As String = New String(3) {}
 
             Select Case Estr.Sesion.Idioma
-                Case TIdioma.Ingles : st = "REACTIONS   " : st1 = "Node: "
+                Case Idioma.Ingles : st = "REACTIONS   " : st1 = "Node: "
                     Max_Min(0) = "Case: " : Max_Min(1) = "Envelope: "
                     Max_Min(2) = "Combination: " : Max_Min(3) = "Comb. envelope: "
                 Case Else : st = "REACCIONES  " : st1 = "Nudo: "
@@ -610,7 +610,7 @@ final:
         Dim Max_Min() As String = New String(3) {}
 
         Select Case Estr.Sesion.Idioma
-            Case TIdioma.Ingles : st = "REACTIONS   " : st1 = "Group: "
+            Case Idioma.Ingles : st = "REACTIONS   " : st1 = "Group: "
                 Max_Min(0) = "Case: " : Max_Min(1) = "Envelope: "
                 Max_Min(2) = "Combination: " : Max_Min(3) = "Comb. envelope: "
             Case Else : st = "REACCIONES  " : st1 = "Grupo: "

@@ -33,7 +33,7 @@ Partial Public Class FImprimir
             I_D(5) = "My"
             I_D(6) = "Mz"
             Select Case Estr.Sesion.Idioma
-                Case EIdioma.Ingles
+                Case Idioma.Ingles
                     I_D(0) = "Deformation shape"
                     TituloL1 = "INFLUENCE LINE"
                     TituloBarra = "Member: "
@@ -133,7 +133,7 @@ Partial Public Class FImprimir
         Tit = ""
 
         Select Case Estr.Sesion.Idioma
-            Case EIdioma.Ingles
+            Case Idioma.Ingles
                 Tit = "MATERIAL PROPERTIES"
             Case Else
                 Tit = "PROPIEDADES DE LOS MATERIALES"
@@ -177,7 +177,7 @@ Partial Public Class FImprimir
         Dim TITEST As String
 
         Select Case Estr.Sesion.Idioma
-            Case EIdioma.Ingles
+            Case Idioma.Ingles
                 Tit = "NODES DISPLACEMENTS"
                 TITEST = "Case: "
                 TB2 = "Node"
@@ -268,7 +268,7 @@ Partial Public Class FImprimir
         TituloL2 = ""
 
         Select Case Estr.Sesion.Idioma
-            Case EIdioma.Ingles
+            Case Idioma.Ingles
                 TituloL1 = "NODES CO-ORDINATES"
                 TituloL2 = "Nº"
             Case Else
@@ -421,7 +421,7 @@ Partial Public Class FImprimir
             TituloBarra = ""
 
             Select Case Estr.Sesion.Idioma
-                Case EIdioma.Ingles
+                Case Idioma.Ingles
                     TituloL1 = "MEMBER LENGHT, AREA & VOLUME"
                     TituloBarra = "Member"
                     TituloL2 = "Weight"

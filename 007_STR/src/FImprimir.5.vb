@@ -170,7 +170,7 @@ Partial Public Class FImprimir
         Return True
 
     End Function
-    Private Sub _c_size_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _c_size_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoAltoLetraNormal.Leave, CoAltoLetraTitulo.Leave
         Try
             With CType(sender, System.Windows.Forms.ComboBox)
                 ' A size that A_Double reads as 0 is replaced by 12, so the font is never built
@@ -183,14 +183,14 @@ Partial Public Class FImprimir
 
         End Try
     End Sub
-    Private Sub _chequeo_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _chequeo_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChEncabezamiento.CheckedChanged
         ' The header text box is shown only while the header option is checked.
         t_header.Visible = ChEncabezamiento.Checked
     End Sub
-    Private Sub _chequeo_17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _chequeo_17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chequeo_17.CheckedChanged
         FrFlecha.Visible = _chequeo_17.Checked
     End Sub
-    Private Sub _ChHipo_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChHipo_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChHipo_0.CheckedChanged
         Try
             _TNumeroHipo_0.Visible = _ChHipo_0.Checked
             _ChTodos_0.Visible = _ChHipo_0.Checked
@@ -200,7 +200,7 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChHipo_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChHipo_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChHipo_1.CheckedChanged
         Try
             _TNumeroHipo_1.Visible = _ChHipo_1.Checked
             _ChTodos_1.Visible = _ChHipo_1.Checked
@@ -208,7 +208,7 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChHipo_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChHipo_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChHipo_2.CheckedChanged
         Try
             _TNumeroHipo_2.Visible = _ChHipo_2.Checked
             _ChTodos_2.Visible = _ChHipo_2.Checked
@@ -216,7 +216,7 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChHipo_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChHipo_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChHipo_3.CheckedChanged
         Try
             _TNumeroHipo_3.Visible = _ChHipo_3.Checked
             _ChTodos_3.Visible = _ChHipo_3.Checked
@@ -224,7 +224,7 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChTodos_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChTodos_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChTodos_0.CheckedChanged
         Try
             ' Checking "all" disables the number box for that case.
             _TNumeroHipo_0.Enabled = Not _ChTodos_0.Checked
@@ -232,21 +232,21 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChTodos_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChTodos_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChTodos_1.CheckedChanged
         Try
             _TNumeroHipo_1.Enabled = Not _ChTodos_1.Checked
         Catch ex As Exception
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChTodos_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChTodos_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChTodos_2.CheckedChanged
         Try
             _TNumeroHipo_2.Enabled = Not _ChTodos_2.Checked
         Catch ex As Exception
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub _ChTodos_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _ChTodos_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChTodos_3.CheckedChanged
         Try
             _TNumeroHipo_3.Enabled = Not _ChTodos_3.Checked
         Catch ex As Exception
@@ -556,14 +556,14 @@ Partial Public Class FImprimir
             MostrarError(ex)
         End Try
     End Sub
-    Private Sub T_NLP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_NLP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_NLP.TextChanged
         Try
             ' This runs on every change. If A_Integer throws, Num_L_Pag keeps its previous value.
             Num_L_Pag = A_Integer(T_NLP.Text)
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub t_sep_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t_sep_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_sep.Leave
         Try
             ' A separation below 1 is reset to 1, and the width check is skipped.
             If A_Integer(t_sep.Text) < 1 Then

@@ -271,7 +271,7 @@ Partial Public Class FImprimir
             End If
             MsgBox("Error imprimiendo:" & vbCrLf & sError)
         Catch ex As Exception
-            ex.MostrarError("")
+            MostrarError(ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
@@ -318,15 +318,15 @@ Partial Public Class FImprimir
 
     End Function
 
-    Private Sub TSB_Cerrar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_Cerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Cerrar.Click
         Me.Close()
     End Sub
 
-    Private Sub TSB_Imprimir_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_Imprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Imprimir.Click
         Imprimir(0)
     End Sub
 
-    Private Sub TSB_Editor_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_Editor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Editor.Click
         Imprimir(1)
     End Sub
 
@@ -334,7 +334,7 @@ Partial Public Class FImprimir
     ''' The list view supports only one section. If both are checked, the bar-length table takes
     ''' priority over reactions.
     ''' </summary>
-    Private Sub TSB_Lista_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_Lista_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Lista.Click
         Try
             If _chequeo_10.Checked = True Then
                 ListaLeyLargoBarras()
@@ -344,15 +344,15 @@ Partial Public Class FImprimir
                 MsgBox("No disponible")
             End If
         Catch ex As Exception
-            ex.MostrarError("")
+            MostrarError(ex)
         End Try
     End Sub
 
-    Private Sub TSB_Impresora_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_Impresora_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_Impresora.Click
         Impresora.Mostrar(_PSettings)
     End Sub
 
-    Private Sub TSB_VistaPrevia_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSB_VistaPrevia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_VistaPrevia.Click
         Imprimir(3)
     End Sub
 
@@ -360,7 +360,7 @@ Partial Public Class FImprimir
     ''' Only checkboxes that are direct children of FrDatos are set. Checkboxes inside nested
     ''' containers are not reached.
     ''' </summary>
-    Private Sub BMarcar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BMarcar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BMarcar.Click
         Try
             For Each ctr As Control In FrDatos.Controls
                 If TypeOf ctr Is CheckBox Then

@@ -128,7 +128,7 @@ Partial Public Class FMain
         End Try
     End Function
     Private Sub T_factor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles T_factor.KeyPress
-        MITEVEX.Form.KeyPress_CorrigeComa(e)
+        MITEVEX.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
     Private Sub T_factor_TextChanged(sender As Object, e As EventArgs) Handles T_factor.TextChanged
         Try

@@ -127,7 +127,7 @@ Partial Public Class FMain
         Try
             With Estruct.VA
                 ' Cavalier view at 45° with full depth scale: Beta3D = PI/4 and escalaY3D = 1.
-                .tipo = __Vista.TiposVista.vista_Caballera
+                .tipo = __Vista.TiposVista.Caballera
                 .escalaX3D = 1
                 .escalaZ3D = 1
                 .escalaY3D = 1
@@ -148,7 +148,7 @@ Partial Public Class FMain
             With Estruct.VA
                 ' Cavalier view at 30° with depth at half scale: Beta3D = PI/6 and escalaY3D =
                 ' 0.5.
-                .tipo = __Vista.TiposVista.vista_Caballera
+                .tipo = __Vista.TiposVista.Caballera
                 .escalaX3D = 1
                 .escalaZ3D = 1
                 .escalaY3D = 0.5
@@ -166,7 +166,7 @@ Partial Public Class FMain
         Try
             With Estruct.VA
                 ' Cavalier view at 30° with full depth scale: Beta3D = PI/6 and escalaY3D = 1.
-                .tipo = __Vista.TiposVista.vista_Caballera
+                .tipo = __Vista.TiposVista.Caballera
                 .escalaX3D = 1
                 .escalaZ3D = 1
                 .escalaY3D = 1
@@ -241,7 +241,7 @@ Partial Public Class FMain
     End Sub
 
     ''' <summary>Muestra la pantalla para introducir las rotulas (o excentricidades) en las barras seleccionadas y realiza la asignación</summary>
-    Private Sub AsignarRotulasMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AsignarRotulasMenuItem.Click
+    Private Sub AsignarRotulasMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AsignarRotulasMenuItem.Click, TSB_Rotulas.Click
         If Estruct.MostrarPantallaRotulas() Then Redibujar()
     End Sub
 

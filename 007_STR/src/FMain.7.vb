@@ -543,7 +543,7 @@ Partial Public Class FMain
             Util.MostrarError(ex)
         End Try
     End Sub
-    Private Sub BorrarNudoMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BorrarNudoMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarNudoMenuItem.Click
 
         Try
             If NudoContextMenu.Tag Is Nothing Then Exit Sub
@@ -609,7 +609,7 @@ Partial Public Class FMain
         ActivarControlesPanel()
     End Sub
 
-    Private Sub PropiedadesBarraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PropiedadesBarraMenuItem_Click(sender As Object, e As EventArgs) Handles PropiedadesBarraMenuItem.Click
         Try
             If BarraContextMenu.Tag Is Nothing Then Exit Sub
             Dim _BarraActual As Integer = BarraContextMenu.Tag.ToString.A_Integer
@@ -622,7 +622,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub DividirBarraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DividirBarraMenuItem_Click(sender As Object, e As EventArgs) Handles DividirBarraMenuItem.Click
         Try
             If BarraContextMenu.Tag Is Nothing Then Exit Sub
             Dim _BarraActual As Integer = BarraContextMenu.Tag.ToString.A_Integer
@@ -635,7 +635,7 @@ Partial Public Class FMain
         End Try
     End Sub
 
-    Private Sub BorrarBarraMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BorrarBarraMenuItem_Click(sender As Object, e As EventArgs) Handles BorrarBarraMenuItem.Click
         Try
             If BarraContextMenu.Tag Is Nothing Then Exit Sub
             Dim _BarraActual As Integer = BarraContextMenu.Tag.ToString.A_Integer
@@ -648,14 +648,14 @@ Partial Public Class FMain
             Util.MostrarError(ex)
         End Try
     End Sub
-    Private Sub ReglaMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReglaMenuItem_Click(sender As Object, e As EventArgs) Handles ReglaMenuItem.Click
         Click_On_Ruler()
     End Sub
-    Private Sub TSM_Licencia_Click(sender As Object, e As EventArgs)
+    Private Sub TSM_Licencia_Click(sender As Object, e As EventArgs) Handles TSM_Licencia.Click
         ClEstructura.MostrarLicencia(True)
     End Sub
 
-    Private Sub TSB_SeleccionarMenu_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSB_SeleccionarMenu_ButtonClick(sender As Object, e As EventArgs) Handles TSB_SeleccionarMenu.ButtonClick
         Try
             TSB_SeleccionarMenu.ShowDropDown()
         Catch ex As Exception
@@ -666,7 +666,7 @@ Partial Public Class FMain
     ''' Gives the two borrowed items back to OpcionesMenuItem when the drop-down closes. Both go in
     ''' at index 0, so inserting AnularSeleccionMenuItem first leaves SeleccionarMenuItem above it.
     ''' </summary>
-    Private Sub TSB_SeleccionarMenu_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub TSB_SeleccionarMenu_DropDownClosed(sender As Object, e As EventArgs) Handles TSB_SeleccionarMenu.DropDownClosed
         Try
 
             'Opciones
@@ -681,7 +681,7 @@ Partial Public Class FMain
     ''' A ToolStripItem belongs to one item collection at a time, so adding these two items here
     ''' takes them out of OpcionesMenuItem for as long as the drop-down is open.
     ''' </summary>
-    Private Sub TSB_SeleccionarMenu_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub TSB_SeleccionarMenu_DropDownOpening(sender As Object, e As EventArgs) Handles TSB_SeleccionarMenu.DropDownOpening
         Try
 
             TSB_SeleccionarMenu.DropDownItems.Add(SeleccionarMenuItem)

@@ -25,7 +25,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub CopiarDibujoActualMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CopiarDibujoActualMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopiarDibujoActualMenuItem.Click
 		Try
 			' When there is no structure loaded, nothing is copied.
 			If Not Estruct Is Nothing Then
@@ -40,7 +40,7 @@ Partial Public Class FMain
 		TS_DesplazarVentana.Checked = Not TS_DesplazarVentana.Checked
 	End Sub
 
-	Private Sub TSM_CargasNudo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TSM_CargasNudo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_CargasNudo.Click
 		Try
 			' The tag holds the node number as text. When it is Nothing, nothing is shown.
 			If Not Me.NudoContextMenu.Tag Is Nothing Then
@@ -55,7 +55,7 @@ Partial Public Class FMain
 	End Sub
 
 	'Aparece al pulsar click derecho en una barra
-	Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_CargasBarra.Click
 		Try
 			' The tag holds the bar index as text. When it is Nothing, nothing is shown.
 			If Not Me.BarraContextMenu.Tag Is Nothing Then
@@ -86,7 +86,7 @@ Partial Public Class FMain
 		ActivarControlesPanel()
 	End Sub
 
-	Private Sub TSM_Activar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TSM_Activar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Activar.Click
 		Try
 			MsgBox("El equipo ya está activado")
 		Catch ex As Exception
@@ -99,7 +99,7 @@ Partial Public Class FMain
 	''' first selected bar, since a join changes the bar collection. The loop also ends when
 	''' Barras_Unir returns False, so a refused join cannot repeat forever.
 	''' </summary>
-	Private Sub UnirBarrasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub UnirBarrasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnirBarrasMenuItem.Click
 		Try
 			While (True)
 				Dim i_barra As Integer = 0
@@ -143,7 +143,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub ZapatasParametrosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ZapatasParametrosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZapatasParametrosMenuItem.Click
 		Try
 			Estruct.Zapatas.PantallaParametros()
 		Catch ex As Exception
@@ -152,7 +152,7 @@ Partial Public Class FMain
 
 	End Sub
 
-	Private Sub ListaZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ListaZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaZapatasMenuItem.Click
 		Try
 			Estruct.Zapatas.PantallaLista()
 		Catch ex As Exception
@@ -160,7 +160,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub GenerarZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GenerarZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerarZapatasMenuItem.Click
 
 		Try
 			If Estruct.GenerarZapatas Then
@@ -172,7 +172,7 @@ Partial Public Class FMain
 
 	End Sub
 
-	Private Sub HS1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+	Private Sub HS1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HS1.Scroll, VS1.Scroll
 		Try
 			If Estruct Is Nothing Then Exit Sub
 
@@ -205,7 +205,7 @@ Partial Public Class FMain
 	''' Footing parameters are shown first. Dimensioning then needs a calculated structure and the
 	''' footing actions generated from it. The list is shown only after dimensioning.
 	''' </summary>
-	Private Sub DimZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub DimZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DimZapatasMenuItem.Click
 		Try
 			Estruct.Zapatas.PantallaParametros()
 			If Estruct.EstaCalculada Then
@@ -233,7 +233,7 @@ Partial Public Class FMain
 	''' Only footings with exactly one column, whose node is selected, are renamed. A node with no
 	''' axis-intersection name keeps its current footing name.
 	''' </summary>
-	Private Sub NombrarZapatasSegunEjesMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub NombrarZapatasSegunEjesMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NombrarZapatasSegunEjesMenuItem.Click
 		Try
 			Dim prefijo As String = "Z-"
 			' InputBox returns an empty string on cancel, so renaming then goes ahead with no
@@ -262,7 +262,7 @@ Partial Public Class FMain
 		End Try
 	End Sub
 
-	Private Sub BorrarZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub BorrarZapatasMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarZapatasMenuItem.Click
 		Try
 			Dim n = Estruct.Zapatas_BorrarSeleccion(False)
 			MsgBox(n & " zapatas borradas")
@@ -273,7 +273,7 @@ Partial Public Class FMain
 	End Sub
 
 
-	Private Sub SelZapatasAsignarTipoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub SelZapatasAsignarTipoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelZapatasAsignarTipoMenuItem.Click
 		Try
 			Dim tipo = ""
 			' The type is assigned only when the input box returns True. The same rule of one
@@ -304,7 +304,7 @@ Partial Public Class FMain
 #Region "Datos"
 
 
-	Private Sub ParametrosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ParametrosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParametrosMenuItem.Click
 		Try
 			' The phase is reset before the parameters dialog opens. The node count in the status
 			' bar is refreshed after the dialog closes.

@@ -1114,9 +1114,9 @@ Public Class FNudosBarras
                 If F > 0 And F <= Estr.ColNudos.Count Then
                     ' The rounded value replaces the expression text. Coordinates flagged as
                     ' parametric keep their expression.
-                    If Coord = "X" Or Coord = "T" Then If Not Estr.ColNudos(F).IsPX Then Estr.ColNudos(F).ExprX = Format(Estr.ColNudos(F).X, Formato)
-                    If Coord = "Y" Or Coord = "T" Then If Not Estr.ColNudos(F).IsPY Then Estr.ColNudos(F).ExprY = Format(Estr.ColNudos(F).Y, Formato)
-                    If Coord = "Z" Or Coord = "T" Then If Not Estr.ColNudos(F).IsPX Then Estr.ColNudos(F).ExprZ = Format(Estr.ColNudos(F).Z, Formato)
+                    If Coord = "X" Or Coord = "T" Then If Not Estr.ColNudos(F).EsParametrico(1) Then Estr.ColNudos(F).ExprX = Format(Estr.ColNudos(F).X, Formato)
+                    If Coord = "Y" Or Coord = "T" Then If Not Estr.ColNudos(F).EsParametrico(2) Then Estr.ColNudos(F).ExprY = Format(Estr.ColNudos(F).Y, Formato)
+                    If Coord = "Z" Or Coord = "T" Then If Not Estr.ColNudos(F).EsParametrico(3) Then Estr.ColNudos(F).ExprZ = Format(Estr.ColNudos(F).Z, Formato)
                 End If
             Next
             Estr.ColNudos_Transforma_W3d_W2d()

@@ -322,12 +322,12 @@ Inherits System.Windows.Forms.Form
             pen = New System.Drawing.Pen(System.Drawing.Color.Red, 0)
 
             'mas perfecta
-            Dibujo.DibujaRectanguloR(SD, pen, XOri, ZOri - Hs / 2 * Escala, lng * Escala, Hs * Escala, False, Nothing)
+            EVROLIN.Dibujo.DibujaRectanguloR(SD, pen, XOri, ZOri - Hs / 2 * Escala, lng * Escala, Hs * Escala, False, Nothing)
 
-            Dibujo.DibujaLineaR(SD, pen, XOri, ZOri, lng * Escala, 0.0F)
+            EVROLIN.Dibujo.DibujaLineaR(SD, pen, XOri, ZOri, lng * Escala, 0.0F)
             pen.Color = Estr.Sesion.ColorEjesLocales
-            Dibujo.DibujaFlecha(SD, pen, XOri, ZOri, XOri + 50.0F, ZOri, 12.0F, "x", F1)
-            Dibujo.DibujaFlecha(SD, pen, XOri, ZOri, XOri, ZOri + 50.0F, 12.0F, "z", F1)
+            EVROLIN.Dibujo.DibujaFlecha(SD, pen, XOri, ZOri, XOri + 50.0F, ZOri, 12.0F, "x", F1)
+            EVROLIN.Dibujo.DibujaFlecha(SD, pen, XOri, ZOri, XOri, ZOri + 50.0F, 12.0F, "z", F1)
 
             Width -= XOri * 2.0F 'La z en funcion de la escala
             'dibujo pretensado
@@ -351,14 +351,14 @@ Inherits System.Windows.Forms.Form
                             pen.Color = System.Drawing.Color.Red
                             ' The end markers reach 10% past the depth: with Hs = 0.6 and Escala =
                             ' 100 they span ±33 px around the axis.
-                            Dibujo.DibujaLinea(SD, pen, XI, ZOri - Hs * Escala / 2 * 1.1, XI, ZOri + Hs * Escala / 2 * 1.1)
-                            Dibujo.DibujaLinea(SD, pen, XF, ZOri - Hs * Escala / 2 * 1.1, XF, ZOri + Hs * Escala / 2 * 1.1)
+                            EVROLIN.Dibujo.DibujaLinea(SD, pen, XI, ZOri - Hs * Escala / 2 * 1.1, XI, ZOri + Hs * Escala / 2 * 1.1)
+                            EVROLIN.Dibujo.DibujaLinea(SD, pen, XF, ZOri - Hs * Escala / 2 * 1.1, XF, ZOri + Hs * Escala / 2 * 1.1)
                             pen.Color = System.Drawing.Color.Blue
                             ' L2 and V2 are the z at each end, measured from the axis in member
                             ' units.
                             ZI = ZOri + L2 * Escala
                             ZF = ZOri + V2 * Escala
-                            Dibujo.DibujaLinea(SD, pen, XI, ZI, XF, ZF)
+                            EVROLIN.Dibujo.DibujaLinea(SD, pen, XI, ZI, XF, ZF)
                         End If
                     End With
                 Next

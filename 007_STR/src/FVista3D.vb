@@ -114,7 +114,7 @@ Public Class FVista3D
 
     Private Sub o_axonometrica_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles o_axonometrica.CheckedChanged
         Try
-            VFF.tipo = EVROLIN.Dibujo.__Vista.TiposVista.axo
+            VFF.tipo = EVROLIN.Dibujo.__Vista.TiposVista.Axonometrica
             ColocarValores()
         Catch ex As Exception
         End Try
@@ -214,7 +214,7 @@ Public Class FVista3D
 
         Select Case o_axonometrica.Checked
             Case True_
-                VFF.tipo = EVROLIN.Dibujo.__Vista.TiposVista.axo
+                VFF.tipo = EVROLIN.Dibujo.__Vista.TiposVista.Axonometrica
                 b_ok_Click(b_ok, New System.EventArgs)
             Case False_
                 o_axonometrica.Checked = True

@@ -21,7 +21,7 @@ Module ModCalculo
     ' Dimensionada en la Rutina Llamadora, en los niveles correspondientes.
 
 
-    Public Sub Supports(ByRef Estr As STR.Clases.ClEstructura, ByRef KKK(,) As Double, ByRef DDD(,) As Double)
+    Public Sub Supports(ByRef Estr As ClEstructura, ByRef KKK(,) As Double, ByRef DDD(,) As Double)
 
         Dim J As Integer
         Dim I As Integer
@@ -72,7 +72,7 @@ Module ModCalculo
 
     End Sub
 
-    Public Function Cargas(ByRef Estr As STR.Clases.ClEstructura, ByRef DDD(,) As Double, ByRef LInfo As System.Windows.Forms.Label) As Boolean
+    Public Function Cargas(ByRef Estr As ClEstructura, ByRef DDD(,) As Double, ByRef LInfo As System.Windows.Forms.Label) As Boolean
         Try
             Dim I As Integer
 
@@ -88,7 +88,7 @@ Module ModCalculo
                     If Estr.cancelarCalculo = True Then Exit For
 
                     'Incorpora las cargas en Nudos
-                    For Each Cn As STR.Clases.CCargaNudo In Estr.ColEstados.Item(I).ColCargasNudo
+                    For Each Cn As CCargaNudo In Estr.ColEstados.Item(I).ColCargasNudo
                         With Cn
 
                             PonerCarga(Estr.GDL, I, Estr.OrdG(.Direccion), .Nudo, .Carga, DDD)
@@ -105,7 +105,7 @@ Module ModCalculo
         End Try
     End Function
 
-    Public Function CARGAS_EQ(ByRef Estr As STR.Clases.ClEstructura, ByRef DDD(,) As Double, ByVal Est As Integer) As Boolean
+    Public Function CARGAS_EQ(ByRef Estr As ClEstructura, ByRef DDD(,) As Double, ByVal Est As Integer) As Boolean
         Try
 
             Dim Ib As Integer
@@ -152,7 +152,7 @@ Module ModCalculo
     ''' Fills Carga(direction 1..6, end 1..2) with the end values of the span loads on bar Ib,
     ''' transformed by PTrans. Force terms feed rows 1..3 and moment terms feed rows 4..6.
     ''' </summary>
-    Private Sub Cargas_Eq_Barra(ByRef Estr As STR.Clases.ClEstructura, ByRef Carga(,) As Double, ByVal Est As Integer, ByVal Ib As Integer)
+    Private Sub Cargas_Eq_Barra(ByRef Estr As ClEstructura, ByRef Carga(,) As Double, ByVal Est As Integer, ByVal Ib As Integer)
         Try
 
             Dim L As Double
@@ -181,7 +181,7 @@ Module ModCalculo
 
                         Select Case JJ  '1: Inicio , 2: Final
                             Case 1
-                                Rdo = Estr.ValorEmpLey(Est, II, Ib, 0)  'Valor cargas en tramo (Sentido positivo el de g)
+                                Rdo = Estr.ValorEmpLey(Est, II, Ib, 0, True)  'Valor cargas en tramo (Sentido positivo el de g)
                                 'NOTA: La carga en tramo tiene por convenio que actúa siempre en las direcciones positivas
                                 'por tanto en el extremo positivo, la reacción se inviete al pasar al negativo
                                 If II = 5 Then 'Carga en extremo ninguna o ambos extremos
@@ -191,20 +191,20 @@ Module ModCalculo
                                     ' with an eccentricity of 0.2 gives 2.
                                     If ExcNNeg <> 0 Then
                                         If J = 1 Or J = 3 Then
-                                            Rdo = -Estr.ValorEmpLey(Est, 3, Ib, 0)
+                                            Rdo = -Estr.ValorEmpLey(Est, 3, Ib, 0, True)
                                             Rdo = -Rdo * ExcNNeg
                                         End If
                                     End If
                                 End If
 
                             Case 2
-                                Rdo = -Estr.ValorEmpLey(Est, II, Ib, L)  'Valor cargas en tramo (Sentido positivo el de g)
+                                Rdo = -Estr.ValorEmpLey(Est, II, Ib, L, True)  'Valor cargas en tramo (Sentido positivo el de g)
                                 If II = 5 Then 'Carga en extremo ninguna o ambos extremos
                                     If ExcNPos <> 0 Then
                                         ' At the end, with Rotula 2 or 3, the two negations also
                                         ' cancel. The result is ValorEmpLey(3, L) times ExcNPos.
                                         If J = 2 Or J = 3 Then
-                                            Rdo = -Estr.ValorEmpLey(Est, 3, Ib, L)
+                                            Rdo = -Estr.ValorEmpLey(Est, 3, Ib, L, True)
                                             Rdo = -Rdo * ExcNPos
                                         End If
                                     End If
@@ -237,7 +237,7 @@ Module ModCalculo
     ''' Influence-line variant. Only selected bars contribute, and the load column is Est - Est_ini,
     ''' so DDD is indexed from the first influence state and Est must be greater than Est_ini.
     ''' </summary>
-    Public Sub CARGAS_EQ_LI(ByRef Estr As STR.Clases.ClEstructura, ByRef DDD(,) As Double, ByVal Est As Integer, ByVal Est_ini As Integer)
+    Public Sub CARGAS_EQ_LI(ByRef Estr As ClEstructura, ByRef DDD(,) As Double, ByVal Est As Integer, ByVal Est_ini As Integer)
 
         Dim Ib As Integer
         Dim I As Short
@@ -488,10 +488,10 @@ Module ModCalculo
     End Sub
 
     ''' <summary>
-    ''' Appends NPI + 1 states, each with a unit CHAPA load on bar Ib at X = J / NPI * L. NPI = 4
+    ''' Appends NPI + 1 states, each with a unit point load on bar Ib at X = J / NPI * L. NPI = 4
     ''' and L = 6 give X = 0, 1.5, 3, 4.5 and 6. A zero-length bar adds no states and returns False.
     ''' </summary>
-    Public Function Generar_Cargas_LI(ByRef Estr As STR.Clases.ClEstructura, ByVal Ib As Integer, ByVal UsarDirLocal As Boolean, ByVal Direccion_xyz_123 As Integer) As Boolean
+    Public Function Generar_Cargas_LI(ByRef Estr As ClEstructura, ByVal Ib As Integer, ByVal UsarDirLocal As Boolean, ByVal Direccion_xyz_123 As Integer) As Boolean
         Dim Direccion As Integer
         Dim J As Integer
         Dim X As Double
@@ -515,9 +515,9 @@ Module ModCalculo
 
             For J = 0 To Estr.NPI
                 X = J / Estr.NPI * L
-                Estr.ColEstados.Add(Estr)
+                Estr.ColEstados.Add(Estr, "")
                 Est = Estr.ColEstados.Count
-                Estr.ColEstados(Est).ColCargasBarra.Add(Estr, Ib, Direccion, STR.Clases.CCargaBarra.TiposCarga.CHAPA, "1", , EVROLIN.Datos.PA_Texto(X))
+                Estr.ColEstados(Est).ColCargasBarra.Add(Estr, Ib, Direccion, CCargaBarra.TiposCarga.Puntual, "1", "", EVROLIN.Datos.PA_Texto(X), "")
             Next J
 
             Return True

@@ -16,7 +16,7 @@ Module ModDiagramas
     ''' num_b while the unit load sits at point est of bar I. The states must follow Est_ini in the
     ''' layout Generar_Cargas_LI produces: selected bars in collection order, NPI + 1 states each.
     ''' </summary>
-    Public Sub Calc_Diagram_LI(ByRef Estr As STR.Clases.ClEstructura, ByVal Ley As Integer,
+    Public Sub Calc_Diagram_LI(ByRef Estr As ClEstructura, ByVal Ley As Integer,
                                ByVal num_b As Integer, ByVal xx As Double, ByVal Est_ini As Integer)
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -96,7 +96,7 @@ Module ModDiagramas
     ''' Chooses which max and min result arrays exist for law Ley and frees the others. ReDim drops
     ''' earlier values, and both indices start at 0. A Ley not listed leaves everything untouched.
     ''' </summary>
-    Public Sub Leyes_a_Calcular(ByRef Estr As STR.Clases.ClEstructura, ByRef NumeroBarras As Integer,
+    Public Sub Leyes_a_Calcular(ByRef Estr As ClEstructura, ByRef NumeroBarras As Integer,
                                 ByRef Tipo As Integer, ByRef Est As Integer, ByRef Ley As Integer, ByRef NumeroDivisiones As Integer)
 
         Dim M As Boolean
@@ -245,7 +245,7 @@ Module ModDiagramas
 #Region "Tensiones en flexión compuesta"
 
     'December 9, 2010  Cálculo de tensiones
-    Public Sub LeyTensionesX(ByRef Estr As STR.Clases.ClEstructura,
+    Public Sub LeyTensionesX(ByRef Estr As ClEstructura,
                        ByRef VVMax As Double, ByRef VVMin As Double,
                        ByRef Tipo As Integer, ByRef Est As Integer, ByRef Fibra As Integer,
                        ByRef Ib As Integer, ByRef XCalc As Double,

@@ -182,7 +182,7 @@ Module ModLeerArchivo
                               ' its own.
                               For j = 1 To 6 'inicializo variables
                                  Estr.OrdG(j) = 0
-                                 Estr.EsfResistente(j) = False
+                                 Estr.OrdL(j) = False
                               Next
                               ' OrdG(j) is the global number of local component j, and 0 means
                               ' inactive. For example, type 5 numbers components 3, 4 and 5 as 1,
@@ -192,35 +192,35 @@ Module ModLeerArchivo
                                     Estr.GDL = 2
                                     Estr.OrdG(1) = 1
                                     Estr.OrdG(3) = 2
-                                    Estr.EsfResistente(1) = True
+                                    Estr.OrdL(1) = True
                                  Case 2
                                     Estr.GDL = 3
                                     Estr.OrdG(1) = 1
                                     Estr.OrdG(2) = 2
                                     Estr.OrdG(3) = 3
-                                    Estr.EsfResistente(1) = True
+                                    Estr.OrdL(1) = True
                                  Case 3
                                     Estr.GDL = 3
                                     Estr.OrdG(1) = 1
                                     Estr.OrdG(3) = 2
                                     Estr.OrdG(5) = 3
-                                    Estr.EsfResistente(1) = True
-                                    Estr.EsfResistente(3) = True
-                                    Estr.EsfResistente(5) = True
+                                    Estr.OrdL(1) = True
+                                    Estr.OrdL(3) = True
+                                    Estr.OrdL(5) = True
                                  Case 4  ' Porticos 3D
                                     Estr.GDL = 6
                                     For n = 1 To 6
                                        Estr.OrdG(n) = n
-                                       Estr.EsfResistente(n) = True
+                                       Estr.OrdL(n) = True
                                     Next n
                                  Case 5 ' Porticos 2D plano x-y
                                     Estr.GDL = 3
                                     Estr.OrdG(3) = 1
                                     Estr.OrdG(4) = 2
                                     Estr.OrdG(5) = 3
-                                    Estr.EsfResistente(3) = True
-                                    Estr.EsfResistente(4) = True
-                                    Estr.EsfResistente(5) = True
+                                    Estr.OrdL(3) = True
+                                    Estr.OrdL(4) = True
+                                    Estr.OrdL(5) = True
                               End Select
                            Case Else
                               MsgBox("El tipo de estructura debe ser un numero de 1 a 5. " &
@@ -245,7 +245,7 @@ Module ModLeerArchivo
                         For n = 1 To 6
                            Dim r = VCad(Linea, "").A_Integer
                            ' Any non-zero value marks that force component as resisted.
-                           Estr.EsfResistente(n) = If(r, True, False)
+                           Estr.OrdL(n) = If(r, True, False)
                         Next
 
                      Case ParteArchivo.DefCortante
@@ -759,7 +759,7 @@ Module ModLeerArchivo
          If bPrint Then
             ' The PRESTRESS item holds a number, passed as the value. The eccentricities are
             ' passed in the order X2, Z2, X1, Z1.
-            Estr.ColEstados(EP).ColCargasBarra.Add(Estr, Lin, 0, CCargaBarra.TiposCarga.Prestensado, X2s, Z2s, X1s, Z1s, Nombre.A_Double, "")
+            Estr.ColEstados(EP).ColCargasBarra.Add(Estr, Lin, 0, CCargaBarra.TiposCarga.Pretensado, X2s, Z2s, X1s, Z1s, Nombre.A_Double, "")
          End If
 
       Catch ex As Exception

@@ -124,9 +124,9 @@ Module ModSubs
     Public Sub EjecutarRenlaVan(ByVal RutaRenlaVan As String, Optional ByRef ArchivoArmado As String = "")
         Try
             Dim Parametros As String
-            If ArchivoArmado <> "" Then Parametros = " " & ArchivoArmado Else Parametros = ""
+            If ArchivoArmado <> "" Then Parametros = ArchivoArmado Else Parametros = ""
             ' An empty path defaults to RenlaVan.exe in the application's own folder.
-            If RutaRenlaVan = "" Then RutaRenlaVan = My.Application.Info.DirectoryPath & "\RenlaVan.exe"
+            If RutaRenlaVan = "" Then RutaRenlaVan = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "RenlaVan.exe")
             If System.IO.File.Exists(RutaRenlaVan) Then
                 ' Shell starts the process without waiting for it and returns its process ID.
                 Dim Respuesta As Integer = Shell("""" & RutaRenlaVan & """ """ & Parametros & """", AppWinStyle.NormalFocus)

@@ -104,7 +104,7 @@ Public Class FDiag
             CalculaEscala()
 
         Catch ex As Exception
-            ex.MostrarError()
+            MostrarError(ex)
         End Try
 
     End Sub
@@ -128,7 +128,7 @@ Public Class FDiag
             ' then. This call makes the first sampling happen before the form is shown.
             FDiag_Activated(Me, New System.EventArgs())
         Catch ex As Exception
-            ex.MostrarError()
+            MostrarError(ex)
         End Try
 
     End Sub
@@ -150,7 +150,7 @@ Public Class FDiag
             End Select
             p1.Invalidate()
         Catch ex As Exception
-            ex.MostrarError()
+            MostrarError(ex)
         End Try
     End Sub
 
@@ -174,7 +174,7 @@ Public Class FDiag
                 _l_d_1.Text = "--"
             End If
         Catch ex As Exception
-            ex.MostrarError()
+            MostrarError(ex)
         End Try
     End Sub
     Private Sub t_x_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles t_x.KeyPress
@@ -235,7 +235,7 @@ Public Class FDiag
             e.Graphics.DrawLine(Pens.Blue, X_O + x * EscX, Y_O, X_O + x * EscX, Y_O + M0 * EscY)
             e.Graphics.DrawLine(Pens.Blue, X_O + x * EscX, Y_O, X_O + x * EscX, Y_O + M1 * EscY)
         Catch ex As Exception
-            ex.MostrarError()
+            MostrarError(ex)
         End Try
     End Sub
     Private Sub FDiag_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -1,0 +1,111 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FArmadoFlexion
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Tabla = New System.Windows.Forms.TableLayoutPanel()
+        Me.PanelBotones = New System.Windows.Forms.FlowLayoutPanel()
+        Me.TArchivo = New System.Windows.Forms.TextBox()
+        Me.TRutaRenlaVan = New System.Windows.Forms.TextBox()
+        Me.ChEjecutar = New System.Windows.Forms.CheckBox()
+        Me.BAceptar = New System.Windows.Forms.Button()
+        Me.BCancelar = New System.Windows.Forms.Button()
+        Me.Tabla.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Tabla
+        '
+        Me.Tabla.ColumnCount = 2
+        Me.Tabla.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 170.0!))
+        Me.Tabla.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 160.0!))
+        Me.Tabla.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Tabla.Padding = New System.Windows.Forms.Padding(8)
+        Me.Tabla.Name = "Tabla"
+        '
+        'TArchivo
+        '
+        Me.TArchivo.Name = "TArchivo"
+        Me.TArchivo.Size = New System.Drawing.Size(150, 20)
+        Me.Tabla.Controls.Add(New System.Windows.Forms.Label With {.Text = "Archivo .FLX", .AutoSize = True, .Anchor = System.Windows.Forms.AnchorStyles.Left})
+        Me.Tabla.Controls.Add(Me.TArchivo)
+        '
+        'TRutaRenlaVan
+        '
+        Me.TRutaRenlaVan.Name = "TRutaRenlaVan"
+        Me.TRutaRenlaVan.Size = New System.Drawing.Size(150, 20)
+        Me.Tabla.Controls.Add(New System.Windows.Forms.Label With {.Text = "Programa RenlaVan", .AutoSize = True, .Anchor = System.Windows.Forms.AnchorStyles.Left})
+        Me.Tabla.Controls.Add(Me.TRutaRenlaVan)
+        '
+        'ChEjecutar
+        '
+        Me.ChEjecutar.Name = "ChEjecutar"
+        Me.ChEjecutar.Text = "Abrir el archivo en RenlaVan"
+        Me.ChEjecutar.AutoSize = True
+        Me.Tabla.Controls.Add(Me.ChEjecutar)
+        Me.Tabla.SetColumnSpan(Me.ChEjecutar, 2)
+        '
+        'PanelBotones
+        '
+        Me.PanelBotones.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelBotones.FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft
+        Me.PanelBotones.Height = 40
+        Me.PanelBotones.Name = "PanelBotones"
+        Me.PanelBotones.Controls.Add(Me.BCancelar)
+        Me.PanelBotones.Controls.Add(Me.BAceptar)
+        '
+        'BAceptar
+        '
+        Me.BAceptar.Name = "BAceptar"
+        Me.BAceptar.Text = "Aceptar"
+        Me.BAceptar.Image = My.Resources.Resources.Aceptar_16
+        Me.BAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BAceptar.Size = New System.Drawing.Size(100, 26)
+        '
+        'BCancelar
+        '
+        Me.BCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.BCancelar.Name = "BCancelar"
+        Me.BCancelar.Text = "Cancelar"
+        Me.BCancelar.Image = My.Resources.Resources.Cancelar
+        Me.BCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BCancelar.Size = New System.Drawing.Size(100, 26)
+        '
+        'FArmadoFlexion
+        '
+        Me.AcceptButton = Me.BAceptar
+        Me.CancelButton = Me.BCancelar
+        Me.ClientSize = New System.Drawing.Size(420, 180)
+        Me.Controls.Add(Me.Tabla)
+        Me.Controls.Add(Me.PanelBotones)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "FArmadoFlexion"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Elementos a flexión"
+        Me.Tabla.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents Tabla As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelBotones As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents TArchivo As System.Windows.Forms.TextBox
+    Friend WithEvents TRutaRenlaVan As System.Windows.Forms.TextBox
+    Friend WithEvents ChEjecutar As System.Windows.Forms.CheckBox
+    Friend WithEvents BAceptar As System.Windows.Forms.Button
+    Friend WithEvents BCancelar As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,63 @@
+''' <summary>
+''' Generación automática de un pórtico regular: nudos en una retícula de vanos en X e Y y plantas
+''' en Z, pilares entre plantas y vigas en cada planta, con las secciones indicadas y, si se pide,
+''' los pies de los pilares empotrados.
+''' </summary>
+Public Class FGenera
+
+    Public Estr As ClEstructura
+
+    Private Sub BAceptar_Click(sender As Object, e As EventArgs) Handles BAceptar.Click
+        Try
+            Dim Nx As Integer = TVanosX.Text.A_Integer(False)
+            Dim Ny As Integer = TVanosY.Text.A_Integer(False)
+            Dim Np As Integer = TPlantas.Text.A_Integer(False)
+            Dim Lx As Double = TLuzX.Text.A_Double(False)
+            Dim Ly As Double = TLuzY.Text.A_Double(False)
+            Dim H As Double = TAltura.Text.A_Double(False)
+            Dim SecPilares As Integer = TSeccionPilares.Text.A_Integer(False)
+            Dim SecVigas As Integer = TSeccionVigas.Text.A_Integer(False)
+            If Nx < 0 Or Ny < 0 Or Np < 1 Or (Nx > 0 And Lx <= 0) Or (Ny > 0 And Ly <= 0) Or H <= 0 Then
+                MsgBox("Datos incorrectos")
+                Exit Sub
+            End If
+
+            ' Número de nudo de cada posición (i, j, k) de la retícula.
+            Dim N(Nx, Ny, Np) As Integer
+            For k As Integer = 0 To Np
+                For j As Integer = 0 To Ny
+                    For i As Integer = 0 To Nx
+                        Estr.ColNudos.Add(EVROLIN.Datos.PA_Texto(i * Lx), EVROLIN.Datos.PA_Texto(j * Ly), EVROLIN.Datos.PA_Texto(k * H), Estr, "", N(i, j, k))
+                        If k = 0 And ChEmpotrar.Checked Then
+                            For g As Integer = 1 To 6
+                                Estr.ColNudos(N(i, j, k)).F(g) = True
+                            Next
+                        End If
+                    Next
+                Next
+            Next
+            For k As Integer = 1 To Np
+                For j As Integer = 0 To Ny
+                    For i As Integer = 0 To Nx
+                        Estr.ColBarras.Add(N(i, j, k - 1), N(i, j, k), SecPilares, 0, 0, 0, 0, "")
+                        If i > 0 Then Estr.ColBarras.Add(N(i - 1, j, k), N(i, j, k), SecVigas, 0, 0, 0, 0, "")
+                        If j > 0 Then Estr.ColBarras.Add(N(i, j - 1, k), N(i, j, k), SecVigas, 0, 0, 0, 0, "")
+                    Next
+                Next
+            Next
+            For Ib As Integer = 1 To Estr.ColBarras.Count
+                Estr.Barra_CalcLongitud(Ib)
+            Next
+            Estr.HayCambios = True
+            DialogResult = DialogResult.OK
+            Close()
+        Catch ex As Exception
+            MostrarError(ex)
+        End Try
+    End Sub
+
+    Private Sub BCancelar_Click(sender As Object, e As EventArgs) Handles BCancelar.Click
+        Close()
+    End Sub
+
+End Class
