@@ -20,7 +20,7 @@ Partial Public Class FFlexionSimpleT
     ''' </summary>
     Private Sub ASIGNA_SECC_t(ByRef B1 As Double, ByRef B2 As Double, ByRef H1 As Double, ByRef H2 As Double)
         With _Seccion.ColContornos.Item(1)
-            .TipoContorno = JaldaFen.ClContorno.TiposContorno.Trapecio
+            .TipoContorno = JaldaFen.ClContorno.TiposContorno.T_invertida
             .D(1) = H1
             .D(2) = B1
             .D(3) = H2

@@ -293,7 +293,7 @@ Public Class ACI08
                     Resp &= "-" & Trim(Left(AmbClaseEspecificaTexto, 2))
                 ElseIf AmbClaseGeneralTexto <> "" Then
                     Dim Abr As String = AmbClaseGeneralTexto
-                    Abr = Abr.VCad("").Trim
+                    Abr = Datos.VCad(Abr, "").Trim
                     Resp &= "-" & Abr
                 End If
                 ' Specific exposure classes only raise the minimum already set from the general
@@ -822,7 +822,7 @@ Public Class ACI08
                 Mas &= vbCrLf & "- Arido=" & Me.TMArido.ToString
                 Mas &= vbCrLf & "- Clase_general=" & Me.AmbClaseGeneral.ToString
                 Mas &= vbCrLf & "- Clase_especifica=" & Me.AmbClaseEspecifica.ToString
-                Mas &= vbCrLf & "- Densidad(kN/m3)=" & Me.Densidad_kN_m3.ToString
+                Mas &= vbCrLf & "- Densidad(kg/m3)=" & Me.Densidad_kg_m3.ToString
                 Mas &= vbCrLf & "- Vida_util=" & Me.VidaUtil.ToString
                 If Me.EsPrefabricado Then
                     Mas &= vbCrLf & "- Tipo_ejecucion=Prefabricado"
@@ -893,7 +893,7 @@ Public Class ACI08
                                 LineaFinal = N
                                 Exit For
                             End If
-                            Dim Var As String = Linea.VCad("=")
+                            Dim Var As String = Datos.VCad(Linea, "=")
                             If Var <> "" Then
                                 ' Keys are written as "- key", so the dash and the spaces after it
                                 ' are removed before matching.

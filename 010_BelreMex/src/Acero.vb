@@ -1,3 +1,5 @@
+Partial Public Class EHE08
 Partial Public Class Acero
 
+End Class
 End Class

@@ -32,6 +32,14 @@ Public Class CMaterial
         SinDefinir
         Ehe08
         Aci08
+        ' Otros nombres de los mismos valores, usados por los programas que llaman
+        EHE_08 = Ehe08
+        EHE_08_11 = Ehe08
+        ACI = Aci08
+        ACI318 = Aci08
+        ACI318_19 = Aci08
+        ACI_318S_11 = Aci08
+        AMERICA_ACI318 = Aci08
     End Enum
 
     Shared Function DimeTipoMaterial(Tipo As String) As TipoMaterial
@@ -68,6 +76,21 @@ Public Class CMaterial
         HormigonPretensado
         Otro
         SinDefinir
+        ' Otros nombres de los mismos valores, usados por los programas que llaman
+        HormigónArmado = HormigonArmado
+        Hormigon_Armado = HormigonArmado
+        mt_HormigonArmado = HormigonArmado
+        Pretensado = HormigonPretensado
+        Hormigon_Pretensado = HormigonPretensado
+        mt_HormigonPretensado = HormigonPretensado
+        AceroPasivo = ArmaduraPasiva
+        Acero_pasivo = ArmaduraPasiva
+        A_Pasiva = ArmaduraPasiva
+        Armadura_Pasiva = ArmaduraPasiva
+        AceroActivo = ArmaduraActiva
+        A_Activa = ArmaduraActiva
+        AceroPretensado = ArmaduraActiva
+        AceroEstructura = Acero
     End Enum
 
     ''' <summary>

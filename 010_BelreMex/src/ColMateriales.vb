@@ -169,6 +169,8 @@ Public Class ColMateriales
                                 StrTipo = "HORMIGON"
                             Case CMaterial.TipoMaterial.HormigonArmado
                                 StrTipo = "HORMIGON_ARMADO"
+                            Case CMaterial.TipoMaterial.HormigonPretensado
+                                StrTipo = "HORMIGON_PRETENSADO"
                             Case CMaterial.TipoMaterial.Acero
                                 StrTipo = "ACERO"
                             Case CMaterial.TipoMaterial.ArmaduraPasiva
@@ -241,6 +243,17 @@ Public Class ColMateriales
                                     Contenido &= vbCrLf & Material.Hormigon.Grabar
                             End Select
                             Contenido &= vbCrLf & Material.AceroPasivo.Grabar
+                            Grabado = True
+                        Case CMaterial.TipoMaterial.HormigonPretensado
+                            ' Hormigón, acero pasivo y acero activo, en el orden en que se leen.
+                            Select Case Material.Norma
+                                Case CMaterial.Normativas.Aci08
+                                    Contenido &= vbCrLf & Material.HormigonAci.Grabar
+                                Case Else
+                                    Contenido &= vbCrLf & Material.Hormigon.Grabar
+                            End Select
+                            Contenido &= vbCrLf & Material.AceroPasivo.Grabar
+                            Contenido &= vbCrLf & Material.AceroActivo.Grabar
                             Grabado = True
                         Case CMaterial.TipoMaterial.Acero
                             Contenido &= vbCrLf & Material.AE.Grabar
@@ -571,6 +584,7 @@ Public Class ColMateriales
             'variables acero
             Dim LeyendoMaterial As Boolean = False
             Dim UltimoMaterialLeido As CMaterial = Nothing
+            Dim AceroPasivoLeido As Boolean = False
 
             Dim SPMaterial() As String = Nothing
 
@@ -607,6 +621,14 @@ Public Class ColMateriales
                                         UltimoMaterialLeido.AceroPasivo.Leer(SPMaterial, 0, 0)
                                     Case CMaterial.TipoMaterial.ArmaduraActiva
                                         UltimoMaterialLeido.AceroActivo.Leer(SPMaterial, 0, 0)
+                                    ' El hormigón pretensado lleva primero el acero pasivo y luego el activo.
+                                    Case CMaterial.TipoMaterial.HormigonPretensado
+                                        If AceroPasivoLeido Then
+                                            UltimoMaterialLeido.AceroActivo.Leer(SPMaterial, 0, 0)
+                                        Else
+                                            UltimoMaterialLeido.AceroPasivo.Leer(SPMaterial, 0, 0)
+                                            AceroPasivoLeido = True
+                                        End If
                                 End Select
                                 LeyendoMaterial = False
                         End Select
@@ -732,6 +754,8 @@ Public Class ColMateriales
                                                                             TipoMaterial = CMaterial.TipoMaterial.Hormigon
                                                                         Case "HORMIGON_ARMADO", "HORMIGONARMADO"
                                                                             TipoMaterial = CMaterial.TipoMaterial.HormigonArmado
+                                                                        Case "HORMIGON_PRETENSADO", "HORMIGONPRETENSADO"
+                                                                            TipoMaterial = CMaterial.TipoMaterial.HormigonPretensado
                                                                         Case "ACERO"
                                                                             TipoMaterial = CMaterial.TipoMaterial.Acero
                                                                         Case "ARMADURA_ACTIVA", "ARMADURAACTIVA"
@@ -812,6 +836,7 @@ Public Class ColMateriales
                                                         UltimoMaterialLeido = Add(TipoMaterial, _UdFuerza, _UdLongitud, Nombre, Normativa, False, e, f, g, h, i, ColorRelleno, Traccion, Compresion, TIgualC,
                                                          fC, fT, CoefMinoracion, CoefMinoracionAcc)
                                                         UltimoMaterialLeido.Id = StrId
+                                                        AceroPasivoLeido = False
                                                         UltimoMaterialLeido.Eps_u_C = EpsUltTCompAcero
                                                         UltimoMaterialLeido.Eps_u_T = EpsUltTracAcero
 
@@ -868,7 +893,7 @@ Public Class ColMateriales
             Dim Mat As New CMaterial(Tipo, UdFuerza, UdLongitud, Normativa)
             Dim Rp = Mat.MostrarPantallaEditar()
             Select Case Rp
-                Case True
+                Case DialogResult.OK
                     ' The edited object is discarded and a clone is added without a key.
                     Dim NMat = Mat.Clonar
                     Add(NMat)

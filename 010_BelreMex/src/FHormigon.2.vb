@@ -556,7 +556,7 @@ Partial Public Class FHormigon
         End Try
     End Sub
 
-    Private Sub RaDiagramaAceroElastoplastico_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RaDiagramaAceroElastoplastico_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaDiagramaAceroElastoplastico.CheckedChanged
         Try
             If _Hormigon Is Nothing Then
                 Exit Sub
@@ -594,7 +594,7 @@ Partial Public Class FHormigon
 
         End Try
     End Sub
-    Private Sub Temax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Temax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Temax.TextChanged
         Try
             If _Hormigon Is Nothing Then
                 Exit Sub
@@ -608,7 +608,7 @@ Partial Public Class FHormigon
         End Try
     End Sub
 
-    Private Sub LColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LColor.Click
         Try
 
             Dim t As New ColorDialog
@@ -662,7 +662,7 @@ Partial Public Class FHormigon
         End Try
     End Sub
 
-    Private Sub TG_Nmm2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TG_Nmm2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TG_Nmm2.TextChanged
         Try
             If _Hormigon Is Nothing Then
                 Exit Sub
@@ -691,7 +691,7 @@ Partial Public Class FHormigon
         End Try
     End Sub
 
-    Private Sub TId_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TId_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TId.TextChanged
         Try
             If _Hormigon Is Nothing Then
                 Exit Sub

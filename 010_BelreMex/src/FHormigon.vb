@@ -32,7 +32,7 @@ Partial Public Class FHormigon
     ''' handlers for events of this object must be wired with AddHandler and removed with
     ''' RemoveHandler.
     ''' </summary>
-    Private _Eventos As __Eventos
+    Private _Eventos As MITEVEX.Form.__Eventos
     'NO me vale con guardar el puntero al hormigon, porque en determinadas situaciones tengo que cambiar el objeto, así que tengo que acceder en todos lados a través de 2 niveles
     Public z_Hormigon As CMaterial
 

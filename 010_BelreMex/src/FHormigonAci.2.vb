@@ -304,7 +304,7 @@ Partial Public Class FHormigonAci
 
     End Sub
 
-    Private Sub TSB_Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSB_Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Cancelar.Click
         PulsarCancelar()
     End Sub
 
@@ -358,7 +358,7 @@ Partial Public Class FHormigonAci
 
     End Function
 
-    Private Sub TSB_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSB_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Aceptar.Click
         PulsarAceptar()
 
     End Sub
@@ -654,7 +654,7 @@ Partial Public Class FHormigonAci
     Private Sub Label29_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label29.Click
 
     End Sub
-    Private Sub ChEManual_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChEManual_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChEManual.CheckedChanged
 
         Try
 
@@ -666,20 +666,20 @@ Partial Public Class FHormigonAci
 
 
     End Sub
-    Private Sub RaDiagramaAceroDefinido_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RaDiagramaAceroDefinido_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaDiagramaAceroDefinido.CheckedChanged
 
 
         BAceroDefinirDiagrama.Visible = RaDiagramaAceroDefinido.Checked
 
     End Sub
 
-    Private Sub LDiagramaDefinido_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LDiagramaDefinido_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LDiagramaDefinido.DoubleClick
 
         RaDiagramaAceroDefinido.Visible = True
 
     End Sub
 
-    Private Sub BAceroDefinirDiagrama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BAceroDefinirDiagrama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAceroDefinirDiagrama.Click
 
 
         Try
@@ -694,7 +694,7 @@ Partial Public Class FHormigonAci
 
     End Sub
 
-    Private Sub TId_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TId_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TId.TextChanged
 
         Try
             ' Spaces are replaced by underscores, so "Beam A" is stored as "Beam_A".
@@ -710,7 +710,7 @@ Partial Public Class FHormigonAci
     Private Sub CoFciMin_SelectedIndexChanged(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub CoFciMin_TextChanged(sender As Object, e As EventArgs)
+    Private Sub CoFciMin_TextChanged(sender As Object, e As EventArgs) Handles CoFciMin.TextChanged
 
         Try
             _Horm.HormigonAci.fci_Min_Nmm2 = CoFciMin.Text.A_Double
@@ -721,7 +721,7 @@ Partial Public Class FHormigonAci
 
     End Sub
 
-    Private Sub CoFciMax_TextChanged(sender As Object, e As EventArgs)
+    Private Sub CoFciMax_TextChanged(sender As Object, e As EventArgs) Handles CoFciMax.TextChanged
 
         Try
             _Horm.HormigonAci.fci_Max_Nmm2 = CoFciMax.Text.A_Double
@@ -732,7 +732,7 @@ Partial Public Class FHormigonAci
 
     End Sub
 
-    Private Sub TEi_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TEi_TextChanged(sender As Object, e As EventArgs) Handles TEi_Nmm2.TextChanged
 
         Try
             _Horm.HormigonAci.Ei_Nmm2 = TEi_Nmm2.Text.A_Double
@@ -748,7 +748,7 @@ Partial Public Class FHormigonAci
     ''' example, f'ci_min = 25 gives 4700 × 5 = 23500.00. A negative f'ci makes Math.Sqrt return
     ''' NaN.
     ''' </summary>
-    Private Sub LLEi_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub LLEi_DoubleClick(sender As Object, e As EventArgs) Handles LLEi.DoubleClick
 
         Try
 

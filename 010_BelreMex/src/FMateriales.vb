@@ -390,7 +390,7 @@ Public Class FMateriales
         Try
             ' The help file is expected in the application's folder.
             Dim Archivo As String = My.Application.Info.DirectoryPath & "\BelreMex.pdf"
-            Sistema.EjecutarArchivo(Archivo, "", "", ProcessWindowStyle.Normal, "open", 0)
+            MITEVEX.Sistema.EjecutarArchivo(Archivo, "", "", ProcessWindowStyle.Normal, "open", 0)
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try

@@ -94,7 +94,7 @@ Public Class FPreguntarValor
             ' Same normalisation, so "kg/cm2" finds the "kg/cm²" entry in the list.
             z_UdInicial = z_UdInicial.Replace("2", "²")
             If z_UdInicial <> "" Then
-                CoUd.Situar(z_UdInicial)
+                MITEVEX.Form.Control.Combo.Situar(CoUd, z_UdInicial)
             End If
 
 

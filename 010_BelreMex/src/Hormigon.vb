@@ -1,3 +1,4 @@
+Partial Public Class EHE08
 Partial Public Class Hormigon
     Implements Estructura.IHormigon
     ''' <summary>
@@ -15,4 +16,5 @@ Partial Public Class Hormigon
 #Region "Lógica de usuario Identifica y copia y pega desde solidworks"
 
 #End Region
+End Class
 End Class

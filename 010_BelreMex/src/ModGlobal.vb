@@ -1,4 +1,4 @@
-Module ModGlobal
+Public Module ModGlobal
 
     Public gl_SepDec As String = EVROLIN.Sistema.SeparadorDecimal
     ''' <summary>

@@ -15,7 +15,7 @@ Imports SW.Diseno
 
 Imports BelreMex
 Imports BelreMex.EHE08
-Imports BelreMex.EHE08.ArmaduraMinima
+Imports JaldaFen.EHE08.ArmaduraMinima
 
 Imports TallaVik.Extensiones
 

@@ -670,6 +670,41 @@ Public Class ClContorno
             MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Function
+    ''' <summary>
+    ''' Convierte un contorno circular en uno por coordenadas: cada círculo (vértice con radio)
+    ''' pasa a un polígono de NumPuntos lados, antihorario si el radio es positivo y horario si
+    ''' es negativo (hueco). El último vértice de cada anillo salvo el último lleva radio 1, que
+    ''' separa los subcontornos como en el cajón.
+    ''' </summary>
+    Public Function ConvertirEnPoligono(NumPuntos As Integer) As Boolean
+        Try
+            AsignarVertices()
+            If Not Circular Then Return False
+            PasarArmaduraPerimetralACoordenadas()
+            Dim Circulos As New List(Of Double())
+            For I As Integer = 1 To ColVertices.Count
+                With ColVertices.Item(I)
+                    If .radio <> 0 Then Circulos.Add(New Double() {.uc, .vc, .radio})
+                End With
+            Next
+            ColVertices.Clear()
+            For K As Integer = 0 To Circulos.Count - 1
+                Dim R As Double = Circulos(K)(2)
+                For P As Integer = 0 To NumPuntos - 1
+                    Dim Ang As Double = 2 * Math.PI * P / NumPuntos
+                    If R < 0 Then Ang = -Ang
+                    Dim Separador As Double = If(P = NumPuntos - 1 And K < Circulos.Count - 1, 1, 0)
+                    ColVertices.Add(New __Vertice(Circulos(K)(0) + Math.Abs(R) * Math.Cos(Ang), Circulos(K)(1) + Math.Abs(R) * Math.Sin(Ang), Separador, _sistema))
+                Next
+            Next
+            Circular = False
+            TipoContorno = TiposContorno.PorCoordenadas
+            AsignarVertices()
+            Return True
+        Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
+        End Try
+    End Function
     Public Function PasarArmaduraPerimetralACoordenadas() As Boolean
         If HayArmadoPerimetral Then
             HayArmadoPorCoordenadas = True
@@ -785,7 +820,7 @@ Public Class ClContorno
         Try
             ' With no view given, a default one is created and handed back through RespVista. The
             ' contour is fitted to the surface unless NoCentrar is set.
-            If RespVista Is Nothing Then RespVista = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.AjustadaPaInteriorPictureBox, 0, 0)
+            If RespVista Is Nothing Then RespVista = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
             If Not NoCentrar Then Me.Centrar(Superficie, RespectoEjesContorno, RespVista)
             Return Dibuja(Superficie, RespectoEjesContorno, RespVista, Rellenar, Ejes, BordeNegrita, PonerCdg, True, Nothing, NumerarVertices)
         Catch ex As Exception
@@ -794,7 +829,7 @@ Public Class ClContorno
     End Function
     Public Function Dibuja(ByRef Superficie As Graphics, ByVal RespectoEjesContorno As Boolean, ByVal Ancho As Single, ByVal Alto As Single, Optional ByVal Rellenar As Boolean = False, Optional ByVal Ejes As Boolean = False, Optional ByVal BordeNegrita As Boolean = False, Optional ByVal PonerCdg As Boolean = False, Optional ByVal NumerarVertices As Boolean = False) As Boolean
         Try
-            Dim RespVista As New EVROLIN.Dibujo.__Vista("DEfecto", EVROLIN.Dibujo.__Vista.TiposVista.AjustadaPaInteriorPictureBox, 0, 0)
+            Dim RespVista As New EVROLIN.Dibujo.__Vista("DEfecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
             Me.Centrar(Ancho, Alto, RespectoEjesContorno, RespVista)
             Return Dibuja(Superficie, RespectoEjesContorno, RespVista, Rellenar, Ejes, BordeNegrita, PonerCdg, True, Nothing, NumerarVertices)
         Catch ex As Exception
@@ -818,7 +853,7 @@ Public Class ClContorno
             End If
             Dim RectPict As RectangleF = New RectangleF(0, 0, AnchoPict, AltoPict)
             Dim RectContorno As RectangleF = New RectangleF(Xmin, Ymin, (Xmax - Xmin), (Ymax - Ymin))
-            If Vista Is Nothing Then Vista = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.AjustadaPaInteriorPictureBox, 0, 0)
+            If Vista Is Nothing Then Vista = New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
             Return Vista.Centrar(RectPict, RectContorno, False, 20, False, False)
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -1903,7 +1938,7 @@ Public Class ClContorno
     ''' <summary>
     ''' Runs the same calculation with the stored modulus and the arguments reordered.
     ''' </summary>
-    Public Function CalcularPropiedades(ByVal RespectoEjesContorno As Boolean, ByVal TipoCalculo As ClSeccion.TiposCalculo, ByVal TipoAcciones As Integer, Optional ByRef RespAx As Double = 0, Optional ByRef RespAy As Double = 0, Optional ByRef RespIX As Double = 0, Optional ByRef RespIY As Double = 0, Optional ByRef RespXG As Double = 0, Optional ByRef RespYG As Double = 0, Optional ByVal SeccionReducida As Boolean = True) As Boolean
+    Public Function CalcularPropiedades(ByVal RespectoEjesContorno As Boolean, Optional ByVal TipoCalculo As ClSeccion.TiposCalculo = ClSeccion.TiposCalculo.SinEsfuerzo, Optional ByVal TipoAcciones As Integer = 0, Optional ByRef RespAx As Double = 0, Optional ByRef RespAy As Double = 0, Optional ByRef RespIX As Double = 0, Optional ByRef RespIY As Double = 0, Optional ByRef RespXG As Double = 0, Optional ByRef RespYG As Double = 0, Optional ByVal SeccionReducida As Boolean = True) As Boolean
         Return CalcularPropiedades(_Ehomog_Nmm2, TipoCalculo, TipoAcciones, RespectoEjesContorno, RespAx, RespAy, RespIX, RespIY, RespXG, RespYG, SeccionReducida)
     End Function
     Private Function CalculaCirculo(ByVal Radio As Double, ByVal Nhom As Double, ByVal XXX As Double, ByVal YYY As Double, ByRef RespAx As Double, ByRef RespAy As Double, _

@@ -14,7 +14,7 @@ Partial Public Class ClSeccion
     ''' only the stored properties and RespSeccionRecortada are set, and the ByRef outputs keep the
     ''' caller's values. Otherwise RespSeccionRecortada is this same section.
     ''' </summary>
-    Public Function CalcularPropiedades(TipoCalculo As TiposCalculo, TipoAccion As Int32, Optional Subseccion As Int32 = 0, Optional ByRef Ax As Double = 0, Optional ByRef Ay As Double = 0, Optional ByRef IX As Double = 0, Optional ByRef IY As Double = 0,
+    Public Function CalcularPropiedades(Optional TipoCalculo As TiposCalculo = TiposCalculo.SinEsfuerzo, Optional TipoAccion As Int32 = 0, Optional Subseccion As Int32 = 0, Optional ByRef Ax As Double = 0, Optional ByRef Ay As Double = 0, Optional ByRef IX As Double = 0, Optional ByRef IY As Double = 0,
                                       Optional ByRef XG As Double = 0, Optional ByRef YG As Double = 0, Optional ByRef JEsCalculada As Boolean = False, Optional OmitirRecalcularDistanciasArmaduras As Boolean = False, Optional ByRef RespSeccionRecortada As ClSeccion = Nothing,
                                       Optional ByRef SX As Double = 0, Optional ByRef SY As Double = 0) As Boolean
 
@@ -279,7 +279,7 @@ doble:
             If Acero Is Nothing Then
                 ' If no contour has prestressing steel, a section material of prestressing or
                 ' RamaSencilla type is used instead.
-                If Me.Material IsNot Nothing AndAlso (Me.Material.Tipo = BelreMex.CMaterial.TipoMaterial.AceroPretensado Or Me.Material.Tipo = BelreMex.CMaterial.TipoMaterial.RamaSencilla) Then Acero = Me.Material
+                If Me.Material IsNot Nothing AndAlso (Me.Material.Tipo = BelreMex.CMaterial.TipoMaterial.AceroPretensado Or Me.Material.Tipo = BelreMex.CMaterial.TipoMaterial.HormigonPretensado) Then Acero = Me.Material
             End If
 
             If Acero Is Nothing Then
@@ -306,7 +306,7 @@ doble:
                             VarObra = CalculaDominio(DistanciaBrazoMecanico, CantoUtil, AnchoSeccion, MatAla.Hormigon.ecu, CType(Acero.AceroPasivo, BelreMex.EHE08.Acero).ey(Situacion), CType(Acero.AceroPasivo, BelreMex.EHE08.Acero).EpsMax)
                         End If
 
-                    Case BelreMex.CMaterial.TipoMaterial.RamaSencilla
+                    Case BelreMex.CMaterial.TipoMaterial.HormigonPretensado
                         VarObra = CalculaDominio(DistanciaBrazoMecanico, CantoUtil, AnchoSeccion, MatAla.Hormigon.ecu, CType(MatAla.AceroPasivo, BelreMex.EHE08.Acero).ey(Situacion), CType(MatAla.AceroPasivo, BelreMex.EHE08.Acero).EpsMax)
                 End Select
             Next

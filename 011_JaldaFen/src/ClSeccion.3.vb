@@ -2,7 +2,7 @@ Option Strict On
 Imports JaldaFen.ClSeccion.ResCalculoEstatico
 Imports BelreMex
 Imports TallaVik
-Imports STRsw = SW.Util
+Imports STRsw = MITEVEX.Util
 
 Partial Public Class ClSeccion
 
@@ -496,7 +496,7 @@ Partial Public Class ClSeccion
             Dim eliminadoInf As Boolean = False
             Dim eliminadoSup As Boolean = False
 
-            For J = 1 To ColContornos.Count
+            For J As Integer = 1 To ColContornos.Count
                 Dim ConTmp As ClContorno = ColContornos.Item(J)
                 If ConTmp.Material.EsHormigon Then
                     If ConTmp.Area <> 0 Then

@@ -511,8 +511,8 @@ Partial Public Class ClSeccion
 
             'Obtener Coordenada cartesiana en m de la cara superior e inferior del contorno (V(1)
             'y V(2)) y obtener la función del contorno (F)
-            Vmin_m = Me.ColContornos(Contorno).get_VMinCalc_m(_Coef_m)
-            Vmax_m = Me.ColContornos(Contorno).get_VMaxCalc_m(_Coef_m)
+            Vmin_m = Me.ColContornos(Contorno).VMinCalc_m(_Coef_m)
+            Vmax_m = Me.ColContornos(Contorno).VMaxCalc_m(_Coef_m)
 
             'Obtener V_m
             Dim Res As New ClSeccion.ResCalculoEstatico
@@ -591,7 +591,7 @@ Partial Public Class ClSeccion
             'Propiedades extra
             If Not Me.ColContornos(Contorno).Material Is Nothing Then
                 Select Case Me.ColContornos(Contorno).Material.Tipo
-                    Case TipoMaterial.METAL_ISOTROPO, TipoMaterial.METAL_ANISOTROPO, TipoMaterial.ARMADURA_PASIVA
+                    Case TipoMaterial.Acero, TipoMaterial.ARMADURA_PASIVA
                         Res.EsMetalico = True
 
                         Dim Tmayor_abs As Double = Math.Max(Math.Abs(TextremoSup), Math.Abs(TextremoInf))
@@ -628,7 +628,7 @@ Partial Public Class ClSeccion
 
             Select Case Mat.Tipo
 
-                Case TipoMaterial.METAL_ISOTROPO, TipoMaterial.METAL_ANISOTROPO, TipoMaterial.ARMADURA_PASIVA
+                Case TipoMaterial.Acero, TipoMaterial.ARMADURA_PASIVA
                     'Obtener tensión tangencial máxima para obtener la tension tangencial máxima máxima, es decir sin signo, en kg/cm2
                     Dim TMayor_abs As Double = Math.Max(Math.Abs(TSup), Math.Abs(TInf))
                     Dim Tcomp As Double = Math.Sqrt(Math.Pow(TMayor_abs, 2) + (3 * Math.Pow(Tao, 2)))

@@ -57,8 +57,8 @@ Partial Public Class ClSeccion
                             If Secuencia Then
                                 ' Cargas and Coeficientes are read from index 1, because IndC
                                 ' starts at 0 and is incremented before use.
-                                NumeroCarga = IncrementosCarga(Secuencia).Cargas.Item(IndC)
-                                Coef = IncrementosCarga(Secuencia).Coeficientes.Item(IndC).ToString & "*"
+                                NumeroCarga = IncrementosCarga(Secuencia).Cargas(IndC)
+                                Coef = IncrementosCarga(Secuencia).Coeficientes(IndC).ToString & "*"
                             Else
                                 NumeroCarga = CargaAcumulada
                             End If
@@ -361,7 +361,7 @@ Partial Public Class ClSeccion
 	''' </summary>
 	Public Function Dibuja(ByRef Superficie As System.Drawing.Graphics, Ancho As Single, Alto As Single, Optional Rellenar As Boolean = False, Optional Ejes As Boolean = False, Optional Contorno As Integer = 0, Optional PonerCdg As Boolean = False, Optional NoBorrar As Boolean = False, Optional Subseccion As Integer = 0) As Boolean
         Try
-            Dim Vista As New EVROLIN.Dibujo.__Vista("Defecto", __Vista.TiposVista.Principal, 0, 0)
+            Dim Vista As New EVROLIN.Dibujo.__Vista("Defecto", __Vista.TiposVista.Planta, 0, 0)
             Centrar(Ancho, Alto, Vista)
             Return Dibuja(Superficie, Vista, Rellenar, Ejes, Contorno, PonerCdg, NoBorrar, Subseccion)
         Catch ex As Exception
@@ -382,7 +382,7 @@ Partial Public Class ClSeccion
         End Try
     End Function
 
-	Public Function DibujarSeccion(ByRef SD As System.Drawing.Graphics, ByRef Device As Integer, ByRef Vista As EVROLIN.Dibujo.__Vista, TipoElemento As BelreMex.EHE08.TipoElemento, BorrarAntes As Boolean, Subseccion As Integer) As Boolean
+	Public Function DibujarSeccion(ByRef SD As System.Drawing.Graphics, ByRef Device As Integer, ByRef Vista As EVROLIN.Dibujo.__Vista, Optional TipoElemento As BelreMex.EHE08.TipoElemento = BelreMex.EHE08.TipoElemento.NO_DEFINIDO, Optional BorrarAntes As Boolean = False, Optional Subseccion As Integer = 0) As Boolean
         Try
             If SD Is Nothing Then Return False
             If Vista Is Nothing Then Return False

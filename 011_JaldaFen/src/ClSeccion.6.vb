@@ -188,7 +188,7 @@ Partial Public Class ClSeccion
             Dim AreaPiezas As New Drawing.RectangleF(CSng(x_min), CSng(y_min), CSng(x_max - x_min), CSng(y_max - y_min))
 
             '-Calculamos la escala en x e y:
-            If Vista Is Nothing Then Vista = New __Vista("Defecto", __Vista.TiposVista.Alzado, 0, 0)
+            If Vista Is Nothing Then Vista = New __Vista("Defecto", __Vista.TiposVista.Planta, 0, 0)
             '-Nos salimos de la rejilla verdadera para que tenga un pequeño boder alrededor
             Dim Resultado = Vista.Centrar(AreaDibujo, AreaPiezas, False, 20, False, False)
             Return Resultado
@@ -610,7 +610,7 @@ Partial Public Class ClSeccion
                             EpsCara = -CType(MaterialDeContorno.AceroPasivo, BelreMex.EHE08.Acero).EpsMax
                             If DefSubseccPresol_cara_SUP < 0 Then EpsCara -= DefSubseccPresol_cara_SUP
                         End If
-                    Case CMaterial.TipoMaterial.SinResistencia
+                    Case CMaterial.TipoMaterial.Otro
                         MsgBox("Sólo disponible para hormigón y acero")
                 End Select
 

@@ -327,7 +327,7 @@ Partial Public Class ClSeccion
             e.Graphics.DrawString(S, fuente1, Brushes.Black, 60, 20)
 
             'Dibujar Seccion
-            Dim Vista As New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Vista_Alzado, 0, 0)
+            Dim Vista As New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
 
             Centrar(190, 105, Vista)
 

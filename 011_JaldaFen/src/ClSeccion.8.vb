@@ -105,6 +105,15 @@ Partial Public Class ClSeccion
         Traccion
         FlexionPositiva
         FlexionNegativa
+        ' Sin esfuerzo: suma simple de los contornos; los demás nombres son los mismos cálculos
+        SinEsfuerzo
+        SinDefinir = SinEsfuerzo
+        Todo = SinEsfuerzo
+        Completo = SinEsfuerzo
+        CaracGeometricas = SinEsfuerzo
+        EsfuerzosResistentes = SinEsfuerzo
+        Solo_Geometria = SinEsfuerzo
+        Solo_Geometria_Fisurada = FlexionPositiva
     End Enum
 
 #End Region

@@ -422,7 +422,7 @@ Partial Public Class ClSeccion
         End Get
     End Property
 
-    Public Function sCantoMax(ByVal UdV As Boolean, Optional ByVal Subseccion As Integer = 0) As String
+    Public Function sCantoMax(Optional ByVal UdV As Boolean = True, Optional ByVal Subseccion As Integer = 0) As String
         Try
             Dim DCanto As Double
             Dim VMin As Double = 0, VMax As Double = 0
@@ -437,7 +437,7 @@ Partial Public Class ClSeccion
         End Try
     End Function
 
-    Public Function sAnchoMax(ByVal UdV As Boolean, Optional ByVal Subseccion As Integer = 0) As String
+    Public Function sAnchoMax(Optional ByVal UdV As Boolean = True, Optional ByVal Subseccion As Integer = 0) As String
         Try
             Dim DAnchoMax As Double
             Dim VMin As Double = 0, VMax As Double = 0
@@ -520,7 +520,7 @@ Partial Public Class ClSeccion
         End Get
     End Property
 
-    Public ReadOnly Property sI2(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sI2(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim Ix As Double = _I1
             Dim Iy As Double = _I2
@@ -553,14 +553,14 @@ Partial Public Class ClSeccion
             _J = Value
         End Set
     End Property
-    Public ReadOnly Property sJ(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sJ(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim Valor As Double = _J
             If UdV Then Valor = Valor * _Coef_Vis ^ 4
             sJ = Format(Valor, DimeFormato(Valor / 100))
         End Get
     End Property
-    Public ReadOnly Property sI1(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sI1(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim Ix As Double = _I1
             Dim Iy As Double = _I2
@@ -573,7 +573,7 @@ Partial Public Class ClSeccion
             sI1 = Format(Ix, DimeFormato((Ix + Iy) / 2 / 10))
         End Get
     End Property
-    Public ReadOnly Property sig1(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sig1(Optional ByVal UdV As Boolean = True) As String
         Get
             If _A = 0 Then Return ""
             Dim Valor As Double
@@ -585,7 +585,7 @@ Partial Public Class ClSeccion
             sig1 = Format(Valor, DimeFormato(Valor))
         End Get
     End Property
-    Public ReadOnly Property sw1(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sw1(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim DCanto, Valor As Double
             Dim VMin As Double = 0, VMax As Double = 0
@@ -601,7 +601,7 @@ Partial Public Class ClSeccion
             sw1 = Format(Valor, DimeFormato(Valor))
         End Get
     End Property
-    Public ReadOnly Property sw2(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sw2(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim DCanto, Valor As Double
             Dim VMin As Double = 0, VMax As Double = 0
@@ -612,7 +612,7 @@ Partial Public Class ClSeccion
             sw2 = Format(Valor, DimeFormato(Valor))
         End Get
     End Property
-    Public ReadOnly Property sig2(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sig2(Optional ByVal UdV As Boolean = True) As String
         Get
             If _A = 0 Then Return ""
             Dim Valor As Double
@@ -667,7 +667,7 @@ Partial Public Class ClSeccion
             Return CalculaUnidades(EHE08.TiposUnidades.Superficie, _A, UdLon, "cm")
         End Get
     End Property
-    Public ReadOnly Property sA(ByVal UdV As Boolean) As String
+    Public ReadOnly Property sA(Optional ByVal UdV As Boolean = True) As String
         Get
             Dim Valor As Double = _A
             ' Area scales by the square of the display factor.

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports JaldaFen.ClSeccion
 Imports TallaVik.Extensiones
-Imports SL.Datos
+Imports EVROLIN.Datos
 
 Public Class ColSecciones
     Implements System.Collections.IEnumerable
@@ -831,7 +831,7 @@ Public Class ColSecciones
                                 X = " " & STR_PonEspacios(Format(i), D)
                                 X &= " " & STR_PonEspacios(Format(c), D)
 
-                                For a = 1 To .ColArmaduras.Count
+                                For a As Integer = 1 To .ColArmaduras.Count
                                     Dim Y As String = " " & STR_PonEspacios(Format(.ColArmaduras(a).uc), D)
                                     Y &= " " & STR_PonEspacios(Format(.ColArmaduras(a).vc), D)
                                     Y &= " " & STR_PonEspacios(Format(.ColArmaduras(a).As_cm2), D)
@@ -884,7 +884,7 @@ Public Class ColSecciones
                     ' Loads and sequences are written only when some section has a load. They come
                     ' after the subsections because load rows point to subsections by position.
                     For s = 1 To Count
-                        For a = 1 To Me.Item(s).Cargas.Count
+                        For a As Integer = 1 To Me.Item(s).Cargas.Count
                             If a = 1 Then
                                 ImprimeLinea(Contenido, "")
                                 X = ">" & STR_PonEspacios("SECTION", D)
@@ -1160,7 +1160,7 @@ Public Class ColSecciones
                             If CabeceraSecciones = True Then
                                 ' Each field of a data line goes to the column name at the same
                                 ' position in the last > line. Slot 0 of Parametros is never used.
-                                For j = 1 To Parametros.GetUpperBound(0)
+                                For j As Integer = 1 To Parametros.GetUpperBound(0)
                                     Val = VCad(L2, "")
                                     Dim Ins As String
                                     ' L and L2 are consumed token by token in step. Val is the

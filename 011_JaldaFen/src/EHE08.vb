@@ -3,6 +3,7 @@ Imports BelreMex
 Imports BelreMex.EHE08
 
 Public Class EHE08
+    Inherits BelreMex.EHE08
     ''' <summary>
     ''' Métodos de la EHE08 para armadura mínima
     ''' </summary>

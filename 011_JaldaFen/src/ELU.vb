@@ -372,7 +372,7 @@ Public Class ELU
             ' Presentar las deformaciones especificas de los extremos
             If FLog IsNot Nothing Then FLog.NuevaLinea("")
             If FLog IsNot Nothing Then FLog.NuevaLinea("")
-            If FLog IsNot Nothing Then FLog.NuevaLinea("·Deformación    ℇg    = " & Format(PLD_mCalculo.EpsiG(dg / 100) * 1000, "0.00##") & "‰")
+            If FLog IsNot Nothing Then FLog.NuevaLinea("·Deformación    ℇg    = " & Format(PLD_mCalculo.Deformacion(dg / 100) * 1000, "0.00##") & "‰")
             If FLog IsNot Nothing Then FLog.NuevaLinea("·Curvatura      1/r   = " & Format(PLD_mCalculo.Curvatura) & " /m")
             If FLog IsNot Nothing Then FLog.NuevaLinea("")
 
@@ -403,7 +403,7 @@ Public Class ELU
                 ' Concrete types are sliced only over their compressed depth. Steel contours are
                 ' sliced over the full section depth.
                 Select Case AMaterialCalculo.Tipo
-                    Case TipoMaterial.Hormigon, TipoMaterial.HormigonArmado, TipoMaterial.Anulado
+                    Case TipoMaterial.Hormigon, TipoMaterial.HormigonArmado, TipoMaterial.HormigonPretensado
                         Dim X_Comp As Double
                         Select Case AMaterialCalculo.Norma
                             Case Normativas.ACI
@@ -505,7 +505,7 @@ Public Class ELU
                     Dim DistFibraSup As Double = aCont(c).DistFibraSup_m
                     Dim cu As Double = DistFibraSup * 100
                     Dim EpsiCalculo As Double
-                    EpsiCalculo = -PLD_mCalculo.EpsiG(DistFibraSup)
+                    EpsiCalculo = -PLD_mCalculo.Deformacion(DistFibraSup)
 
                     ' Marcamos la deformacion minima de compresión (lo más negativa)
                     ' en el acero, sólo si la armdura está traccionada (Eps < 0 )
@@ -791,7 +791,7 @@ Public Class ELU
                 ' A slice that misses the contour gets zero strain and zero force. Its depth is
                 ' still recorded in DC_cm.
                 If Ancho_cm <> 0 Then
-                    EpsiCalculo = -PLD_m.EpsiG(Y_m)
+                    EpsiCalculo = -PLD_m.Deformacion(Y_m)
                     If Presol_EpsG = 0 And Presol_Curvatura = 0 Then
 
                     Else
@@ -2156,6 +2156,11 @@ Public Class ELU
         CorteHorizontal
 
         MomentoCurvatura
+
+        ' Otros nombres de los mismos diagramas
+        Esviado = Esviado3D
+        EsviadoNConstante = CorteHorizontal
+        EsviadoMConstante = EsviadoPlano
     End Enum
 
 #End Region

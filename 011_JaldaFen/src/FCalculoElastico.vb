@@ -230,7 +230,7 @@ Public Class FCalculoElastico
             ' The view is built and centred only once. Zoom buttons scale it, and TSB_ZoomTodo
             ' sets it to Nothing so the next paint recentres.
             If _Vista Is Nothing Then
-                _Vista = New __Vista("Defecto", __Vista.TiposVista.BARRA)
+                _Vista = New __Vista("Defecto", __Vista.TiposVista.Planta)
                 Dim ancho = SD.ClipBounds.Width
                 If TSB_VerSeccion.Checked Then
                     ' When the section is shown it is centred in the left half, and the stress

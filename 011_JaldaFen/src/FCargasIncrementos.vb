@@ -86,7 +86,7 @@ Public Class FCargasIncrementos
                 Dim s As String = Me.ListaTodas.Items(i).ToString.Trim
 
                 Dim n As String = s
-                n = n.VCad("")
+                n = EVROLIN.Datos.VCad(n, "")
                 n = n.Replace("[", "")
                 n = n.Replace("]", "")
 
@@ -157,10 +157,10 @@ Public Class FCargasIncrementos
 
                 Dim coe As Double = 1
                 If InStr(s, "*") Then
-                    coe = s.VCad("*").A_Double(False)
+                    coe = EVROLIN.Datos.VCad(s, "*").A_Double(False)
                 End If
 
-                s = s.VCad("")
+                s = EVROLIN.Datos.VCad(s, "")
 
                 s = s.Replace("[", "")
                 s = s.Replace("]", "")
@@ -280,11 +280,11 @@ Public Class FCargasIncrementos
 
                     s = s.Replace("-> ", "")
                     If InStr(s, "*") > 0 Then
-                        s.VCad("*")
+                        EVROLIN.Datos.VCad(s, "*")
                     End If
 
                     Dim n As String = s.Trim
-                    n = n.VCad("")
+                    n = EVROLIN.Datos.VCad(n, "")
 
                     Dim x As Boolean = False
                     ' Any failure here leaves x False, so the load is still appended at the end
@@ -298,7 +298,7 @@ Public Class FCargasIncrementos
                             t = t.Trim
                             t = t.Substring(3)
 
-                            Dim j As Integer = CInt(t.VCad(""))
+                            Dim j As Integer = CInt(EVROLIN.Datos.VCad(t, ""))
 
                             If j > npos Then
                                 Me.ListaTodas.Items.Insert(j, s)

@@ -1,4 +1,4 @@
-Imports SL.Datos
+Imports EVROLIN.Datos
 Imports SW.Util
 Imports TelreVia
 Imports TallaVik.Extensiones

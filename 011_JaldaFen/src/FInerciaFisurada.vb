@@ -56,15 +56,15 @@ Public Class FInerciaFisurada
                 Dim contorno As ClContorno = z_Seccion.ColContornos.Item(ci)
                 Dim na As Integer = contorno.Armadura_Numero
                 For ai As Integer = 1 To na
-                    Dim ar As Double = contorno.Item(ai).As_cm2
+                    Dim ar As Double = contorno.Armaduras(ai).As_cm2
 
                     ' Only bars with non-zero area are listed. Contours and bars are indexed from
                     ' 1.
                     If ar <> 0 Then
                         Dim s As String = TallaVik.Extensiones.STR_PonEspacios(ci.ToString, 8, True, False) & "  "
                         s += TallaVik.Extensiones.STR_PonEspacios(Format(ar, ""), 15, True, False) & "  "
-                        s += TallaVik.Extensiones.STR_PonEspacios(Format(contorno.Item(ai).DistFibraSup_m * 100, "0.####"), 17, True, False) & "  "
-                        s += TallaVik.Extensiones.STR_PonEspacios(Format(contorno.Item(ai).SepVerticalG_m * 100, "0.####"), 19, True, False)
+                        s += TallaVik.Extensiones.STR_PonEspacios(Format(contorno.Armaduras(ai).DistFibraSup_m * 100, "0.####"), 17, True, False) & "  "
+                        s += TallaVik.Extensiones.STR_PonEspacios(Format(contorno.Armaduras(ai).SepVerticalG_m * 100, "0.####"), 19, True, False)
                         PP.AgregarLinea(s, Nothing)
                     End If
                 Next
@@ -153,8 +153,8 @@ SB104:
             Dim ct As ClContorno = z_Seccion.ColContornos.Item(ci)
             Dim nb As Integer = ct.Armadura_Numero
             For bi As Integer = 1 To nb
-                F = ct.Item(bi).As_cm2 / 10000
-                DZ = ct.Item(bi).DistFibraSup_m
+                F = ct.Armaduras(bi).As_cm2 / 10000
+                DZ = ct.Armaduras(bi).DistFibraSup_m
 
                 nt = Math.Abs(DZ - XX)
                 ' Bars at or above XX add area·(nn-1)·d², and bars below add area·nn·d².
@@ -294,8 +294,8 @@ CY30:
             Dim nb As Integer = ct.Armadura_Numero
             For bi As Integer = 1 To nb
 
-                F = ct.Item(bi).As_cm2 / 10000
-                DZ = ct.Item(bi).DistFibraSup_m
+                F = ct.Armaduras(bi).As_cm2 / 10000
+                DZ = ct.Armaduras(bi).DistFibraSup_m
                 If F <> 0 Then
                     Select Case DZ
                         ' Bars above the trial axis count as compressed with weight (nn-1); bars
@@ -502,7 +502,7 @@ SB105:
 
 
             ' This replaces any material assigned to EHE_Mat before Load.
-            Me.EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.Compuesto, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
+            Me.EHE_Mat = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.EHE08)
 
             '—————————————————————————————————————————————————————————
             ' RELLENAR DATOS SECCION

@@ -120,7 +120,7 @@ Public Class FJaldaFen
         Try
             ' The view is rebuilt and recentred on every move so the conversion follows the
             ' current size of P1.
-            Dim VistaSeccion As New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.XY, 0, 0)
+            Dim VistaSeccion As New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
             If LVSecc.SelectedItems.Count = 0 Then Exit Sub
             ' The first selected row's text is the collection index. Text that is not numeric
             ' throws here, and the empty Catch drops that move silently.

@@ -6,7 +6,7 @@ Imports VB = Microsoft.VisualBasic
 Imports SW.Util
 Imports SW.Form
 Imports SL.Imports_Excel
-Imports SL.Datos
+Imports EVROLIN.Datos
 Imports SL.Matematicas
 Imports SL.DB
 Imports SL.Secciones
@@ -29,7 +29,7 @@ Public Class FPilaresArmadoParametros
     Public PMin As Double
     Public PMax As Double
 
-    Private _Eventos As __Eventos
+    Private _Eventos As MITEVEX.Form.__Eventos
 
     Private Sub BCerrar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BCerrar.Click
 
@@ -60,7 +60,7 @@ Public Class FPilaresArmadoParametros
 
         Try
 
-            _Eventos = New __Eventos
+            _Eventos = New MITEVEX.Form.__Eventos
             _Eventos.Enter_SelectAll(Me)
             _Eventos.KeyPress_CorrigeComa(Me, False)
             _Eventos.KeyDown_TabConEnter(Me)

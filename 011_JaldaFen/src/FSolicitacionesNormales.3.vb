@@ -405,7 +405,7 @@ Partial Public Class FSolicitacionesNormales
                 End If
 
                 If Mater Is Nothing Then
-                    Mater = New CMaterial(CMaterial.TipoMaterial.Iniciar, "kN", "m", z_NormaHormigon)
+                    Mater = New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", z_NormaHormigon)
                     Mater.Calcular()
                 End If
                 z_Materiales.Add(Mater)

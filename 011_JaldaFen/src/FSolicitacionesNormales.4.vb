@@ -55,6 +55,7 @@ Partial Public Class FSolicitacionesNormales
             Dim EpsMaxAcero As Double
 
             CalcularPunto(_SeccionCalculo, SelSub, fN, T_rad, ACC, DOM, ProfG, EpsG, EpsMaxAcero, Def, UsarResistenciasCaracteristicas, DefLimitTraccion, FLog)
+            _PlanoActual = ACC.Pld_m
 
             ' Strain is shown in per mille: 0.0035 shows as 3.50‰.
             LDefMaxAcero.Text = Format(EpsMaxAcero * 1000.0#, "0.00") & "‰"

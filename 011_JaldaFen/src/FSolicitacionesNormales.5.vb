@@ -200,7 +200,7 @@ Partial Public Class FSolicitacionesNormales
                 Y += 14
 
                 '  Dibujo de la sección
-                Dim Vista As New __Vista("Defecto", __Vista.TiposVista.Seccion, 0, 0)
+                Dim Vista As New __Vista("Defecto", __Vista.TiposVista.Planta, 0, 0)
                 ' The section is centred into an 80 × 40 box. The clone is then moved to x = 170,
                 ' next to the materials block, so the default view is left untouched.
                 z_Seccion.Centrar(80, 40, Vista)

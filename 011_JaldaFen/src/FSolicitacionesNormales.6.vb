@@ -5,7 +5,7 @@ Imports TallaVik.Extensiones
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports SL.Dibujo
-Imports ELU
+Imports JaldaFen.ELU
 
 Partial Public Class FSolicitacionesNormales
     Inherits System.Windows.Forms.Form
@@ -399,14 +399,14 @@ Partial Public Class FSolicitacionesNormales
             Select Case CoTipoDibujo.SelectedIndex
                 Case 0 'Diag. No Esviado Muy
                     _TipoDiagrama = TipoDiagrama.NoEsviadoMuy
-                    _Vista.tipo = __Vista.TiposVista.VistaDiagramaInteraccion
+                    _Vista.tipo = __Vista.TiposVista.Planta
                     EsDiagramaXFN = True
                     BPuntosPrincipales.Visible = True
                     TSB_Seguimiento.Visible = True
 
                 Case 1  'Diag. No Esviado MuZ
                     _TipoDiagrama = TipoDiagrama.NoEsviadoMuz
-                    _Vista.tipo = __Vista.TiposVista.VistaDiagramaInteraccion
+                    _Vista.tipo = __Vista.TiposVista.Planta
                     EsDiagramaXFN = True
                     BPuntosPrincipales.Visible = True
                     TSB_Seguimiento.Visible = True
@@ -433,7 +433,7 @@ Partial Public Class FSolicitacionesNormales
 
                 Case 5 'Momento curvatura
                     _TipoDiagrama = TipoDiagrama.MomentoCurvatura
-                    _Vista.tipo = __Vista.TiposVista.VistaDiagramaInteraccion
+                    _Vista.tipo = __Vista.TiposVista.Planta
 
 
                     ' Setting the text raises TTeta_TextChanged. That handler runs its own
@@ -478,7 +478,7 @@ Partial Public Class FSolicitacionesNormales
 
     Private Function VistaSegunBarras() As Boolean
         Try
-            _Vista.tipo = __Vista.TiposVista.VistaEstandar
+            _Vista.tipo = __Vista.TiposVista.Planta
 
             'Cuando trabajo con vistas estandar que no dependen de
             'un punto de vista situado en las barras, el angulo omega debe
@@ -638,7 +638,7 @@ Partial Public Class FSolicitacionesNormales
                 Dim Tipo As String = ""
                 Dim Descrip = z_Materiales(Cmat).Nombre
                 Select Case z_Materiales(Cmat).Tipo
-                    Case BelreMex.CMaterial.TipoMaterial.Aridos
+                    Case BelreMex.CMaterial.TipoMaterial.Acero
                         Tipo = "AE"
                     Case BelreMex.CMaterial.TipoMaterial.ArmaduraActiva
                         Tipo = "Arm.activa"

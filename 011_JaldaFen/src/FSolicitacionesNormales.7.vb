@@ -34,7 +34,7 @@ Partial Public Class FSolicitacionesNormales
             End If
             P.ey = z_Seccion.Material.AceroPasivo.ey(z_Situacion)
             ' The same eccentricity is passed for both end arguments.
-            P.AsignaVariables(z_Seccion.A, z_Seccion.I1, z_Lo, 0, 0, e_0, e_0)
+            P.AsignaVariables(z_Seccion.A, z_Seccion.I1, z_Lo, 0, 0, e_0, e_0, z_Seccion.Material.E_Tm2, z_Seccion.Material.Hormigon.fcd_Nmm2(z_Situacion) * 1000 / gl_g)
             P.MostrarPantalla()
 
         Catch ex As Exception

@@ -171,7 +171,7 @@ Public Class FTiposArmadoDef
 
     Private Sub P1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles P1.Paint
         Try
-            Dim Dib As New EVROLIN.Dibujo.__Dibujo(e.Graphics, Nothing, EVROLIN.Dibujo.__Dibujo.Dispositivos.Pantalla)
+            Dim Dib As New EVROLIN.Dibujo.__Dibujo(e.Graphics, Nothing, EVROLIN.Dibujo.__Dibujo.Dispositivos.control)
             ' The section is drawn at three quarters of the box, centred: a 200 x 160 box gives W
             ' 150, H 120, X 25, Y 20.
             Dim W_P1 As Double = Me.P1.Width * (3 / 4)

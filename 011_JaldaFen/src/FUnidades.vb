@@ -69,7 +69,7 @@ Public Class FUnidades
 
 
     Private Sub Tcoef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        e.KeyPress_CorrigeComa()
+        MITEVEX.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
     Private Sub TSB_Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Cancelar.Click
