@@ -27,7 +27,7 @@ Public Class Logs
         Try
             If StrDB.Conectar Then
                 Dim oEstructura As New EVROLIN.__Estructura()
-                Dim Propietario As String = "dbo"
+                Dim Propietario As String = ""
                 If (Propietario = "" AndAlso (StrDB.TipoConexion = __DB.TiposConexion.SQL Or StrDB.TipoConexion = __DB.TiposConexion.StrWS)) Then Propietario = "dbo"
                 With oEstructura.IncrementarTablas(StrDB.Info.Database, Propietario, TablaLog, "CODIGO", "")
                     .IncrementarCampos(StrDB.TipoConexion, "CODIGO", "INT", , , , True, , False, True)
@@ -79,7 +79,13 @@ Public Class Logs
             Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "USUARIO", Usuario, True)
             Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "MAQUINA", Maquina, True)
             Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "OBSERVACION", Observacion, True)
-            If StrDB.EjecutarSql(Sql) <> 0 Then
+            ' EjecutarSql lanza el error (tabla que aún no existe): cuenta como ninguna fila insertada
+            Dim N As Integer = 0
+            Try
+                N = StrDB.EjecutarSql(Sql)
+            Catch ex As Exception
+            End Try
+            If N <> 0 Then
                 Return True
             Else
                 If Not z_Comprobado_Elemento_Log Then

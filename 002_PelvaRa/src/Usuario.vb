@@ -338,7 +338,7 @@ Public Class Usuario
                 Observacion = Observacion & Microsoft.VisualBasic.Format(Now, "dd/MM/yyyy HH:mm:ss") & "-Firma anulada-" & Motivo
                 If Validada Then
                     Dim Sql As String = "UPDATE " & TablaPin & " SET"
-                    Sql = Sql & " Valida=0,FechaValidacion=GETDATE(),HuellaDigital=NULL"
+                    Sql = Sql & " Valida=0,FechaValidacion=" & DB.SQL.Getdate() & ",HuellaDigital=NULL"
                     Sql = Sql & ",Observacion=" & DB.SQL.PonComillas(Observacion)
                     Sql = Sql & " WHERE Id=" & Id.ToString
                     If DB.EjecutarSql(Sql) Then
@@ -415,7 +415,7 @@ Public Class Usuario
             If Operacion <> "" And Documento <> "" And Codigo <> "" And Usuario <> "" And Perfil <> "" Then
                 HuellaDigital = STR_Hash(Operacion & Documento & Codigo & Usuario & Perfil, "HASH_KEY_PLACEHOLDER")
                 If HuellaDigital <> "" And HuellaDigital <> "00000000000000000000" Then
-                    Dim Sql As String = "UPDATE " & TablaPin & " SET FechaValidacion=GETDATE(),Valida=1,HuellaDigital=" & DB.SQL.PonComillas(HuellaDigital) &
+                    Dim Sql As String = "UPDATE " & TablaPin & " SET FechaValidacion=" & DB.SQL.Getdate() & ",Valida=1,HuellaDigital=" & DB.SQL.PonComillas(HuellaDigital) &
                     " WHERE Id=" & Id.ToString
                     If DB.EjecutarSql(Sql) Then
                         'ok
@@ -507,7 +507,7 @@ Public Class Usuario
                             Valores(5) = "Perfil"
                             ValoresD(5) = Perfil
                             Valores(6) = "FechaSql"
-                            ValoresD(6) = "GETDATE()"
+                            ValoresD(6) = z_DB.SQL.Getdate()
                             Dim Id As Integer = z_DB.NuevoRegistro(_TablaPin, "Id", Valores, ValoresD)
                             If Id <> 0 AndAlso PIN_ColocarHuellaDigital(Id) Then
                                 OK = OK + 1

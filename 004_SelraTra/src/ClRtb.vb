@@ -100,7 +100,8 @@ Public Class ClRtb
                 Dim Alto As Single = e.Graphics.MeasureString(Linea & " ", Me.Font, CInt(Ancho)).Height
                 ' Una línea que no cabe pasa a la página siguiente, salvo si es la primera de la página
                 If Y + Alto > e.MarginBounds.Bottom And Y > Incremento Then Return pos
-                e.Graphics.DrawString(Linea, Me.Font, System.Drawing.Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, Ancho, Alto))
+                ' NoClip: en la impresora de Mono (PostScript) el texto recortado a un rectángulo no sale
+                e.Graphics.DrawString(Linea, Me.Font, System.Drawing.Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, Ancho, Alto), New StringFormat(StringFormatFlags.NoClip))
                 Y += Alto
             End If
             pos = fin + 1

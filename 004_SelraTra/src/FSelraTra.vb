@@ -854,9 +854,12 @@ Public Class FSelraTra
     Private Sub btnPrintPreview_Click(sender As Object, e As EventArgs) Handles VistaPreviaMenuItem.Click, TSB_VistaPrevia.Click
         Try
             Dim print As New PrintPreviewDialog
+            ' Mono deja en el documento el controlador de la vista previa: se repone para que Imprimir salga por la impresora
+            Dim controlador = PrintDocument1.PrintController
             print.WindowState = FormWindowState.Maximized
             print.Document = PrintDocument1
             print.ShowDialog()
+            PrintDocument1.PrintController = controlador
         Catch ex As Exception
 
         End Try

@@ -341,11 +341,7 @@ Partial Public Class FMain
     End Sub
 
     Private Sub CalculadoraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CalculadoraToolStripMenuItem.Click
-        Try
-            If Not MITEVEX.Sistema.EjecutarArchivoNet("calc.exe") Then MsgBox("No se encontró la calculadora del sistema")
-        Catch ex As Exception
-            MostrarError(ex)
-        End Try
+        MITEVEX.App.AbrirCalculadora(False, -1)
     End Sub
 
 #End Region

@@ -187,6 +187,8 @@ Partial Public Class FCortante
         ' This fills the form and calculates without showing it, so other code can use the same
         ' shear check.
         Try
+            ' Sin ventana no hay Load: los combos y el material se preparan aquí.
+            If CoUds.Items.Count = 0 Then FCortante_Load(Me, EventArgs.Empty)
             IntroduceDatos(Ancho, CantoUtil, PonerArmaduraCortante, Vrd, Nd, AsLongi, EsEnToneladas)
 
             ' A depth of zero skips the calculation, so the values returned below are whatever the

@@ -60,13 +60,13 @@ Public Class FMain
             End Select
 
             LeerConfiguracion()
-            BelreMex.EHE08.RellenaComboTiposSituacion(CoSituacion)
             ' Must come before any selection change on CoSituacion, because its
             ' SelectedIndexChanged handler reads Material.AceroPasivo.
             Material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado,
                                                     "kN",
                                                     "m",
                                                     BelreMex.CMaterial.Normativas.Ehe08)
+            BelreMex.EHE08.RellenaComboTiposSituacion(CoSituacion)
             ' If the index changes, the handler fills P_Fyd before the bar table is built.
             ' RellenaLvRedondosArmado reads fyd from that label.
             CoSituacion.SelectedIndex = 0

@@ -29,9 +29,9 @@ Partial Public Class FHormigon
             LColor.BackColor = M.ColorRelleno
             TMu.Text = Format(M.Mu, "")
             TTerm.Text = Format(M.Term, "")
-            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0)
+            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> 0)
             TE_Nmm2.Text = Format(M.E_Nmm2, "")
-            TG_Nmm2.Text = Format(M.G_Nmm2, "")
+            TG_Nmm2.Text = Format(M.CalcularG_Nmm2(ChGNulo.Checked), "")
             TRo_kgm3.Text = Format(M.Ro_kgm3, "")
             TJ1.Text = Format(H.J1, "")
             TJ2.Text = Format(H.J2, "")

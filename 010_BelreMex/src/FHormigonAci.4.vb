@@ -28,13 +28,13 @@ Partial Public Class FHormigonAci
             LColor.BackColor = M.ColorRelleno
             TMu.Text = Format(M.Mu, "")
             TTerm.Text = Format(M.Term, "")
-            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0)
+            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> 0)
             ' E se edita a mano solo si no coincide con la fórmula 4700·√f'c.
             ChEManual.Checked = Math.Abs(H.E_Nmm2 - H.Ec_Nmm2) > 0.5
             TE_Nmm2.Enabled = ChEManual.Checked
             CoFc.Text = Format(H.fc_Nmm2, "")
             TE_Nmm2.Text = Format(H.E_Nmm2, "")
-            TG_Nmm2.Text = Format(M.G_Nmm2, "")
+            TG_Nmm2.Text = Format(M.CalcularG_Nmm2(ChGNulo.Checked), "")
             TRo_kgm3.Text = Format(H.Densidad_kg_m3, "")
             TJ1.Text = Format(H.J1, "")
             TJ2.Text = Format(H.J2, "")

@@ -199,6 +199,9 @@ Public Class __AppVisorPDF
           bi = New BarButtonItem(cinta.Manager, "Analizar texto")
           AddHandler bi.ItemClick, AddressOf Me.AnalizarTexto_ItemClick
           rpg.ItemLinks.Add(bi)
+          bi = New BarButtonItem(cinta.Manager, "Extraer texto")
+          AddHandler bi.ItemClick, AddressOf Me.ExtraerTexto_ItemClick
+          rpg.ItemLinks.Add(bi)
 
           'Nuevas
           rpg = New RibbonPageGroup("Coordenadas")
@@ -543,15 +546,10 @@ Public Class __AppVisorPDF
       If pdf_p.Conectado Then
         Dim todoOk = True
         Visor.CloseDocument()
-        Dim n = 0
-        For pagina = 1 To pdf_p.NumeroPaginas
-          If GirarPaginaActual() Then
-            n += 1
-          Else
-            todoOk = False
-            DarMensaje("Error girando pag. " & pagina)
-          End If
-        Next
+        If Not pdf_p.GirarTodasLasPaginas() Then
+          todoOk = False
+          DarMensaje("Error girando las páginas")
+        End If
         pdf_p.Cerrar() 'Debemos cerrar la instancia de pdf
         Me.CargarArchivo(archivo)
         Visor.CurrentPageNumber = pag_s.A_Integer(False)

@@ -236,7 +236,8 @@ Public Class __PdfFirma
         Dim nombreCampoDeFirma As New PdfSignatureFieldInfo(_pageNumber)
         nombreCampoDeFirma.Name = "Field_P" & Format(_pageNumber, "000") & "_" & Format(Now, "yyMMddHHmmss")
         nombreCampoDeFirma.SignatureBounds = _signatureBounds.BoundingRectangle
-        Select Case _signatureBounds.Angle
+        ' El giro se guarda en radianes: se compara en grados
+        Select Case Math.Round(_signatureBounds.Angle * 180 / Math.PI)
             Case 90
                 nombreCampoDeFirma.RotationAngle = PdfAcroFormFieldRotation.Rotate90
             Case 180

@@ -521,8 +521,8 @@ Public Class __PdfProcessor
             If pagina <= 0 Then
                 pagina = 1
             End If
-            ' The index is limited to nPags - 1 so it stays inside the page list.
-            Dim rect As PdfRectangle = _processor.Document.Pages(System.Math.Min(pagina, nPags - 1)).CropBox
+            ' The page number is limited to nPags so the index stays inside the page list.
+            Dim rect As PdfRectangle = _processor.Document.Pages(System.Math.Min(pagina, nPags) - 1).CropBox
 
             _processor.InsertNewPage(pagina, rect)
             _processor.SaveDocument(Archivo)

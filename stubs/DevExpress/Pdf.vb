@@ -361,6 +361,9 @@ Namespace DevExpress.Pdf
         Public Giro As Double
         Public Linea As Integer
         Public Recorte As PdfRectangle
+        ' Donde empieza la primera letra y acaba la última en la línea base (avance del texto), y el tamaño de letra
+        Public Inicio, Fin As PdfPoint
+        Public Tamano As Double
 
         Public Function APdfWord() As PdfWord
             Dim r As PdfOrientedRectangle
@@ -551,7 +554,10 @@ Namespace DevExpress.Pdf
                     .Texto = w.Text,
                     .Caja = New PdfRectangle(Math.Min(b.Left, b.Right), Math.Min(b.Bottom, b.Top), Math.Max(b.Left, b.Right), Math.Max(b.Bottom, b.Top)),
                     .Giro = giro,
-                    .Recorte = recorte})
+                    .Recorte = recorte,
+                    .Inicio = New PdfPoint(w.Letters.First.StartBaseLine.X, w.Letters.First.StartBaseLine.Y),
+                    .Fin = New PdfPoint(w.Letters.Last.EndBaseLine.X, w.Letters.Last.EndBaseLine.Y),
+                    .Tamano = w.Letters.First.PointSize})
             Next
             ' Líneas: palabras cuya base está a menos de media altura de la primera de la línea.
             ' En texto vertical la base es un lado vertical: girado 90 (como lo da PdfPig) se lee hacia abajo
@@ -577,14 +583,11 @@ Namespace DevExpress.Pdf
             For Each p In ordenadas.OrderBy(Function(q) q.Linea).ThenBy(avance)
                 Dim ant = resultado.LastOrDefault()
                 If ant IsNot Nothing AndAlso ant.Linea = p.Linea AndAlso sentido(p) = sentido(ant) Then
-                    Dim hueco As Double
-                    Select Case sentido(p)
-                        Case 0 : hueco = p.Caja.Left - ant.Caja.Right
-                        Case 1 : hueco = p.Caja.Bottom - ant.Caja.Top
-                        Case Else : hueco = ant.Caja.Bottom - p.Caja.Top
-                    End Select
-                    If hueco < grueso(p) * 0.15 Then
+                    ' Hueco entre el avance de la anterior y el comienzo de ésta (la caja de cada letra es la de su dibujo)
+                    Dim hueco = Math.Sqrt((p.Inicio.X - ant.Fin.X) ^ 2 + (p.Inicio.Y - ant.Fin.Y) ^ 2)
+                    If hueco < If(p.Tamano > 0, p.Tamano, grueso(p)) * 0.15 Then
                         ant.Texto &= p.Texto
+                        ant.Fin = p.Fin
                         ant.Caja = New PdfRectangle(Math.Min(ant.Caja.Left, p.Caja.Left), Math.Min(ant.Caja.Bottom, p.Caja.Bottom), Math.Max(ant.Caja.Right, p.Caja.Right), Math.Max(ant.Caja.Top, p.Caja.Top))
                         Continue For
                     End If
@@ -834,16 +837,28 @@ Namespace DevExpress.Pdf
 
         Private ReadOnly _imagen As Byte()
         Private ReadOnly _texto As String
+        Private ReadOnly _giro As Integer
 
-        Public Sub New(imagen As Byte(), texto As String)
+        ''' <param name="giro">Giro del sello en grados (antihorario), múltiplo de 90</param>
+        Public Sub New(imagen As Byte(), texto As String, Optional giro As Integer = 0)
             _imagen = imagen
             _texto = texto
+            _giro = ((giro Mod 360) + 360) Mod 360
         End Sub
 
         Public Sub DrawAppearance(gfx As PdfSharp.Drawing.XGraphics, rect As PdfSharp.Drawing.XRect) Implements PdfSharp.Pdf.Annotations.IAnnotationAppearanceHandler.DrawAppearance
             If _imagen IsNot Nothing AndAlso _imagen.Length > 0 Then
+                ' Girado 90 o 270 grados, la imagen ocupa el recuadro con el ancho y el alto cambiados
+                Dim ancho = rect.Width, alto = rect.Height
+                If _giro = 90 OrElse _giro = 270 Then
+                    ancho = rect.Height
+                    alto = rect.Width
+                End If
                 Using img = PdfSharp.Drawing.XImage.FromStream(New MemoryStream(_imagen))
-                    gfx.DrawImage(img, New PdfSharp.Drawing.XRect(0, 0, rect.Width, rect.Height))
+                    gfx.TranslateTransform(rect.Width / 2, rect.Height / 2)
+                    ' En la pantalla (y hacia abajo) el giro antihorario es negativo
+                    If _giro <> 0 Then gfx.RotateTransform(-_giro)
+                    gfx.DrawImage(img, New PdfSharp.Drawing.XRect(-ancho / 2, -alto / 2, ancho, alto))
                 End Using
             Else
                 ' Sin imagen, sólo el recuadro (el texto pediría fuentes que PDFsharp no tiene en Linux)
@@ -873,8 +888,9 @@ Namespace DevExpress.Pdf
         End Sub
 
         Friend Sub Aplicar(doc As PdfSharp.Pdf.PdfDocument)
+            Dim giro = If(_recuadro Is Nothing, 0, CInt(Math.Round(_recuadro.Angle * 2 / Math.PI)) * 90)
             Firmador.Preparar(doc, _certificado, PdfSharp.Pdf.Signatures.PdfMessageDigestType.SHA256, _pagina,
-                              If(_recuadro Is Nothing, Nothing, _recuadro.BoundingRectangle), _imagen, Reason, Location, ContactInfo, "")
+                              If(_recuadro Is Nothing, Nothing, _recuadro.BoundingRectangle), _imagen, Reason, Location, ContactInfo, "", giro)
         End Sub
     End Class
 
@@ -883,7 +899,8 @@ Namespace DevExpress.Pdf
     ''' </summary>
     Friend Class Firmador
         Public Shared Sub Preparar(doc As PdfSharp.Pdf.PdfDocument, certificado As X509Certificate2, resumen As PdfSharp.Pdf.Signatures.PdfMessageDigestType,
-                                   pagina As Integer, recuadro As PdfRectangle, imagen As Byte(), razon As String, lugar As String, contacto As String, aplicacion As String)
+                                   pagina As Integer, recuadro As PdfRectangle, imagen As Byte(), razon As String, lugar As String, contacto As String, aplicacion As String,
+                                   Optional giro As Integer = 0)
             Dim firmante As New PdfSharp.Pdf.Signatures.PdfSharpDefaultSigner(certificado, resumen, Nothing)
             Dim opciones As PdfSharp.Pdf.Signatures.DigitalSignatureOptions
             If recuadro IsNot Nothing AndAlso recuadro.Width > 0 AndAlso recuadro.Height > 0 Then
@@ -894,7 +911,7 @@ Namespace DevExpress.Pdf
                     .Reason = If(razon, ""), .Location = If(lugar, ""), .ContactInfo = If(contacto, ""), .AppName = If(aplicacion, ""),
                     .PageIndex = i,
                     .Rectangle = New PdfSharp.Drawing.XRect(recuadro.Left, alto - recuadro.Top, recuadro.Width, recuadro.Height),
-                    .AppearanceHandler = New AparienciaFirma(imagen, razon)
+                    .AppearanceHandler = New AparienciaFirma(imagen, razon, giro)
                 }
             Else
                 ' Firma invisible
@@ -972,7 +989,8 @@ Namespace DevExpress.Pdf
         Public Sub SaveDocument(ruta As String, firma As PdfSignatureBuilder)
             Dim doc = PdfReader.Open(New MemoryStream(_bytes), PdfDocumentOpenMode.Modify)
             Firmador.Preparar(doc, firma.Firmante.Certificado, Firmador.Resumen(firma.Firmante.Algoritmo), firma.Campo.PageNumber,
-                              firma.Campo.SignatureBounds, firma.Imagen, firma.Reason, firma.Location, firma.ContactInfo, firma.ApplicationName)
+                              firma.Campo.SignatureBounds, firma.Imagen, firma.Reason, firma.Location, firma.ContactInfo, firma.ApplicationName,
+                              firma.Campo.RotationAngle)
             Dim ms As New MemoryStream()
             doc.Save(ms, False)
             File.WriteAllBytes(ruta, ms.ToArray())
