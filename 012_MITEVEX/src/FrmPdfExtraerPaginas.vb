@@ -169,7 +169,8 @@ Public Class FrmPdfExtraerPaginas
         nArchivosGenerados = 0
 
         ' Without a folder template, output goes next to each source file.
-        Dim carpeta = CStr(TCarpeta.Text)
+        ' Paths are written with "\" (MONO_IOMAP on Linux), so the character filter only drops the "/" of the values
+        Dim carpeta = CStr(TCarpeta.Text).Replace(IO.Path.DirectorySeparatorChar, "\"c)
         If String.IsNullOrWhiteSpace(carpeta) Then
             carpeta = "{{CarpetaArchivo}}"
         End If
@@ -226,7 +227,7 @@ Public Class FrmPdfExtraerPaginas
             ' File.Copy below does not overwrite, so the name is changed until it is free. A clash
             ' on "A.pdf" gives "A_1.pdf", then "A_1_1.pdf". The extension always becomes ".pdf".
             Do While IO.File.Exists(sArchivo)
-                sArchivo = sCarpeta & IO.Path.GetFileNameWithoutExtension(sArchivo) & "_1.pdf"
+                sArchivo = sCarpeta & IO.Path.GetFileNameWithoutExtension(sArchivo.Replace("\"c, IO.Path.DirectorySeparatorChar)) & "_1.pdf"
             Loop
 
             IO.File.Copy(archivo, sArchivo)
@@ -266,7 +267,7 @@ Public Class FrmPdfExtraerPaginas
         ' This is replaced first, so the source folder path goes through the later steps and the
         ' character filter like any other text.
         If InStr(s, "{{CarpetaArchivo}}") Then
-            s = s.Replace("{{CarpetaArchivo}}", IO.Path.GetDirectoryName(pOri.Archivo))
+            s = s.Replace("{{CarpetaArchivo}}", IO.Path.GetDirectoryName(pOri.Archivo).Replace(IO.Path.DirectorySeparatorChar, "\"c))
         End If
 
         ' Each pass replaces the fixed forms and one "{{Pagina::fmt}}" token. The loop repeats for

@@ -905,12 +905,11 @@ Namespace DevExpress.Pdf
             Dim opciones As PdfSharp.Pdf.Signatures.DigitalSignatureOptions
             If recuadro IsNot Nothing AndAlso recuadro.Width > 0 AndAlso recuadro.Height > 0 Then
                 Dim i = Math.Max(0, Math.Min(pagina - 1, doc.PageCount - 1))
-                Dim alto = doc.Pages(i).Height.Point
-                ' PDFsharp mide el recuadro desde arriba de la página
+                ' PDFsharp guarda el recuadro tal cual en coordenadas PDF (Y desde abajo: X, Y es la esquina inferior izquierda)
                 opciones = New PdfSharp.Pdf.Signatures.DigitalSignatureOptions With {
                     .Reason = If(razon, ""), .Location = If(lugar, ""), .ContactInfo = If(contacto, ""), .AppName = If(aplicacion, ""),
                     .PageIndex = i,
-                    .Rectangle = New PdfSharp.Drawing.XRect(recuadro.Left, alto - recuadro.Top, recuadro.Width, recuadro.Height),
+                    .Rectangle = New PdfSharp.Drawing.XRect(recuadro.Left, recuadro.Bottom, recuadro.Width, recuadro.Height),
                     .AppearanceHandler = New AparienciaFirma(imagen, razon, giro)
                 }
             Else

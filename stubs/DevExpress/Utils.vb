@@ -313,9 +313,21 @@ Namespace DevExpress.Utils.Svg
     ''' </summary>
     Public Class SvgImage
         Public ReadOnly Property Archivo As String
+        Private ReadOnly _datos As Byte()
 
         Protected Sub New(archivo_ As String)
             Archivo = archivo_
+        End Sub
+
+        ''' <summary>
+        ''' Imagen leída de un flujo: así se crean las imágenes SVG de los recursos (.resx).
+        ''' </summary>
+        Public Sub New(datos As IO.Stream)
+            Using ms As New IO.MemoryStream
+                datos.CopyTo(ms)
+                _datos = ms.ToArray
+            End Using
+            Archivo = ""
         End Sub
 
         Public Shared Function FromFile(archivo As String) As SvgImage
@@ -329,7 +341,7 @@ Namespace DevExpress.Utils.Svg
         Public Function Dibujar(Optional tamano As Size = Nothing) As Image
             Try
                 If tamano.Width <= 0 OrElse tamano.Height <= 0 Then tamano = New Size(16, 16)
-                Dim doc = Global.Svg.SvgDocument.Open(Archivo)
+                Dim doc = If(_datos Is Nothing, Global.Svg.SvgDocument.Open(Archivo), Global.Svg.SvgDocument.Open(Of Global.Svg.SvgDocument)(New IO.MemoryStream(_datos)))
                 Return doc.Draw(tamano.Width, tamano.Height)
             Catch ex As Exception
                 Return Nothing
