@@ -33,6 +33,8 @@ Public Class ClRtb
         End If
         ' Fuera de Windows no hay EM_FORMATRANGE: el texto se mide y se dibuja con Graphics.
         If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+            ' La impresora de Mono (superficie PostScript, sin zona visible) coloca el texto en puntos, 1/72": se escala a 1/100"
+            _EscalaTexto = If(e.Graphics.VisibleClipBounds.IsEmpty, 0.72F, 1.0F)
             Dim siguiente As Integer = ImprimirTexto(charFrom, charTo, e, Incremento)
             If ColocarCabecera = True Then ImprimirMarco(e, NumeroPagina, 0)
             Return siguiente
@@ -101,7 +103,7 @@ Public Class ClRtb
                 ' Una línea que no cabe pasa a la página siguiente, salvo si es la primera de la página
                 If Y + Alto > e.MarginBounds.Bottom And Y > Incremento Then Return pos
                 ' NoClip: en la impresora de Mono (PostScript) el texto recortado a un rectángulo no sale
-                e.Graphics.DrawString(Linea, Me.Font, System.Drawing.Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, Ancho, Alto), New StringFormat(StringFormatFlags.NoClip))
+                Escribir(e.Graphics, Linea, Me.Font, System.Drawing.Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, Ancho, Alto), New StringFormat(StringFormatFlags.NoClip))
                 Y += Alto
             End If
             pos = fin + 1
@@ -109,6 +111,23 @@ Public Class ClRtb
         Loop
         Return Math.Min(pos, charTo)
     End Function
+    Private _EscalaTexto As Single = 1
+    ''' <summary>
+    ''' Escribe un texto en la página con la escala de texto de la superficie (1 salvo en la impresora de Mono).
+    ''' </summary>
+    Private Sub Escribir(g As Graphics, Texto As String, Fuente As Font, Brocha As Brush, X As Single, Y As Single, Optional Formato As StringFormat = Nothing)
+        Escribir(g, Texto, Fuente, Brocha, New RectangleF(X, Y, 0, 0), Formato)
+    End Sub
+    Private Sub Escribir(g As Graphics, Texto As String, Fuente As Font, Brocha As Brush, Destino As RectangleF, Optional Formato As StringFormat = Nothing)
+        Dim estado = g.Save()
+        g.ScaleTransform(_EscalaTexto, _EscalaTexto)
+        If Destino.Width = 0 Then
+            g.DrawString(Texto, Fuente, Brocha, Destino.X, Destino.Y, Formato)
+        Else
+            g.DrawString(Texto, Fuente, Brocha, Destino, Formato)
+        End If
+        g.Restore(estado)
+    End Sub
     ''' <summary>
     ''' Returns True when everything is drawn. If anything throws, it shows the error and returns
     ''' False.
@@ -159,13 +178,13 @@ Public Class ClRtb
                 rectangulotitulo = New Rectangle(Left, Top, Right, 80)
                 ev.Graphics.DrawRectangle(System.Drawing.Pens.Black, rectangulotitulo)
                 Count += 4
-                ev.Graphics.DrawString(Me._TituloNombre, FormatoTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15, sf1)
+                Escribir(ev.Graphics, Me._TituloNombre, FormatoTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15, sf1)
                 Dim FormatoSubTitulo As New Font("Verdana", 10, System.Drawing.FontStyle.Regular)
                 If Me._TituloDescripcion <> "" Then
-                    ev.Graphics.DrawString(Me._TituloDescripcion, FormatoSubTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15 + FormatoTitulo.GetHeight(ev.Graphics), sf1)
+                    Escribir(ev.Graphics, Me._TituloDescripcion, FormatoSubTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15 + FormatoTitulo.GetHeight(ev.Graphics), sf1)
                 End If
                 If Me._TituloFecha <> "" Then
-                    ev.Graphics.DrawString(Me._TituloFecha, FormatoSubTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15 + FormatoTitulo.GetHeight(ev.Graphics) + FormatoSubTitulo.GetHeight(ev.Graphics), sf1)
+                    Escribir(ev.Graphics, Me._TituloFecha, FormatoSubTitulo, System.Drawing.Brushes.Black, Left + Right / 2, Top + 15 + FormatoTitulo.GetHeight(ev.Graphics) + FormatoSubTitulo.GetHeight(ev.Graphics), sf1)
                 End If
             End If
             If Me._CabeceraPagina <> "" Then
@@ -174,7 +193,7 @@ Public Class ClRtb
                 ev.Graphics.DrawRectangle(System.Drawing.Pens.Black, rectangulocabecera)
                 Count += 2
                 Dim FormatoCabecera As New Font("Courier New", 10, System.Drawing.FontStyle.Bold)
-                ev.Graphics.DrawString(Me._CabeceraPagina, FormatoCabecera, System.Drawing.Brushes.Black, ev.MarginBounds.Left - 10, Top + 86)
+                Escribir(ev.Graphics, Me._CabeceraPagina, FormatoCabecera, System.Drawing.Brushes.Black, ev.MarginBounds.Left - 10, Top + 86)
             End If
             Dim fuente As New Font("Verdana", 7, System.Drawing.FontStyle.Regular)
             Dim altofuente As Single = fuente.GetHeight(ev.Graphics)
@@ -185,19 +204,19 @@ Public Class ClRtb
                 Texto = Texto.Replace("#NP#", Format(NumeroPagina))
                 Dim Derecha As New StringFormat
                 Derecha.Alignment = StringAlignment.Far
-                ev.Graphics.DrawString(Texto, fuente, System.Drawing.Brushes.Black, Left + Right, Top + Bottom, Derecha)
+                Escribir(ev.Graphics, Texto, fuente, System.Drawing.Brushes.Black, Left + Right, Top + Bottom, Derecha)
             End If
             If Me._PiePaginaCentro <> "" Then
                 Texto = Me._PiePaginaCentro
                 Texto = Texto.Replace("#NP#", Format(NumeroPagina))
                 Dim Centro As New StringFormat
                 Centro.Alignment = StringAlignment.Center
-                ev.Graphics.DrawString(Texto, fuente, System.Drawing.Brushes.Black, Left + (Right / 2), Top + Bottom, Centro)
+                Escribir(ev.Graphics, Texto, fuente, System.Drawing.Brushes.Black, Left + (Right / 2), Top + Bottom, Centro)
             End If
             If Me._PiePaginaIzquierda <> "" Then
                 Texto = Me._PiePaginaIzquierda
                 Texto = Texto.Replace("#NP#", Format(NumeroPagina))
-                ev.Graphics.DrawString(Texto, fuente, System.Drawing.Brushes.Black, Left, Top + Bottom)
+                Escribir(ev.Graphics, Texto, fuente, System.Drawing.Brushes.Black, Left, Top + Bottom)
             End If
             For i = 1 To 4
                 Dim TextoCabecera As String = ""
@@ -215,7 +234,7 @@ Public Class ClRtb
                     TextoCabecera = TextoCabecera.Replace("#NP#", NumeroPagina.ToString)
                     Dim pX As Single = (Left + Right) - EVROLIN.Dibujo.Convertir.mm_a_SD(36, ev.Graphics, True)
                     Dim pY As Single = Top + 3 + (altofuente * i)
-                    ev.Graphics.DrawString(TextoCabecera, fuente, System.Drawing.Brushes.Black, pX, pY)
+                    Escribir(ev.Graphics, TextoCabecera, fuente, System.Drawing.Brushes.Black, pX, pY)
                 End If
             Next
             Return True

@@ -331,7 +331,18 @@ Partial Public Class Dibujo
     Public Shared Function DibujaTexto(ByRef SD As Drawing.Graphics, ByRef brocha As Drawing.Brush, ByRef fuente As Drawing.Font,
         ByVal texto As String, ByVal X As Single, ByVal Y As Single, Optional ByVal formato As Drawing.StringFormat = Nothing,
         Optional ByRef respIncrementoY As Single = 0) As Boolean
-        SD.DrawString(texto, fuente, brocha, X, Y, formato)
+        ' libgdiplus (Mono) pone el texto en unidades del dispositivo sin atender a PageUnit: en milímetros la posición
+        ' pasa a píxeles, o a puntos en la impresora (PostScript, sin zona visible), donde además el cuerpo sale 96/72 mayor
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso SD.PageUnit = Drawing.GraphicsUnit.Millimeter Then
+            Dim ps As Boolean = SD.VisibleClipBounds.IsEmpty
+            Dim k As Single = If(ps, 72.0F, SD.DpiX) / 25.4F, f As Single = If(ps, 0.75F, 1.0F)
+            Dim estado = SD.Save()
+            SD.ScaleTransform(f, f)
+            SD.DrawString(texto, fuente, brocha, X * k / f, Y * k / f, formato)
+            SD.Restore(estado)
+        Else
+            SD.DrawString(texto, fuente, brocha, X, Y, formato)
+        End If
         ' respIncrementoY receives the font's line height on this surface, so callers can step Y
         ' down to the next line.
         respIncrementoY = fuente.GetHeight(SD)
