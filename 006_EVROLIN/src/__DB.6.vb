@@ -131,6 +131,12 @@ Partial Public Class __DB
                         cnx.Close()
                     End Using
                 Case TiposConexion.MySql
+                    ' MySQL keeps the database in the schema column (its catalog is always "def"), so a
+                    ' database name given as the catalog restriction is moved to the schema one.
+                    If Restricciones IsNot Nothing AndAlso Restricciones.Length > 0 AndAlso Restricciones(0) IsNot Nothing AndAlso Restricciones(0) <> "def" AndAlso (Restricciones.Length = 1 OrElse Restricciones(1) Is Nothing) Then
+                        If Restricciones.Length = 1 Then ReDim Preserve Restricciones(1)
+                        Restricciones(1) = Restricciones(0) : Restricciones(0) = Nothing
+                    End If
                     Using cnx As New MySqlConnection(_db.CnxCadenaCompleta)
                         cnx.Open()
                         Result = cnx.GetSchema(Coleccion, Restricciones)
@@ -176,6 +182,9 @@ Partial Public Class __DB
                     sqlprocesos = sqlprocesos & " WHERE ROUTINE_TYPE='PROCEDURE'"
                     sqlprocesos = sqlprocesos & " ORDER BY ROUTINE_CATALOG,ROUTINE_SCHEMA,ROUTINE_NAME"
                     Return _db.DataTable(sqlprocesos, Nothing, "Table", False)
+                Case TiposConexion.SQLite
+                    ' SQLite has no stored procedures (and no schema collection for them).
+                    Return New DataTable
                 Case Else
                     Return DimeSchema("PROCEDURES", {BaseDatos})
             End Select
@@ -185,7 +194,7 @@ Partial Public Class __DB
             Dim Table_Type As String = Nothing
             Dim Restricciones As String() = {BaseDatos, Nothing, Nothing, Nothing}
             Select Case _db.TipoConexion
-                Case TiposConexion.SQL, TiposConexion.StrWS
+                Case TiposConexion.SQL, TiposConexion.StrWS, TiposConexion.MySql
                     Table_Type = "base table"
                 Case TiposConexion.Oracle
                     Restricciones = {BaseDatos, Nothing}
@@ -540,6 +549,8 @@ Partial Public Class __DB
         '==================================================================================================================
         Public Function IS_BaseDatosActual(Optional ByRef respPropietario As String = "") As String
             Dim sql As String = "SELECT TOP 1 TABLE_CATALOG,TABLE_SCHEMA FROM INFORMATION_SCHEMA.TABLES"
+            ' TOP is SQL Server's: on the other engines the current database is the connection's own.
+            If _db.TipoConexion <> TiposConexion.SQL AndAlso _db.TipoConexion <> TiposConexion.StrWS Then Return Database
             Dim d() As Object
             d = _db.DimeValorCampos(sql)
             If d Is Nothing Then Return ""

@@ -178,6 +178,8 @@ Partial Public Class __DB
     Public Shared Function __DimeTipoConexion(ByVal Tipo As String) As TiposConexion
         If Tipo Is Nothing Then Return TiposConexion.SQL
         Dim x As String = Tipo.ToUpper()
+        ' The program's configuration keeps the type as its number (TipoConexion=5)
+        If IsNumeric(x) Then Return __DimeTipoConexion(CInt(x))
         If x = "OLEDB" Then
             Return TiposConexion.OleDB
         ElseIf x = "ODBC" Then

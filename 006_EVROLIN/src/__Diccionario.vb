@@ -950,6 +950,7 @@ Public Class __Diccionario
                         Dim Tipo As String
                         Select Case db.TipoConexion
                             Case __DB.TiposConexion.Oracle : Tipo = r2("DataType").ToString
+                            Case __DB.TiposConexion.MySql : Tipo = CType(r2("ProviderType"), MySql.Data.MySqlClient.MySqlDbType).ToString.ToLower ' MySQL's schema has no DataTypeName
                             Case Else : Tipo = r2("DataTypeName").ToString
                         End Select
                         Dim longitud As Integer = __DB.__A_Integer(r2("ColumnSize"))

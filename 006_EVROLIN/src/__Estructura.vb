@@ -347,7 +347,7 @@ Public Class __Estructura
                                     ' This is set before the statement runs, so a failed widen
                                     ' also suppresses the "OK tabla" line.
                                     HayCambios = True
-                                    iSql = "ALTER TABLE " & Tabla & " ALTER COLUMN " & DimeAlterColumna(Campos(i))
+                                    iSql = "ALTER TABLE " & Tabla & If(db.TipoConexion = TiposConexion.MySql, " MODIFY ", " ALTER COLUMN ") & DimeAlterColumna(Campos(i))
                                     db.EjecutarSql(iSql, False)
                                     If log IsNot Nothing Then Array_Incrementar(log, "+ Campo modificado " & Tabla & "." & NombreCampo & "     " & iSql)
                                 Catch ex As Exception

@@ -85,8 +85,9 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
         End If
 
         ' Without an interactive session, for example under a service, the error is neither shown
-        ' nor thrown, yet the result is still True.
-        If System.Environment.UserInteractive Then
+        ' nor thrown, yet the result is still True. Mono always reports UserInteractive False, so there
+        ' the window is shown.
+        If System.Environment.UserInteractive OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
             Dim winError As New MITEVEX.FUtilError(ex, informacionAdicional)
             winError.ShowDialog()
         End If
@@ -175,7 +176,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
         ' False.
         If lanzarExcepcion Then Throw ex
 
-        If System.Environment.UserInteractive Then
+        If System.Environment.UserInteractive OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
             Return DarAlerta(Nothing, "Error", ex.Message, ex.ToString, __Imagenes.__DimeImage(__Imagenes.ClavesSvgStr.Error_, "{Images}", Nothing, Nothing))
         End If
     End Function

@@ -829,7 +829,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 LInfo.Text = registrosProcesados
                 LInfo.Refresh()
             End If
-            If nRegistros = 0 OrElse nReg > nRegistros Then
+            If nRegistros = 0 OrElse nReg >= nRegistros Then
                 '<<<         NO EXISTE DESTINO O HAY MAS REGISTROS EN ORIGEN QUE EN DESTINO          >>>
                 dbOrigen.CopiarRegistro(dbDestino, tablaOrigen, tablaDestino, drOR, False)
             Else
@@ -860,11 +860,13 @@ Public Class __DB : Inherits EVROLIN.__DB
                             End If
                             Exit Do
                         Case 1
-                            '=>= ORIGEN MAYOR QUE DESTINO
+                            '=>= ORIGEN MENOR QUE DESTINO (falta en destino)
                             dbOrigen.CopiarRegistro(dbDestino, tablaOrigen, tablaDestino, drOR, False)
+                            ' La línea de destino sigue pendiente para el siguiente registro de origen
+                            nReg = nReg - 1
                             Exit Do
                         Case 2
-                            '=>= DESTINO MAYOR QUE ORIGEN
+                            '=>= DESTINO MENOR QUE ORIGEN (sobra en destino)
                             Select Case OperacionDatosExistentes
                                 Case OperacionesSincronizarDatosExistentes.Borrar
                                     Dim Condi As String = __SQL.__DimeCondicion(tCampoClave, dr, " IS ")
@@ -873,7 +875,13 @@ Public Class __DB : Inherits EVROLIN.__DB
                                 Case OperacionesSincronizarDatosExistentes.Copiar
                                     dbDestino.CopiarRegistro(dbOrigen, tablaDestino, tablaOrigen, dr, False)
                             End Select
-                            Exit Do
+                            ' El mismo registro de origen se compara con la siguiente línea de destino
+                            nReg = nReg + 1
+                            If nReg >= nRegistros Then
+                                dbOrigen.CopiarRegistro(dbDestino, tablaOrigen, tablaDestino, drOR, False)
+                                Exit Do
+                            End If
+                            dr = dt.Rows(nReg)
                     End Select
                 Loop
                 'Lleva a la siguiente linea de destino
@@ -1035,6 +1043,14 @@ Public Class __DB : Inherits EVROLIN.__DB
                         nfilas = LV_Rellenar(LV, DrMySql, DT_Schema, propColumnas, omitirEncabezamientos, numeroFilas, ultimaColumnaEnTag)
                         DrMySql.Close()
                         CnxMySql.Close()
+                    End Using
+                Case TiposConexion.SQLite
+                    Using CnxSQLite As New SQLiteConnection(CnxCadenaCompleta)
+                        CnxSQLite.Open()
+                        Dim DrSQLite As IDataReader = __DimeDataReader(instruccionSql, CnxSQLite, CommandBehavior.Default, CnxTimeOut_s)
+                        nfilas = LV_Rellenar(LV, DrSQLite, DT_Schema, propColumnas, omitirEncabezamientos, numeroFilas, ultimaColumnaEnTag)
+                        DrSQLite.Close()
+                        CnxSQLite.Close()
                     End Using
                 Case TiposConexion.StrWS
                     Dim dtStrWS As DataTable = DataTable(instruccionSql)

@@ -46,7 +46,8 @@ Imports TallaVik
             If BBDD_Nombre = "" Then
                 Return TablaLinksGrupos
             Else
-                Return BBDD_Nombre & "." & BBDD_Propietario & "." & TablaLinksGrupos
+                ' Sin propietario, X..Tabla sólo vale en SQL Server; los demás motores quieren X.Tabla
+                Return BBDD_Nombre & "." & If(BBDD_Propietario = "" AndAlso _Db.TipoConexion <> __DB.TiposConexion.SQL, "", BBDD_Propietario & ".") & TablaLinksGrupos
             End If
         End Get
     End Property
@@ -57,7 +58,8 @@ Imports TallaVik
             If BBDD_Nombre = "" Then
                 Return TablaLinksDetalle
             Else
-                Return BBDD_Nombre & "." & BBDD_Propietario & "." & TablaLinksDetalle
+                ' Sin propietario, X..Tabla sólo vale en SQL Server; los demás motores quieren X.Tabla
+                Return BBDD_Nombre & "." & If(BBDD_Propietario = "" AndAlso _Db.TipoConexion <> __DB.TiposConexion.SQL, "", BBDD_Propietario & ".") & TablaLinksDetalle
             End If
         End Get
     End Property
@@ -198,7 +200,7 @@ Imports TallaVik
         End If
 
         ' Other connection types also take the connected database name, but the owner may stay
-        ' empty. Example: "X" and "" give "X..G_LinksGrupos".
+        ' empty. Example: "X" and "" give "X.G_LinksGrupos" ("X..G_LinksGrupos" only on SQL Server).
         If NombreBBDD = "" Then
             NombreBBDD = _Db.Info.Database
             BBDD_Nombre = NombreBBDD
