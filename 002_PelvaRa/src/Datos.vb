@@ -39,8 +39,11 @@ Public Class Datos
                             MsgBox("Tipo incorrecto")
                             Return False
                     End Select
+                    ' MySQL/MariaDB: el catálogo es siempre def, la base es TABLE_SCHEMA (sin propietario) y
+                    ' INFORMATION_SCHEMA lista todas las bases: sólo la conectada, como en SQL Server
+                    If StrDB.TipoConexion = MITEVEX.__DB.TiposConexion.MySql Then Campos = Campos.Replace("TABLE_CATALOG,TABLE_SCHEMA", "TABLE_SCHEMA,''") : From &= " WHERE TABLE_SCHEMA=DATABASE()"
                     Sql = "SELECT " & Campos & " FROM " & From
-                    If Where <> "" Then Sql &= " WHERE TABLE_TYPE='" & Where & "'"
+                    If Where <> "" Then Sql &= If(From.Contains(" WHERE "), " AND", " WHERE") & " TABLE_TYPE='" & Where & "'"
                     Sql &= " ORDER BY TABLE_CATALOG,TABLE_SCHEMA,TABLE_NAME"
                     DT = StrDB.DataTable(Sql)
                     ' An empty schema result counts as success, and no message is shown.
@@ -69,12 +72,12 @@ Public Class Datos
                             Case "DTPROPERTIES", "SYSDIAGRAMS"
                                 Continue For
                         End Select
-                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "BASE", s0)
-                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "PROPIETARIO", s1)
-                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, CampoTabla, s2)
+                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "BASE", s0, True)
+                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "PROPIETARIO", s1, True)
+                        Sql = StrDB.SQL.ColocarCampoINSERT(Sql, CampoTabla, s2, True)
                         ' Column 3, VIEW_DEFINITION, exists only in the view query, so it is
                         ' read only for views.
-                        If Tipo_TV = "V" Then Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "I_SQL", DR.Item(3).ToString)
+                        If Tipo_TV = "V" Then Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "I_SQL", DR.Item(3).ToString, True)
                         If StrDB.EjecutarSql(Sql) > 0 Then
                             Insertados += 1
                             ' Columns are loaded only for tables whose row was inserted. The
@@ -111,14 +114,16 @@ Public Class Datos
                         Case "*" : 'vacio
                         Case Else : SQL = """" & Base & """." & SQL
                     End Select
+                    ' Sin propietario ("*", MySQL/MariaDB) basta el nombre de la tabla
+                    If Propietario = "*" Then SQL = Tabla
                     SQL = "SELECT * FROM " & SQL
                     Dim DTE As DataTable = StrDB.DimeSchemaTable(SQL)
                     For Each DRE As DataRow In DTE.Rows
                         SQL = "INSERT INTO ZA_COLUMNAS () VALUES ()"
-                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "BASE", Base)
-                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "PROPIETARIO", Propietario)
-                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "TABLA", Tabla)
-                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "CAMPO", DRE.Item("ColumnName").ToString)
+                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "BASE", Base, True)
+                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "PROPIETARIO", Propietario, True)
+                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "TABLA", Tabla, True)
+                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "CAMPO", DRE.Item("ColumnName").ToString, True)
                         SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "ORDEN", DRE.Item("ColumnOrdinal").ToString, False)
                         ' Turns the schema flag into "1" or "0". CBool("True") is True,
                         ' CInt(True) is -1 in VB, Math.Abs gives 1, and Format gives "1".
@@ -140,7 +145,9 @@ Public Class Datos
                                 End Try
                         End Select
                         SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "ADMITE_NULOS", Format(Math.Abs(CInt(CBool(DRE.Item("AllowDBNull").ToString))), ""), False)
-                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "TIPO", DRE.Item("DataTypeName").ToString)
+                        ' El esquema de MySQL no tiene DataTypeName: el tipo del proveedor (como en EVROLIN.__Diccionario) con su nombre SQL
+                        Dim TipoDato As String = If(DRE.Table.Columns.Contains("DataTypeName"), DRE.Item("DataTypeName").ToString, CType(DRE.Item("ProviderType"), MySql.Data.MySqlClient.MySqlDbType).ToString.ToLower.Replace("newdecimal", "decimal").Replace("int16", "smallint").Replace("int32", "int").Replace("int64", "bigint"))
+                        SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "TIPO", TipoDato, True)
                         SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "LONGITUD", DRE.Item("ColumnSize").ToString, False)
                         SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "PRECIS", DRE.Item("NumericPrecision").ToString, False)
                         SQL = StrDB.SQL.ColocarCampoINSERT(SQL, "ESCALA", DRE.Item("NumericScale").ToString, False)
@@ -349,7 +356,7 @@ Public Class Datos
                         Dim Campos = DimeCamposClave(StrDB, Base_Dic, Propietario, Tabla)
                         ' The table is registered before its columns are read, so it exists in
                         ' Est even if it has no columns.
-                        Dim Tv = Est.IncrementarTablas(P_Base, Propietario, Tabla, Campos, "", Log)
+                        Dim Tv = Est.IncrementarTablas(P_Base, If(Propietario = "*", "", Propietario), Tabla, Campos, "", Log)
                         SQL = "SELECT * FROM ZA_COLUMNAS WHERE BASE=" & StrDB.SQL.PonComillas(Base_Dic)
                         SQL &= "  AND PROPIETARIO=" & StrDB.SQL.PonComillas(Propietario)
                         SQL &= " AND TABLA=" & StrDB.SQL.PonComillas(Tabla_schema)
@@ -392,6 +399,7 @@ Public Class Datos
                                 Case "*" : P_Base = Base
                             End Select
                             Dim P_Propietario = DR.Item("PROPIETARIO").ToString
+                            If P_Propietario = "*" Then P_Propietario = ""
                             Dim P_Vista = DR.Item("VISTA").ToString
                             Dim SqlV = DR.Item("I_SQL").ToString
                             Dim Descripcion = DR.Item("DESCRIPCION").ToString
