@@ -84,7 +84,7 @@ Public Class CMaterial
         Hormigon_Pretensado = HormigonPretensado
         mt_HormigonPretensado = HormigonPretensado
         AceroPasivo = ArmaduraPasiva
-        Acero_pasivo = ArmaduraPasiva
+        Acero_pasivo = HormigonArmado
         A_Pasiva = ArmaduraPasiva
         Armadura_Pasiva = ArmaduraPasiva
         AceroActivo = ArmaduraActiva

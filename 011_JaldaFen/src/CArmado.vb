@@ -82,6 +82,12 @@ Public Class CArmado
         End Get
     End Property
 
+    ''' <summary>
+    ''' Barra nula en el origen: la que crea el serializador XML.
+    ''' </summary>
+    Public Sub New()
+        Me.New(0, 0, 0)
+    End Sub
     Public Sub New(ByVal Coord_uc As Double, ByVal Coord_vc As Double, ByVal Area_cm2 As Double, Optional ByVal sistema As __Sistema2D = Nothing)
         AsignarCoordenadas(Coord_uc, Coord_vc, Area_cm2, sistema)
     End Sub

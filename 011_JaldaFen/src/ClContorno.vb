@@ -47,6 +47,12 @@ Public Class ClContorno
         End Set
     End Property
     ''' <summary>
+    ''' Contorno en metros: el que crea el serializador XML.
+    ''' </summary>
+    Public Sub New()
+        Me.New("m")
+    End Sub
+    ''' <summary>
     ''' Puede ser necesario un parámetro de instancia UdLongitud_ situado más o menos como está centro en Versiones
     ''' </summary>
     ''' <param name="UdLongitud_"></param>
@@ -95,9 +101,9 @@ Public Class ClContorno
         End Set
     End Property
 
-    Public Property Material As CMaterial
+    <Xml.Serialization.XmlIgnore> Public Property Material As CMaterial
 
-    Public Property MaterialDescontar As CMaterial
+    <Xml.Serialization.XmlIgnore> Public Property MaterialDescontar As CMaterial
 
     Private _Area As Double
     Private _IX As Double

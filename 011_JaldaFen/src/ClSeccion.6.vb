@@ -381,7 +381,7 @@ Partial Public Class ClSeccion
                 Case CMaterial.Normativas.ACI318
                     Return MateC.HormigonAci.CurvaturaUltima(ProfFN_m, Canto_m, CantoUtil_m, ProfMin_m, ProfMax_m, esu)
                 Case Else
-                    Return MateC.Hormigon.CurvaturaUltima(ProfFN_m, Canto_m, CantoUtil_m, ProfMin_m, ProfMax_m, esu,
+                    Return MateC.Hormigon.CurvaturaUltima(ProfFN_m, Canto_m, CantoUtil_m, ProfMin_m, ProfMax_m, MateC.Hormigon.ecu, MateC.Hormigon.eco, esu,
                                                           DefLimiteTraccionHormigon, DefPresolicitacionFibraSup, DefPresolicitacionFibraInf)
             End Select
         Catch ex As Exception

@@ -184,11 +184,18 @@ End Class
 ''' Wraps a 1-based Collection of bars. Numeric indexes start at 1, and a string key must be unique
 ''' or Add throws.
 ''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(CArmado))>
 Public Class ColArmado
     Implements System.Collections.IEnumerable
 
     '--- VARIABLES PRIVADAS ------------------------------------------------------------------------------
     Private mCol As Collection
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML de las secciones).
+    ''' </summary>
+    Public Sub Add(ByVal Elemento As Object)
+        mCol.Add(Elemento)
+    End Sub
 
 
     Public Sub Add(ByVal Armado As CArmado, _
@@ -357,12 +364,19 @@ Public Class ColArmado
     End Function
 End Class
 
+<System.Xml.Serialization.XmlInclude(GetType(ClCarga))>
 Public Class ColCargas
     Implements System.Collections.IEnumerable
 
 
     '--- VARIABLES PRIVADAS ------------------------------------------------------------------------------
     Private mCol As Collection
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML de las secciones).
+    ''' </summary>
+    Public Sub Add(ByVal Elemento As Object)
+        mCol.Add(Elemento)
+    End Sub
 
     '--- MÉTODOS -----------------------------------------------------------------------------------------
     'Añade una carga a la colección
@@ -550,12 +564,19 @@ Public Class ColCargas
 
 End Class
 
+<System.Xml.Serialization.XmlInclude(GetType(ClContorno))>
 Public Class ColContornos
     Implements System.Collections.IEnumerable
 
 
     '--- VARIABLES PRIVADAS ------------------------------------------------------------------------------
     Private mCol As Collection
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML de las secciones).
+    ''' </summary>
+    Public Sub Add(ByVal Elemento As Object)
+        mCol.Add(Elemento)
+    End Sub
 
 
     Public Sub Add(ByRef Contorno As ClContorno)
@@ -694,11 +715,11 @@ Public Class ColContornos
                     ' beyond the outline vertices.
                     If TenerEnCuentaArmado Then
                         For ContVert = 1 To .Armadura_Numero
-                            With .Item(ContVert)
-                                If .Coordenadas.Item(1) > Xmax Then Xmax = .Coordenadas.U
-                                If .Coordenadas.Item(1) < Xmin Then Xmin = .Coordenadas.U
-                                If .Coordenadas.Item(2) > Ymax Then Ymax = .Coordenadas.V
-                                If .Coordenadas.Item(2) < Ymin Then Ymin = .Coordenadas.V
+                            With .Armaduras(ContVert)
+                                If .U > Xmax Then Xmax = .U
+                                If .U < Xmin Then Xmin = .U
+                                If .V > Ymax Then Ymax = .V
+                                If .V < Ymin Then Ymin = .V
                             End With
                         Next
                     End If

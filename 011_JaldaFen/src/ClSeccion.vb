@@ -44,7 +44,7 @@ Partial Public Class ClSeccion
     ''' el área centrada. 
     ''' </summary>
     ''' <remarks></remarks>
-    Public Property Material As CMaterial
+    <Xml.Serialization.XmlIgnore> Public Property Material As CMaterial
 
     ''' <summary>
     ''' Indica si debe calcularse el armado. Inicialmente no será así si el material es hormigon. 

@@ -4,9 +4,16 @@ Imports System.Windows.Forms
 ''' Ordered collection of load increments on top of a VB Collection, so positions run from 1 to
 ''' Count.
 ''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(ClIncrementoCarga))>
 Public Class ColIncrementosCarga
 	Implements IEnumerable
 	Private mCol As Collection
+	''' <summary>
+	''' Forma que pide el serializador XML (Exportar XML de las secciones).
+	''' </summary>
+	Public Sub Add(ByVal Elemento As Object)
+	    mCol.Add(Elemento)
+	End Sub
 
 	''' <summary>
 	''' A Clave already in the collection makes Collection.Add throw, and this method does not catch

@@ -3,6 +3,7 @@ Imports JaldaFen.ClSeccion
 Imports TallaVik.Extensiones
 Imports EVROLIN.Datos
 
+<System.Xml.Serialization.XmlInclude(GetType(ClSeccion))>
 Public Class ColSecciones
     Implements System.Collections.IEnumerable
     Dim mCol As New Collection
@@ -231,6 +232,13 @@ Public Class ColSecciones
     ''' Adds the section as it is, without copying the collection units to it.
     ''' </summary>
     Public Sub Add(ByRef Seccion As ClSeccion)
+        mCol.Add(Seccion)
+    End Sub
+
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML) en una colección enumerable.
+    ''' </summary>
+    Public Sub Add(ByVal Seccion As Object)
         mCol.Add(Seccion)
     End Sub
 

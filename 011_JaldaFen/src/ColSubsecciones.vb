@@ -4,9 +4,16 @@ Imports MITEVEX
 ''' Wraps a Visual Basic Collection of ClSubseccion. Indices are 1-based, keys must be unique, and a
 ''' missing index or key throws.
 ''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(ClSubseccion))>
 Public Class ColSubsecciones
     Implements System.Collections.IEnumerable
     Private mCol As Collection
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML de las secciones).
+    ''' </summary>
+    Public Sub Add(ByVal Elemento As Object)
+        mCol.Add(Elemento)
+    End Sub
     ''' <summary>
     ''' Before and After are handed to Collection.Add as positions, and only one of them may be
     ''' given.

@@ -4,9 +4,16 @@ Imports MITEVEX
 ''' Ordered list of section vertices in a 1-based Visual Basic Collection. Bounds and vertex
 ''' creation go through the members below.
 ''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(__Vertice))>
 Public Class ColVertices
     Implements System.Collections.IEnumerable
     Private mCol As Collection
+    ''' <summary>
+    ''' Forma que pide el serializador XML (Exportar XML de las secciones).
+    ''' </summary>
+    Public Sub Add(ByVal Elemento As Object)
+        mCol.Add(Elemento)
+    End Sub
     Public Sub Add(ByVal Vertice As __Vertice, Optional ByVal Clave As String = Nothing, Optional ByVal Before As __Vertice = Nothing, Optional ByVal After As __Vertice = Nothing)
         mCol.Add(Vertice, Clave, Before, After)
     End Sub

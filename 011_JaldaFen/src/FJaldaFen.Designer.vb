@@ -330,7 +330,7 @@ Partial Class FJaldaFen
         Me.StrPanel2.RellenarFondo = True
         Me.StrPanel2.Size = New System.Drawing.Size(712, 44)
         Me.StrPanel2.TabIndex = 2
-        Me.StrPanel2.Text = Nothing
+        Me.StrPanel2.Text = ""
         '
         'PanelInf
         '

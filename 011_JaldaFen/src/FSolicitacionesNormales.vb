@@ -187,17 +187,16 @@ Partial Public Class FSolicitacionesNormales
 
 
     ''' <summary>
-    ''' Both arrays hold Nothing until they are allocated, and each one is sized separately. Code
-    ''' that reads _Presol_Curvatura and _Presol_EpsG with a shared index depends on both having
-    ''' been allocated with at least that many elements.
+    ''' Both arrays start with two zero elements (no preload), the size CalcularPresolicitacion
+    ''' gives them, so a calculation before the first preload reads zeros.
     ''' </summary>
-    Private _Presol_Curvatura() As Double
+    Private _Presol_Curvatura(1) As Double
     ''' <summary>
     ''' This Integer starts at 0 until it is set, and 0 is also a valid array index. A value of 0
     ''' therefore does not show on its own whether the field has been assigned.
     ''' </summary>
     Private _Presol_SubseccionAfectada As Integer
-    Private _Presol_EpsG() As Double
+    Private _Presol_EpsG(1) As Double
 
 
 End Class

@@ -15,6 +15,10 @@ Public Class __Sistema2D
     Public Property Y_Origen As Double
     Public Property giroGrados As Double
 
+    ''' <summary>Sistema en el origen, sin giro: el que crea el serializador XML.</summary>
+    Public Sub New()
+    End Sub
+
     Public Sub New(X_Origen_ As Double, Y_Origen_ As Double, giroGrados_ As Double)
         X_Origen = X_Origen_
         Y_Origen = Y_Origen_

@@ -108,6 +108,12 @@ Public Class __Vertice
         Return c
     End Function
     ''' <summary>
+    ''' Vértice en el origen: el que crea el serializador XML.
+    ''' </summary>
+    Public Sub New()
+        Me.New(0, 0, 0)
+    End Sub
+    ''' <summary>
     ''' The order matters: coordinates are set first, then the raw bar count.
     ''' </summary>
     Public Sub New(uc_ As Double, vc_ As Double, radio_ As Double, Optional sistema As __Sistema2D = Nothing, Optional numeroRedondosArmadoPerimetral_ As Integer = 0)

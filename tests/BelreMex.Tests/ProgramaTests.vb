@@ -1,0 +1,78 @@
+Imports System.Globalization
+Imports System.Threading
+Imports System.Windows.Forms
+
+' Jobs 1, 2 y 8 del programa de materiales: la lista (alta, baja y renumeración), el archivo .material
+' exportado y vuelto a leer, y la conversión de un valor entre unidades (FPreguntarValor).
+Public Class ProgramaTests
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        MITEVEX.Util.lanzarExcepcion = True
+    End Sub
+
+    Private Shared Function Lista() As ColMateriales
+        Dim Col As New ColMateriales
+        For Each Tipo In {CMaterial.TipoMaterial.HormigonArmado, CMaterial.TipoMaterial.ArmaduraPasiva, CMaterial.TipoMaterial.Acero}
+            Dim M As New CMaterial(Tipo, "kN", "m", CMaterial.Normativas.Ehe08)
+            M.Nombre = Tipo.ToString
+            Col.Add(M)
+        Next
+        Return Col
+    End Function
+
+    <Fact>
+    Public Sub ListaDeMateriales_BorrarYRenumerar()
+        Dim Col As ColMateriales = Lista()
+        Assert.True(Col.Remove(2))
+        Col.ReasignarOrden()
+        Assert.Equal(2, Col.Count)
+        Assert.Equal("Acero", Col.Item(2).Nombre)
+        Assert.Equal(2, Col.Item(2).Orden)
+    End Sub
+
+    <Fact>
+    Public Sub ArchivoMaterial_ExportarEImportar()
+        Dim Archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".material")
+        Try
+            IO.File.WriteAllText(Archivo, Lista().TextoGrabarMateriales(22, False))
+            Dim L As New ColMateriales
+            Dim RespError As String = ""
+            Assert.True(L.LeerArchivo(Archivo, RespError), RespError)
+            Assert.Equal(3, L.Count)
+            Assert.Equal(CMaterial.TipoMaterial.Acero, L.Item(3).Tipo)
+            Assert.Equal("kN", L.UdFuerza)
+            ' Un archivo que no existe se informa en RespError
+            Assert.False(L.LeerArchivo(Archivo & ".no", RespError))
+            Assert.NotEqual("", RespError)
+        Finally
+            IO.File.Delete(Archivo)
+        End Try
+    End Sub
+
+    ' Job 6: material genérico dado en las unidades de la biblioteca (kN, m), guardado en N/mm² y kg/m³,
+    ' con su resistencia de cálculo fc/γ.
+    <Fact>
+    Public Sub MaterialGenerico_EnUnidadesDeLaBiblioteca()
+        Dim Col As New ColMateriales
+        Dim M As CMaterial = Col.Add(CMaterial.TipoMaterial.Otro, "kN", "m", "Madera", CMaterial.Normativas.SinDefinir, False,
+                                     11000000.0, 5, 0.3, 0.000005, 0, Drawing.Color.Brown, True, True, True, 20000, 18000, 1.3, 1)
+        Assert.Equal(11000.0, M.E_Nmm2, 6)
+        Assert.Equal(5 / 9.80665 * 1000, M.Ro_kgm3, 3)
+        Assert.Equal(20.0, M.FC_Nmm2, 6)
+        Assert.Equal(20 / 1.3, M.FC_Min_Nmm2, 6)
+        Assert.Equal(1, Col.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PreguntarValor_ConvierteDeKgcm2ANmm2()
+        Using F As New FPreguntarValor With {.z_ValorInicial = 25, .z_UdFinal = "N/mm²", .z_UdInicial = "kg/cm²", .ShowInTaskbar = False}
+            F.Show()
+            Dim TValor As Control = F.Controls.Find("TValor", True)(0)
+            ' 25 N/mm² se muestran en kg/cm²
+            Assert.Equal(254.9, CDbl(TValor.Text), 1)
+            TValor.Text = "300"
+            Assert.Equal(29.42, CDbl(F.Controls.Find("LValor", True)(0).Text), 2)
+        End Using
+    End Sub
+End Class
