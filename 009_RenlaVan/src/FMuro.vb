@@ -246,6 +246,8 @@ Partial Public Class FMuro
             ' One form is filled and read back for every check point and is never shown. Inside
             ' each pass the inputs must be set before its result controls are read.
             Dim Zapata1 As FZapatas = New FZapatas
+            ' Sin mostrarla no hay Load: material, densidad y coeficientes por defecto aquí.
+            Zapata1.FZapatas_Load(Zapata1, EventArgs.Empty)
 
 
             For i As Integer = 0 To 2

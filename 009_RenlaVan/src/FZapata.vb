@@ -95,8 +95,8 @@ Partial Public Class FZapata
     ''' </summary>
     Private _RellenandoAcciones As Boolean
     ''' <summary>
-    ''' Starts as Nothing until assigned.
+    ''' Corrige la coma decimal en las cajas de la ventana (Load).
     ''' </summary>
-    Private _Eventos As MITEVEX.Form.__Eventos
+    Private _Eventos As New MITEVEX.Form.__Eventos
 
 End Class

@@ -486,7 +486,7 @@ Partial Public Class FZapatas
 
         End Try
     End Sub
-    Private Sub FZapatas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Friend Sub FZapatas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             SepararCargasPermanenteVariableMenuItem.Checked = False
             ' The material is created before the text fields are filled. Filling T_Fi and t_kah

@@ -412,7 +412,11 @@ Partial Public Class EHE08
                 Datos += vbCrLf + "- CoefArmadoMay=" + CoefArmadoMay.ToString
                 Datos += vbCrLf + "- CoefArmadoMayS=" + CoefArmadoMayS.ToString
 
+                ' El material va en el bloque que ArchivoLeer pasa a Leer_EHE_HA: hormigón y acero pasivo.
+                Datos += vbCrLf + "<EHE_08.MATERIAL>"
                 Datos += vbCrLf + _EHE_Mat.Hormigon.Grabar
+                Datos += vbCrLf + _EHE_Mat.AceroPasivo.Grabar
+                Datos += vbCrLf + "</EHE_08.MATERIAL>"
 
                 Datos += vbCrLf + "</EHE_08.ZAPATAS>"
 

@@ -1,0 +1,151 @@
+Imports BelreMex.EHE08
+
+''' <summary>
+''' Calculadoras de secciones de la ventana principal: cortante EHE-08 y apoyo simple, cortante ACI 318,
+''' fisuración, punzonamiento, torsión (tras la comprobación de activación), solapes y anclajes, y Ka.
+''' Cada una se abre (Show, no modal) con valores hechos a propósito y se compara con la fórmula a mano.
+''' </summary>
+Public Class CalculadorasTests
+
+    Public Sub New()
+        FijarCultura()
+        ' Lo que hace FMain al cargar: los diámetros de barra disponibles.
+        ModFunciones.LeerConfiguracion()
+    End Sub
+
+    <Fact>
+    Public Sub Cortante_CalculaCortanteSinVentana_CercosYTraccionSegunArt44()
+        ' b 0,30 m, d 0,50 m, Vrd 200 kN, As 10 cm², cercos Ø8 de 2 ramas, θ 45°, α 90°.
+        Using C As New CerradorDialogos, F As New FCortante With {.EHE_Mat = MaterialHA(), .z_DiametroCerco_mm = 8}
+            Dim Sep, Vsu, IncT As Double
+            F.CalculaCortante(0.3, 0.5, True, 200, 0, 10, False, Sep, Vsu, IncT)
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Xi = 1 + Math.Sqrt(200 / 500.0)
+            Dim Vcu = 0.15 / 1.5 * 1000 * Xi * (100 * 25 * 10 / 1500.0) ^ (1 / 3) * 0.15
+            Dim Fyad = Math.Min(CType(F.EHE_Mat.AceroPasivo, Acero).fyk_Nmm2 / 1.15, 400)
+            Dim AAlfa = (200 - Vcu) / (0.9 * 0.5) / (Fyad / 10)  ' cm²/m
+            Dim SHand = Math.PI / 4 * 0.8 ^ 2 * 2 * 100 / AAlfa ' cm
+            Assert.Equal(SHand, Sep, 1)
+            Assert.Equal(200 - Vcu, Vsu, 0)
+            Assert.Equal(200 - (200 - Vcu) / 2, IncT, 0)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ApoyoSimple_TraccionAnclada()
+        Using C As New CerradorDialogos, F As New FApoyos
+            F.Show()
+            F.TVd_kN.Text = "100" : F.TVs_kN.Text = "40" : F.TTetaGrados.Text = "45" : F.TAlfaGrados.Text = "90"
+            F.BCalcular.PerformClick()
+            Dim Fyd = CType(F.z_MaterialArmadura.AceroPasivo, Acero).fyk_Nmm2 / 1.15
+            Assert.Equal(100 - 40 / 2.0, Num(F.LIncT.Text), 2)
+            Assert.Equal(Math.Min(80 / Fyd * 10, 100 / 2 / Fyd * 10), Num(F.LAs.Text), 2)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CortanteAci_VcVsYCercos()
+        Using C As New CerradorDialogos, F As New FCortanteAci
+            F.Show()
+            F.TVu_kN.Text = "300" : F.Tbw_m.Text = "0.3" : F.Td_m.Text = "0.5"
+            F.BCalcular.PerformClick()
+            Dim Fc = F.z_Material.HormigonAci.fc_Nmm2
+            Dim Fy = CType(F.z_Material.AceroPasivo, Acero).fyk_Nmm2
+            Dim Vc = 0.17 * Math.Sqrt(Fc) * 0.3 * 0.5 * 1000
+            Dim Vs = 300 / 0.75 - Vc
+            Assert.Equal(Vc, Num(F.LVc.Text), 1)
+            Assert.Equal(Vs, Num(F.LVs.Text), 1)
+            Assert.Equal(Vs * 1000 / Fy / 0.5 / 100, Num(F.LAsv.Text), 2)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Fisuracion_AberturaWkSegunArt49()
+        Using C As New CerradorDialogos, F As New FFisuracion
+            F.Show()
+            F.o_esf_0.Checked = True
+            F.t_ancho.Text = "0.3" : F.t_canto.Text = "0.5" : F.t_As.Text = "8.04" : F.t_rec.Text = "30"
+            F.CoDiametroT.Text = "16" : F.t_s.Text = "6" : F.T_Mk.Text = "80" : F.T_Nk.Text = "0"
+            F.ChIndirectas.Checked = False : F.ChLargaDuracion.Checked = False
+            F.BCalcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Ac = (3 + 7.5 * 1.6) * 30
+            Dim Sm = 2 * 3 + 0.2 * 6 + 0.4 * 0.125 * 1.6 * Ac / 8.04
+            Dim Mfis = 1.1 * 0.3 * 25 ^ (2 / 3) * 1000 * (0.3 * 0.5 ^ 3 / 12) / 0.25
+            Dim Z = (50 - 3 - 1.6) / 100
+            Dim SigS = 80 / 0.8 / Z / 0.000804 / 1000, SigSr = Mfis / 0.8 / Z / 0.000804 / 1000
+            Dim Esm = SigS / 200000 * (1 - (SigSr / SigS) ^ 2)
+            Assert.Equal(Ac, Num(F.LAcEficaz.Text), 2)
+            Assert.Equal(Sm, Num(F.LSm.Text), 2)
+            Assert.Equal(Mfis, Num(F.LMfis.Text), 1)
+            Assert.Equal(1.3 * Sm * Esm * 10, Num(F.LWk.Text), 3)
+            Assert.StartsWith("CUMPLE", F.LResultado.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Punzonamiento_PilarInterior()
+        Using C As New CerradorDialogos, F As New FPunzonamiento
+            F.Show()
+            F.t_a.Text = "0.3" : F.t_b.Text = "0.3" : F.t_d.Text = "0.25" : F.t_Fsd.Text = "300" : F.t_Cuantia.Text = "5"
+            F.BCalcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim U1 = 1.2 + 4 * Math.PI * 0.25
+            Dim Xi = 1 + Math.Sqrt(200 / 250.0)
+            Dim Trd = Math.Min(0.18 / 1.5 * Xi * (100 * 0.005 * 25) ^ (1 / 3), 0.075 / 1.5 * Xi ^ 1.5 * 5)
+            Dim Tsd = 300 * 1.15 * 1000 / (U1 * 1000) / 250
+            Assert.Equal(U1, Num(F.LU1.Text), 3)
+            Assert.Equal(Trd, Num(F.LTrd.Text), 3)
+            Assert.Equal(Tsd, Num(F.LTsd.Text), 3)
+            Assert.StartsWith("CUMPLE", F.LResultado.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' La torsión está bloqueada en DEMO (FTorsion no calcula): la prueba empieza tras la comprobación,
+    ''' en EHE08.ELU.Torsion y el K del axil que usa.
+    ''' </summary>
+    <Fact>
+    Public Sub Torsion_EspesorEficazYK()
+        Assert.Equal(0.12 / 1.4, EHE08.ELU.Torsion.EspesorEficaz_he_m(0.12, 1.4, 0.03, False, 0), 6)
+        Assert.Equal(0.1, EHE08.ELU.Torsion.EspesorEficaz_he_m(0.12, 1.4, 0.05, False, 0), 6)
+        Assert.Equal(0.05, EHE08.ELU.Torsion.EspesorEficaz_he_m(0.12, 1.4, 0.03, True, 0.05), 6)
+        Dim Sigma As Double
+        ' Nd 300 kN en 0,15 m²: σ'cd = 2 N/mm² ≤ 0,25·fcd → K = 1 + σ'cd/fcd
+        Assert.Equal(1 + 2 / (25 / 1.5), EHE08.ELU.Cortante.Calcula_K(300, 0, MaterialHA(), TiposSituacion.Persistente, 0.15, Sigma), 6)
+        Assert.Equal(2, Sigma, 6)
+    End Sub
+
+    <Fact>
+    Public Sub Anclajes_LongitudBasicaYSolape()
+        Using C As New CerradorDialogos, F As New FSolapesAnclajes
+            F.Show()
+            F.o_pos_0.Checked = True : F.o_esf_0.Checked = True : F.o_d_0.Checked = True : F.o_pp_3.Checked = True
+            F.CoDiametro.Text = "16"
+            ' HA-25 con el acero de fyk 420 del material por defecto: m = 15, Ø 1,6 cm
+            Dim Fyk = CType(F.EHE_Mat.AceroPasivo, Acero).fyk_Nmm2
+            Dim Lb = Math.Max(15 * 1.6 ^ 2, Fyk / 20 * 1.6)
+            Assert.Equal(Lb, Num(F.P_L.Text), 2)
+            Assert.Equal(1.8 * Lb, Num(F.P_Solape.Text), 2)
+            F.o_pos_1.Checked = True
+            Assert.Equal(Math.Max(1.4 * 15 * 1.6 ^ 2, Fyk / 14 * 1.6), Num(F.P_L.Text), 2)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ka_EmpujeActivo()
+        Using C As New CerradorDialogos, F As New FKa
+            F.Show()
+            F.t_beta.Text = "0" : F.t_fi.Text = "30"
+            Assert.Equal(1 / 3, F.Ka, 4)
+            F.t_beta.Text = "10"
+            Dim Fi = Math.PI / 6, Be = Math.PI / 18
+            Dim KaH = (Math.Cos(Fi) / (1 + Math.Sqrt(Math.Sin(Fi) * Math.Sin(Fi - Be) / Math.Cos(Be)))) ^ 2
+            Assert.Equal(KaH, F.Ka, 4)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+End Class

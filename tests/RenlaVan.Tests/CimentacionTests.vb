@@ -1,0 +1,82 @@
+''' <summary>
+''' Zapata aislada (FZapatas) y muro de contención (FMuro) con valores hechos a propósito: tensiones
+''' del terreno, vuelco, empujes y momentos en t y m, como trabajan esas ventanas.
+''' </summary>
+Public Class CimentacionTests
+
+    Public Sub New()
+        FijarCultura()
+        ModFunciones.LeerConfiguracion()
+    End Sub
+
+    ''' <summary>
+    ''' Zapata de pilar 2 × 2 × 0,5 m, N 50 t, M 10 t·m, hormigón 2,5 t/m³: Nt 55 t, resultante a
+    ''' 0,818 m del borde (dentro del núcleo central), σ = Nt/A·(1 ± 6e/L), vuelco 55/10.
+    ''' </summary>
+    <Fact>
+    Public Sub ZapataAislada_TensionesYVuelco()
+        Using C As New CerradorDialogos, F As New FZapatas
+            F.Show()
+            F.O_Muro_1.Checked = True
+            F.t_a.Text = "0.3" : F.t_e.Text = "0"
+            F.t_largo.Text = "2" : F.t_ancho.Text = "2" : F.t_canto.Text = "0.5"
+            F.t_q_0.Text = "0" : F.t_m_0.Text = "10" : F.t_n_0.Text = "50"
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Nt = 50 + 2 * 2 * 0.5 * 2.5
+            Dim E = 2 / 2.0 - (Nt * 1 - 10) / Nt
+            Assert.Equal(Nt, Num(F.p_sfv.Text), 2)
+            Assert.StartsWith("Ley trapecial", F.P_Tipo.Text)
+            Assert.Equal(Nt / 4 * (1 + 6 * E / 2) / 10, Num(F.P_Ta.Text), 3)
+            Assert.Equal(Nt / 4 * (1 - 6 * E / 2) / 10, Num(F.P_Tb.Text), 3)
+            Assert.Equal(Nt / 10, Num(F.p_cdsv.Text), 2)
+            Assert.Equal("OK", F.m_vuelco.Text)
+            Assert.NotEqual("", F.P_Mdi.Text)
+
+            ' Con M 30 t·m la resultante sale del núcleo: ley triangular 2·Nt/3/e_borde/A
+            F.t_m_0.Text = "30"
+            Dim EBorde = (Nt * 1 - 30) / Nt
+            Assert.StartsWith("Ley triangular", F.P_Tipo.Text)
+            Assert.Equal(2 * Nt / 3 / EBorde / 10 / 2, Num(F.P_Ta.Text), 3)
+            Assert.Equal("MAL", F.m_vuelco.Text)
+
+            F.TSB_CopiarDibujo.PerformClick()
+            Assert.True(Clipboard.ContainsImage(), "dibujo en el portapapeles")
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Muro de 3 m de alzado recto (0,30 m), tierras de 1,8 t/m³ con Ka 1/3 hasta coronación:
+    ''' E = ½·Ka·γ·h² = 2,7 t a h/3 (2,7 t·m), peso propio 2,5·3·0,3 = 2,25 t.
+    ''' </summary>
+    <Fact>
+    Public Sub Muro_EmpujesYComprobaciones()
+        Using C As New CerradorDialogos, F As New FMuro
+            F.Show()
+            F.t_hm.Text = "3" : F.t_em.Text = "0.3" : F.t_ei.Text = "0" : F.t_ed.Text = "0"
+            F.ChTierras.Checked = True
+            F.t_kah.Text = Format(1 / 3, "0.####") : F.t_dd.Text = "1.8" : F.t_ds.Text = "1" : F.t_ht.Text = "3" : F.t_hnf.Text = "0" : F.t_q.Text = "0"
+            F.t_lz.Text = "2" : F.t_hz.Text = "0.5" : F.t_e.Text = "0"
+            F.BCalcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Ka = Num(F.t_kah.Text)
+            Assert.Equal(0.5 * Ka * 1.8 * 9, Num(F.LQ2.Text), 2)
+            Assert.Equal(0.5 * Ka * 1.8 * 9, Num(F.LM2.Text), 2)
+            Assert.Equal(2.25, Num(F.LN2.Text), 2)
+            Assert.Equal(2.25, Num(F.LN1.Text), 2)
+            Assert.Equal(0, Num(F.LQ1.Text), 2)
+            Assert.NotEqual("", F.LTension2.Text)
+            Assert.NotEqual("", F.LVuelco2.Text)
+
+            ' Zapata de la sección 2 (BZapata2): FZapatas con N, Q y M de esa sección
+            Dim Valores As String = Nothing
+            C.AlAbrir = Function(D)
+                            Dim Z = TryCast(D, FZapatas)
+                            If Z IsNot Nothing Then Valores = Z.t_n_0.Text & ";" & Z.t_q_0.Text & ";" & Z.t_m_0.Text
+                            Return False
+                        End Function
+            F.BZapata2.PerformClick()
+            Assert.Equal(F.LN2.Text & ";" & F.LQ2.Text & ";" & F.LM2.Text, Valores)
+        End Using
+    End Sub
+End Class

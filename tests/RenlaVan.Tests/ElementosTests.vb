@@ -1,0 +1,93 @@
+''' <summary>
+''' Flexión simple de secciones rectangulares y en T, pilares con pandeo y ménsula corta: cada
+''' ventana con valores hechos a propósito, comparados con el equilibrio de la sección o con las
+''' fórmulas de la EHE-08.
+''' </summary>
+Public Class ElementosTests
+
+    Public Sub New()
+        FijarCultura()
+        ModFunciones.LeerConfiguracion()
+    End Sub
+
+    ''' <summary>
+    ''' Sección 0,30 × 0,50 con Md 150 m·kN: la armadura de tracción equilibra el bloque de
+    ''' compresiones (Us1 = As·fyd) y el momento (Md = Us1·(d − 0,4·x) con el diagrama rectangular).
+    ''' </summary>
+    <Fact>
+    Public Sub Flexion_SeccionRectangular()
+        Using C As New CerradorDialogos, F As New FFlexionSimpleT
+            F.Show()
+            F.TabSeccion.SelectedIndex = 0
+            F.TAncho.Text = "0.3" : F.TCanto.Text = "0.5"
+            F.CoDiametroT.Text = "16" : F.CoDiametroC.Text = "12"
+            F.t_md.Text = "150"
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim D = Num(F.P_d.Text), X = Num(F.P_Xfn.Text), As1 = Num(F.P_As1.Text), Us1 = Num(F.P_Us1.Text)
+            Dim Fyd = 420 / 1.15, Fcd = 25 / 1.5
+            Assert.Equal(As1 * Fyd / 10, Us1, 0)
+            ' Bloque rectangular λ 0,8, η 1: x = d·(1 − √(1 − 2·Md/(fcd·b·d²)))/0,8
+            Dim XHand = D * (1 - Math.Sqrt(1 - 2 * 150 / (Fcd * 1000 * 0.3 * D ^ 2))) / 0.8
+            Assert.InRange(X, XHand * 0.97, XHand * 1.03)
+            Assert.InRange(As1, Fcd * 1000 * 0.3 * 0.8 * XHand / Fyd * 10 * 0.97, Fcd * 1000 * 0.3 * 0.8 * XHand / Fyd * 10 * 1.03)
+            Dim Dt = Num(F.CoDiametroT.Text) / 10
+            Assert.True(Num(F.t_nt_0.Text) * Math.PI / 4 * Dt ^ 2 >= Num(F.p_asmax_0.Text) - 0.01,
+                        F.t_nt_0.Text & " Ø" & F.CoDiametroT.Text & " As " & F.p_asmax_0.Text & " As1 " & F.P_As1.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Flexion_SeccionT_ComoRectangularSiLaCabezaBasta()
+        Using C As New CerradorDialogos, F As New FFlexionSimpleT
+            F.Show()
+            F.TabSeccion.SelectedIndex = 1
+            F.t_st_0.Text = "1.0" : F.t_st_1.Text = "0.6" : F.t_st_2.Text = "0.15" : F.t_st_3.Text = "0.3"
+            F.t_md.Text = "150"
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Assert.Equal("Equivalente a sección rectangular", F.l_com.Text)
+            Assert.True(Num(F.P_As1.Text) > 0)
+        End Using
+    End Sub
+
+    ''' <summary>EHE-08 64.1.2.1: T1d = Fvd·tgθ + Fhd, As = T1d/fyd (fyd ≤ 400), Ase por 0,20·Fvd.</summary>
+    <Fact>
+    Public Sub MensulaCorta_Tirantes()
+        Using C As New CerradorDialogos, F As New FMensulaCorta
+            F.Show()
+            F.t_fvd.Text = "300" : F.t_fhd.Text = "50" : F.t_a.Text = "0.2" : F.t_d.Text = "0.45"
+            F.t_d1.Text = "0.3" : F.t_h.Text = "0.5" : F.TApoyoSuperficie.Text = "400"
+            F.o_t_0.Checked = True
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Fyd = Math.Min(420 / 1.15, 400)
+            Assert.Equal(300 / 1.4 + 50, Num(F.LT1d.Text), 2)
+            Assert.Equal((300 / 1.4 + 50) / Fyd * 10, Num(F.LAs.Text), 2)
+            Assert.Equal(60, Num(F.LT2d.Text), 2)
+            Assert.Equal(60 / Fyd * 10, Num(F.LAse.Text), 2)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Pilar de 4 m con N 1500 kN y M 60 m·kN desde 0,25 × 0,25: la sección crece hasta que pasan
+    ''' pandeo y capacidad; los cercos son Ø ≥ Ø/4 y la separación ≤ 15·Ø y ≤ lado − 6 cm.
+    ''' </summary>
+    <Fact>
+    Public Sub Pilar_DimensionadoConPandeo()
+        Using C As New CerradorDialogos, F As New FPilares
+            F.Show()
+            F.t_axil_0.Text = "1500" : F.t_mom_0.Text = "60"
+            F.t_ancho_ini.Text = "0.25" : F.t_canto_ini.Text = "0.25" : F.t_incr.Text = "0.05" : F.t_relac.Text = "1"
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo.Contains("Dimensionado"), C.Todo)
+            Dim B = Num(F.t_ancho.Text), H = Num(F.t_canto.Text), D = Num(F.CoDiametroC.Text)
+            Dim N = 2 * Num(F.t_nrd_0.Text) + 2 * Num(F.t_nrd_1.Text) - 4
+            Dim Fcd = 25 / 1.5, Fyc = 400
+            ' Compresión simple: Nu = fcd·Ac + As·fyc,d ≥ Nd
+            Assert.True(Fcd * B * H * 1000 + N * Math.PI / 4 * (D / 10) ^ 2 * Fyc / 10 >= 1500, C.Todo)
+            Assert.True(Num(F.CoDiametroCercos.Text) >= Math.Max(D / 4, 6))
+            Assert.True(Num(F.l_sep.Text) <= Math.Min(15 * D / 10, B * 100 - 6))
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,92 @@
+Imports System.Reflection
+Imports BelreMex.EHE08
+
+''' <summary>
+''' Ventana principal: tabla de redondos (área, peso y capacidad con el fyd del acero y la situación),
+''' conversor de unidades, y las ventanas que abre (materiales, acerca de, pandeo, N-M, armadura mínima,
+''' fluencia, proyecto, configuración). En el proceso de pruebas la comprobación de licencia de ZalmeLix
+''' rechaza el nombre del ejecutable (no es RENLAVAN.EXE), deja DEMO y cierra las ventanas abiertas:
+''' la carga de FMain llega al final igualmente, y después se llama a cada manejador como lo haría su
+''' botón o su menú. Los diálogos modales se cierran desde la prueba y se comprueba cuál se abrió.
+''' </summary>
+Public Class FMainTests
+
+    Private Const Rechazo As String = "MessageBoxForm: Nombre de instancia incorrecto"
+
+    Public Sub New()
+        FijarCultura()
+    End Sub
+
+    ''' <summary>FMain cargada (tras el rechazo de la licencia), y el cerrador con la lista de diálogos vacía.</summary>
+    Private Shared Function Cargar(C As CerradorDialogos) As FMain
+        Dim F As New FMain
+        F.Show()
+        ' Application.Exit deja en la cola un mensaje de salida que cerraría el siguiente diálogo modal
+        Application.DoEvents()
+        Assert.StartsWith(Rechazo, C.Todo)
+        C.Dialogos.Clear()
+        Return F
+    End Function
+
+    Private Shared Sub Manejador(F As FMain, Nombre As String)
+        GetType(FMain).GetMethod(Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub FMain_TablaDeRedondosYConversor_EnDemo()
+        Using C As New CerradorDialogos, F = Cargar(C)
+            Assert.StartsWith("Producto no activado", F.LInfoLicencia.Text)
+            Assert.Equal(ModActivacion.TipoActivacion.Demo, ModActivacion.gl_Activacion)
+
+            Dim Fyd = 420 / 1.15                 ' B 420 del hormigón armado por defecto, persistente
+            Assert.Equal(Fyd, Num(F.P_Fyd.Text), 2)
+            Assert.Equal(8, F.LV.Items.Count)
+            Dim Fila = F.LV.Items.Cast(Of ListViewItem).First(Function(I) I.Text = "16")
+            Dim Area = Math.PI / 4 * 1.6 ^ 2      ' 1 barra
+            Assert.Equal(Area, Num(Fila.SubItems(1).Text), 2)
+            Assert.Equal(Area * 7850 / 10000, Num(Fila.SubItems(2).Text), 2)
+            Assert.Equal(Area * 100 * Fyd / 1000, Num(Fila.SubItems(3).Text), 1)
+
+            ' Situación extraordinaria: γs = 1
+            F.CoSituacion.SelectedIndex = 2
+            Assert.Equal(420, Num(F.P_Fyd.Text), 2)
+
+            F.RaFuerza.Checked = True
+            F.T1.Text = "10"
+            Assert.Equal(10 / 9.80665, Num(F.T2.Text), 3)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    ''' <summary>Cada botón o menú abre su ventana (el cerrador la cierra y anota su tipo).</summary>
+    <Theory>
+    <InlineData("b_pandeo_Click", "FPandeo")>
+    <InlineData("ArmaduraMínimaToolStripMenuItem_Click", "FArmaduraMinima")>
+    <InlineData("BFluencia_Click", "FFluencia")>
+    <InlineData("BCortante_Click", "FCortante")>
+    <InlineData("BCortanteACI_Click", "FCortanteAci")>
+    <InlineData("BApoyos_Click", "FApoyos")>
+    <InlineData("BFisura_Click", "FFisuracion")>
+    <InlineData("BPunzonamiento_Click", "FPunzonamiento")>
+    <InlineData("BFlexionT_Click", "FFlexionSimpleT")>
+    <InlineData("BPilares_Click", "FPilares")>
+    <InlineData("BTorsion_Click", "FTorsion")>
+    <InlineData("BMensulas_Click", "FMensulaCorta")>
+    <InlineData("b_anclaje_Click", "FSolapesAnclajes")>
+    <InlineData("BMuros_Click", "FMuro")>
+    <InlineData("BZapatas_Click", "FZapatas")>
+    <InlineData("BZapata_Click", "FZapatasLista")>
+    <InlineData("BVigasFlexion_Click", "FVigas")>
+    <InlineData("MaterialesToolStripMenuItem_Click", "FHormigon")>
+    <InlineData("AcercaDeStrHormigónToolStripMenuItem_Click", "FAcercaDe")>
+    <InlineData("TSB_ProyectoNuevo_Click", "FProyecto")>
+    <InlineData("PropiedadesProyecto_Click", "FProyecto")>
+    <InlineData("ConfiguraciónToolStripMenuItem_Click", "FConfiguracion")>
+    Public Sub FMain_AbreSuVentana(Manejador_ As String, Ventana As String)
+        Using C As New CerradorDialogos, F = Cargar(C)
+            Manejador(F, Manejador_)
+            Assert.True(C.Todo.StartsWith(Ventana & ":"), C.Todo)
+            Assert.DoesNotContain("Exception", C.Todo)
+        End Using
+    End Sub
+End Class

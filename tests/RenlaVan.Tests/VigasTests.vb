@@ -1,0 +1,78 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Vigas (FVigas) con un .FLX escrito a mano en el formato de ClEstructura.CrearArchivoArmadoFLX de
+''' STR: una barra biapoyada de 5 m con carga de 40 kN/m (M 125 m·kN en el centro, Q ±100 kN), y
+''' detrás las secciones como las graba JaldaFen.
+''' </summary>
+Public Class VigasTests
+    Implements IDisposable
+
+    Private ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "RenlaVanFlx" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        FijarCultura()
+        ModFunciones.LeerConfiguracion()
+        Directory.CreateDirectory(Carpeta)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Carpeta, True)
+    End Sub
+
+    Private Function EscribirFlx() As String
+        Dim Archivo = Path.Combine(Carpeta, "VIGA.FLX")
+        Dim T As New Text.StringBuilder
+        T.AppendLine("* STR-BENDING DESIGN FORCES")
+        T.AppendLine("> N_POINTS = 5")
+        T.AppendLine("> N_GROUPS = 0")
+        T.AppendLine("> N_MEMBERS = 1")
+        T.AppendLine(">       MEMBER               L           NODE1           NODE2         SECTION    NAME           P1             P2             P3             P4             V1             V2   ")
+        T.AppendLine("             1            5.00               1               2               1    Viga_1         -              -              -              -              -              -          ")
+        T.AppendLine("")
+        T.AppendLine(">       MEMBER               X            MMAX            MMIN            QMAX            QMIN")
+        For I = 0 To 4
+            Dim X = I * 1.25
+            T.AppendLine(String.Format(Globalization.CultureInfo.InvariantCulture, "{0,14} {1,15} {2,15} {3,15} {4,15} {5,15}", 1, X, 40 * X * (5 - X) / 2, 0, 40 * (2.5 - X), 40 * (2.5 - X)))
+        Next
+        T.AppendLine("")
+        T.AppendLine(">        GROUP          MEMBER")
+        File.WriteAllText(Archivo, T.ToString)
+        Dim S As New JaldaFen.ColSecciones(False)
+        S.NuevaSeccionRectangular(0.5, 0.3)
+        S.GrabarSecciones(Archivo, True)
+        Return Archivo
+    End Function
+
+    <Fact>
+    Public Sub Viga_LeeElFlxYArmaElCentro()
+        Dim Archivo = EscribirFlx()
+        Using C As New CerradorDialogos, F As New FVigas With {.ArchivoArmado = Archivo}
+            F.Show()
+            Assert.True(C.Todo = "", C.Todo)
+            Assert.Equal("1", F.LNBarras.Text)
+            Assert.Equal(5, Num(F.P_L.Text), 2)
+            F.OUds_0.Checked = True
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+
+            Dim Barras = CType(GetType(FVigas).GetField("Barras", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), Array)
+            Dim B = Barras.GetValue(1)
+            Dim AsInf = CType(B.GetType.GetField("AsInf").GetValue(B), Double())
+            ' Centro (punto 3): M 125 m·kN en 0,30 × 0,50 con d entre 0,45 y 0,47 → As entre 7,75 y 8,15 cm²
+            Assert.InRange(AsInf(3), 7.6, 8.3)
+            Assert.True(AsInf(2) < AsInf(3) And AsInf(4) < AsInf(3))
+
+            ' DXF del alzado y las leyes
+            Dim Dxf = Path.Combine(Carpeta, "viga.dxf")
+            Using Bmp As New Bitmap(400, 300), G = Graphics.FromImage(Bmp)
+                GetType(FVigas).GetMethod("Crear_Dxf", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {G, Dxf})
+            End Using
+            Dim Texto = File.ReadAllText(Dxf)
+            Assert.Contains("SECTION", Texto)
+            Assert.Contains("EOF", Texto)
+            Assert.Equal("MessageBoxForm: DXF Generado", C.Todo)
+        End Using
+    End Sub
+End Class

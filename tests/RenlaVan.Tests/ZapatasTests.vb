@@ -1,0 +1,163 @@
+Imports System.IO
+Imports BelreMex.EHE08
+
+''' <summary>
+''' Proyecto de zapatas (el que STR usa): dimensionar, tipos, armadura, planillas DXF desde una
+''' plantilla hecha para la prueba, y el archivo .zap; y su ventana de lista con la de cada zapata.
+''' </summary>
+Public Class ZapatasTests
+    Implements IDisposable
+
+    Private ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "RenlaVanZap" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        FijarCultura()
+        ModFunciones.LeerConfiguracion()
+        Directory.CreateDirectory(Carpeta)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Carpeta, True)
+    End Sub
+
+    ''' <summary>Una zapata cuadrada in situ con un pilar centrado de 0,40 × 0,40 y un axil.</summary>
+    Private Shared Function NuevaZapata(Z As EHE08.Zapatas, Nombre As String, N_kN As Double) As EHE08.Zapata
+        Dim Zap = Z.Zapatas.Add(Nombre)
+        Zap.Cuadrada = True
+        Zap.TipoConexion = EHE08.Zapata.TipoDeConexion.InSitu
+        Zap.PilaresZapata.Add("P" & Nombre, 0, 0, 0.4, 0.4, 1)
+        Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 1)
+        H.Pilar_N(1) = N_kN
+        Return Zap
+    End Function
+
+    ''' <summary>
+    ''' Con σadm 2 kg/cm² y N 800 kN la planta crece de 5 en 5 cm hasta que la tensión cabe; la
+    ''' anterior no cabía. La tensión media es (N + peso propio + tierras)/A.
+    ''' </summary>
+    <Fact>
+    Public Sub Dimensionar_PlantaPorPasosHastaLaTensionAdmisible()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            Dim Zap = NuevaZapata(Z, "Z1", 800)
+            Assert.True(Z.Dimensionar_(True), C.Todo)
+            Dim L = Zap.GeometriaPlanta.AnchoMax(), B = Zap.GeometriaPlanta.CantoMax()
+            Assert.Equal(L, B, 6)
+            Dim Pasos = (L - Z.LargoMin_m) / 0.05
+            Assert.Equal(Math.Round(Pasos), Pasos, 6)
+            Dim Sigma = Zap.Res_TensionMedia_kg_cm2(1)
+            Assert.True(Sigma <= 2 AndAlso Zap.Res_TensionMax125_kg_cm2(1) <= 2, Sigma.ToString)
+            ' El axil solo, repartido en la planta, queda por debajo de la tensión calculada
+            Assert.True(Sigma > 800 / (L * B) / 98.0665)
+            Assert.True(Zap.Res_Asinf_cm2(1) > 0, "armadura inferior")
+            Assert.True(Zap.Res_CDS_Vuelco(1) >= 1)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tipos_ZapatasDelMismoTipoSeAgrupan()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            NuevaZapata(Z, "Z1", 800).TipoZapata = "A"
+            NuevaZapata(Z, "Z2", 600).TipoZapata = "a"
+            NuevaZapata(Z, "Z3", 300).TipoZapata = "B"
+            Assert.Equal({Nothing, "A", "B"}, Z.DimeTiposZapatas())
+            Z.CalcularTipos()
+            Assert.Equal(2, Z.TiposZapatas.Count)
+            ' El tipo A lleva las hipótesis de Z1 y Z2, y se dimensiona para la mayor
+            Dim A = Z.TiposZapatas(1)
+            Assert.Equal("A", A.Nombre)
+            Assert.Equal(2, A.Hipotesis.Count)
+            Assert.Equal(600, A.Hipotesis(2).Pilar_N(1))
+            Assert.True(A.GeometriaPlanta.AnchoMax() >= Z.TiposZapatas(2).GeometriaPlanta.AnchoMax())
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
+    ''' <summary>Planilla: los $$campos$ y las expresiones @@Opera/@@Calcula de una plantilla hecha a propósito.</summary>
+    <Fact>
+    Public Sub Planilla_DesdePlantillaDXF()
+        Dim Plantillas = Path.Combine(Carpeta, "plantillas"), Planillas = Path.Combine(Carpeta, "planillas")
+        Directory.CreateDirectory(Plantillas) : Directory.CreateDirectory(Planillas)
+        File.WriteAllText(Path.Combine(Plantillas, "CuadradaCentradaInSitu.dxf"),
+                          "0" & vbCrLf & "TEXT" & vbCrLf & "$$Nombre$ L=$$Largo$ B=$$Ancho$ H=$$Canto$" & vbCrLf &
+                          "@@Opera:$$Largo$*2@" & vbCrLf & "@@Calcula:2:$$Largo_m$/4@" & vbCrLf & "$$TAdm_kgcm2$" & vbCrLf)
+        Dim Ajustes = Global.RenlaVan.My.MySettings.Default
+        Dim Antes = {Ajustes.ZapatasRutaPlantillas, Ajustes.ZapatasRutaPlanillas}
+        Ajustes.ZapatasRutaPlantillas = Plantillas : Ajustes.ZapatasRutaPlanillas = Planillas
+        Try
+            Using C As New CerradorDialogos
+                Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+                Dim Zap = NuevaZapata(Z, "Z7", 800)
+                Zap.AsignarDimensionMinima(2, 2, 0.6, 0)
+                Assert.True(Zap.Calcular(Z), C.Todo)
+                Dim Log As New MITEVEX.FListaMensajes
+                Assert.True(Zap.GeneraPlanilla(Z, Log), C.Todo)
+                Dim Salida = Path.Combine(Planillas, Format(Now, "yyyyMMdd") & "-Z7.dxf")
+                Dim Lineas = File.ReadAllLines(Salida)
+                Assert.Equal("Z7 L=200 B=200 H=60", Lineas(2))
+                Assert.Equal("400", Lineas(3))
+                Assert.Equal("0.50", Lineas(4))
+                Assert.Equal("2", Lineas(5))
+            End Using
+        Finally
+            Ajustes.ZapatasRutaPlantillas = Antes(0) : Ajustes.ZapatasRutaPlanillas = Antes(1)
+        End Try
+    End Sub
+
+    ''' <summary>El .zap guarda los parámetros generales y el material con "." decimal, y se vuelve a leer igual.</summary>
+    <Fact>
+    Public Sub ArchivoZap_GrabarYLeer()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2.5, .ProyectoNombre = "Nave 3", .LargoMin_m = 1.2, .CoefRozamiento = 0.55}
+            Z.EHE_Mat.Hormigon.fck_Nmm2 = 30
+            Dim Archivo = Path.Combine(Carpeta, "p.zap")
+            Assert.True(Z.ArchivoGrabar(Archivo))
+            Assert.Contains("- TensionAdm(kg/cm2)=2.5", File.ReadAllText(Archivo))
+            Dim L As New EHE08.Zapatas
+            Assert.True(L.ArchivoLeer(Archivo), C.Todo)
+            Assert.Equal("Nave 3", L.ProyectoNombre)
+            Assert.Equal(2.5, L.TensionAdm_kg_cm2)
+            Assert.Equal(1.2, L.LargoMin_m)
+            Assert.Equal(0.55, L.CoefRozamiento)
+            Assert.Equal(30, L.EHE_Mat.Hormigon.fck_Nmm2)
+        End Using
+    End Sub
+    ''' <summary>
+    ''' Ventana del proyecto: zapata nueva (se abre su FZapata), parámetros generales, tabla,
+    ''' dimensionar con tipos y borrar.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_NuevaDimensionarTablaYBorrar()
+        Using C As New CerradorDialogos With {.Respuesta = DialogResult.Yes}
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            NuevaZapata(Z, "Z1", 800).TipoZapata = "A"
+            Using F As New FZapatasLista With {.z_Zap = Z}
+                F.Show()
+                Assert.Equal(1, F.ListaZapatas.Items.Count)
+
+                F.TSB_NuevaZapata.PerformClick()
+                Assert.Equal(2, Z.Zapatas.Count)
+                Assert.Equal(Z.LargoMin_m, Z.Zapatas(2).GeometriaPlanta.ColContornos(1).D(1))
+                Assert.Contains(F.MdiChildren, Function(V) TypeOf V Is FZapata AndAlso CStr(V.Tag) = "Z2")
+
+                F.ParametrosGeneralesMenuItem.PerformClick()
+                Assert.Contains(F.MdiChildren, Function(V) TypeOf V Is FZapatasParametros)
+                F.TSBLista.PerformClick()
+                Assert.Contains(F.MdiChildren, Function(V) TypeOf V Is FZapatasTabla)
+
+                F.TSB_Calcular.PerformClick()
+                Assert.Empty(F.MdiChildren)
+                Assert.True(C.Todo.StartsWith("FListaMensajes"), C.Todo)
+                Assert.Equal(1, F.ListaTipos.Items.Count)
+                Assert.True(Z.Zapatas(1).Res_TensionMedia_kg_cm2(1) <= 2)
+
+                F.ListaZapatas.SelectedIndex = 1
+                F.TSB_BorrarZapata.PerformClick()
+                Assert.Equal(1, Z.Zapatas.Count)
+                Assert.Equal(1, F.ListaZapatas.Items.Count)
+                Assert.DoesNotContain("Exception", C.Todo)
+            End Using
+        End Using
+    End Sub
+End Class
