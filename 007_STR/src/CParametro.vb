@@ -41,8 +41,8 @@ Public Class CParametro
     ''' <param name="ListaParametros">Lista de parámetros</param>
     Public Shared Function ReemplazarParametros(ByVal Expresion As String, ByVal ListaParametros As List(Of CParametro), Optional ByRef Iteracion As Integer = 0) As String
 
-        ' A Nothing list returns Nothing, not the expression.
-        If ListaParametros Is Nothing Then Exit Function
+        ' Without a list there is nothing to replace, so the expression is returned as it is.
+        If ListaParametros Is Nothing Then Return Expresion
         ' Página con ejemplos de expresiones regulares
         ' http://www.regular-expressions.info/examples.html
         While True

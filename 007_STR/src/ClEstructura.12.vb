@@ -292,8 +292,9 @@ Partial Public Class ClEstructura
                         ' example, NPI = 4 and L = 6 give 0, 1.5, 3, 4.5 and 6.
                         For i = 0 To Estr.NPI
                             l = CDbl(i / (Estr.NPI)) * (Estr.ColBarras.Item(j).L)
-                            ' The first field is 22 wide to match ">" plus the 21-wide X heading.
-                            sInfo = STR_PonEspacios(Format(l, Estr.Sesion.FmtDistancia), 22) & " "
+                            ' A leading space, as CEstado.LeeArchivoEsfuerzos reads data lines, and then
+                            ' the 21-wide field under ">" plus the X heading.
+                            sInfo = " " & STR_PonEspacios(Format(l, Estr.Sesion.FmtDistancia), 21) & " "
                             For v As Integer = 1 To 6
                                 If Estr.OrdL(v) Then
                                     Estr.DimeValorEsfuerzoPunto(dz, pos, 0, Estado, v, j, l, 0, 0, 0, 0, 0)

@@ -164,7 +164,7 @@ Partial Public Class ClEstructura
 
     Public Function Barra_Inercia(ByVal Ib As Integer, ByVal Dir_m As Integer) As Double
         Try
-            Dim NMat As Integer = mvarColBarras(Ib).Mate
+            Dim NMat As Integer = mvarColBarras(Ib).Material(Me)
             Dim Inercia As Double
             Dim NSec As Integer = mvarColBarras(Ib).Seccion
             If NMat > 0 And NSec > 0 Then
@@ -589,7 +589,7 @@ Salir:
                                 ' Thermal loads only affect the axial law Nx. AE = A * E * thermal
                                 ' coefficient of the material.
                                 If Ley = EN_Esf.Nx Then
-                                    Dim Mat As Integer = mvarColBarras(Ib).Mate
+                                    Dim Mat As Integer = mvarColBarras(Ib).Material(Me)
                                     Dim AE As Double
                                     AE = mvarColSeccion(mvarColBarras(Ib).Seccion).A * mvarColSeccion.Materiales.Item(Mat).E(Ud_Fza, Ud_Longitud) * mvarColSeccion.Materiales.Item(Mat).Term
                                     V += ValorEmp_TE(Ley, X, .V1, L, AE)

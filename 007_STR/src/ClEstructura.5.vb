@@ -560,7 +560,7 @@ Partial Public Class ClEstructura
         With mvarColBarras.Item(Ib)
             NNeg = .NNeg
             NPos = .NPos
-            Dim Material As Integer = .Mate
+            Dim Material As Integer = .Material(Me)
             Dim Seccion As Integer = .Seccion
             CK.L = .L
             CK.Rotula = .Rotula

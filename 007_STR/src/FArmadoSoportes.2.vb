@@ -228,9 +228,9 @@ Partial Public Class FArmadoSoportes
                         Else
                             Betay = StrToDouble(LV.Items(K).SubItems(_ColBetay).Text)
                             Betaz = StrToDouble(LV.Items(K).SubItems(_ColBetaz).Text)
-                            ' Lengths are scaled by 100, from metres to centimetres.
-                            Lpy = StrToDouble(LV.Items(K).SubItems(_ColLy).Text) * 100
-                            Lpz = StrToDouble(LV.Items(K).SubItems(_ColLz).Text) * 100
+                            ' Lengths in metres, as EHE_Pandeo takes them (Longitud_m).
+                            Lpy = StrToDouble(LV.Items(K).SubItems(_ColLy).Text)
+                            Lpz = StrToDouble(LV.Items(K).SubItems(_ColLz).Text)
                             ' Only compressed rows (Nd < 0) get second-order moments. Tension or
                             ' zero axial keeps the first-order moments.
                             If Nd < 0 Then

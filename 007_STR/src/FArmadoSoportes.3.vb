@@ -125,7 +125,7 @@ Partial Public Class FArmadoSoportes
         End Try
 
     End Function
-    Private Sub TSM_DiagramaNM_Puntos_Click(sender As Object, e As EventArgs)
+    Private Sub TSM_DiagramaNM_Puntos_Click(sender As Object, e As EventArgs) Handles TSM_DiagramaNM_Puntos.Click
         Try
 
             If LV.SelectedItems.Count > 0 Then
@@ -144,17 +144,17 @@ Partial Public Class FArmadoSoportes
 
 #End Region
 
-    Private Sub CerrarMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CerrarMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarMenuItem.Click
         Me.Close()
     End Sub
 
-    Private Sub RaArmadoMantener_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RaArmadoMantener_CheckedChanged(sender As Object, e As EventArgs) Handles RaArmadoMantener.CheckedChanged
         ' When the reinforcement is kept, the type button and the material frame are not needed.
         BTiposArmado.Enabled = Not RaArmadoMantener.Checked
         FrMateriales.Visible = Not RaArmadoMantener.Checked
     End Sub
 
-    Private Sub ChForzarMaterial_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChForzarMaterial_CheckedChanged(sender As Object, e As EventArgs) Handles ChForzarMaterial.CheckedChanged
         Try
             Dim IsChecked As Boolean = ChForzarMaterial.Checked
             LLHormigon.Visible = IsChecked
@@ -169,7 +169,7 @@ Partial Public Class FArmadoSoportes
     End Sub
 
 
-    Private Sub BMaterialAyuda_Click(sender As Object, e As EventArgs)
+    Private Sub BMaterialAyuda_Click(sender As Object, e As EventArgs) Handles BMaterialAyuda.Click
         Try
 
             Dim Texto As String

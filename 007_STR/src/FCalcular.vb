@@ -48,6 +48,13 @@ Public Class FCalcular
         End Try
     End Sub
     ''' <summary>
+    ''' Sin gestor de ventanas (Mono en Xvfb) la ventana no llega a activarse: entonces se calcula al
+    ''' mostrarse. Con él Activated ya ha calculado y esto no hace nada.
+    ''' </summary>
+    Private Sub FCalcular_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not Me.EstaActivado Then FCalcular_Activated(sender, e)
+    End Sub
+    ''' <summary>
     ''' Load only lists bar, section and material problems; none of them cancel the calculation.
     ''' Coordinates are evaluated before bar lengths because lengths are taken from node
     ''' coordinates, and Check_Data later tests those lengths.

@@ -18,6 +18,14 @@ Public Class FDiagramaCalcular
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Sin gestor de ventanas (Mono en Xvfb) la ventana no llega a activarse: entonces se calcula al
+    ''' mostrarse. Con él Activated ya ha calculado y cerrado la ventana, y esto no hace nada.
+    ''' </summary>
+    Private Sub FDiagramaCalcular_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not IsDisposed AndAlso Visible Then f_diag_Activated(sender, e)
+    End Sub
+
     Private Sub b_cancelar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles B_CANCELAR.Click
         Estr.cancelarCalculo = True
     End Sub

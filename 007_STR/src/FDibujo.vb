@@ -117,9 +117,10 @@ Partial Public Class FDibujo
 
     ''' <summary>
     ''' Runs on every activation, so the label picks up a plane changed through
-    ''' MostrarPantallaPlanoTrabajo. A value other than 0, 1 or 2 leaves the previous text.
+    ''' MostrarPantallaPlanoTrabajo, and when first shown (Mono without a window manager never
+    ''' activates it). A value other than 0, 1 or 2 leaves the previous text.
     ''' </summary>
-    Private Sub FDibujo_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+    Private Sub FDibujo_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated, Me.Shown
         Select Case Estr.PlanoTrabajo
             Case 0 : BPlanoTrabajo.Text = "XZ"
             Case 1 : BPlanoTrabajo.Text = "YZ"

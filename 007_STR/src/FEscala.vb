@@ -85,7 +85,9 @@ Public Class FEscala
             Dim e_l As Double = TEscala.Text.A_Double(False)
             ' A value of zero or less keeps the old EscalaX and leaves the dialog open.
             If e_l > 0 Then
+                ' Una sola escala para los dos ejes de la pantalla, como en ZoomTodo.
                 Estr.VA.EscalaX = e_l
+                Estr.VA.EscalaZ = e_l
                 Me.Close()
             Else
                 MsgBox("Escala incorrecta")

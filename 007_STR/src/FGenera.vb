@@ -22,12 +22,13 @@ Public Class FGenera
                 Exit Sub
             End If
 
-            ' Número de nudo de cada posición (i, j, k) de la retícula.
+            ' Número de nudo de cada posición (i, j, k) de la retícula. Z va hacia abajo (el peso propio va en +Z),
+            ' así que las plantas quedan en Z negativas sobre los pies (Z = 0).
             Dim N(Nx, Ny, Np) As Integer
             For k As Integer = 0 To Np
                 For j As Integer = 0 To Ny
                     For i As Integer = 0 To Nx
-                        Estr.ColNudos.Add(EVROLIN.Datos.PA_Texto(i * Lx), EVROLIN.Datos.PA_Texto(j * Ly), EVROLIN.Datos.PA_Texto(k * H), Estr, "", N(i, j, k))
+                        Estr.ColNudos.Add(EVROLIN.Datos.PA_Texto(i * Lx), EVROLIN.Datos.PA_Texto(j * Ly), EVROLIN.Datos.PA_Texto(-k * H), Estr, "", N(i, j, k))
                         If k = 0 And ChEmpotrar.Checked Then
                             For g As Integer = 1 To 6
                                 Estr.ColNudos(N(i, j, k)).F(g) = True

@@ -15,10 +15,8 @@ Partial Public Class FImprimir
         Try
             _PSettings = New System.Drawing.Printing.PrinterSettings
             MITEVEX.Form.Control.Combo.RellenaFuentes(CoFuenteTitulo)
-            If CoFuenteTitulo.Items.Count > 0 Then
-                Dim i As Integer = CoFuenteTitulo.FindStringExact("Arial")
-                CoFuenteTitulo.SelectedIndex = If(i >= 0, i, 0)
-            End If
+            ' Sin Arial la fuente queda vacía y CargaFuentes usa Courier New.
+            CoFuenteTitulo.SelectedIndex = CoFuenteTitulo.FindStringExact("Arial")
             Num_L_Pag = A_Integer(T_NLP.Text)
             t_header.Visible = ChEncabezamiento.Checked
             FrFlecha.Visible = _chequeo_17.Checked
@@ -38,8 +36,8 @@ Partial Public Class FImprimir
     ''' <summary>
     ''' Escribe una línea en _StrP: Tabulacion espacios y cada columna en Sep caracteres (la primera
     ''' alineada a la izquierda, las demás a la derecha; con Sep = 0 se escriben seguidas). Con
-    ''' Num_L_Pag > 0 salta de página al llenarla y repite en la nueva la última cabecera de
-    ''' columnas (Titulo 1). La fuente sigue al tipo de título actual: 0 título, 1 subtítulo, resto
+    ''' Num_L_Pag > 0 salta de página al llenarla y, entre filas (Titulo 2), repite en la nueva la
+    ''' última cabecera de columnas (Titulo 1). La fuente sigue al tipo de título actual: 0 título, 1 subtítulo, resto
     ''' normal. Devuelve el número de líneas escritas.
     ''' </summary>
     Private Function IMPR_LINEA(ByVal Tabulacion As Integer, ByVal Sep As Integer, Optional ByVal C1 As String = "", Optional ByVal C2 As String = "",
@@ -47,10 +45,15 @@ Partial Public Class FImprimir
                                 Optional ByVal C6 As String = "", Optional ByVal C7 As String = "", Optional ByVal C8 As String = "") As Integer
         Try
             Dim Columnas() As String = {C1, C2, C3, C4, C5, C6, C7, C8}
-            Dim Linea As String = Space(Math.Max(Tabulacion, 0))
+            ' Las columnas vacías del medio también ocupan su ancho; las del final no se escriben.
+            Dim Ultima As Integer = -1
             For i As Integer = 0 To Columnas.Length - 1
+                If If(Columnas(i), "") <> "" Then Ultima = i
+            Next
+            Dim Linea As String = Space(Math.Max(Tabulacion, 0))
+            For i As Integer = 0 To Ultima
                 Dim Col As String = If(Columnas(i), "")
-                If Sep > 0 And Col <> "" Then
+                If Sep > 0 Then
                     Linea &= STR_PonEspacios(Col, Sep, i > 0) & " "
                 Else
                     Linea &= Col
@@ -60,7 +63,8 @@ Partial Public Class FImprimir
 
             If Num_L_Pag > 0 AndAlso Contador_Lin >= Num_L_Pag Then
                 Salta_Pagina()
-                If Ultimo_TIT <> "" And Titulo_Act <> 1 Then
+                ' La cabecera de columnas se repite sólo en medio de las filas de una tabla.
+                If Ultimo_TIT <> "" And Titulo_Act = 2 Then
                     _StrP.DibujaTexto("N", Space(Ultimo_TAB) & Ultimo_TIT, _FuenteSubTitulo)
                     Contador_Lin += 1
                 End If

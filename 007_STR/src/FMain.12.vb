@@ -26,6 +26,43 @@ Partial Public Class FMain
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Esfuerzos en los extremos de las barras que da el cálculo matricial (ResCalcEsfuerzo) para el
+    ''' estado elegido, en los esfuerzos que tiene la estructura.
+    ''' </summary>
+    Private Sub ResultadosMatricialMenuItem_Click(sender As Object, e As EventArgs) Handles ResultadosMatricialMenuItem.Click
+        Try
+            Dim Est As Integer = EstadoActual()
+            If Est = 0 Then Exit Sub
+            Dim Nombres() As String = {"", "Nx", "Qy", "Qz", "Tx", "My", "Mz"}
+            Using F As New FListaLv
+                F.LV.View = View.Details
+                F.LV.Columns.Add("Barra")
+                F.LV.Columns.Add("Nudo")
+                For k As Integer = 1 To 6
+                    If Estruct.OrdL(k) Then F.LV.Columns.Add(Nombres(k))
+                Next
+                For Ib As Integer = 1 To Estruct.ColBarras.Count
+                    For Extremo As Integer = 1 To 2
+                        Dim Linea As String = Ib & vbTab & If(Extremo = 1, Estruct.ColBarras(Ib).NNeg, Estruct.ColBarras(Ib).NPos)
+                        ' EsfueMatr numera sólo los esfuerzos que tiene la estructura.
+                        Dim m As Integer = 0
+                        For k As Integer = 1 To 6
+                            If Estruct.OrdL(k) Then
+                                m += 1
+                                Linea &= vbTab & Format(Estruct.ResCalcEsfuerzo(Extremo, m, Ib, Est), Estruct.Sesion.FmtEsfuerzos)
+                            End If
+                        Next
+                        F.NuevaLinea(Linea)
+                    Next
+                Next
+                F.Mostrar("Resultados matricial - " & Estruct.DimeNombreHipotesis(TipoHipotesis.ESTADOS, Est))
+            End Using
+        Catch ex As Exception
+            MostrarError(ex)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Dimensionar"

@@ -117,10 +117,10 @@ Partial Public Class FMain
         Try
 
 
-            ' Index 0 of the hypothesis type list means no load state is chosen. Index 0 of the
-            ' number list is likewise refused.
+            ' Only load states (type 0, the only type that shows this item) are exported. Index 0
+            ' of the number list is refused.
             Select Case CoHipotesisTipo.SelectedIndex
-                Case 0
+                Case Is <> 0
                     MsgBox("Seleccione estado de cargas")
                 Case Else
                     Dim nCombinacion As Integer = CoHipotesisNumero.SelectedIndex

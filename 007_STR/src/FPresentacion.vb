@@ -20,10 +20,10 @@ Public Class FPresentacion
     End Sub
 
     ''' <summary>
-    ''' Activated fires every time the form regains focus, not only on first show, so all of the
-    ''' steps below run again on each activation.
+    ''' Runs once, when the form is first shown (Mono without a window manager never activates the
+    ''' splash, and a second activation would read the command-line file again).
     ''' </summary>
-    Private Sub FPresentacion_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub FPresentacion_Activated(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
             '-Versión
             l_version.Text = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " revisión " & My.Application.Info.Version.Revision
@@ -86,8 +86,7 @@ Public Class FPresentacion
     Private Sub FPresentacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
-            ' Load runs before the first Activated, so Estr is not Nothing by the time Activated
-            ' reads Estr.Sesion.
+            ' Load runs before Shown, so Estr is not Nothing by the time Shown reads Estr.Sesion.
             If Estr Is Nothing Then
                 Estr = New ClEstructura()
                 _EstrRecienCreado = True
