@@ -890,7 +890,7 @@ Partial Public Class Dibujo
         ' fuente must not be Nothing when texto is set, because DrawString throws otherwise. The
         ' text uses the pen's brush and sits longPunta / 5 to the right of and below the tip.
         If texto <> "" Then
-            SD.DrawString(texto, fuente, pluma.Brush, X2 + longPunta / 5, Y2 + longPunta / 5)
+            DibujaTexto(SD, pluma.Brush, fuente, texto, X2 + longPunta / 5, Y2 + longPunta / 5)
         End If
 
         Return True

@@ -1343,6 +1343,7 @@ Partial Public Class EHE08
                 Dim fi, eps, l, h, fs, b1, b2, b3, bd, bf, b0, b0s As Double
                 Calcular(fi, eps, l, h, fs, b1, b2, b3, bd, bf, b0, b0s)
                 Dim Ed As New SelraTra.ClassSelraTra
+                Ed.IniciarEditor()
                 Ed.AgregarLinea("  FLUENCIA Y RETRACCIÓN", Nothing)
                 Ed.AgregarLinea("  ———————————————————", Nothing)
                 Ed.AgregarLinea("", Nothing)

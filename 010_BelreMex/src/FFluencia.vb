@@ -26,8 +26,15 @@ Public Class FFluencia
     Private Sub FFluencia_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Only creates an instance when the caller has not already assigned one, so a preset
-            ' CFluencia and its values are kept.
-            If CFluencia Is Nothing Then CFluencia = New EHE08.Fluencia
+            ' CFluencia and its values are kept and shown. The boxes are filled before CFluencia is
+            ' assigned, so that their TextChanged does not read the boxes still empty into it.
+            Dim C As EHE08.Fluencia = If(CFluencia, New EHE08.Fluencia)
+            CFluencia = Nothing
+            TIniFluencia.Text = C.TIniFluencia.ToString : TIniRetraccion.Text = C.TIniRetraccion.ToString
+            TCalculo.Text = C.TCalculo.ToString : t_h.Text = C.Humedad.ToString
+            t_a.Text = C.AreaSeccion.ToString : t_p.Text = C.Perimetro.ToString
+            CFluencia = C
+            Calcular()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

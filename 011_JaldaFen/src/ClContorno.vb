@@ -1073,7 +1073,7 @@ Public Class ClContorno
                 End If
                 Superficie.DrawLine(Pluma, xg, yg - TamCruz / 2, xg, yg + TamCruz / 2)
                 Superficie.DrawLine(Pluma, xg - TamCruz / 2, yg, xg + TamCruz / 2, yg)
-                Superficie.DrawString("g", Fuente, Brushes.Black, xg, yg)
+                EVROLIN.Dibujo.DibujaTexto(Superficie, Brushes.Black, Fuente, "g", xg, yg)
                 Pluma.Color = Color.DarkGreen
             End If
             If VerEjesContorno And RespectoEjesContorno Then

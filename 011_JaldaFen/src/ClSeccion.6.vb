@@ -80,7 +80,7 @@ Partial Public Class ClSeccion
                 Superficie.DrawLine(ElPen, Ucdg, Vcdg - Tam / 2, Ucdg, Vcdg + Tam / 2)      'Dibuja vertical
                 Superficie.DrawLine(ElPen, Ucdg - Tam / 2, Vcdg, Ucdg + Tam / 2, Vcdg)      'Dibuja horizontal
 
-                Superficie.DrawString("g", New Drawing.Font("Courier New", 7, Drawing.FontStyle.Regular), Drawing.Brushes.Black, Ucdg, Vcdg)
+                EVROLIN.Dibujo.DibujaTexto(Superficie, Drawing.Brushes.Black, New Drawing.Font("Courier New", 7, Drawing.FontStyle.Regular), "g", Ucdg, Vcdg)
 
                 ElPen.Color = Color.DarkGreen
             End If

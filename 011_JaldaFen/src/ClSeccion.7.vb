@@ -321,10 +321,10 @@ Partial Public Class ClSeccion
             e.Graphics.PageUnit = Drawing.GraphicsUnit.Millimeter
             Dim solidBrush As Pen = New Pen(Color.Black, 0)
             e.Graphics.DrawRectangle(solidBrush, 20, 10, 180, 20)
-            e.Graphics.DrawString("STR   Propiedades de secciones", FuenteG, Brushes.Black, 60, 10)
+            EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, FuenteG, "STR   Propiedades de secciones", 60, 10)
             Dim S = _Nombre
             S = S.Replace("_", " ")
-            e.Graphics.DrawString(S, fuente1, Brushes.Black, 60, 20)
+            EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, fuente1, S, 60, 20)
 
             'Dibujar Seccion
             Dim Vista As New EVROLIN.Dibujo.__Vista("Defecto", EVROLIN.Dibujo.__Vista.TiposVista.Planta, 0, 0)
@@ -339,13 +339,13 @@ Partial Public Class ClSeccion
             Dim Yfila As Single = 40
             ' Property lines go from y = 40 mm in 4 mm steps. The vertex table starts at 190 mm.
             For c = 0 To Datos.GetUpperBound(0)
-                e.Graphics.DrawString(Datos(c), fuente2, Brushes.Black, 40, Yfila)
+                EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, fuente2, Datos(c), 40, Yfila)
                 Yfila += 4
 
             Next
 
             Dim Yt As Single = 190
-            e.Graphics.DrawString(My.Resources.UserMsg.Contorno & "                       " & LetraX & "                     " & _LetraY & "                 " & My.Resources.UserMsg.Radio, fuente3, Brushes.Black, 40, Yt)
+            EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, fuente3, My.Resources.UserMsg.Contorno & "                       " & LetraX & "                     " & _LetraY & "                 " & My.Resources.UserMsg.Radio, 40, Yt)
             Yt += 4
             For c = 1 To ColContornos.Count
                 For V = 1 To ColContornos(c).ColVertices.Count
@@ -361,7 +361,7 @@ Partial Public Class ClSeccion
 
                     End Select
                     Yt += 4
-                    e.Graphics.DrawString(LINEA, fuente2, Brushes.Black, 40, Yt)
+                    EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, fuente2, LINEA, 40, Yt)
                 Next
                 ' An extra 4 mm gap separates the vertices of one contour from the next.
                 Yt += 4

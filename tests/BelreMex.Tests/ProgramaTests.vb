@@ -2,8 +2,9 @@ Imports System.Globalization
 Imports System.Threading
 Imports System.Windows.Forms
 
-' Jobs 1, 2 y 8 del programa de materiales: la lista (alta, baja y renumeración), el archivo .material
-' exportado y vuelto a leer, y la conversión de un valor entre unidades (FPreguntarValor).
+' Jobs 1, 2, 8, 9 y 10 del programa de materiales: la lista (alta, baja y renumeración), el archivo
+' .material exportado y vuelto a leer, la conversión de un valor entre unidades (FPreguntarValor), la
+' pantalla de fluencia y retracción y la impresión de un material en el editor SelraTra.
 Public Class ProgramaTests
 
     Public Sub New()
@@ -74,5 +75,36 @@ Public Class ProgramaTests
             TValor.Text = "300"
             Assert.Equal(29.42, CDbl(F.Controls.Find("LValor", True)(0).Text), 2)
         End Using
+    End Sub
+
+    ' Job 9: FFluencia (la abre EHE08.Fluencia.MostrarPantalla) enseña los datos del objeto que recibe
+    ' y sus resultados, lo que se escribe pasa al objeto y se imprime.
+    <Fact>
+    Public Sub Fluencia_PantallaConLosDatosDelObjeto()
+        Dim C As New EHE08.Fluencia With {.TCalculo = 365, .Humedad = 50}
+        Using F As New FFluencia With {.CFluencia = C, .ShowInTaskbar = False}
+            F.Show()
+            Assert.Equal("365", F.Controls.Find("TCalculo", True)(0).Text)
+            Assert.Equal("50", F.Controls.Find("t_h", True)(0).Text)
+            Assert.Equal(C.CalcularFluencia(0, 0, 0, 0), CDbl(F.Controls.Find("p_fi", True)(0).Text), 4)
+            F.Controls.Find("TIniFluencia", True)(0).Text = "7"
+            Assert.Equal(7.0, C.TIniFluencia)
+            ' Imprimir lleva los datos y los resultados al editor SelraTra
+            Dim Texto As String = TextoDelEditor(Sub() F.Controls.OfType(Of ToolStrip).First.Items("TSB_Imprimir").PerformClick())
+            Assert.Contains("Edad de puesta en carga t0    = 7 días", Texto)
+        End Using
+    End Sub
+
+    ' Job 10: un hormigón armado impreso en el editor SelraTra, como lo imprimen RenlaVan y STR.
+    <Fact>
+    Public Sub ImprimirMaterial_EnElEditorSelraTra()
+        Dim HA As New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", CMaterial.Normativas.Ehe08)
+        HA.Hormigon.fck_Nmm2 = 30
+        Dim Ed As New SelraTra.ClassSelraTra
+        Ed.IniciarEditor()
+        Assert.True(HA.Imprimir(Ed, EHE08.TiposSituacion.Persistente))
+        Dim Texto As String = TextoDelEditor(Sub() Ed.MostrarEditor())
+        Assert.Contains("fcd =   20,00 N/mm²", Texto)
+        Assert.Contains("Acero pasivo", Texto)
     End Sub
 End Class

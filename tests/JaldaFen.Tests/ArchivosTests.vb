@@ -71,4 +71,21 @@ Public Class ArchivoSecTests
             Assert.Equal(0.003125, CDbl(LV.Items(0).SubItems(3).Text), 6)
         End Using
     End Sub
+
+    ' Job 9: el listado de las secciones elegidas (FJaldaFen, Imprimir listado) sale por StrPrint en el
+    ' editor SelraTra.
+    <Fact>
+    Public Sub VentanaSecciones_ImprimirListado()
+        Dim Col As New ColSecciones(False)
+        Dim S As ClSeccion = Col.NuevaSeccionRectangular(0.5, 0.3)
+        S.Nombre = "R30x50"
+        S.CalcularPropiedades()
+        Using F As New FJaldaFen With {.ColSecc = Col, .ShowInTaskbar = False}
+            F.Show()
+            DirectCast(F.Controls.Find("LVSecc", True)(0), Windows.Forms.ListView).Items(0).Selected = True
+            Dim Texto As String = TextoDelEditor(AddressOf F.ImprimirListado)
+            Assert.Contains("Nombre:    R30x50", Texto)
+            Assert.Matches("A:\s+0,1500", Texto)
+        End Using
+    End Sub
 End Class
