@@ -387,7 +387,7 @@ Public Class CEstado
 
 			' The upper bound is evaluated once. Copies appended during the loop are therefore not
 			' revisited, even when origin and destination are the same bar.
-			For i = 1 To _ColCargasBarra.Count
+			For i = 1 To ColCargasBarra.Count
 				oCargaBarra = _ColCargasBarra.Item(i)
 				If oCargaBarra.Barra = BarraOrigen Then
 					With oCargaBarra

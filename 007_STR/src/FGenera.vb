@@ -37,12 +37,16 @@ Public Class FGenera
                     Next
                 Next
             Next
+            ' Como al pegar (PegarSeleccion), no se repite una barra que ya une los mismos nudos.
+            Dim Barra = Sub(N1 As Integer, N2 As Integer, Sec As Integer)
+                            If Not Estr.ColBarras.ExisteBarra(N1, N2) Then Estr.ColBarras.Add(N1, N2, Sec, 0, 0, 0, 0, "")
+                        End Sub
             For k As Integer = 1 To Np
                 For j As Integer = 0 To Ny
                     For i As Integer = 0 To Nx
-                        Estr.ColBarras.Add(N(i, j, k - 1), N(i, j, k), SecPilares, 0, 0, 0, 0, "")
-                        If i > 0 Then Estr.ColBarras.Add(N(i - 1, j, k), N(i, j, k), SecVigas, 0, 0, 0, 0, "")
-                        If j > 0 Then Estr.ColBarras.Add(N(i, j - 1, k), N(i, j, k), SecVigas, 0, 0, 0, 0, "")
+                        Barra(N(i, j, k - 1), N(i, j, k), SecPilares)
+                        If i > 0 Then Barra(N(i - 1, j, k), N(i, j, k), SecVigas)
+                        If j > 0 Then Barra(N(i, j - 1, k), N(i, j, k), SecVigas)
                     Next
                 Next
             Next
