@@ -1,0 +1,132 @@
+''' <summary>
+''' Cálculo lineal, P-Delta y líneas de influencia, contra valores a mano. Empiezan tras la
+''' comprobación de la clave: el modelo se lee con LeerArchivoAscii y se calcula con FCalcular.
+''' </summary>
+Public Class CalculoTests
+
+    ' Viga de 6 m en X, carga de 10 kN/m en Z global (dirección 9; en STR Z es la de la gravedad)
+    Private Const Viga2Nudos As String = " 1 0 0 0" & vbCrLf & " 2 6 0 0"
+    Private Const CargaUniforme As String = ">CASE NAME TYPE" & vbCrLf & " 1 Uniforme _" & vbCrLf &
+                                            ">CASE SPAN-LOAD MEMBER DIRECTION" & vbCrLf & " 1 -10 1 9"
+
+    Friend Shared Function VigaBiapoyada(Optional NPI As Integer = 10) As String
+        ' Nudo 1: X, Y, Z y giro X fijos; nudo 2: Y y Z. El material lo da la sección.
+        Return Modelo(Viga2Nudos, " 1 1 2 1 0", " 1 1 1 1 1 0 0" & vbCrLf & " 2 0 1 1 0 0 0", CargaUniforme, NPI:=NPI)
+    End Function
+
+    <Fact>
+    Public Sub VigaBiapoyada_ReaccionesYMomentoEnElCentro()
+        Dim E = LeerModelo(VigaBiapoyada())
+        Assert.Empty(Calcular(E))
+        ' qL/2 en cada apoyo, y la suma es la carga total
+        Assert.Equal(30, Math.Abs(Reaccion(E, 1, 3)), 6)
+        Assert.Equal(30, Math.Abs(Reaccion(E, 2, 3)), 6)
+        Assert.Equal(60, Reaccion(E, 1, 3) + Reaccion(E, 2, 3), 6)
+        ' qL²/8 en el centro y nada en los apoyos
+        Assert.Equal(45, Math.Abs(Esfuerzo(E, 1, 5, 1, 3)), 6)
+        Assert.Equal(0, Esfuerzo(E, 1, 5, 1, 0), 6)
+        Assert.Equal(0, Esfuerzo(E, 1, 5, 1, 6), 6)
+        ' Flecha 5qL⁴/384EI
+        Dim D(3), G(3) As Double
+        E.DimeValorMovimientoPunto(D, G, 0, 0, 1, 0, 1, 3, E.Barra_Inercia(1, 5), E.Barra_Inercia(1, 6), False)
+        Assert.Equal(5 * 10 * 6 ^ 4 / (384 * 210000000.0 * 0.0001), Math.Abs(D(3)), 6)
+    End Sub
+
+    <Fact>
+    Public Sub VigaBiempotrada_MomentosDeEmpotramiento()
+        Dim E = LeerModelo(Modelo(Viga2Nudos, " 1 1 2 1 0", " 1 1 1 1 1 1 1" & vbCrLf & " 2 1 1 1 1 1 1", CargaUniforme))
+        Assert.Empty(Calcular(E))
+        Assert.Equal(30, Math.Abs(Reaccion(E, 1, 3)), 6)
+        ' qL²/12 en los extremos, qL²/24 en el centro y de signo contrario
+        Assert.Equal(30, Math.Abs(Reaccion(E, 1, 5)), 6)
+        Assert.Equal(30, Math.Abs(Esfuerzo(E, 1, 5, 1, 0)), 6)
+        Assert.Equal(30, Math.Abs(Esfuerzo(E, 1, 5, 1, 6)), 6)
+        Assert.Equal(15, Math.Abs(Esfuerzo(E, 1, 5, 1, 3)), 6)
+        Assert.True(Esfuerzo(E, 1, 5, 1, 0) * Esfuerzo(E, 1, 5, 1, 3) < 0)
+    End Sub
+
+    <Fact>
+    Public Sub Portico_CumpleElEquilibrioGlobal()
+        ' Pilares de 4 m en X = 0 y X = 6, viga de 6 m; 20 kN en X en la cabeza del pilar 1 y
+        ' 10 kN/m en Z en la viga
+        Dim Cargas As String = ">CASE NAME TYPE" & vbCrLf & " 1 Viento_y_peso _" & vbCrLf &
+                               ">CASE PX NODE" & vbCrLf & " 1 20 2" & vbCrLf &
+                               ">CASE SPAN-LOAD MEMBER DIRECTION" & vbCrLf & " 1 -10 2 9"
+        Dim E = LeerModelo(Modelo(" 1 0 0 0" & vbCrLf & " 2 0 0 4" & vbCrLf & " 3 6 0 4" & vbCrLf & " 4 6 0 0",
+                                  " 1 1 2 1 0" & vbCrLf & " 2 2 3 1 0" & vbCrLf & " 3 4 3 1 0",
+                                  " 1 1 1 1 1 1 1" & vbCrLf & " 4 1 1 1 1 1 1", Cargas))
+        ' El propio cálculo comprueba el equilibrio de cada nudo y lista los desequilibrios
+        Assert.Empty(Calcular(E))
+        Dim Rx = Reaccion(E, 1, 1) + Reaccion(E, 4, 1)
+        Dim Rz = Reaccion(E, 1, 3) + Reaccion(E, 4, 3)
+        Assert.Equal(-20, Rx, 6)
+        Assert.Equal(60, Rz, 6)
+        ' Momentos respecto al eje Y por el nudo 1 (z·Fx - x·Fz): reacciones + cargas = 0
+        ' (la carga en X a 4 m de altura y la resultante de la viga, -60 en Z, a 3 m)
+        Dim My = Reaccion(E, 1, 5) + Reaccion(E, 4, 5) - Reaccion(E, 4, 3) * 6
+        Assert.Equal(0, My + 20 * 4 + 60 * 3, 6)
+        ' Nada fuera del plano del pórtico
+        Assert.Equal(0, Reaccion(E, 1, 2) + Reaccion(E, 4, 2), 6)
+    End Sub
+
+    <Fact>
+    Public Sub PDelta_MensulaComprimidaTieneMasMomentoQueLineal()
+        ' Pilar de 5 m empotrado en la base, 500 kN de compresión y 10 kN horizontales en cabeza;
+        ' la combinación 1 se calcula con P-Delta
+        Dim Cargas As String = ">CASE NAME TYPE" & vbCrLf & " 1 Cabeza _" & vbCrLf &
+                               ">CASE PZ NODE" & vbCrLf & " 1 -500 2" & vbCrLf &
+                               ">CASE PX NODE" & vbCrLf & " 1 10 2"
+        Dim Combi As String = "* COMBINATIONS" & vbCrLf & ">COMBI NAME DIM_COLUMNS DIM_FOUNDATION TYPE PDELTA" & vbCrLf &
+                              " 1 ELU 0 0 ELU-P 1" & vbCrLf & ">COMBI CASE COEF MAIN" & vbCrLf & " 1 1 1 1"
+        Dim E = LeerModelo(Modelo(" 1 0 0 0" & vbCrLf & " 2 0 0 5", " 1 1 2 1 0", " 1 1 1 1 1 1 1", Cargas, Combi))
+        Assert.True(E.ColCombi(1).CalcularSegundoOrden)
+        Assert.Empty(Calcular(E))
+        Dim Lineal = Math.Abs(Esfuerzo(E, 1, 5, 1, 0))
+        Assert.Equal(50, Lineal, 6)
+        ' Un paso de P-Delta local como en ClEstructura.CalculoPDeltaCombi: el axil de la combinación
+        ' en el centro de cada barra entra en su rigidez y se vuelve a calcular
+        Dim V, Axil As Double
+        E.DimeValorEsfuerzoPunto(V, Axil, 2, 1, 1, 1, E.ColBarras(1).L / 2)
+        Assert.Equal(500, Math.Abs(Axil), 6)
+        E.ColBarras(1).AxilPDelta = Axil
+        Assert.Empty(Calcular(E))
+        Dim PDelta = Math.Abs(Esfuerzo(E, 1, 5, 1, 0))
+        ' Ménsula con axil P y carga H en cabeza: M = H·tan(kL)/k, k = √(P/EI)
+        Dim k = Math.Sqrt(500 / (210000000.0 * 0.0001))
+        Assert.True(PDelta > Lineal * 1.2, "P-Delta " & PDelta & " frente a lineal " & Lineal)
+        Assert.Equal(10 * Math.Tan(k * 5) / k, PDelta, 3)
+    End Sub
+
+    <Fact>
+    Public Sub LineaInfluencia_ReaccionDeVigaBiapoyada()
+        ' NPI = 4: la carga unidad recorre la barra en x = 0; 1,5; 3; 4,5 y 6
+        Dim E = LeerModelo(VigaBiapoyada(4))
+        E.ColBarras(1).Selected = True
+        E.ColBarras.Hay_seleccion = True
+        E.LI_Barra = 1
+        E.LI_Distancia = 0
+        E.LeyActual = 3
+        Dim Estados As Integer = E.ColEstados.Count
+        ' La ventana de cálculo calcula al mostrarse; si se quedara abierta con avisos (enseña
+        ' entonces su botón de cerrar), se recogen y se cierra
+        Dim Avisos As New List(Of String)
+        AlAbrirse(Function(f) TypeOf f Is FCalcular AndAlso f.Controls.Find("b_cerrar", True)(0).Visible,
+                  Sub(f)
+                      For Each a In DirectCast(f.Controls.Find("l_error", True)(0), ListBox).Items
+                          If CStr(a) <> "" Then Avisos.Add(CStr(a))
+                      Next
+                      f.Close()
+                  End Sub, 20)
+        ' Como FMain tras FLinInfl: carga en Z global
+        Assert.True(E.CalcularLI(False, 3))
+        Assert.Empty(Avisos)
+        ' Los estados de la carga unidad se quitan al acabar
+        Assert.Equal(Estados, E.ColEstados.Count)
+        ' El cortante en el apoyo 1 es su reacción: (L - a) / L
+        For i As Integer = 1 To 3
+            Assert.Equal((4 - i) / 4, Math.Abs(E.VECT_ZMAX(1, i)), 6)
+        Next
+        ModGlobal.Fase = 0
+    End Sub
+
+End Class
