@@ -653,12 +653,12 @@ Partial Public Class FMuro
             Dim Ld As Double = lz - total - La
 
             ' TEXTOS
-            Dim t_total As String = Format(b, "")
-            Dim t_canto As String = Format(hz, "")
+            Dim t_total As Double = b
+            Dim t_canto As Double = hz
             Dim t_a As String = Format(a, "")
-            Dim t_esp As String = Format(total, "")
-            Dim t_d1 As String = Format(La, "")
-            Dim t_d As String = Format(Ld, "")
+            Dim t_esp As Double = total
+            Dim t_d1 As Double = La
+            Dim t_d As Double = Ld
             ' dibuja la zapata de dimensiones de la pantalla
 
             ' Dibuja el plano
@@ -670,8 +670,8 @@ Partial Public Class FMuro
                 pw = P1.Width
                 ph = P1.Height
             Else
-                pw = 16
-                ph = 20
+                pw = 160
+                ph = 200
             End If
 
             Dim dwg_width As Double = lz
@@ -724,35 +724,36 @@ Partial Public Class FMuro
                 xdib = 14.8
                 ydib = 3.2
             Else
-                xdib = 4
-                ydib = 24
+                ' En la página todo va en mm (StrPrint): un área de 160 × 200 mm, cotas a 15 mm.
+                xdib = 40
+                ydib = 240
 
                 ' Dibuja las cotas
-                CLP.DibujaLineaR("N", xdib - 0.4, ydib + 1.5, 0.4 + Ld / 2, 0, , 1)
+                CLP.DibujaLineaR("N", xdib - 4, ydib + 15, 4 + Ld / 2, 0, , 1)
 
-                CLP.DibujaTexto("N", Format(t_d, "0.0##"))
-                CLP.DibujaLineaR("N", xdib + Ld / 2, ydib + 1.5, Ld / 2 + total / 2, 0, , 1)
-                CLP.DibujaTexto("N", Format(t_esp, "0.0##"))
-                CLP.DibujaLineaR("N", xdib + Ld + total / 2, ydib + 1.5, total / 2 + La / 2, 0, , 1)
-                CLP.DibujaTexto("N", Format(t_d1, "0.0##"))
-                CLP.DibujaLineaR("N", xdib + Ld + total + La / 2, ydib + 1.5, La / 2 + 0.4, 0, , 1)
-
-
-                CLP.DibujaLineaR("N", xdib, ydib + 1.5 - 0.4, 0, 0.8, , 1)
-                CLP.DibujaLineaR("N", xdib + Ld, ydib + 1.5 - 0.4, 0, 0.8, , 1)
-                CLP.DibujaLineaR("N", xdib + Ld + total, ydib + 1.5 - 0.4, 0, 0.8, , 1)
-                CLP.DibujaLineaR("N", xdib + lz, ydib + 1.5 - 0.4, 0, 0.8, , 1)
+                CLP.DibujaTexto("N", Format(t_d, "0.0##"), xdib + Ld / 2, ydib + 15)
+                CLP.DibujaLineaR("N", xdib + Ld / 2, ydib + 15, Ld / 2 + total / 2, 0, , 1)
+                CLP.DibujaTexto("N", Format(t_esp, "0.0##"), xdib + Ld + total / 2, ydib + 15)
+                CLP.DibujaLineaR("N", xdib + Ld + total / 2, ydib + 15, total / 2 + La / 2, 0, , 1)
+                CLP.DibujaTexto("N", Format(t_d1, "0.0##"), xdib + Ld + total + La / 2, ydib + 15)
+                CLP.DibujaLineaR("N", xdib + Ld + total + La / 2, ydib + 15, La / 2 + 4, 0, , 1)
 
 
-                ' The vertical dimension line sits 1.5 to the right of the footing, with ticks at
+                CLP.DibujaLineaR("N", xdib, ydib + 15 - 4, 0, 8, , 1)
+                CLP.DibujaLineaR("N", xdib + Ld, ydib + 15 - 4, 0, 8, , 1)
+                CLP.DibujaLineaR("N", xdib + Ld + total, ydib + 15 - 4, 0, 8, , 1)
+                CLP.DibujaLineaR("N", xdib + lz, ydib + 15 - 4, 0, 8, , 1)
+
+
+                ' The vertical dimension line sits 15 mm to the right of the footing, with ticks at
                 ' the footing base, the footing top and the top of the stem.
-                CLP.DibujaLineaR("N", xdib + lz + 1.5, ydib + 0.4, 0, -(hz + b + 0.8), , 1)
-                CLP.DibujaLineaR("N", xdib + lz + 1.5 - 0.4, ydib, 0.8, 0, , 1)
-                CLP.DibujaLineaR("N", xdib + lz + 1.5 - 0.4, ydib - hz, 0.8, 0, , 1)
-                CLP.DibujaLineaR("N", xdib + lz + 1.5 - 0.4, ydib - hz - b, 0.8, 0, , 1)
+                CLP.DibujaLineaR("N", xdib + lz + 15, ydib + 4, 0, -(hz + b + 8), , 1)
+                CLP.DibujaLineaR("N", xdib + lz + 15 - 4, ydib, 8, 0, , 1)
+                CLP.DibujaLineaR("N", xdib + lz + 15 - 4, ydib - hz, 8, 0, , 1)
+                CLP.DibujaLineaR("N", xdib + lz + 15 - 4, ydib - hz - b, 8, 0, , 1)
 
-                CLP.DibujaTexto("N", Format(t_canto, "0.0##"), xdib + lz + 1.5, ydib - hz / 2)
-                CLP.DibujaTexto("N", Format(t_total, "0.0##"), xdib + lz + 1.5, ydib - hz - b / 2)
+                CLP.DibujaTexto("N", Format(t_canto, "0.0##"), xdib + lz + 15, ydib - hz / 2)
+                CLP.DibujaTexto("N", Format(t_total, "0.0##"), xdib + lz + 15, ydib - hz - b / 2)
 
 
             End If

@@ -275,8 +275,12 @@ Partial Friend Class FPilares
                 ' and ComprobarArmaduraActual warns.
                 Case Is > 100
                     Return False
-                ' Below 35 the input moments are shown unchanged, with no second-order increase.
+                ' Below 35 the input moments are shown and checked unchanged, with no second-order
+                ' increase.
                 Case Is < 35
+                    For i = 0 To 8
+                        Md(i) = Math.Abs(Momentos(i))
+                    Next
                     l_md_0.Text = t_mom_0.Text
                     l_md_1.Text = t_mom_1.Text
                     l_md_2.Text = t_mom_2.Text

@@ -695,14 +695,22 @@ Partial Public Class FVigas
 
     Private Sub Pd_ImprimirPagina(ByVal sender As Object, ByVal e As Drawing.Printing.PrintPageEventArgs)
         Try
-            ' La página se dibuja con su propia vista, centrada en el área imprimible.
+            ' La página se dibuja con su propia vista, centrada en el área imprimible. libgdiplus
+            ' (Mono) sitúa el texto de la impresora (PostScript, sin zona visible) en puntos sea cual
+            ' sea PageUnit: allí se dibuja en puntos (K pasa de 1/100" a puntos). El título va
+            ' detrás, porque Calc_Viga borra la página.
+            Dim K As Single = 1
+            If e.Graphics.VisibleClipBounds.IsEmpty Then
+                K = 0.72F
+                e.Graphics.PageUnit = GraphicsUnit.Point
+            End If
             Dim VistaPantalla As EVROLIN.Dibujo.__Vista = _Vista
             _Vista = VistaPantalla.Clonar()
-            Centrar(e.MarginBounds.Width, e.MarginBounds.Height)
-            _Vista.XsOrigen += e.MarginBounds.Left
-            _Vista.YsOrigen += e.MarginBounds.Top
-            e.Graphics.DrawString(Me.Text & "   " & l_t_sel.Text & " " & TBarra.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - 30)
+            Centrar(e.MarginBounds.Width * K, e.MarginBounds.Height * K)
+            _Vista.XsOrigen += e.MarginBounds.Left * K
+            _Vista.YsOrigen += e.MarginBounds.Top * K
             Calc_Viga(e.Graphics, 1)
+            e.Graphics.DrawString(Me.Text & "   " & l_t_sel.Text & " " & TBarra.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left * K, (e.MarginBounds.Top - 30) * K)
             _Vista = VistaPantalla
             e.HasMorePages = False
         Catch ex As Exception

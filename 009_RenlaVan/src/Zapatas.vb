@@ -26,8 +26,10 @@ Partial Public Class EHE08
                 Dim Miz As MITEVEX.FListaMensajes = New MITEVEX.FListaMensajes
                 Dim Resultado As Boolean
 
+                ' Zapata.Dimensionar reinicia todas las zapatas: solo la primera llamada lo pide, para
+                ' que no vuelvan al mínimo las ya dimensionadas.
                 For n As Integer = 1 To Zapatas.Count
-                    If Zapatas(n).Dimensionar(Me, ReiniciarDimensiones, Miz) Then
+                    If Zapatas(n).Dimensionar(Me, ReiniciarDimensiones And n = 1, Miz) Then
                         ConDimensiones += 1
                     Else
                         ConErrores += 1

@@ -79,4 +79,75 @@ Public Class CimentacionTests
             Assert.Equal(F.LN2.Text & ";" & F.LQ2.Text & ";" & F.LM2.Text, Valores)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Dibujo del muro (BImprimirDibujo) a la impresora PDF, con el título que pide: la zapata de
+    ''' 2 m con el alzado de 0,30 centrado deja 0,85 a cada lado, y las cotas llevan sus valores.
+    ''' </summary>
+    <Fact>
+    Public Sub Muro_DibujoImpreso()
+        Dim Marca = "Muro" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Inicio = Now.AddSeconds(-1)
+        Using C As New CerradorDialogos, F As New FMuro
+            C.AlAbrir = Function(D)
+                            For Each T In D.Controls.OfType(Of TextBox)
+                                T.Text = Marca
+                            Next
+                            Return False
+                        End Function
+            F.Show()
+            F.t_hm.Text = "3" : F.t_em.Text = "0.3" : F.t_ei.Text = "0" : F.t_ed.Text = "0"
+            F.t_lz.Text = "2" : F.t_hz.Text = "0.5" : F.t_e.Text = "0"
+            F.BImprimirDibujo.PerformClick()
+            Assert.DoesNotContain("Exception", C.Todo)
+            Dim Paginas As Integer
+            Dim Texto = TextoDelPdf(Marca, Inicio, Paginas)
+            Assert.NotNull(Texto)
+            Assert.Equal(1, Paginas)
+            Assert.DoesNotContain("0.0##", Texto)
+            Assert.Contains("0.850.30.85", Texto)
+            Assert.Contains("3.0", Texto)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Diagrama de la zapata impreso: en DEMO la página sale en blanco ("Copia no registrada", tras
+    ''' pedir el título); detrás de esa comprobación, la zapata de 2 m ocupa en la página su largo a la
+    ''' escala del área de 150 × 200 mm, centrada en ella.
+    ''' </summary>
+    <Fact>
+    Public Sub ZapataAislada_DiagramaImpreso()
+        Using C As New CerradorDialogos, F As New FZapatas
+            ' La vista previa sigue abierta hasta que ha dibujado la página
+            C.AlAbrir = Function(D) TypeOf D Is PrintPreviewDialog AndAlso Not C.Todo.Contains("Copia no registrada")
+            F.Show()
+            F.O_Muro_1.Checked = True
+            F.t_a.Text = "0.3" : F.t_e.Text = "0"
+            F.t_largo.Text = "2" : F.t_ancho.Text = "2" : F.t_canto.Text = "0.5"
+            F.t_q_0.Text = "0" : F.t_m_0.Text = "10" : F.t_n_0.Text = "50"
+            F.TSB_DiagramaVistaPrevia.PerformClick()
+            Assert.Contains("Título :" & vbLf & "MessageBoxForm: Copia no registrada", C.Todo)
+
+            Dim Metodo = Function(N As String) GetType(FZapatas).GetMethod(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Using Pagina As New Bitmap(827, 1169)
+                Pagina.SetResolution(100, 100)
+                Using G = Graphics.FromImage(Pagina)
+                    G.Clear(Color.White)
+                    G.PageUnit = GraphicsUnit.Millimeter
+                    Dim Centro As Object() = {150.0F, 200.0F, 0.0, 0.0, 0.0}
+                    Metodo("CentrarDiagrama").Invoke(F, Centro)
+                    Dim XO = CDbl(Centro(2)) + 30, ZO = CDbl(Centro(3)) + 45, Escala = CDbl(Centro(4))
+                    Assert.True(2 * Escala <= 150)
+                    Metodo("Dibuja_Zapata").Invoke(F, {G, 2, XO, ZO, Escala})
+                    ' Los lados de la zapata, a media altura del canto
+                    Dim Px = Function(X_mm As Double) CInt(X_mm * 100 / 25.4)
+                    Dim Y = Px(ZO + 0.25 * Escala)
+                    For Each X In {XO - Escala, XO + Escala}
+                        Assert.True(Enumerable.Range(Px(X) - 2, 5).Any(Function(I) Pagina.GetPixel(I, Y).GetBrightness < 0.5), X.ToString)
+                    Next
+                    Assert.True(Pagina.GetPixel(Px(XO - Escala) - 8, Y).GetBrightness > 0.5)
+                End Using
+            End Using
+        End Using
+    End Sub
 End Class

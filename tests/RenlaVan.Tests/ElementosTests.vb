@@ -90,4 +90,37 @@ Public Class ElementosTests
             Assert.True(Num(F.l_sep.Text) <= Math.Min(15 * D / 10, B * 100 - 6))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Diagrama N-M del pilar dimensionado (ventana de JaldaFen) impreso en la impresora PDF: la
+    ''' acción (1500 kN, 60 m·kN) cae dentro del diagrama (CDS ≥ 1), como dijo el dimensionado.
+    ''' </summary>
+    <Fact>
+    Public Sub Pilar_DiagramaNMImpreso()
+        Dim Marca = "Pilar" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Inicio = Now.AddSeconds(-1)
+        Using C As New CerradorDialogos, F As New FPilares
+            Dim Impreso As Boolean
+            C.AlAbrir = Function(D)
+                            If D.GetType.Name <> "FSolicitacionesNormales" OrElse Impreso Then Return False
+                            Impreso = True
+                            Dim Campo = Function(N As String) D.GetType.GetField("_" & N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(D)
+                            CType(Campo("TTitulo"), TextBox).Text = Marca
+                            CType(Campo("TSB_DiagramaImprimir"), ToolStripMenuItem).PerformClick()
+                            Return False
+                        End Function
+            F.Show()
+            F.t_axil_0.Text = "1500" : F.t_mom_0.Text = "60"
+            F.t_ancho_ini.Text = "0.25" : F.t_canto_ini.Text = "0.25" : F.t_incr.Text = "0.05" : F.t_relac.Text = "1"
+            F.TSB_Calcular.PerformClick()
+            F.DiagramaNMMenuItem.PerformClick()
+            Assert.True(Impreso, C.Todo)
+            Dim Paginas As Integer
+            Dim Texto = TextoDelPdf(Marca, Inicio, Paginas)
+            Assert.NotNull(Texto)
+            Dim Cds = Text.RegularExpressions.Regex.Match(Texto, "CDS1500\.0060\.00(\d+\.\d+)")
+            Assert.True(Cds.Success, Texto)
+            Assert.True(Num(Cds.Groups(1).Value) >= 1, Cds.Value)
+        End Using
+    End Sub
 End Class

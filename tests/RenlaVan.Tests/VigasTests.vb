@@ -75,4 +75,41 @@ Public Class VigasTests
             Assert.Equal("MessageBoxForm: DXF Generado", C.Todo)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Alzado impreso en la impresora PDF (título, cercos y barras en la misma página) y medición:
+    ''' volumen y encofrado de 0,30 × 0,50 × 5 m, peso de los cercos y cuantía por m³.
+    ''' </summary>
+    <Fact>
+    Public Sub Viga_ImpresionYMedicion()
+        Dim Archivo = EscribirFlx()
+        Dim Marca = "Viga" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Inicio = Now.AddSeconds(-1)
+        Using C As New CerradorDialogos, F As New FVigas With {.ArchivoArmado = Archivo}
+            F.Show()
+            F.OUds_0.Checked = True
+            F.TSB_Calcular.PerformClick()
+            F.Text = Marca
+            F.ImprimirMenuItem.PerformClick()
+            Assert.True(C.Todo = "", C.Todo)
+            Dim Paginas As Integer
+            Dim Texto = TextoDelPdf(Marca, Inicio, Paginas)
+            Assert.NotNull(Texto)
+            Assert.Equal(1, Paginas)
+            Assert.Contains("Barra1", Texto)
+            Assert.Contains("c/", Texto)
+            Assert.Contains("Ø16", Texto)
+
+            F.TabC.SelectedTab = F.TabMedicion
+            Assert.Equal(0.75, Num(F.p_peso_3.Text), 2)
+            Assert.Equal((0.3 + 2 * 0.5) * 5, Num(F.p_peso_2.Text), 2)
+            ' Cercos Ø8 cerrados por el perímetro (recubrimiento 3 cm y ganchos): un número entero de
+            ' ellos, a no más de 30 cm (0,75·d) a lo largo de los 5 m
+            Dim Cercos = Num(F.p_peso_4.Text) / ((2 * (0.24 + 0.44) + 0.2) * Math.PI * 0.04 ^ 2 * 78.7)
+            Assert.Equal(Math.Round(Cercos), Cercos, 1)
+            Assert.True(Cercos >= 5 / 0.3, Cercos.ToString)
+            Assert.True(Num(F.p_peso_1.Text) > Num(F.p_peso_0.Text))
+            Assert.Equal((Num(F.p_peso_0.Text) + Num(F.p_peso_1.Text) + Num(F.p_peso_4.Text)) / 0.75, Num(F.p_peso_5.Text), 1)
+        End Using
+    End Sub
 End Class

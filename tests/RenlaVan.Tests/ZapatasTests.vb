@@ -123,6 +123,7 @@ Public Class ZapatasTests
             Assert.Equal(30, L.EHE_Mat.Hormigon.fck_Nmm2)
         End Using
     End Sub
+
     ''' <summary>
     ''' Ventana del proyecto: zapata nueva (se abre su FZapata), parámetros generales, tabla,
     ''' dimensionar con tipos y borrar.
@@ -157,6 +158,46 @@ Public Class ZapatasTests
                 Assert.Equal(1, Z.Zapatas.Count)
                 Assert.Equal(1, F.ListaZapatas.Items.Count)
                 Assert.DoesNotContain("Exception", C.Todo)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listado de zapatas y de tipos (al editor de textos) tras dimensionar desde el mínimo: cada
+    ''' zapata sale con su planta dimensionada y el tipo con las hipótesis de las dos.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_ImprimirZapatasYTipos()
+        Using C As New CerradorDialogos With {.Respuesta = DialogResult.No}
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            NuevaZapata(Z, "Z1", 800).TipoZapata = "A"
+            NuevaZapata(Z, "Z2", 600).TipoZapata = "A"
+            Using F As New FZapatasLista With {.z_Zap = Z}
+                F.Show()
+                F.ChReducirLasZapatasAntesDeDimensionar.Checked = True
+                F.TSB_Calcular.PerformClick()
+                Dim Planta = Function(Zap As EHE08.Zapata) Zap.GeometriaPlanta.AnchoMax() & " x " & Zap.GeometriaPlanta.CantoMax()
+                Assert.True(Z.Zapatas(1).GeometriaPlanta.AnchoMax() > Z.Zapatas(2).GeometriaPlanta.AnchoMax())
+
+                C.Dialogos.Clear()
+                F.CoResultados.SelectedIndex = 0
+                F.ImprimirMenuItem.PerformClick()
+                Dim Lista = C.Todo
+                Assert.StartsWith("FSelraTra", Lista)
+                Assert.Contains("ZAPATA:         Z1  -  Tipo: A", Lista)
+                Assert.Contains("Largo x Ancho x Canto = " & Planta(Z.Zapatas(1)), Lista)
+                Assert.Contains("Largo x Ancho x Canto = " & Planta(Z.Zapatas(2)), Lista)
+                ' El cálculo que se imprime es el de la planta que queda
+                Dim Z1 = Z.Zapatas(1)
+                Assert.Equal(Z1.GeometriaPlanta.AnchoMax() * Z1.GeometriaPlanta.CantoMax(), Z1.Res_AreaPlanta_m2, 6)
+                Assert.Contains("Area zapata = " & Z1.Res_AreaPlanta_m2 & " m²", Lista)
+
+                C.Dialogos.Clear()
+                F.CoResultados.SelectedIndex = 1
+                F.ImprimirMenuItem.PerformClick()
+                Assert.Contains("ZAPATA:         A  -  Tipo: A", C.Todo)
+                Assert.Contains("Hipótesis 2 = H1", C.Todo)
+                Assert.DoesNotContain("Z2", C.Todo)
             End Using
         End Using
     End Sub
