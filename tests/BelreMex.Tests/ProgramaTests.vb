@@ -1,6 +1,5 @@
 Imports System.Globalization
 Imports System.Threading
-Imports System.Windows.Forms
 
 ' Jobs 1, 2, 8, 9 y 10 del programa de materiales: la lista (alta, baja y renumeración), el archivo
 ' .material exportado y vuelto a leer, la conversión de un valor entre unidades (FPreguntarValor), la

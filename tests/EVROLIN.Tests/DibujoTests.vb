@@ -1,4 +1,3 @@
-Imports System.Drawing
 Imports System.Globalization
 Imports System.Threading
 

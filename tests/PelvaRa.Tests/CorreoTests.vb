@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
-Imports System.Windows.Forms
 
 ' Enviar un correo desde la ventana de correo (FEMail, que se compila en MITEVEX como frmEmail):
 ' configuración SMTP guardada en Smtp.ini y envío a un servidor SMTP local en 127.0.0.1

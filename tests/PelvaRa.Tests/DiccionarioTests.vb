@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Imports Dicc = PelvaRa.Datos.DB.DiccionarioOld
 
 ' Diccionario de la base de datos en ZA_TABLAS / ZA_VISTAS / ZA_COLUMNAS (Datos.DB.DiccionarioOld,

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 
 ' Herramientas pequeñas: conversor ASCII/decimal/hexadecimal, lista de mensajes, listado genérico,
 ' vínculos de documentos y las funciones de ocultación de texto

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 
 ' Consultar y editar registros: FGrDatos.MostrarLista como rejilla editable o como lista y FEdRegistro
 ' (las copias que se compilan en MITEVEX): grabar cambios, borrar, editar un registro y elegir filas,

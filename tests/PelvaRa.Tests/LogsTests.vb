@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 
 ' Registro de la aplicación (Logs, FLog, FLogCfg, FLogRegistro) sobre SQLite y MariaDB
 Public Class LogsTests

@@ -1,7 +1,6 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
-Imports System.Windows.Forms
 Imports TcpIp = PelvaRa.Utils.TcpIp
 
 ' Herramientas TCP/IP (Utils.TcpIp) en 127.0.0.1: agente que escucha y responde, cliente que envía,

@@ -68,24 +68,28 @@ Public Class ResultadosTests
                                        End Sub)
         E.MostrarPantallaImprimirDatos()
         SinFallo(v)
-        Dim Pdf As String = Nothing
+        ' Se busca el PDF que lleva las tablas (la impresora puede estar escribiendo otros a la vez)
+        Dim Texto As String = Nothing
         For i = 1 To 60
-            If Directory.Exists(CarpetaPdf) Then
-                Pdf = Directory.GetFiles(CarpetaPdf, "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= Inicio).OrderBy(Function(a) File.GetLastWriteTime(a)).LastOrDefault
-            End If
-            If Pdf IsNot Nothing Then Exit For
             Thread.Sleep(500)
+            If Not Directory.Exists(CarpetaPdf) Then Continue For
+            For Each Pdf In Directory.GetFiles(CarpetaPdf, "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= Inicio)
+                Try
+                    Using Doc = UglyToad.PdfPig.PdfDocument.Open(Pdf)
+                        Dim t = String.Join(" ", Doc.GetPages.Select(Function(p) p.Text)).Replace(" ", "")
+                        If t.Contains("COORDENADASDELOSNUDOS") Then Texto = t
+                    End Using
+                Catch ex As Exception
+                    ' El PDF aún se está escribiendo
+                End Try
+            Next
+            If Texto IsNot Nothing Then Exit For
         Next
-        Assert.NotNull(Pdf)
-        Thread.Sleep(500)
-        Using Doc = UglyToad.PdfPig.PdfDocument.Open(Pdf)
-            Dim Texto = String.Join(" ", Doc.GetPages.Select(Function(p) p.Text)).Replace(" ", "")
-            Assert.Contains("COORDENADASDELOSNUDOS", Texto)
-            Assert.Contains("TABLADECONEXIONDELASBARRAS", Texto)
-            Assert.Contains("REACCIONES", Texto)
-            ' Reacción vertical de 30 kN en cada apoyo
-            Assert.Contains("30,00", Texto)
-        End Using
+        Assert.NotNull(Texto)
+        Assert.Contains("TABLADECONEXIONDELASBARRAS", Texto)
+        Assert.Contains("REACCIONES", Texto)
+        ' Reacción vertical de 30 kN en cada apoyo
+        Assert.Contains("30,00", Texto)
     End Sub
 
     <Fact>
