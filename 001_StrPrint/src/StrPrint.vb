@@ -1089,9 +1089,9 @@ Public Class StrPrint
                         Case 0
                             AncTxt = 0
                         Case 1
-                            AncTxt = Dib.Superficie.MeasureString(Texto, Fuente).Width
+                            AncTxt = EVROLIN.Dibujo.Fuente.Longitud(Dib.Superficie, Fuente, Texto)
                         Case 2
-                            AncTxt = Dib.Superficie.MeasureString(Texto, Fuente).Width / 2
+                            AncTxt = EVROLIN.Dibujo.Fuente.Longitud(Dib.Superficie, Fuente, Texto) / 2
                     End Select
                     Dim IncAltura As Single = 0
                     Dib.Texto(Texto, Xmm + mvarTabulacionTexto_mm - AncTxt, Ymm, Brocha, Fuente, Nothing, IncAltura, "")

@@ -904,6 +904,10 @@ Partial Public Class Dibujo
         ByRef fuente As Drawing.Font, ByVal texto As String) As Single
             If fuente Is Nothing Then Return 0
             If texto Is Nothing Then Return 0
+            ' libgdiplus (Mono) mide en unidades del dispositivo, como dibuja en DibujaTexto: en milímetros se pasa a mm
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso SD.PageUnit = Drawing.GraphicsUnit.Millimeter Then
+                Return SD.MeasureString(texto, fuente).Width * 25.4F / If(SD.VisibleClipBounds.IsEmpty, 96.0F, SD.DpiX)
+            End If
             Return SD.MeasureString(texto, fuente).Width
         End Function
 

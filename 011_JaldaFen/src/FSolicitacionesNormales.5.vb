@@ -230,7 +230,10 @@ Partial Public Class FSolicitacionesNormales
                 ' and just below the section data block.
                 Vista.XsOrigen = 25 + Vista.XsOrigen * Escala
                 Vista.YsOrigen = Y + 6 + Vista.YsOrigen * Escala
+                ' El diagrama se recorta a la imagen del panel en el papel, que da los límites de sus ejes
+                e.Graphics.SetClip(New RectangleF(25, Y + 6, CSng(P_I.DisplayRectangle.Width * Escala), CSng(P_I.DisplayRectangle.Height * Escala)))
                 DibujarDiagrama(e.Graphics, True, Vista, False, False)
+                e.Graphics.ResetClip()
 
                 YTabla = YDiagrama + AltoDiagrama + 10
                 ' The first page's row limit is the bottom of the diagram area plus a 10 mm gap,
@@ -255,7 +258,7 @@ Partial Public Class FSolicitacionesNormales
                                 Case 0, 180
                                     Cabecera &= "      ε,sup        ε,g      ε,inf"
                             End Select
-                            e.Graphics.DrawString(Cabecera, FuenteTabla, Brushes.Black, MargenIzq, YTabla)
+                            DibujaTexto(e.Graphics, Brushes.Black, FuenteTabla, Cabecera, MargenIzq, YTabla, Nothing)
                             FuenteTabla = New Font("Courier New", 7, FontStyle.Regular)
                             YTabla += EVROLIN.Dibujo.Fuente.Altura(e.Graphics, FuenteTabla)
 
@@ -444,7 +447,7 @@ Partial Public Class FSolicitacionesNormales
             End Select
 
             If SD IsNot Nothing Then
-                SD.DrawString(Texto, Fuente, Brushes.Black, CoordenadaX, CoordenadaY)
+                DibujaTexto(SD, Brushes.Black, Fuente, Texto, CoordenadaX, CoordenadaY, Nothing)
                 CoordenadaY += EVROLIN.Dibujo.Fuente.Altura(SD, Fuente)
             ElseIf StrEd IsNot Nothing Then
                 StrEd.AgregarLinea(Texto, Nothing)

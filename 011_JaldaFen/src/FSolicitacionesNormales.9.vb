@@ -84,27 +84,27 @@ Partial Public Class FSolicitacionesNormales
             Dim Fuente As New Font("Arial", 7)
             Select Case _TipoDiagrama
                 Case ELU.TipoDiagrama.NoEsviadoMuy, ELU.TipoDiagrama.NoEsviadoMuz, ELU.TipoDiagrama.MomentoCurvatura
-                    Dim Limites As RectangleF = SD.VisibleClipBounds
+                    Dim Limites As RectangleF = If(EsImpresora, SD.ClipBounds, SD.VisibleClipBounds)
                     Dim X0 As Single = CSng(Vista.Xsc(0.0#))
                     Dim Y0 As Single = CSng(Vista.Ysc(0.0#))
                     SD.DrawLine(Ejes, Limites.Left, Y0, Limites.Right, Y0)
                     SD.DrawLine(Ejes, X0, Limites.Top, X0, Limites.Bottom)
                     Dim TextoM As String = If(_TipoDiagrama = ELU.TipoDiagrama.NoEsviadoMuz, t_Mu() & ",z", t_Mu() & ",y")
                     If _TipoDiagrama = ELU.TipoDiagrama.MomentoCurvatura Then TextoM = "M"
-                    SD.DrawString(t_Nu() & " (" & LNu.Text & ")", Fuente, Brushes.Gray, Limites.Right - 60, Y0 + 2)
-                    SD.DrawString(TextoM & " (" & LMu.Text & ")", Fuente, Brushes.Gray, X0 + 2, Limites.Top + 2)
+                    EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Gray, Fuente, t_Nu() & " (" & LNu.Text & ")", Limites.Right - 60, Y0 + 2)
+                    EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Gray, Fuente, TextoM & " (" & LMu.Text & ")", X0 + 2, Limites.Top + 2)
                 Case Else
                     Dim Xa, Ya, Xb, Yb As Single
                     Vista.Tr_W3D_SCREEN(0.0#, 0.0#, 0.0#, Xa, Ya)
                     Vista.Tr_W3D_SCREEN(_MaxMin.My_Max, 0.0#, 0.0#, Xb, Yb)
                     SD.DrawLine(Ejes, Xa, Ya, Xb, Yb)
-                    SD.DrawString(t_Mu() & ",y", Fuente, Brushes.Gray, Xb, Yb)
+                    EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Gray, Fuente, t_Mu() & ",y", Xb, Yb)
                     Vista.Tr_W3D_SCREEN(0.0#, _MaxMin.Mz_Max, 0.0#, Xb, Yb)
                     SD.DrawLine(Ejes, Xa, Ya, Xb, Yb)
-                    SD.DrawString(t_Mu() & ",z", Fuente, Brushes.Gray, Xb, Yb)
+                    EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Gray, Fuente, t_Mu() & ",z", Xb, Yb)
                     Vista.Tr_W3D_SCREEN(0.0#, 0.0#, -_MaxMin.N_Max, Xb, Yb)
                     SD.DrawLine(Ejes, Xa, Ya, Xb, Yb)
-                    SD.DrawString(t_Nu(), Fuente, Brushes.Gray, Xb, Yb)
+                    EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Gray, Fuente, t_Nu(), Xb, Yb)
             End Select
 
             Select Case z_NormaHormigon
