@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Threading
 
 ''' <summary>
@@ -33,6 +33,14 @@ Public Class ResultadosTests
             Dim Sin = Trazo(E.Imagen)
             E.DibujarTodo(P, True, Nothing)
             Assert.True(Trazo(E.Imagen) > Sin, "Sin diagrama " & Sin & ", con diagrama " & Trazo(E.Imagen))
+        End Using
+        ' Valores en un punto (FDiag, clic derecho sobre la barra): qL²/8 en x = 3 y 0 en el apoyo
+        Using F As New FDiag With {.Barra = 1, .Estr = E}
+            F.Show()
+            F.t_x.Text = "3"
+            Assert.Equal(45, Math.Abs(Double.Parse(F._l_d_0.Text)), 1)
+            F.t_x.Text = "0"
+            Assert.Equal(0, Double.Parse(F._l_d_0.Text), 1)
         End Using
         ModGlobal.Fase = 0
     End Sub
