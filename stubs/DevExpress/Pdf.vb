@@ -1,7 +1,8 @@
 ' Sustituto (stand-in) de la suite DevExpress: documentos PDF (DevExpress.Pdf y DevExpress.Office.DigitalSignatures).
 ' Sólo los tipos y miembros que usan las partes (MITEVEX), escritos a partir de sus llamadas.
 ' El trabajo real lo hacen dos paquetes: PDFsharp (leer, editar páginas, guardar, firmar, cifrar)
-' y PdfPig (texto, palabras con su rectángulo, imágenes). Coordenadas en puntos PDF (1/72 de pulgada),
+' y PdfPig (texto, palabras con su rectángulo, imágenes). PdfDocumentSigner añade la firma como
+' revisión incremental (Firmador.FirmarIncremental), con la firma PKCS#7 de PDFsharp. Coordenadas en puntos PDF (1/72 de pulgada),
 ' origen abajo a la izquierda; las páginas se numeran desde 1.
 Imports System.IO
 Imports System.Security.Cryptography.X509Certificates
@@ -921,6 +922,191 @@ Namespace DevExpress.Pdf
             PdfSharp.Pdf.Signatures.DigitalSignatureHandler.ForDocument(doc, firmante, opciones)
         End Sub
 
+        ''' <summary>
+        ''' Firma por revisión incremental: el campo, la firma, su apariencia y los objetos que cambian
+        ''' (página, catálogo, formulario) se añaden al final del archivo sin reescribir lo anterior, así
+        ''' que las firmas que ya tenía siguen siendo válidas. Con nivel de certificación, el catálogo
+        ''' lleva /Perms /DocMDP y la firma su /Reference.
+        ''' </summary>
+        Public Shared Function FirmarIncremental(original As Byte(), certificado As X509Certificate2, resumen As PdfSharp.Pdf.Signatures.PdfMessageDigestType,
+                                                 pagina As Integer, recuadro As PdfRectangle, imagen As Byte(), razon As String, lugar As String,
+                                                 contacto As String, aplicacion As String, nombre As String, nombreCampo As String,
+                                                 nivel As PdfCertificationLevel, fecha As Date, giro As Integer) As Byte()
+            Dim doc = PdfReader.Open(New MemoryStream(original), PdfDocumentOpenMode.Modify)
+            Dim firmante As New PdfSharp.Pdf.Signatures.PdfSharpDefaultSigner(certificado, resumen, Nothing)
+            Dim pag = doc.Pages(Math.Max(0, Math.Min(pagina - 1, doc.PageCount - 1)))
+            Dim cola = Text.Encoding.ASCII.GetString(original, Math.Max(0, original.Length - 4096), Math.Min(4096, original.Length))
+            Dim siguiente = Math.Max(doc.Internals.AllObjects.Max(Function(o) PdfSharp.Pdf.Advanced.PdfInternals.GetObjectNumber(o)) + 1,
+                                     CInt("0" & Text.RegularExpressions.Regex.Match(cola, "/Size\s+(\d+)").Groups(1).Value))
+            Dim nFirma = siguiente, nCampo = siguiente + 1, nAspecto = siguiente + 2, nImagen = siguiente + 3, nForm = siguiente + 4
+            Dim cambiados As New List(Of PdfSharp.Pdf.PdfObject)
+            Dim refCampo = New PdfSharp.Pdf.PdfLiteral(nCampo & " 0 R")
+            ' La anotación en la página y el campo en el formulario del catálogo (se crea si no hay)
+            Dim catalogo = doc.Internals.Catalog
+            cambiados.Add(catalogo)
+            Agregar(doc, pag, "/Annots", refCampo, cambiados)
+            Dim form = catalogo.Elements("/AcroForm")
+            Dim nuevoForm = form Is Nothing
+            If nuevoForm Then
+                catalogo.Elements("/AcroForm") = New PdfSharp.Pdf.PdfLiteral(nForm & " 0 R")
+            Else
+                Dim dForm = If(TypeOf form Is PdfSharp.Pdf.Advanced.PdfReference, CType(CType(form, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary), CType(form, PdfSharp.Pdf.PdfDictionary))
+                If dForm.IsIndirect Then cambiados.Add(dForm)
+                Agregar(doc, dForm, "/Fields", refCampo, cambiados)
+                dForm.Elements("/SigFlags") = New PdfSharp.Pdf.PdfInteger(3)
+            End If
+            Dim referencia = ""
+            If nivel <> PdfCertificationLevel.None Then
+                Dim p = If(nivel = PdfCertificationLevel.NoChangesAllowed, 1, If(nivel = PdfCertificationLevel.FillForms, 2, 3))
+                catalogo.Elements("/Perms") = New PdfSharp.Pdf.PdfLiteral("<</DocMDP " & nFirma & " 0 R>>")
+                referencia = "/Reference[<</Type/SigRef/TransformMethod/DocMDP/TransformParams<</Type/TransformParams/P " & p & "/V/1.2>>>>]"
+            End If
+            ' Objetos nuevos: firma (con huecos para /ByteRange y /Contents), campo con su widget, apariencia e imagen
+            Dim tamano = firmante.GetSignatureSizeAsync().Result + 2048
+            Dim nuevos As New List(Of KeyValuePair(Of Integer, Byte()))
+            nuevos.Add(Objeto(nFirma, "<</Type/Sig/Filter/Adobe.PPKLite/SubFilter/adbe.pkcs7.detached/Name" & Cadena(nombre) & "/Reason" & Cadena(razon) &
+                              "/Location" & Cadena(lugar) & "/ContactInfo" & Cadena(contacto) & "/M(D:" & fecha.ToUniversalTime.ToString("yyyyMMddHHmmss") & "Z)" &
+                              "/Prop_Build<</App<</Name/" & If(String.IsNullOrEmpty(aplicacion), "STR", aplicacion.Replace(" ", "")) & ">>>>" & referencia &
+                              "/ByteRange[0 0000000000 0000000000 0000000000]/Contents<" & New String("0"c, 2 * tamano) & ">>>"))
+            Dim r = If(recuadro Is Nothing, New PdfRectangle(0, 0, 0, 0), recuadro)
+            nuevos.Add(Objeto(nCampo, "<</Type/Annot/Subtype/Widget/FT/Sig/T" & Cadena(nombreCampo) & "/V " & nFirma & " 0 R/F 132/P " & PdfSharp.Pdf.Advanced.PdfInternals.GetObjectNumber(pag) & " 0 R" &
+                              "/Rect[" & N(r.Left) & " " & N(r.Bottom) & " " & N(r.Right) & " " & N(r.Top) & "]/AP<</N " & nAspecto & " 0 R>>>>"))
+            nuevos.AddRange(Apariencia(nAspecto, nImagen, r.Width, r.Height, imagen, giro))
+            If nuevoForm Then nuevos.Add(Objeto(nForm, "<</Fields[" & nCampo & " 0 R]/SigFlags 3>>"))
+            ' Revisión: objetos, tabla de referencias y tráiler que apunta a la anterior
+            Dim salida As New MemoryStream()
+            salida.Write(original, 0, original.Length)
+            If original(original.Length - 1) <> 10 Then salida.WriteByte(10)
+            Dim posiciones As New SortedDictionary(Of Integer, Long)
+            For Each o In cambiados.Distinct
+                posiciones(PdfSharp.Pdf.Advanced.PdfInternals.GetObjectNumber(o)) = salida.Position
+                doc.Internals.WriteObject(salida, o)
+            Next
+            For Each o In nuevos
+                posiciones(o.Key) = salida.Position
+                salida.Write(o.Value, 0, o.Value.Length)
+            Next
+            Dim xref = salida.Position
+            Dim t As New Text.StringBuilder("xref" & vbLf)
+            For Each p In posiciones
+                t.Append(p.Key & " 1" & vbLf & p.Value.ToString("D10") & " 00000 n" & vbCrLf)
+            Next
+            Dim raiz = Text.RegularExpressions.Regex.Match(cola, "/Root\s+\d+\s+\d+\s+R").Value
+            Dim info = Text.RegularExpressions.Regex.Match(cola, "/Info\s+\d+\s+\d+\s+R").Value
+            Dim id = Text.RegularExpressions.Regex.Match(cola, "/ID\s*\[[^\]]*\]").Value
+            t.Append("trailer" & vbLf & "<</Size " & (posiciones.Keys.Max + 1) & raiz & info & id & "/Prev " &
+                     Text.RegularExpressions.Regex.Match(cola, "startxref\s+(\d+)", Text.RegularExpressions.RegexOptions.RightToLeft).Groups(1).Value &
+                     ">>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+            Dim fin = Text.Encoding.ASCII.GetBytes(t.ToString)
+            salida.Write(fin, 0, fin.Length)
+            ' Rango firmado: todo menos el hueco de /Contents
+            Dim bytes = salida.ToArray
+            Dim texto = Text.Encoding.ASCII.GetString(bytes, original.Length, bytes.Length - original.Length)
+            Dim a = original.Length + texto.IndexOf("/Contents<") + 9
+            Dim b = a + 2 * tamano + 2
+            Dim rango = ("[0 " & a & " " & b & " " & (bytes.Length - b) & "]").PadRight(36)
+            Text.Encoding.ASCII.GetBytes(rango, 0, rango.Length, bytes, original.Length + texto.IndexOf("/ByteRange[") + 10)
+            Dim cubiertos As New MemoryStream()
+            cubiertos.Write(bytes, 0, a)
+            cubiertos.Write(bytes, b, bytes.Length - b)
+            cubiertos.Position = 0
+            Dim firma = firmante.GetSignatureAsync(cubiertos).Result
+            Dim hex = BitConverter.ToString(firma).Replace("-", "")
+            If hex.Length > 2 * tamano Then Throw New InvalidOperationException("La firma no cabe en su hueco")
+            Text.Encoding.ASCII.GetBytes(hex, 0, hex.Length, bytes, a + 1)
+            Return bytes
+        End Function
+
+        ' Añade un elemento a la matriz Clave del diccionario, sea directa o indirecta (la que cambia se reescribe)
+        Private Shared Sub Agregar(doc As PdfSharp.Pdf.PdfDocument, d As PdfSharp.Pdf.PdfDictionary, clave As String, elemento As PdfSharp.Pdf.PdfItem, cambiados As List(Of PdfSharp.Pdf.PdfObject))
+            Dim v = d.Elements(clave)
+            If TypeOf v Is PdfSharp.Pdf.Advanced.PdfReference Then
+                Dim m = CType(CType(v, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfArray)
+                m.Elements.Add(elemento)
+                cambiados.Add(m)
+            Else
+                If v Is Nothing Then
+                    v = New PdfSharp.Pdf.PdfArray(doc)
+                    d.Elements(clave) = v
+                End If
+                CType(v, PdfSharp.Pdf.PdfArray).Elements.Add(elemento)
+                cambiados.Add(d)
+            End If
+        End Sub
+
+        ' Apariencia del campo: la imagen (sobre blanco) ocupa el recuadro, girada; sin imagen, sólo el marco
+        Private Shared Function Apariencia(nAspecto As Integer, nImagen As Integer, ancho As Double, alto As Double, imagen As Byte(), giro As Integer) As List(Of KeyValuePair(Of Integer, Byte()))
+            Dim r As New List(Of KeyValuePair(Of Integer, Byte()))
+            Dim contenido As String
+            If imagen IsNot Nothing AndAlso imagen.Length > 0 Then
+                Using origen = Drawing.Image.FromStream(New MemoryStream(imagen)), bmp As New Drawing.Bitmap(origen.Width, origen.Height, Drawing.Imaging.PixelFormat.Format24bppRgb)
+                    Using g = Drawing.Graphics.FromImage(bmp)
+                        g.Clear(Drawing.Color.White)
+                        g.DrawImage(origen, 0, 0, origen.Width, origen.Height)
+                    End Using
+                    Dim rgb(bmp.Width * bmp.Height * 3 - 1) As Byte
+                    For y = 0 To bmp.Height - 1
+                        For x = 0 To bmp.Width - 1
+                            Dim c = bmp.GetPixel(x, y), i = (y * bmp.Width + x) * 3
+                            rgb(i) = c.R : rgb(i + 1) = c.G : rgb(i + 2) = c.B
+                        Next
+                    Next
+                    r.Add(Objeto(nImagen, "<</Type/XObject/Subtype/Image/Width " & bmp.Width & "/Height " & bmp.Height & "/ColorSpace/DeviceRGB/BitsPerComponent 8/Filter/FlateDecode", Comprimir(rgb)))
+                End Using
+                ' Giro antihorario en múltiplos de 90: girada 90 o 270, la imagen ocupa el recuadro con el ancho y el alto cambiados
+                Dim g90 = ((giro Mod 360) + 360) Mod 360
+                Dim iw = If(g90 = 90 OrElse g90 = 270, alto, ancho), ih = If(g90 = 90 OrElse g90 = 270, ancho, alto)
+                Dim giros As New Dictionary(Of Integer, String) From {{0, "1 0 0 1 0 0"}, {90, "0 1 -1 0 " & N(ancho) & " 0"}, {180, "-1 0 0 -1 " & N(ancho) & " " & N(alto)}, {270, "0 -1 1 0 0 " & N(alto)}}
+                contenido = "q " & giros(If(giros.ContainsKey(g90), g90, 0)) & " cm " & N(iw) & " 0 0 " & N(ih) & " 0 0 cm /Im0 Do Q"
+            Else
+                contenido = "0 0 0.55 RG 1 w 0.5 0.5 " & N(ancho - 1) & " " & N(alto - 1) & " re S"
+            End If
+            r.Insert(0, Objeto(nAspecto, "<</Type/XObject/Subtype/Form/BBox[0 0 " & N(ancho) & " " & N(alto) & "]/Resources<</XObject<</Im0 " & nImagen & " 0 R>>>>",
+                               Text.Encoding.ASCII.GetBytes(contenido)))
+            Return r
+        End Function
+
+        ' Objeto indirecto "n 0 obj ... endobj"; con datos, el diccionario (sin cerrar) lleva /Length y el flujo
+        Private Shared Function Objeto(numero As Integer, diccionario As String, Optional datos As Byte() = Nothing) As KeyValuePair(Of Integer, Byte())
+            Dim ms As New MemoryStream()
+            Dim e = Text.Encoding.ASCII.GetBytes(numero & " 0 obj" & vbLf & diccionario & If(datos Is Nothing, "", "/Length " & datos.Length & ">>" & vbLf & "stream" & vbLf))
+            ms.Write(e, 0, e.Length)
+            If datos IsNot Nothing Then
+                ms.Write(datos, 0, datos.Length)
+                e = Text.Encoding.ASCII.GetBytes(vbLf & "endstream")
+                ms.Write(e, 0, e.Length)
+            End If
+            e = Text.Encoding.ASCII.GetBytes(vbLf & "endobj" & vbLf)
+            ms.Write(e, 0, e.Length)
+            Return New KeyValuePair(Of Integer, Byte())(numero, ms.ToArray)
+        End Function
+
+        ' Cadena PDF en UTF-16BE con su marca, en hexadecimal
+        Private Shared Function Cadena(s As String) As String
+            Return "<FEFF" & BitConverter.ToString(Text.Encoding.BigEndianUnicode.GetBytes(If(s, ""))).Replace("-", "") & ">"
+        End Function
+
+        Private Shared Function N(x As Double) As String
+            Return x.ToString("0.###", Globalization.CultureInfo.InvariantCulture)
+        End Function
+
+        ' Flujo zlib (/FlateDecode): cabecera, deflate y suma Adler-32
+        Private Shared Function Comprimir(datos As Byte()) As Byte()
+            Dim ms As New MemoryStream()
+            ms.WriteByte(&H78) : ms.WriteByte(&H9C)
+            Using z As New Compression.DeflateStream(ms, Compression.CompressionMode.Compress, True)
+                z.Write(datos, 0, datos.Length)
+            End Using
+            Dim a As UInteger = 1, b As UInteger = 0
+            For Each x In datos
+                a = (a + x) Mod 65521UI
+                b = (b + a) Mod 65521UI
+            Next
+            Dim adler = (b << 16) Or a
+            ms.Write({CByte(adler >> 24), CByte((adler >> 16) And 255UI), CByte((adler >> 8) And 255UI), CByte(adler And 255UI)}, 0, 4)
+            Return ms.ToArray
+        End Function
+
         Public Shared Function Resumen(algoritmo As HashAlgorithmType) As PdfSharp.Pdf.Signatures.PdfMessageDigestType
             Select Case algoritmo
                 Case HashAlgorithmType.SHA1 : Return PdfSharp.Pdf.Signatures.PdfMessageDigestType.SHA1
@@ -986,13 +1172,9 @@ Namespace DevExpress.Pdf
         End Sub
 
         Public Sub SaveDocument(ruta As String, firma As PdfSignatureBuilder)
-            Dim doc = PdfReader.Open(New MemoryStream(_bytes), PdfDocumentOpenMode.Modify)
-            Firmador.Preparar(doc, firma.Firmante.Certificado, Firmador.Resumen(firma.Firmante.Algoritmo), firma.Campo.PageNumber,
+            File.WriteAllBytes(ruta, Firmador.FirmarIncremental(_bytes, firma.Firmante.Certificado, Firmador.Resumen(firma.Firmante.Algoritmo), firma.Campo.PageNumber,
                               firma.Campo.SignatureBounds, firma.Imagen, firma.Reason, firma.Location, firma.ContactInfo, firma.ApplicationName,
-                              firma.Campo.RotationAngle)
-            Dim ms As New MemoryStream()
-            doc.Save(ms, False)
-            File.WriteAllBytes(ruta, ms.ToArray())
+                              firma.Name, firma.Campo.Name, firma.CertificationLevel, firma.SigningTime, firma.Campo.RotationAngle))
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -1,4 +1,4 @@
-Imports System.Globalization
+﻿Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -602,6 +602,7 @@ Public Class PdfTests
                                                   Dialogos.Poner(f, "TPassword", "clave1")
                                                   Dialogos.Poner(f, "TRutaImagen", sello)
                                                   Dialogos.Poner(f, "TEmail", "firma@example.com")
+                                                  Dialogos.Poner(f, "TPagina", "1;2")
                                                   Dialogos.Pulsar(f, "BAceptar")
                                               End Sub)
             CerrarMensajes()
@@ -612,17 +613,22 @@ Public Class PdfTests
             Dim firmado = Path.Combine(_carpeta, "contrato_signed.pdf")
             Assert.Equal(firmado, Ruta(v.ArchivoActual))
         End Using
+        ' Páginas 1 y 2: un campo con su nombre en cada una, y las dos firmas siguen valiendo (la segunda se añade sin reescribir la primera)
         Dim lista = Firmas(Path.Combine(_carpeta, "contrato_signed.pdf"))
-        Assert.Single(lista)
-        Assert.Equal(2, lista(0).Key)
-        Dim rect = lista(0).Value.Elements.GetRectangle("/Rect")
+        Assert.Equal({1, 2}, lista.Select(Function(x) x.Key).ToArray)
+        Assert.StartsWith("Field_P001_", lista(0).Value.Elements.GetString("/T"))
+        Assert.StartsWith("Field_P002_", lista(1).Value.Elements.GetString("/T"))
+        Dim rect = lista(1).Value.Elements.GetRectangle("/Rect")
         Assert.InRange(rect.X1, Pt(3) - 2, Pt(3) + 2)
         Assert.InRange(rect.Y2, Pt(13) - 2, Pt(13) + 2)
         Assert.InRange(rect.Width, Pt(7) - 3, Pt(7) + 3)
-        Dim valor = CType(CType(lista(0).Value.Elements("/V"), PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary)
-        Assert.Equal("Aprobado", valor.Elements.GetString("/Reason"))
-        Assert.Equal(Environment.MachineName, valor.Elements.GetString("/Location"))
-        ComprobarFirma(Path.Combine(_carpeta, "contrato_signed.pdf"), lista(0).Value)
+        For Each firma In lista
+            Dim valor = CType(CType(firma.Value.Elements("/V"), PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary)
+            Assert.Equal("Aprobado", valor.Elements.GetString("/Reason"))
+            Assert.Equal(Environment.MachineName, valor.Elements.GetString("/Location"))
+            Assert.Equal("firma@example.com", valor.Elements.GetString("/ContactInfo"))
+            ComprobarFirma(Path.Combine(_carpeta, "contrato_signed.pdf"), firma.Value)
+        Next
         ' El original queda como estaba
         Assert.Empty(Firmas(a))
     End Sub
@@ -656,11 +662,21 @@ Public Class PdfTests
             ' Un destino .pdf que ya existe no se pisa; reemplazar el original firma el propio archivo
             perfil.Destino = Path.Combine(_carpeta, "plano_signed.pdf")
             Assert.ThrowsAny(Of Exception)(Function() pf.FirmarDocumento(perfil, True, a, firmado))
+            ' Protegido y con campos rellenables, la firma certifica el documento (DocMDP, P 3)
             perfil.ReemplazarOriginal = True
+            perfil.Proteger = True
+            perfil.PermitirRellenarCampos = True
             Assert.True(pf.FirmarDocumento(perfil, True, a, firmado))
             Assert.Equal(a, firmado)
         End Using
         Assert.Single(Firmas(a))
+        Using doc = PdfSharp.Pdf.IO.PdfReader.Open(a, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Dim docMdp = doc.Internals.Catalog.Elements.GetDictionary("/Perms").Elements.GetReference("/DocMDP")
+            Assert.Equal(Firmas(a)(0).Value.Elements.GetReference("/V").ObjectNumber, docMdp.ObjectNumber)
+            Dim certifica = CType(docMdp.Value, PdfSharp.Pdf.PdfDictionary)
+            Dim parametros = CType(certifica.Elements.GetArray("/Reference").Elements(0), PdfSharp.Pdf.PdfDictionary).Elements.GetDictionary("/TransformParams")
+            Assert.Equal(3, parametros.Elements.GetInteger("/P"))
+        End Using
     End Sub
 
     <Fact>
