@@ -483,11 +483,13 @@ Namespace DevExpress.Pdf
             Dim doc = _documento.Interno
             If opciones IsNot Nothing Then
                 If opciones.EncryptionOptions IsNot Nothing Then opciones.EncryptionOptions.Aplicar(doc)
-                If opciones.Signature IsNot Nothing Then opciones.Signature.Aplicar(doc)
+                ' Cifrado, firma PDFsharp al guardar; sin cifrar, la firma se añade al guardado como revisión
+                If opciones.Signature IsNot Nothing AndAlso doc.SecuritySettings.IsEncrypted Then opciones.Signature.Aplicar(doc)
             End If
             Dim ms As New MemoryStream()
             doc.Save(ms, False)
             Dim bytes = ms.ToArray()
+            If opciones IsNot Nothing AndAlso opciones.Signature IsNot Nothing AndAlso Not doc.SecuritySettings.IsEncrypted Then bytes = opciones.Signature.Firmar(bytes)
             File.WriteAllBytes(ruta, bytes)
             ' El documento guardado pasa a ser el abierto (como tras volver a cargarlo)
             CloseDocument()
@@ -888,11 +890,22 @@ Namespace DevExpress.Pdf
             _recuadro = recuadro
         End Sub
 
+        Private ReadOnly Property Giro As Integer
+            Get
+                Return If(_recuadro Is Nothing, 0, CInt(Math.Round(_recuadro.Angle * 2 / Math.PI)) * 90)
+            End Get
+        End Property
+
         Friend Sub Aplicar(doc As PdfSharp.Pdf.PdfDocument)
-            Dim giro = If(_recuadro Is Nothing, 0, CInt(Math.Round(_recuadro.Angle * 2 / Math.PI)) * 90)
             Firmador.Preparar(doc, _certificado, PdfSharp.Pdf.Signatures.PdfMessageDigestType.SHA256, _pagina,
-                              If(_recuadro Is Nothing, Nothing, _recuadro.BoundingRectangle), _imagen, Reason, Location, ContactInfo, "", giro)
+                              If(_recuadro Is Nothing, Nothing, _recuadro.BoundingRectangle), _imagen, Reason, Location, ContactInfo, "", Giro)
         End Sub
+
+        Friend Function Firmar(bytes As Byte()) As Byte()
+            Return Firmador.FirmarIncremental(bytes, _certificado, PdfSharp.Pdf.Signatures.PdfMessageDigestType.SHA256, _pagina,
+                                              If(_recuadro Is Nothing, Nothing, _recuadro.BoundingRectangle), _imagen, Reason, Location, ContactInfo, "", "",
+                                              "Signature" & _pagina, PdfCertificationLevel.None, Now, Giro)
+        End Function
     End Class
 
     ''' <summary>

@@ -703,6 +703,16 @@ Public Class PdfTests
         Assert.Equal(0, permisos And 4)
         Assert.NotEqual(0, permisos And 16)
         Assert.Matches("/FT\s*/Sig", crudo)
+        ' Sin proteger, la firma se añade al archivo guardado, con el contacto
+        perfil.Proteger = False
+        perfil.Email = "obra@example.com"
+        perfil.Destino = Path.Combine(_carpeta, "reservado_firmado.pdf")
+        Using pf As New __PdfFirma
+            Assert.True(pf.FirmarDocumento(perfil, True, a, firmado))
+        End Using
+        Dim firma = Firmas(firmado).Single.Value
+        Assert.Equal("obra@example.com", CType(firma.Elements.GetReference("/V").Value, PdfSharp.Pdf.PdfDictionary).Elements.GetString("/ContactInfo"))
+        ComprobarFirma(firmado, firma)
     End Sub
 
     <Fact>
