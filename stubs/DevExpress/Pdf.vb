@@ -945,7 +945,8 @@ Namespace DevExpress.Pdf
                                                  pagina As Integer, recuadro As PdfRectangle, imagen As Byte(), razon As String, lugar As String,
                                                  contacto As String, aplicacion As String, nombre As String, nombreCampo As String,
                                                  nivel As PdfCertificationLevel, fecha As Date, giro As Integer) As Byte()
-            Dim doc = PdfReader.Open(New MemoryStream(original), PdfDocumentOpenMode.Modify)
+            ' Abierto para importar, PDFsharp no renumera los objetos: los que cambian se reescriben con su número
+            Dim doc = PdfReader.Open(New MemoryStream(original), PdfDocumentOpenMode.Import)
             Dim firmante As New PdfSharp.Pdf.Signatures.PdfSharpDefaultSigner(certificado, resumen, Nothing)
             Dim pag = doc.Pages(Math.Max(0, Math.Min(pagina - 1, doc.PageCount - 1)))
             Dim cola = Text.Encoding.ASCII.GetString(original, Math.Max(0, original.Length - 4096), Math.Min(4096, original.Length))
