@@ -1051,8 +1051,9 @@ Namespace DevExpress.Pdf
         ' Apariencia del campo: la imagen (sobre blanco) ocupa el recuadro, girada; sin imagen, sólo el marco
         Private Shared Function Apariencia(nAspecto As Integer, nImagen As Integer, ancho As Double, alto As Double, imagen As Byte(), giro As Integer) As List(Of KeyValuePair(Of Integer, Byte()))
             Dim r As New List(Of KeyValuePair(Of Integer, Byte()))
-            Dim contenido As String
+            Dim contenido As String, recursos = ""
             If imagen IsNot Nothing AndAlso imagen.Length > 0 Then
+                recursos = "/Resources<</XObject<</Im0 " & nImagen & " 0 R>>>>"
                 Using origen = Drawing.Image.FromStream(New MemoryStream(imagen)), bmp As New Drawing.Bitmap(origen.Width, origen.Height, Drawing.Imaging.PixelFormat.Format24bppRgb)
                     Using g = Drawing.Graphics.FromImage(bmp)
                         g.Clear(Drawing.Color.White)
@@ -1075,7 +1076,7 @@ Namespace DevExpress.Pdf
             Else
                 contenido = "0 0 0.55 RG 1 w 0.5 0.5 " & N(ancho - 1) & " " & N(alto - 1) & " re S"
             End If
-            r.Insert(0, Objeto(nAspecto, "<</Type/XObject/Subtype/Form/BBox[0 0 " & N(ancho) & " " & N(alto) & "]/Resources<</XObject<</Im0 " & nImagen & " 0 R>>>>",
+            r.Insert(0, Objeto(nAspecto, "<</Type/XObject/Subtype/Form/BBox[0 0 " & N(ancho) & " " & N(alto) & "]" & recursos,
                                Text.Encoding.ASCII.GetBytes(contenido)))
             Return r
         End Function
