@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Public Class ClLicenciasServidor
-    Private _DB As __DB
+    Private _DB As Datos.DB
     Private _BaseDatos As String
 
     Private _Id As Integer
@@ -94,9 +94,9 @@ Public Class ClLicenciasServidor
             If _DB.Conectar() Then
                 If FLog IsNot Nothing Then FLog.NuevaLinea("· Conectado correctamente. Base de datos: " & _BaseDatos)
 
-                Dim iEstructura As New EVROLIN.__Estructura
+                Dim iEstructura As New Datos.DB.Estructura
 
-                Dim TLicencias As EVROLIN.__Estructura.EstructuraTabla = iEstructura.IncrementarTablas(_BaseDatos, "dbo", "UT_LicenciasServidor", "Id", "Licencias de servidor", Nothing)
+                Dim TLicencias As Datos.DB.Estructura.EstructuraTabla = iEstructura.IncrementarTablas(_BaseDatos, "dbo", "UT_LicenciasServidor", "Id", "Licencias de servidor", Nothing)
 
                 TLicencias.IncrementarCampos(_DB.TipoConexion, "Id", "int", 0, 0, 0, True, "", False,
                     True, False, "", "", "")
@@ -118,7 +118,7 @@ Public Class ClLicenciasServidor
                 TLicencias.IncrementarCampos(_DB.TipoConexion, "Hash", "varchar", 30, 0, 0, False, "", False,
                     False, False, "", "", "")
 
-                Dim TLicenciasUso As EVROLIN.__Estructura.EstructuraTabla = iEstructura.IncrementarTablas _
+                Dim TLicenciasUso As Datos.DB.Estructura.EstructuraTabla = iEstructura.IncrementarTablas _
                     (_BaseDatos, "dbo", "UT_LicenciasEnUso", "Id", "Licencias en uso", Nothing)
 
                 TLicenciasUso.IncrementarCampos(_DB.TipoConexion, "Id", "int", 0, 0, 0, True, "", False, True, _
@@ -141,11 +141,14 @@ Public Class ClLicenciasServidor
                   False, False, "", "", "")
 
 
-                Dim iL() As String = Nothing
+                Dim iL As ListBox
 
-                Dim Correcto As Boolean = iEstructura.ComprobarEstructura(_DB, iL)
-                If FLog IsNot Nothing AndAlso iL IsNot Nothing Then FLog.Lista.Items.AddRange(iL)
-                If Correcto Then
+                If FLog Is Nothing Then
+                    iL = Nothing
+                Else
+                    iL = FLog.Lista
+                End If
+                If iEstructura.ComprobarEstructura(_DB, iL) Then
                     If FLog IsNot Nothing Then
                         FLog.NuevaLinea("Comprobación correcta tabla de Licencias")
                         FLog.NuevaLinea("")
@@ -196,7 +199,7 @@ Public Class ClLicenciasServidor
         If DR Is Nothing Then
             Return 0
         Else
-            Return __DB.__A_Integer(DR("NumeroInstancias"))
+            Return Datos.DB.A_Integer_SH(DR("NumeroInstancias"))
         End If
 
     End Function
@@ -235,9 +238,9 @@ Public Class ClLicenciasServidor
     Private Function DimeRegistroUso() As Data.DataRow
         Dim Tx As String
         Tx = "SELECT * FROM UT_LicenciasEnUso WHERE"
-        Tx &= " Programa=" & _DB.SQL.PonComillas(_Programa)
-        Tx &= " AND NombreEquipo=" & _DB.SQL.PonComillas(My.Computer.Name)
-        Tx &= " AND IdSesion=" & MITEVEX.Sistema.__TerminalServer.__IdSesion.ToString
+        Tx &= " Programa=" & _DB.iSql.PonComillas(_Programa)
+        Tx &= " AND NombreEquipo=" & _DB.iSql.PonComillas(My.Computer.Name)
+        Tx &= " AND IdSesion=" & Sistema.ClTerminalServer.IdSesion.ToString
         Tx &= " AND FechaFin IS NULL"
         Return _DB.DimeDataRow(Tx)
     End Function
@@ -246,7 +249,7 @@ Public Class ClLicenciasServidor
             Dim Tx As String
             Dim D As DataRow
             Tx = "SELECT COUNT(ID) FROM UT_LicenciasEnUso"
-            Tx &= " WHERE Programa=" & _DB.SQL.PonComillas(_Programa)
+            Tx &= " WHERE Programa=" & _DB.iSql.PonComillas(_Programa)
             Tx &= " AND FechaFin IS NULL"
             D = _DB.DimeDataRow(Tx)
             If D Is Nothing Then
@@ -268,8 +271,8 @@ Public Class ClLicenciasServidor
 
         If LicenciasDisponibles > 0 Then
             Dim Campos() As String = {"Programa", "FechaInicio", "NombreEquipo", "IdSesion", "NumeroInstancias"}
-            Dim Datos() As Object = {_Programa, Now, My.Computer.Name, MITEVEX.Sistema.__TerminalServer.__IdSesion(), 1}
-            _IdUso = _DB.NuevoRegistro("UT_LicenciasEnUso", "Id", Campos, Datos)
+            Dim Datos() As Object = {_Programa, Now, My.Computer.Name, Sistema.ClTerminalServer.IdSesion(), 1}
+            _IdUso = _DB.NuevoRegistro("UT_LicenciasEnUso", Campos, Datos, "Id")
             If _IdUso > 0 Then
                 If MensajeIncrementoLicencia Then MsgBox("Creado registro " & CStr(_IdUso))
                 CrearTimer()
@@ -394,7 +397,7 @@ Public Class ClLicenciasServidor
 #End Region
     Public Function RellenaLicenciasEnUso(LV As ListView) As Long
         Try
-            Return _DB.LV_Rellenar(LV, "SELECT * FROM UT_LicenciasEnUso ORDER BY Id DESC")
+            Return _DB.LV_RellenaLista(LV, "SELECT * FROM UT_LicenciasEnUso ORDER BY Id DESC")
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
             Return 0
@@ -417,7 +420,7 @@ Public Class ClLicenciasServidor
     Private Function DimeRegistro() As DataRow
         Dim DR As DataRow
         Dim Tx As String
-        Tx = "SELECT * FROM UT_LicenciasServidor WHERE Programa=" & _DB.SQL.PonComillas(Me.Programa) & " AND Version>=" & CStr(Me.Version)
+        Tx = "SELECT * FROM UT_LicenciasServidor WHERE Programa=" & _DB.iSql.PonComillas(Me.Programa) & " AND Version>=" & CStr(Me.Version)
 
         DR = _DB.DimeDataRow(Tx)
 
@@ -438,7 +441,7 @@ Public Class ClLicenciasServidor
             Datos(6) = CalculaHash("CLAVE_LICENCIA")
             Datos(7) = _Version
 
-            If _DB.NuevoRegistro("UT_LicenciasServidor", "", Campos, Datos) <> 0 Then
+            If _DB.NuevoRegistro("UT_LicenciasServidor", Campos, Datos, "") <> 0 Then
                 MsgBox("Registro de licencia creado")
                 Return LeerLicencia()
             Else
@@ -464,7 +467,7 @@ Public Class ClLicenciasServidor
     Friend Function BorrarRegistros(Programa As String) As Integer
 
         Dim Tx As String
-        Tx = "DELETE FROM UT_LicenciasServidor WHERE Programa=" & _DB.SQL.PonComillas(Programa)
+        Tx = "DELETE FROM UT_LicenciasServidor WHERE Programa=" & _DB.iSql.PonComillas(Programa)
 
         Return _DB.EjecutarSql(Tx)
 
@@ -487,7 +490,7 @@ Public Class ClLicenciasServidor
                 Fecha = ""
             End If
             Tx = Programa & Version.ToString & ServidorSql & VersionSql.ToString & NumeroLicencias.ToString & Fecha
-            Return STR_Hash(Tx, Clave)
+            Return EVROLIN.Datos.Cifrado.StrHash(Tx, Clave)
         Else
             Return ""
         End If
@@ -570,7 +573,7 @@ Public Class ClLicenciasServidor
                 _Hash = DR("Hash").ToString
 
                 If DR("Version") IsNot Nothing Then
-                    _Version = __DB.__A_Integer(DR("Version"))
+                    _Version = Datos.DB.A_Integer_SH(DR("Version"))
                 End If
 
 
@@ -597,7 +600,7 @@ Public Class ClLicenciasServidor
     End Function
 #End Region
 
-    Public Sub New(DB As __DB, BaseDatos As String, Optional MinutosComprobar As Integer = 3, Optional MostrarUso As Boolean = False, Optional NumMaximoInstancias As Integer = 3, Optional MensajeLicencia As Boolean = False)
+    Public Sub New(DB As Datos.DB, BaseDatos As String, Optional MinutosComprobar As Integer = 3, Optional MostrarUso As Boolean = False, Optional NumMaximoInstancias As Integer = 3, Optional MensajeLicencia As Boolean = False)
         _DB = DB
         _BaseDatos = BaseDatos
         _SegundosComprobar = MinutosComprobar * 60

@@ -40,23 +40,23 @@ Partial Public Class FDiccionario
     ''' <summary>
     ''' This is a Public field, so code outside the form can read it or replace it at any time.
     ''' </summary>
-    Public z_Diccionario As EVROLIN.__Diccionario
+    Public z_Diccionario As Datos.DB.ClDiccionario
     ''' <summary>No se actualiza el diccionario mientras se esta rellenando</summary> 
     Dim _Rellenando As Boolean
-    Public z_StrDb As __DB
+    Public z_StrDb As Datos.DB
 
     ''' <summary>
     ''' These start as Nothing and stay that way until something is selected, so any code that reads
     ''' them must handle Nothing.
     ''' </summary>
-    Dim _Vista As EVROLIN.__Diccionario.DiccVista
+    Dim _Vista As Datos.DB.ClDiccionario.DiccVista
     ''' <summary>
     ''' Like every Boolean field, this starts as False, which means the form is not filling controls
     ''' at that point.
     ''' </summary>
     Dim _RellenandoVista As Boolean
-    Dim _Tabla As EVROLIN.__Diccionario.DiccTabla
+    Dim _Tabla As Datos.DB.ClDiccionario.DiccTabla
     Dim _RellenandoTabla As Boolean
-    Dim _Campo As EVROLIN.__Diccionario.DiccTabla.DiccCampo
+    Dim _Campo As Datos.DB.ClDiccionario.DiccTabla.DiccCampo
 
 End Class
