@@ -433,9 +433,10 @@ Partial Public Class FMain
                             End If
                     End Select
                 Case Windows.Forms.MouseButtons.Left
-                    ' With the Selection button checked, Visu is forced to 11 before the dispatch.
+                    ' With the Selection button checked, Visu is forced to 11 before the dispatch,
+                    ' except in the editing phases (1 to 299), whose clicks go to P1_Click.
                     ' Visu 0 leaves the left click with no effect.
-                    If TS_Seleccionar.Checked Then Visu = 11
+                    If TS_Seleccionar.Checked And Not (Fase > 0 And Fase < 300) Then Visu = 11
                     Select Case Visu
                         Case 0 ' Se llamó la ventana Selección desde la barra de menús
                         Case Else
