@@ -180,7 +180,8 @@ Partial Public Class FMain
             Text = "STR Cálculo de estructuras" & If(Estruct.NombreArchivo <> "", " - " & Estruct.NombreArchivo, "")
             TSL_NombreProyecto.Text = If(Estruct.TituloProyecto <> "", Estruct.TituloProyecto, "Proyecto")
             If TSC_Plano.Items.Count > Estruct.PlanoTrabajo Then TSC_Plano.SelectedIndex = Estruct.PlanoTrabajo
-            CoHipotesisTipo.SelectedIndex = TipoHipotesis.ESTADOS
+            ' Si ya estaba en estados el cambio no salta: la lista de hipótesis se rellena igual.
+            If CoHipotesisTipo.SelectedIndex = TipoHipotesis.ESTADOS Then CoHipotesisTipo_SelectedIndexChanged(CoHipotesisTipo, EventArgs.Empty) Else CoHipotesisTipo.SelectedIndex = TipoHipotesis.ESTADOS
             LInfo2.Text = "Nº NUDOS: " & Estruct.ColNudos.Count & "  Nº BARRAS: " & Estruct.ColBarras.Count
             Cambiar_Fase(0)
             If P1.ClientSize.Width <= 0 Or P1.ClientSize.Height <= 0 Then Exit Sub
