@@ -3027,7 +3027,6 @@ Partial Class FMain
         Me.B_tipos_esf.TabIndex = 133
         Me.B_tipos_esf.Text = "Diagrama"
         Me.B_tipos_esf.UseVisualStyleBackColor = False
-        Me.B_tipos_esf.Visible = False
         '
         'BRedMomentos
         '
