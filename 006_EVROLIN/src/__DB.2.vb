@@ -143,6 +143,9 @@ Partial Public Class __DB
             Case TiposConexion.SQLite
                 Dim DAQ As SQLite.SQLiteDataAdapter = adaptador
                 Dim Cmd As New SQLite.SQLiteCommandBuilder(DAQ)
+                ' SQLite gives back a DATE written as text ('2026-01-02') as a date that no longer
+                ' equals the stored text, so the rows are found by their key alone.
+                Cmd.ConflictOption = ConflictOption.OverwriteChanges
                 N = DAQ.Update(Cambios)
             Case Else
                 Throw New Exception("Tipo de conexión no definida")

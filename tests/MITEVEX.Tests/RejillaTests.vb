@@ -47,6 +47,20 @@ Public Class RejillaTests
         Next
     End Sub
 
+    ' SQLite: la fila editada se graba aunque su fecha esté guardada como texto, como la escribe EjecutarSql
+    <Fact>
+    Public Sub Rejilla_SQLiteGrabaLaFilaConFechaEnTexto()
+        Dim db = Bases.SQLite()
+        db.EjecutarSql("CREATE TABLE ART_FE (Id INTEGER PRIMARY KEY AUTOINCREMENT, NOMBRE VARCHAR(40), ALTA DATE)")
+        db.EjecutarSql("INSERT INTO ART_FE (NOMBRE, ALTA) VALUES ('Tornillo', '2026-01-02')")
+        Dim dg As New DataGridView
+        Dim ds As DataSet = Nothing
+        Assert.True(db.DataGr_RellenaLista(dg, ds, "SELECT Id, NOMBRE, ALTA FROM ART_FE"))
+        ds.Tables(0).Rows(0)("NOMBRE") = "Tornillo de acero"
+        Assert.True(db.DataGr_GrabaCambios(dg, ds, False))
+        Assert.Equal("Tornillo de acero", db.DimeValorCampo("SELECT NOMBRE FROM ART_FE"))
+    End Sub
+
     <Fact>
     Public Sub DataTablePaginado_DaSoloLasFilasPedidas()
         For Each db In Bases.Ambas
