@@ -893,6 +893,10 @@ Public Class __Diccionario
                 ' Oracle schema rows name the owner OWNER; other providers use TABLE_SCHEMA.
                 If db.TipoConexion = __DB.TiposConexion.Oracle Then
                     Propietario = dr("OWNER").ToString
+                ElseIf db.TipoConexion = __DB.TiposConexion.MySql Then
+                    ' MySQL's TABLE_SCHEMA is the database itself, not an owner: the table goes
+                    ' into the database that is checked.
+                    Propietario = ""
                 Else
                     Propietario = dr("TABLE_SCHEMA").ToString
                 End If
@@ -950,7 +954,7 @@ Public Class __Diccionario
                         Dim Tipo As String
                         Select Case db.TipoConexion
                             Case __DB.TiposConexion.Oracle : Tipo = r2("DataType").ToString
-                            Case __DB.TiposConexion.MySql : Tipo = CType(r2("ProviderType"), MySql.Data.MySqlClient.MySqlDbType).ToString.ToLower ' MySQL's schema has no DataTypeName
+                            Case __DB.TiposConexion.MySql : Tipo = TipoMySql(CType(r2("ProviderType"), MySql.Data.MySqlClient.MySqlDbType)) ' MySQL's schema has no DataTypeName
                             Case Else : Tipo = r2("DataTypeName").ToString
                         End Select
                         Dim longitud As Integer = __DB.__A_Integer(r2("ColumnSize"))
@@ -1045,11 +1049,30 @@ Public Class __Diccionario
         End Try
     End Function
 
+    ''' <summary>
+    ''' The SQL name of a MySQL provider type, as CREATE TABLE takes it. For example, Int32 gives
+    ''' INT and VarString VARCHAR; names that are already SQL, such as Double or Date, are
+    ''' upper-cased.
+    ''' </summary>
+    Private Shared Function TipoMySql(t As MySql.Data.MySqlClient.MySqlDbType) As String
+        Select Case t
+            Case MySql.Data.MySqlClient.MySqlDbType.Int32, MySql.Data.MySqlClient.MySqlDbType.UInt32 : Return "INT"
+            Case MySql.Data.MySqlClient.MySqlDbType.Int64, MySql.Data.MySqlClient.MySqlDbType.UInt64 : Return "BIGINT"
+            Case MySql.Data.MySqlClient.MySqlDbType.Int24, MySql.Data.MySqlClient.MySqlDbType.UInt24 : Return "MEDIUMINT"
+            Case MySql.Data.MySqlClient.MySqlDbType.Int16, MySql.Data.MySqlClient.MySqlDbType.UInt16 : Return "SMALLINT"
+            Case MySql.Data.MySqlClient.MySqlDbType.Byte, MySql.Data.MySqlClient.MySqlDbType.UByte : Return "TINYINT"
+            Case MySql.Data.MySqlClient.MySqlDbType.NewDecimal : Return "DECIMAL"
+            Case MySql.Data.MySqlClient.MySqlDbType.VarString, MySql.Data.MySqlClient.MySqlDbType.String : Return "VARCHAR" ' CHAR too, to keep its length
+            Case Else : Return t.ToString.ToUpper
+        End Select
+    End Function
+
     Private Function CargarVistas(db As __DB, baseDatos As String, comprobarDatosExistentes As Boolean, Optional ByRef msgInfo As String = "") As Boolean
         Dim dt As DataTable = db.Info.DimeSchema_Views(baseDatos)
         If Not dt Is Nothing Then
             For Each dr As DataRow In dt.Rows
-                Dim vistaPropietario As String = dr.Item("TABLE_SCHEMA").ToString
+                ' As for tables, MySQL's TABLE_SCHEMA is the database, not an owner.
+                Dim vistaPropietario As String = If(db.TipoConexion = __DB.TiposConexion.MySql, "", dr.Item("TABLE_SCHEMA").ToString)
                 Dim vista As String = dr.Item("TABLE_NAME").ToString
                 Dim VistaQuery As String = dr.Item("VIEW_DEFINITION").ToString
 

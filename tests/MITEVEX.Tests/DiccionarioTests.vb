@@ -62,6 +62,31 @@ Public Class DiccionarioTests
         Next
     End Sub
 
+    ' Diccionario importado de MariaDB y guardado: recrea su tabla, con la clave autonumérica, en MariaDB y en SQLite
+    <Fact>
+    Public Sub Importado_RecreaLaTablaConSuClaveEnAmbas()
+        Dim maria = Bases.MariaDB()
+        maria.EjecutarSql("DROP TABLE IF EXISTS DIC_PIEZAS")
+        maria.EjecutarSql("CREATE TABLE DIC_PIEZAS (Id INT AUTO_INCREMENT PRIMARY KEY, NOMBRE VARCHAR(40), PESO DOUBLE, ALTA DATE)")
+        Dim importado As New __Diccionario
+        Assert.True(importado.CargarDiccionario(maria))
+        importado.Tablas.RemoveAll(Function(t) t.Tabla.ToUpper <> "DIC_PIEZAS")
+        importado.Vistas.Clear()
+        importado.Procedimientos.Clear()
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "mitevex_" & Guid.NewGuid.ToString("N") & ".XmlDiccionario")
+        Assert.True(importado.Grabar(archivo))
+        Dim dic As New __Diccionario
+        Assert.True(dic.Leer(archivo))
+        maria.EjecutarSql("DROP TABLE DIC_PIEZAS")
+        For Each db In {maria, Bases.SQLite()}
+            Dim log() As String = {}
+            Assert.True(dic.ComprobarEstructura(db, log), String.Join(vbLf, log))
+            db.EjecutarSql("INSERT INTO DIC_PIEZAS (NOMBRE, PESO, ALTA) VALUES ('Placa', 2.5, '2026-01-02')")
+            Assert.Equal("1", db.DimeValorCampo("SELECT Id FROM DIC_PIEZAS WHERE NOMBRE='Placa'"))
+        Next
+        maria.EjecutarSql("DROP TABLE DIC_PIEZAS")
+    End Sub
+
     ' El editor: abre el diccionario guardado, se cambia la descripción de la tabla y se guarda; se carga otro de la base
     ' viva y se comprueba la estructura (registro en FListaMensajes); al salir pregunta si guardar
     <Fact>
