@@ -1844,8 +1844,8 @@ Public Class Sistema
                     .RtsEnable = True
                 End If
 
-                ' Zero bytes are kept in the received text.
-                .DiscardNull = False
+                ' Zero bytes are kept in the received text: DiscardNull keeps its default, False
+                ' (setting it throws NotImplementedException under Mono).
                 .WriteTimeout = _writeTimeOut
                 .ReadTimeout = _readTimeOut
                 ' Text is converted with the ANSI code page, unlike the ASCII conversion used by
