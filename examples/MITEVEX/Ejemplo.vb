@@ -37,7 +37,11 @@ Module Ejemplo
                 links.PantallaLista()
             Case "CONEXION"
                 Dim db As __DB = __DB.__WPantalla_SeleccionarCnx()
-                If db IsNot Nothing AndAlso db.Conectar() Then Util.DarMensaje("Conectado a " & db.CnxNombre & ": " & db.Info.Database)
+                Try
+                    If db IsNot Nothing AndAlso db.Conectar() Then Util.DarMensaje("Conectado a " & db.CnxNombre & ": " & db.Info.Database)
+                Catch ex As Exception
+                    Util.MostrarError(ex, db.CnxNombre)
+                End Try
             Case "DATOS"
                 Dim db As __DB = Conexion()
                 If db Is Nothing Then Return
