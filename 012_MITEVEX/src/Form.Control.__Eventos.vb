@@ -79,11 +79,13 @@ Partial Class Form
 
         Public Shared Sub KeyDown_TabConEnter(ByVal e As KeyEventArgs)
             Try
-                ' Enter is marked handled and replaced by a Tab keystroke, which moves focus to
-                ' the next control in tab order.
+                ' Enter is marked handled and, as Tab would, moves focus to the next control in
+                ' tab order of the (innermost) form that holds the focus. SendKeys does nothing
+                ' under Mono.
                 If e.KeyCode = Keys.Enter Then
                     e.Handled = True
-                    SendKeys.Send("{TAB}")
+                    Dim f = Application.OpenForms.Cast(Of System.Windows.Forms.Form).LastOrDefault(Function(x) x.ContainsFocus)
+                    If f IsNot Nothing Then f.SelectNextControl(f.ActiveControl, True, True, True, True)
                 End If
             Catch ex As Exception
             End Try

@@ -125,13 +125,9 @@ SEGUIR:
                     cms.Tag = NombreMenu
                     AddHandler cms.Closing, AddressOf DevolverMenu_DropDownClosed
 
-                    ' Each Add takes the item out of NombreMenu, so the loop ends once its list is
-                    ' empty.
-                    Do
-                        If NombreMenu.DropDownItems.Count = 0 Then Exit Do
-                        cms.Items.Add(NombreMenu.DropDownItems(0))
-
-                    Loop
+                    ' The items are taken out of NombreMenu before they go in (Mono's Add leaves
+                    ' them in the old list too).
+                    cms.Items.AddRange(Sacar(NombreMenu.DropDownItems))
 
                     cms.Show(NombreControl, New Drawing.Point(X, Y))
 
@@ -155,16 +151,20 @@ SEGUIR:
                     Dim cms = DirectCast(sender, ContextMenuStrip)
                     Dim m = DirectCast(cms.Tag, ToolStripMenuItem)
 
-                    Do
-                        If cms.Items.Count = 0 Then Exit Do
-                        m.DropDownItems.Add(cms.Items(0))
-
-                    Loop
+                    m.DropDownItems.AddRange(Sacar(cms.Items))
 
                 Catch ex As System.Exception
                     Util.MostrarError(ex, "")
                 End Try
             End Sub
+
+            ''' <summary>Empties the list and returns its items in the same order.</summary>
+            Private Shared Function Sacar(lista As ToolStripItemCollection) As ToolStripItem()
+                Dim elementos(lista.Count - 1) As ToolStripItem
+                lista.CopyTo(elementos, 0)
+                lista.Clear()
+                Return elementos
+            End Function
 
         End Class
 
