@@ -425,6 +425,8 @@ Public Class Impresora
             Try
 
                 ' *** Iniciar
+                ' The text is drawn through EVROLIN.Dibujo.DibujaTexto, which keeps it in
+                ' millimetres under libgdiplus (Mono) as well.
                 e.Graphics.PageUnit = GraphicsUnit.Millimeter
 
                 Dim i As Integer = 0
@@ -486,7 +488,7 @@ Public Class Impresora
                     ypos = yposInicio + (i * lineHeight)
                     ' We must set up a new StringFormat class to handle the tabs
                     ' With our printing.
-                    e.Graphics.DrawString(line, PrintFont, Brushes.Black, xPosPagina, ypos, New StringFormat)
+                    EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, PrintFont, line, xPosPagina, ypos, New StringFormat)
                     ' A PrintPage event is raised for each page to be printed. So here we increase 
                     ' value of i by the number of lines we printed and test to see if we should
                     ' raise the event once more and print another page. 
@@ -550,7 +552,7 @@ Public Class Impresora
                     Dim rectangulo1 As New Rectangle(xLeft, yTop, ancho, 20)
                     ev.Graphics.DrawRectangle(bounds, rectangulo1)
 
-                    ev.Graphics.DrawString(PrintTitulo1, PrintTitleFont, Brushes.Black, xLeft + (ancho / 2), yTop + 5, sf)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintTitleFont, PrintTitulo1, xLeft + (ancho / 2), yTop + 5, sf)
                 End If
 
                 ' *** Subtitulo 2,3,4,5
@@ -558,11 +560,11 @@ Public Class Impresora
                 If Not PrintTitulo2 = "" Then
                     ' Subtitles stack under the title, offset by one title-font height and
                     ' then one subtitle-font height, centred on the frame.
-                    ev.Graphics.DrawString(PrintTitulo2, PrintSubTitleFont, Brushes.Black, xLeft + (ancho / 2), (yTop + 5 + PrintTitleFont.GetHeight(ev.Graphics)), sf)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintSubTitleFont, PrintTitulo2, xLeft + (ancho / 2), (yTop + 5 + PrintTitleFont.GetHeight(ev.Graphics)), sf)
                 End If
 
                 If Not PrintTitulo3 = "" Then
-                    ev.Graphics.DrawString(PrintTitulo3, PrintSubTitleFont, Brushes.Black, xLeft + (ancho / 2), (yTop + 5 + PrintTitleFont.GetHeight(ev.Graphics) + PrintSubTitleFont.GetHeight(ev.Graphics)), sf)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintSubTitleFont, PrintTitulo3, xLeft + (ancho / 2), (yTop + 5 + PrintTitleFont.GetHeight(ev.Graphics) + PrintSubTitleFont.GetHeight(ev.Graphics)), sf)
                 End If
 
                 ' *** Imprimir Nombres de campos ponemos linea superior
@@ -573,7 +575,7 @@ Public Class Impresora
                     ' and is drawn whether or not a title is present.
                     ev.Graphics.DrawRectangle(bounds, rectCampos)
                     Dim TitleFontBold = New Font(PrintFont.Name, PrintFont.Size, FontStyle.Bold)
-                    ev.Graphics.DrawString(PrintCabecera, PrintFont, Brushes.Black, xLeft, yTop + 21)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintFont, PrintCabecera, xLeft, yTop + 21)
                 End If
 
                 ' *** Imprimir Fecha
@@ -584,13 +586,13 @@ Public Class Impresora
                     sf2.Alignment = StringAlignment.Far
                     ' The footer sits on the bottom frame line. Far alignment makes the date
                     ' end at the right edge of the frame.
-                    ev.Graphics.DrawString(s, PrintFooterFont, Brushes.Black, xLeft + ancho, yTop + alto, sf2)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintFooterFont, s, xLeft + ancho, yTop + alto, sf2)
                 End If
 
                 ' *** Imprimir Numero de Pagina
                 If PrintPagina Then
                     Dim s As String = "Página " & Format(NumeroPagina, "")
-                    ev.Graphics.DrawString(s, PrintFooterFont, Brushes.Black, xLeft, yTop + alto)
+                    EVROLIN.Dibujo.DibujaTexto(ev.Graphics, Brushes.Black, PrintFooterFont, s, xLeft, yTop + alto)
                 End If
                 Return True
             Catch ex As Exception
