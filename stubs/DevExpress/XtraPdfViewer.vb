@@ -2,6 +2,7 @@
 ' Sólo los miembros que usan las partes (MITEVEX), escritos a partir de sus llamadas.
 ' No es un motor de dibujo de PDF: pinta cada página en blanco con sus imágenes y sus palabras en su sitio,
 ' leídas con PdfPig; convierte puntos de la pantalla en posiciones del documento (y al revés) e imprime lo mismo.
+' Una página con giro (/Rotate) se dibuja y se imprime girada entera.
 Imports System.IO
 Imports System.Drawing.Printing
 Imports DevExpress.Pdf
@@ -48,10 +49,12 @@ Namespace DevExpress.XtraPdfViewer
         Private Const Separacion As Integer = 12
 
         ''' <summary>
-        ''' Lo que se pinta de una página: su tamaño en puntos, sus palabras y sus imágenes.
+        ''' Lo que se pinta de una página: su tamaño en puntos tal como se ve (girada), su giro (/Rotate, horario),
+        ''' y sus palabras y sus imágenes en la página sin girar.
         ''' </summary>
         Private Class PaginaVista
             Public Ancho, Alto As Double
+            Public Giro As Integer
             Public Palabras As List(Of PalabraVista)
             Public Imagenes As List(Of KeyValuePair(Of Image, RectangleF))
         End Class
@@ -89,7 +92,7 @@ Namespace DevExpress.XtraPdfViewer
             _lector = LectorPdfPig.Abrir(File.ReadAllBytes(ruta))
             For n = 1 To _lector.NumberOfPages
                 Dim p = _lector.GetPage(n)
-                _paginas.Add(New PaginaVista With {.Ancho = p.Width, .Alto = p.Height})
+                _paginas.Add(New PaginaVista With {.Ancho = p.Width, .Alto = p.Height, .Giro = p.Rotation.Value})
             Next
             DocumentFilePath = ruta
             Me.AutoScrollPosition = New Point(0, 0)
@@ -135,10 +138,12 @@ Namespace DevExpress.XtraPdfViewer
                 v.Imagenes = New List(Of KeyValuePair(Of Image, RectangleF))
                 Try
                     Dim p = _lector.GetPage(n)
-                    For Each w In p.GetWords()
+                    ' PdfPig da las posiciones ya giradas (y sólo este extractor junta en palabras el texto girado):
+                    ' se vuelven a la página sin girar
+                    For Each w In p.GetWords(UglyToad.PdfPig.DocumentLayoutAnalysis.WordExtractor.NearestNeighbourWordExtractor.Instance)
                         If w.Letters.Count = 0 Then Continue For
-                        Dim l = w.Letters(0)
-                        v.Palabras.Add(New PalabraVista With {.Texto = w.Text, .Tamano = CSng(l.PointSize), .X = CSng(l.StartBaseLine.X), .Y = CSng(l.StartBaseLine.Y), .Ancho = CSng(Math.Abs(w.BoundingBox.Width))})
+                        Dim l = w.Letters(0), inicio = SinGiro(v, l.StartBaseLine)
+                        v.Palabras.Add(New PalabraVista With {.Texto = w.Text, .Tamano = CSng(l.PointSize), .X = inicio.X, .Y = inicio.Y, .Ancho = Math.Abs(SinGiro(v, w.Letters.Last.EndBaseLine).X - inicio.X)})
                     Next
                     For Each img In p.GetImages()
                         Dim bmp As Image = Nothing
@@ -152,14 +157,26 @@ Namespace DevExpress.XtraPdfViewer
                         Catch ex As Exception
                         End Try
                         If bmp IsNot Nothing Then
-                            Dim b = img.Bounds
-                            v.Imagenes.Add(New KeyValuePair(Of Image, RectangleF)(bmp, RectangleF.FromLTRB(CSng(b.Left), CSng(b.Bottom), CSng(b.Right), CSng(b.Top))))
+                            Dim a = SinGiro(v, img.Bounds.BottomLeft), b = SinGiro(v, img.Bounds.TopRight)
+                            v.Imagenes.Add(New KeyValuePair(Of Image, RectangleF)(bmp, RectangleF.FromLTRB(Math.Min(a.X, b.X), Math.Min(a.Y, b.Y), Math.Max(a.X, b.X), Math.Max(a.Y, b.Y))))
                         End If
                     Next
                 Catch ex As Exception
                 End Try
             End If
             Return v
+        End Function
+
+        ''' <summary>
+        ''' Punto de la página girada (como lo da PdfPig) en la página sin girar.
+        ''' </summary>
+        Private Shared Function SinGiro(v As PaginaVista, p As UglyToad.PdfPig.Core.PdfPoint) As PointF
+            Select Case v.Giro
+                Case 90 : Return New PointF(CSng(v.Alto - p.Y), CSng(p.X))
+                Case 180 : Return New PointF(CSng(v.Ancho - p.X), CSng(v.Alto - p.Y))
+                Case 270 : Return New PointF(CSng(p.Y), CSng(v.Ancho - p.X))
+            End Select
+            Return New PointF(CSng(p.X), CSng(p.Y))
         End Function
 #End Region
 
@@ -294,7 +311,14 @@ Namespace DevExpress.XtraPdfViewer
                 g.FillRectangle(Brushes.White, marco)
                 g.DrawRectangle(Pens.Black, marco.X, marco.Y, marco.Width, marco.Height)
             End If
-            Dim aCliente = Function(r As RectangleF) New RectangleF(marco.Left + r.Left * escala, marco.Top + (CSng(v.Alto) - r.Bottom) * escala, r.Width * escala, r.Height * escala)
+            ' La página sin girar se dibuja girada como un todo alrededor del centro de su marco
+            Dim estado = g.Save()
+            g.TranslateTransform(marco.Left + marco.Width / 2, marco.Top + marco.Height / 2)
+            g.RotateTransform(v.Giro)
+            If v.Giro Mod 180 <> 0 Then marco.Size = New SizeF(marco.Height, marco.Width)
+            marco.Location = New PointF(-marco.Width / 2, -marco.Height / 2)
+            Dim alto0 = marco.Height / escala
+            Dim aCliente = Function(r As RectangleF) New RectangleF(marco.Left + r.Left * escala, marco.Top + (alto0 - r.Bottom) * escala, r.Width * escala, r.Height * escala)
             For Each i In v.Imagenes
                 Try
                     g.DrawImage(i.Key, aCliente(i.Value))
@@ -311,9 +335,10 @@ Namespace DevExpress.XtraPdfViewer
                 End Using
                 Using f As New Font(FontFamily.GenericSansSerif, alto, GraphicsUnit.Pixel)
                     ' La línea base queda a unas cuatro quintas partes de la altura de la letra
-                    g.DrawString(w.Texto, f, Brushes.Black, marco.Left + w.X * escala - alto * 0.15F, marco.Top + (CSng(v.Alto) - w.Y) * escala - alto * 0.95F)
+                    g.DrawString(w.Texto, f, Brushes.Black, marco.Left + w.X * escala - alto * 0.15F, marco.Top + (alto0 - w.Y) * escala - alto * 0.95F)
                 End Using
             Next
+            g.Restore(estado)
         End Sub
 
         ''' <summary>

@@ -261,6 +261,10 @@ Public Class PdfTests
     <Fact>
     Public Sub Imprimir_SinVentanaEnLaImpresoraPdf()
         Dim a = CrearPdf("imprimir.pdf", 2)
+        ' La página 2 girada se imprime girada entera, con su texto
+        Using p As New __PdfProcessor(a)
+            Assert.True(p.GirarPagina(2))
+        End Using
         Dim salida = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim antes = If(Directory.Exists(salida), Directory.GetFiles(salida), {})
         Dim ajustes As New Printing.PrinterSettings With {.PrinterName = "PDF"}
@@ -276,6 +280,9 @@ Public Class PdfTests
         Assert.NotNull(nuevo)
         Thread.Sleep(500)
         Assert.Equal(2, __PdfProcessor.__NumeroPaginas(nuevo))
+        Using t = Process.Start(New ProcessStartInfo("pdftotext", $"-f 2 ""{nuevo}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.Contains("Factura F-002", t.StandardOutput.ReadToEnd)
+        End Using
         File.Delete(nuevo)
     End Sub
 
