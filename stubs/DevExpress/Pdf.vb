@@ -386,8 +386,13 @@ Namespace DevExpress.Pdf
     Friend Module LectorPdfPig
         Private ReadOnly _abrir As Reflection.MethodInfo = GetType(UglyToad.PdfPig.PdfDocument).GetMethod("Open", {GetType(Byte()), GetType(UglyToad.PdfPig.ParsingOptions)})
 
-        Public Function Abrir(bytes As Byte()) As UglyToad.PdfPig.PdfDocument
-            Return CType(_abrir.Invoke(Nothing, New Object() {bytes, Nothing}), UglyToad.PdfPig.PdfDocument)
+        Public Function Abrir(bytes As Byte(), Optional password As String = Nothing) As UglyToad.PdfPig.PdfDocument
+            Try
+                Return CType(_abrir.Invoke(Nothing, New Object() {bytes, If(password Is Nothing, Nothing, New UglyToad.PdfPig.ParsingOptions With {.Password = password})}), UglyToad.PdfPig.PdfDocument)
+            Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is UglyToad.PdfPig.Exceptions.PdfDocumentEncryptedException
+                ' El error de PdfPig, no el de la llamada por reflexión: quien abre sabe así que falta la contraseña
+                Throw ex.InnerException
+            End Try
         End Function
 
         Public Function BytesCrudos(img As UglyToad.PdfPig.Content.IPdfImage) As Byte()

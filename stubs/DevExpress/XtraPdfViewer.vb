@@ -89,7 +89,17 @@ Namespace DevExpress.XtraPdfViewer
 #Region "Documento"
         Public Sub LoadDocument(ruta As String)
             If _lector IsNot Nothing Then CerrarLector()
-            _lector = LectorPdfPig.Abrir(File.ReadAllBytes(ruta))
+            ' Un documento protegido pide su contraseña hasta que vale (o se cancela)
+            Dim bytes = File.ReadAllBytes(ruta), password As String = Nothing
+            Do
+                Try
+                    _lector = LectorPdfPig.Abrir(bytes, password)
+                Catch ex As UglyToad.PdfPig.Exceptions.PdfDocumentEncryptedException
+                    If password IsNot Nothing Then MessageBox.Show("La contraseña no es correcta.", "Documento protegido", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    password = PedirPassword(ruta)
+                    If password Is Nothing Then Throw
+                End Try
+            Loop While _lector Is Nothing
             For n = 1 To _lector.NumberOfPages
                 Dim p = _lector.GetPage(n)
                 _paginas.Add(New PaginaVista With {.Ancho = p.Width, .Alto = p.Height, .Giro = p.Rotation.Value})
@@ -108,6 +118,22 @@ Namespace DevExpress.XtraPdfViewer
             Recolocar()
             RaiseEvent DocumentChanged(Me, New PdfDocumentChangedEventArgs(""))
         End Sub
+
+        ''' <summary>
+        ''' Ventana que pide la contraseña de un documento protegido; Nothing si se cancela.
+        ''' </summary>
+        Private Shared Function PedirPassword(ruta As String) As String
+            Using f As New Form With {.Text = "Documento protegido", .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterScreen,
+                                      .ClientSize = New Size(360, 110), .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False}
+                Dim texto As New TextBox With {.Name = "TPassword", .UseSystemPasswordChar = True, .Bounds = New Rectangle(12, 40, 336, 22)}
+                Dim aceptar As New Button With {.Name = "BAceptar", .Text = "Aceptar", .DialogResult = DialogResult.OK, .Bounds = New Rectangle(192, 74, 75, 26)}
+                Dim cancelar As New Button With {.Name = "BCancelar", .Text = "Cancelar", .DialogResult = DialogResult.Cancel, .Bounds = New Rectangle(273, 74, 75, 26)}
+                f.Controls.AddRange({New Label With {.Text = "Contraseña de " & Path.GetFileName(ruta) & ":", .Bounds = New Rectangle(12, 14, 336, 20)}, texto, aceptar, cancelar})
+                f.AcceptButton = aceptar
+                f.CancelButton = cancelar
+                Return If(f.ShowDialog() = DialogResult.OK, texto.Text, Nothing)
+            End Using
+        End Function
 
         Private Sub CerrarLector()
             For Each p In _paginas

@@ -704,6 +704,19 @@ Public Class PdfTests
         Using doc = AbrirConPdfPig(firmado, "lector")
             Assert.Contains("Factura F-001", doc.GetPage(1).Text)
         End Using
+        ' El visor pide la contraseña: una mala lo dice y la vuelve a pedir
+        For Each clave In {"mala", "lector"}
+            Dialogos.AlAbrir("Form", Sub(f)
+                                         Dialogos.Poner(f, "TPassword", clave)
+                                         Dialogos.Pulsar(f, "BAceptar")
+                                     End Sub)
+            If clave = "mala" Then Dialogos.AlAbrirMensaje()
+        Next
+        Using v As New __StrVisorPdf
+            Assert.True(v.AbrirArchivo(firmado))
+            Assert.Equal(1, v.PageCount)
+        End Using
+        Assert.Contains(Dialogos.Vistos, Function(x) x.StartsWith("MessageBoxForm: Documento protegido"))
         ' Permisos del diccionario de cifrado (que va sin cifrar): sin imprimir (bit 3), con copiar (bit 5); y la firma
         Dim crudo = Text.Encoding.ASCII.GetString(File.ReadAllBytes(firmado))
         Dim permisos = CInt(Text.RegularExpressions.Regex.Match(crudo, "/P (-?\d+)").Groups(1).Value)
