@@ -247,6 +247,23 @@ Public Class ClRtb
 
 #Region "Import/export"
     ''' <summary>
+    ''' El RTF de la caja. Mono escribe un carácter por encima de 255 como \'XXXX (una raya "—" como \'2014, que al leerse
+    ''' da un espacio y "14"): aquí va como \uN?, que se lee bien.
+    ''' </summary>
+    Public Shadows Property Rtf As String
+        Get
+            Dim r As String = MyBase.Rtf
+            For Each c In Me.Text.Where(Function(x) AscW(x) > 255).Distinct.OrderByDescending(Function(x) AscW(x))
+                r = r.Replace("\'" & Hex(AscW(c)), "\u" & AscW(c) & "?")
+            Next
+            Return r
+        End Get
+        Set(value As String)
+            MyBase.Rtf = value
+        End Set
+    End Property
+
+    ''' <summary>
     ''' An empty Archivo opens a file dialog. Cancelling it returns False, and so does a path that
     ''' does not exist.
     ''' </summary>

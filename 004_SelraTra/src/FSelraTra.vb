@@ -237,7 +237,13 @@ Public Class FSelraTra
                 ' literal text "<PAGE>". They are shown again afterwards only if the menu option
                 ' is on.
                 If Me.VerSaltosDePaginaMenuItem.Checked Then VisualizarSaltosDePagina(False)
-                Me.RTB.SaveFile(Archivo, _tipoArchivo)
+                ' Mono graba el texto en ASCII ("?" por "Ó") y el RTF con lo que pasa de 255 ilegible: se graban el texto de la
+                ' caja en la codificación con que LoadFile lo lee y el RTF de ClRtb
+                If _tipoArchivo = RichTextBoxStreamType.PlainText Then
+                    System.IO.File.WriteAllText(Archivo, Me.RTB.Text, System.Text.Encoding.Default)
+                Else
+                    System.IO.File.WriteAllText(Archivo, Me.RTB.Rtf)
+                End If
                 If Me.VerSaltosDePaginaMenuItem.Checked Then VisualizarSaltosDePagina(True)
 
                 ' The name and clean flag are set after the marker rewrites, because those

@@ -18,6 +18,7 @@ Public Class EditorTests
         ed.PiePaginaCentro = "Página #NP#"
         ed.AgregarLinea("Zapata Z1   Canto   0.60 m")
         ed.AgregarLinea("Armadura    6 D 16")
+        ed.AgregarLinea("————————————")
         ed.AgregarTexto(vbCrLf & "<PAGE>")
         ed.AgregarLinea("Comprobación a punzonamiento: cumple")
         ed.AgregarImagen(Cuadro(Color.Red), 2, New Point(300, 600))
@@ -97,6 +98,7 @@ Public Class EditorTests
         ed.IniciarEditor()
         ed.AgregarLinea("Zapata Z1   Canto   0.60 m")
         ed.AgregarLinea("Armadura    6 D 16")
+        ed.AgregarLinea("————")
         ConEditor(ed, Sub(f)
                           ' Buscar y reemplazar
                           Dim r = AlAbrirse(Of FReemplazar)(Sub(d)
@@ -107,6 +109,7 @@ Public Class EditorTests
                           f.ReemplazarMenuItem.PerformClick()
                           SinFallo(r)
                           Assert.StartsWith("Cimiento Z1", f.RTB.Text)
+                          Assert.Contains("Armadura    6 D 16" & vbLf & "————", f.RTB.Text)
 
                           ' Negrita, tamaño y alineación sobre la selección (modo RTF)
                           f.RTB.Select(0, 8)
@@ -159,7 +162,9 @@ Public Class EditorTests
                                        Assert.Equal("SelraTra: " & txt, f.Text)
                                    End Sub)
         Assert.StartsWith("{\rtf", File.ReadAllText(rtf))
-        Assert.Contains("Armadura    6 D 16", File.ReadAllText(txt))
+        ' El texto se graba en la codificación con que se lee: con sus acentos y rayas
+        Assert.Contains("Armadura    6 D 16" & vbLf & "————————————", File.ReadAllText(txt, Text.Encoding.Default))
+        Assert.Contains("Comprobación", File.ReadAllText(txt, Text.Encoding.Default))
 
         ' El RTF grabado se abre en el editor (MostrarEditor con archivo), con su formato
         Dim leido As String = ""
@@ -170,11 +175,13 @@ Public Class EditorTests
                                          negrita = f.RTB.SelectionFont.Bold
                                      End Sub, rtf)
         Assert.Contains("Comprobación a punzonamiento: cumple", leido)
+        Assert.Contains("————————————", leido)
         Assert.True(negrita)
 
         Dim pagina As String = File.ReadAllText(html)
         Assert.Contains("<span style=""font-weight:bold;font-size:8pt;"">Zapata</span>", pagina)
         Assert.Contains("Comprobación a punzonamiento: cumple", pagina)
+        Assert.Contains("————————————", pagina)
         Directory.Delete(carpeta, True)
     End Sub
 
@@ -200,7 +207,7 @@ Public Class EditorTests
         Assert.NotNull(texto)
         Assert.Equal(2, paginas)
         Assert.Contains("ZapataZ1Canto0.60m", texto)
-        Assert.Contains("Armadura6D16", texto)
+        Assert.Contains("Armadura6D16————————————", texto)
         ' El pie, al fondo de la página, también cae dentro de ella
         Assert.Contains("Página2", texto)
     End Sub
