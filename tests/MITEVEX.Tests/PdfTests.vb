@@ -261,6 +261,10 @@ Public Class PdfTests
     <Fact>
     Public Sub Imprimir_SinVentanaEnLaImpresoraPdf()
         Dim a = CrearPdf("imprimir.pdf", 2)
+        ' La página 2 girada se imprime girada entera, con su texto
+        Using p As New __PdfProcessor(a)
+            Assert.True(p.GirarPagina(2))
+        End Using
         Dim salida = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim antes = If(Directory.Exists(salida), Directory.GetFiles(salida), {})
         Dim ajustes As New Printing.PrinterSettings With {.PrinterName = "PDF"}
@@ -276,6 +280,9 @@ Public Class PdfTests
         Assert.NotNull(nuevo)
         Thread.Sleep(500)
         Assert.Equal(2, __PdfProcessor.__NumeroPaginas(nuevo))
+        Using t = Process.Start(New ProcessStartInfo("pdftotext", $"-f 2 ""{nuevo}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.Contains("Factura F-002", t.StandardOutput.ReadToEnd)
+        End Using
         File.Delete(nuevo)
     End Sub
 
@@ -697,6 +704,19 @@ Public Class PdfTests
         Using doc = AbrirConPdfPig(firmado, "lector")
             Assert.Contains("Factura F-001", doc.GetPage(1).Text)
         End Using
+        ' El visor pide la contraseña: una mala lo dice y la vuelve a pedir
+        For Each clave In {"mala", "lector"}
+            Dialogos.AlAbrir("Form", Sub(f)
+                                         Dialogos.Poner(f, "TPassword", clave)
+                                         Dialogos.Pulsar(f, "BAceptar")
+                                     End Sub)
+            If clave = "mala" Then Dialogos.AlAbrirMensaje()
+        Next
+        Using v As New __StrVisorPdf
+            Assert.True(v.AbrirArchivo(firmado))
+            Assert.Equal(1, v.PageCount)
+        End Using
+        Assert.Contains(Dialogos.Vistos, Function(x) x.StartsWith("MessageBoxForm: Documento protegido"))
         ' Permisos del diccionario de cifrado (que va sin cifrar): sin imprimir (bit 3), con copiar (bit 5); y la firma
         Dim crudo = Text.Encoding.ASCII.GetString(File.ReadAllBytes(firmado))
         Dim permisos = CInt(Text.RegularExpressions.Regex.Match(crudo, "/P (-?\d+)").Groups(1).Value)
