@@ -29,8 +29,8 @@ Public Class ClSesion
     ''' (cabecera del .str y de los listados). Solo los rellena el mecanismo de licencias; en esta
     ''' versión ninguno los da y quedan vacíos.
     ''' </summary>
-    Public Property Aplicacion As String = ""
-    Public Property NumDigitosAp As String = ""
+    Public ReadOnly Property Aplicacion As String = ""
+    Public ReadOnly Property NumDigitosAp As String = ""
     Public Property LicenciaNombre As String = ""
     Public Property LicenciaEmpresa As String = ""
 
