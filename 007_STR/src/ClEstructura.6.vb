@@ -10,10 +10,12 @@ Partial Public Class ClEstructura
 
     ''' <summary>
     ''' Opens the calculation dialog at the given screen position. P-Delta iterations call this
-    ''' repeatedly.
+    ''' repeatedly; global P-Delta passes NudosDesplazados so the moved nodes are calculated as
+    ''' they stand.
     ''' </summary>
     Public Function Calcular(Optional ByVal PosPantallaLeft As Integer = 0, _
-                             Optional ByVal PosPantallaTop As Integer = 0) As Boolean
+                             Optional ByVal PosPantallaTop As Integer = 0, _
+                             Optional ByVal NudosDesplazados As Boolean = False) As Boolean
         Try
             ' Without force and length units, nothing is calculated and False is returned.
             If Ud_Fza = "" Or Ud_Longitud = "" Then
@@ -27,6 +29,7 @@ Partial Public Class ClEstructura
             F = New FCalcular
             F.PosicionLeft = PosPantallaLeft
             F.PosicionTop = PosPantallaTop
+            F.NudosDesplazados = NudosDesplazados
             F.Estr = Me
             Call F.ShowDialog()
             ' A cancelled calculation returns False and leaves mvarEstaCalculada unchanged. The
@@ -50,12 +53,15 @@ Partial Public Class ClEstructura
             F._LinInfl_UsarDirLocal = UsarDirLocal
             F._LinInfl_Dir_xyz_123 = Direccion_xyz_123
             F.Estr = Me
+            ' The unit-load states are solved in the result arrays; the load cases get theirs back
+            ' and the structure keeps its calculated state.
+            Dim Movimientos = MovimMatr, Esfuerzos = EsfueMatr
             Call F.ShowDialog()
+            MovimMatr = Movimientos : EsfueMatr = Esfuerzos
             If cancelarCalculo Then
                 cancelarCalculo = False
                 Exit Function
             End If
-            mvarEstaCalculada = True
             Return True
         Catch ex As Exception
             Call MITEVEX.Util.MostrarError(ex, "")
@@ -284,7 +290,7 @@ Partial Public Class ClEstructura
                         End If
                         ' Reset each pass so the axial check only reflects the latest calculation.
                         q_LimitePlast = 0
-                        If Calcular(1, 1) Then
+                        If Calcular(1, 1, NudosIncrementados) Then
                             Iteraciones = Iteraciones + 1
                             FInfo.CambiarTextoLInfo("Combinación: " & Combi & "  Iteración: " & Iteraciones)
                             MaxDif = 0

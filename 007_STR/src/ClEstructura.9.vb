@@ -608,7 +608,8 @@ Partial Public Class ClEstructura
 
             ' No status label is passed, so this pass does not change any status text.
             DibujarTodo(DrawArea, Nothing, False)
-            If Me.EstaCalculada Then
+            ' The influence line needs no calculated load cases.
+            If Me.EstaCalculada Or ModGlobal.Fase = 309 Then
 
                 'SI TIENE LA OPCION QUIERE DIBUJAR UN DIAGRAMA
                 If DibujarDiagrama AndAlso (ModGlobal.Fase > 300 And ModGlobal.Fase < 312 And ModGlobal.Fase <> 311) Then

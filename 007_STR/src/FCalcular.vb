@@ -4,6 +4,8 @@ Public Class FCalcular
     Public PosicionTop As Integer
     Public _LinInfl_UsarDirLocal As Boolean
     Public _LinInfl_Dir_xyz_123 As Integer
+    ' Nodes moved by a global P-Delta iteration: their coordinates are not evaluated again
+    Public NudosDesplazados As Boolean
     Private Cancelar_Calculo As Boolean
     Private EstaActivado As Boolean = False
 
@@ -57,7 +59,8 @@ Public Class FCalcular
     ''' <summary>
     ''' Load only lists bar, section and material problems; none of them cancel the calculation.
     ''' Coordinates are evaluated before bar lengths because lengths are taken from node
-    ''' coordinates, and Check_Data later tests those lengths.
+    ''' coordinates, and Check_Data later tests those lengths. Nodes moved by global P-Delta keep
+    ''' their position.
     ''' </summary>
     Private Sub FCalcular_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -94,7 +97,7 @@ Public Class FCalcular
                 End If
                 '---------------------------------------------                
                 LNombreEstructura.Text = (Estr.TituloProyecto) & vbNewLine & (Estr.TituloEstructura)
-                Estr.ColNudos.EvaluarCoodenadas(Estr.Parametros, Nothing)
+                If Not NudosDesplazados Then Estr.ColNudos.EvaluarCoodenadas(Estr.Parametros, Nothing)
                 Estr.Barras_CalcLongitud()
                 Estr.ColBarras.CalcularAlineaciones(Estr)
                 Cancelar_Calculo = False

@@ -196,13 +196,9 @@ Partial Public Class FMain
                 Estruct.LI_Barra = F.z_Barra
                 Estruct.LI_Distancia = F.z_Distancia
                 If Estruct.CalcularLI(F.z_Locales, F.z_DireccionCarga) Then
-                    ' Phase 309 shows the influence line only when the structure reports itself as
-                    ' calculated. Otherwise the view goes back to phase 0.
-                    If Estruct.EstaCalculada Then
-                        Cambiar_Fase(309)
-                    Else
-                        Cambiar_Fase(0)
-                    End If
+                    ' Phase 309 shows the influence line, drawn at once.
+                    Cambiar_Fase(309)
+                    Redibujar()
                 End If
             End If
         Catch ex As Exception

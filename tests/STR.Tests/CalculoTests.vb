@@ -69,8 +69,7 @@ Public Class CalculoTests
         Assert.Equal(0, Reaccion(E, 1, 2) + Reaccion(E, 4, 2), 6)
     End Sub
 
-    <Fact>
-    Public Sub PDelta_MensulaComprimidaTieneMasMomentoQueLineal()
+    Private Shared Function MensulaComprimida() As ClEstructura
         ' Pilar de 5 m empotrado en la base, 500 kN de compresión y 10 kN horizontales en cabeza;
         ' la combinación 1 se calcula con P-Delta
         Dim Cargas As String = ">CASE NAME TYPE" & vbCrLf & " 1 Cabeza _" & vbCrLf &
@@ -78,7 +77,12 @@ Public Class CalculoTests
                                ">CASE PX NODE" & vbCrLf & " 1 10 2"
         Dim Combi As String = "* COMBINATIONS" & vbCrLf & ">COMBI NAME DIM_COLUMNS DIM_FOUNDATION TYPE PDELTA" & vbCrLf &
                               " 1 ELU 0 0 ELU-P 1" & vbCrLf & ">COMBI CASE COEF MAIN" & vbCrLf & " 1 1 1 1"
-        Dim E = LeerModelo(Modelo(" 1 0 0 0" & vbCrLf & " 2 0 0 5", " 1 1 2 1 0", " 1 1 1 1 1 1 1", Cargas, Combi))
+        Return LeerModelo(Modelo(" 1 0 0 0" & vbCrLf & " 2 0 0 5", " 1 1 2 1 0", " 1 1 1 1 1 1 1", Cargas, Combi))
+    End Function
+
+    <Fact>
+    Public Sub PDelta_MensulaComprimidaTieneMasMomentoQueLineal()
+        Dim E = MensulaComprimida()
         Assert.True(E.ColCombi(1).CalcularSegundoOrden)
         Assert.Empty(Calcular(E))
         Dim Lineal = Math.Abs(Esfuerzo(E, 1, 5, 1, 0))
@@ -98,9 +102,27 @@ Public Class CalculoTests
     End Sub
 
     <Fact>
-    Public Sub LineaInfluencia_ReaccionDeVigaBiapoyada()
+    Public Sub PDeltaGlobal_ElNudoDesplazadoAumentaElDesplome()
+        Dim E = MensulaComprimida()
+        Assert.Empty(Calcular(E))
+        Dim D(3), G(3) As Double
+        E.DimeValorMovimientoPunto(D, G, 0, 0, 1, 0, 1, 5, E.Barra_Inercia(1, 5), E.Barra_Inercia(1, 6), False)
+        Dim Lineal = D(1)
+        ' Un paso de P-Delta global como en ClEstructura.CalculoPDeltaCombi: la cabeza se mueve lo que
+        ' se desplazó y se calcula con el nudo donde quedó
+        E.ColNudos(2).Incrementar(1, Lineal)
+        Assert.Empty(AbrirCalculo(E, New FCalcular With {.Estr = E, .NudosDesplazados = True}))
+        ' La carga vertical desplazada suma P·Δ en la base, y el desplome crece
+        Assert.Equal(50 + 500 * Math.Abs(Lineal), Math.Abs(Esfuerzo(E, 1, 5, 1, 0)), 2)
+        E.DimeValorMovimientoPunto(D, G, 0, 0, 1, 0, 1, E.ColBarras(1).L, E.Barra_Inercia(1, 5), E.Barra_Inercia(1, 6), False)
+        Assert.True(Math.Abs(D(1)) > Math.Abs(Lineal) * 1.1, "Desplome " & D(1) & " frente a lineal " & Lineal)
+    End Sub
+
+    <Fact>
+    Public Sub LineaInfluencia_ReaccionDeVigaBiapoyada_LosEstadosConservanSusResultados()
         ' NPI = 4: la carga unidad recorre la barra en x = 0; 1,5; 3; 4,5 y 6
         Dim E = LeerModelo(VigaBiapoyada(4))
+        Assert.Empty(Calcular(E))
         E.ColBarras(1).Selected = True
         E.ColBarras.Hay_seleccion = True
         E.LI_Barra = 1
@@ -126,6 +148,12 @@ Public Class CalculoTests
         For i As Integer = 1 To 3
             Assert.Equal((4 - i) / 4, Math.Abs(E.VECT_ZMAX(1, i)), 6)
         Next
+        ' Y el estado 1 sigue con sus esfuerzos y su flecha
+        Assert.Equal(45, Math.Abs(Esfuerzo(E, 1, 5, 1, 3)), 6)
+        Assert.Equal(0, Esfuerzo(E, 1, 5, 1, 0), 6)
+        Dim D(3), G(3) As Double
+        E.DimeValorMovimientoPunto(D, G, 0, 0, 1, 0, 1, 3, E.Barra_Inercia(1, 5), E.Barra_Inercia(1, 6), False)
+        Assert.Equal(5 * 10 * 6 ^ 4 / (384 * 210000000.0 * 0.0001), Math.Abs(D(3)), 6)
         ModGlobal.Fase = 0
     End Sub
 
