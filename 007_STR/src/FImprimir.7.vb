@@ -9,7 +9,8 @@ Partial Public Class FImprimir
 
     ''' <summary>
     ''' Prepara la impresora (la configura TSB_Impresora), las fuentes de títulos, las líneas por
-    ''' página y el estado de los controles que dependen de las casillas.
+    ''' página y el estado de los controles que dependen de las casillas. Los resultados se eligen
+    ''' solo con la estructura calculada.
     ''' </summary>
     Private Sub FImprimir_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
@@ -20,6 +21,7 @@ Partial Public Class FImprimir
             Num_L_Pag = A_Integer(T_NLP.Text)
             t_header.Visible = ChEncabezamiento.Checked
             FrFlecha.Visible = _chequeo_17.Checked
+            p_cargas.Visible = Estr.EstaCalculada
             _ChHipo_0_CheckedChanged(Nothing, Nothing)
             _ChHipo_1_CheckedChanged(Nothing, Nothing)
             _ChHipo_2_CheckedChanged(Nothing, Nothing)

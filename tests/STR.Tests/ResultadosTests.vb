@@ -59,6 +59,7 @@ Public Class ResultadosTests
         Dim E = VigaCalculada()
         Dim CarpetaPdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim Inicio As Date = Now.AddSeconds(-1)
+        Dim Resultados As Boolean
         Dim v = AlAbrirse(Of FImprimir)(Sub(f)
                                            For Each c As CheckBox In {f.ChTiposEstados, f.ChNudosAgrupados, f.ChSecciones, f.ChEstados, f.ChMateriales,
                                                                       f.ChCombinaciones, f.ChLAV, f.ChEnvolventes, f.ChEnvolCombinaciones, f.ChApoyos,
@@ -66,6 +67,8 @@ Public Class ResultadosTests
                                                                       f._chequeo_16, f._chequeo_17, f._chequeo_18, f.ChEncabezamiento}
                                                c.Checked = False
                                            Next
+                                           f.TabControl1.SelectedTab = f.TabResultados
+                                           Resultados = f.p_cargas.Visible
                                            f.ChCoordenadasNudos.Checked = True
                                            f.ChPropiedadesBarras.Checked = True
                                            ' Reacciones de todos los estados
@@ -76,6 +79,8 @@ Public Class ResultadosTests
                                        End Sub)
         E.MostrarPantallaImprimirDatos()
         SinFallo(v)
+        ' Con la estructura calculada los resultados se pueden elegir
+        Assert.True(Resultados)
         ' Se busca el PDF que lleva las tablas (la impresora puede estar escribiendo otros a la vez)
         Dim Texto As String = Nothing
         For i = 1 To 60
