@@ -269,7 +269,8 @@ Partial Public Class FArmadoSoportes
     End Sub
 
     Private Sub BResumen_MouseDown(sender As Object, e As MouseEventArgs) Handles BResumen.MouseDown
-        If e.Button = MouseButtons.Right Then MeResumen.ShowDropDown()
+        ' El menú Resumen está oculto en la barra: su desplegable se abre junto al botón.
+        If e.Button = MouseButtons.Right Then MeResumen.DropDown.Show(BResumen, e.Location)
     End Sub
 
     Private Sub _MeResumenArmado_0_Click(sender As Object, e As EventArgs) Handles _MeResumenArmado_0.Click
@@ -468,7 +469,10 @@ Partial Public Class FArmadoSoportes
         Next
     End Sub
 
-    ''' <summary>Multiplica N, My y Mz de las líneas seleccionadas por un coeficiente.</summary>
+    ''' <summary>
+    ''' Multiplica N, My y Mz de las líneas seleccionadas por un coeficiente; los momentos de 2º
+    ''' orden, si ya están, se calculan de nuevo con ellos.
+    ''' </summary>
     Private Sub MeIncEsfuerzos_Click(sender As Object, e As EventArgs) Handles MeIncEsfuerzos.Click
         If LV.SelectedItems.Count = 0 Then MsgBox("Seleccione las líneas") : Exit Sub
         Dim Texto As String = "1"
@@ -479,6 +483,7 @@ Partial Public Class FArmadoSoportes
                 It.SubItems(Col).Text = Format(StrToDouble(It.SubItems(Col).Text) * Coef, Estr.Sesion.FmtEsfuerzos)
             Next
         Next
+        If LV.Items(0).SubItems.Count > _ColMpz Then EfectosSegundoOrden()
     End Sub
 
     Private Sub MeCopiarLista_Click(sender As Object, e As EventArgs) Handles MeCopiarLista.Click

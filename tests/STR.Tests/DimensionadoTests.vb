@@ -197,6 +197,50 @@ Public Class DimensionadoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Soporte_IncrementarEsfuerzos_LosMomentosDeSegundoOrdenLosSiguen()
+        Dim E = Pilar(1000, 20)
+        SeccionHormigon(E)
+        Dim F = ComprobarSoportes(E, 2)
+        Try
+            ' Selección > Incrementar esfuerzos, por 2, en todas las líneas
+            For Each It As ListViewItem In F.LV.Items
+                It.Selected = True
+            Next
+            Dim v = AlAbrirse(Of MITEVEX.XF_Inputbox)(Sub(I)
+                                                         I.Respuesta = "2"
+                                                         I.DialogResult = DialogResult.OK
+                                                     End Sub)
+            Llamar(F, "MeIncEsfuerzos_Click", Nothing, EventArgs.Empty)
+            SinFallo(v)
+            ' El momento de 2º orden nunca es menor que el del cálculo ya incrementado
+            Dim Mp = Function(It As ListViewItem, Col As String) Math.Abs(TallaVik.Extensiones.A_Double(It.SubItems(Columna(F, Col)).Text, False))
+            For Each It As ListViewItem In F.LV.Items
+                Assert.True(Mp(It, "Mpy") >= Mp(It, "Myd") - 0.01, "Mpy " & Mp(It, "Mpy") & " con Myd " & Mp(It, "Myd"))
+                Assert.True(Mp(It, "Mpz") >= Mp(It, "Mzd") - 0.01, "Mpz " & Mp(It, "Mpz") & " con Mzd " & Mp(It, "Mzd"))
+            Next
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Soporte_ClicDerechoEnResumen_MuestraElMenuDeResumen()
+        Dim E = Pilar(1000)
+        SeccionHormigon(E)
+        Dim F = ComprobarSoportes(E)
+        Try
+            Llamar(F, "BResumen_MouseDown", F.BResumen, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+            Assert.True(F.MeResumen.DropDown.Visible)
+            For Each Item In {F._MeResumenArmado_0, F._MeResumenArmado_1, F._MeResumenArmado_2}
+                Assert.True(Item.Visible, Item.Text)
+            Next
+            F.MeResumen.DropDown.Close()
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Dimensionar con dos tipos de armado (4Ø12 de orden 1 y 4Ø25 de orden 2) la sección de hormigón
     ''' sin barras: se toma el primero que cumple los parámetros y el diagrama N-M.
