@@ -231,11 +231,18 @@ Public Class DimensionadoTests
         Dim F = ComprobarSoportes(E)
         Try
             Llamar(F, "BResumen_MouseDown", F.BResumen, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-            Assert.True(F.MeResumen.DropDown.Visible)
-            For Each Item In {F._MeResumenArmado_0, F._MeResumenArmado_1, F._MeResumenArmado_2}
-                Assert.True(Item.Visible, Item.Text)
-            Next
-            F.MeResumen.DropDown.Close()
+            ' Un menú a la vista con las tres opciones del resumen, que abren su lista
+            Dim Menu = DirectCast(GetType(FArmadoSoportes).GetField("MenuResumen", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), ContextMenuStrip)
+            Assert.True(Menu.Visible)
+            Assert.Equal({F._MeResumenArmado_0.Text, F._MeResumenArmado_1.Text, F._MeResumenArmado_2.Text}, Menu.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            Dim Titulo As String = Nothing
+            Dim v = AlAbrirse(Of FListaLv)(Sub(L)
+                                               Titulo = L.Text
+                                               L.Close()
+                                           End Sub)
+            Menu.Items(2).PerformClick()
+            SinFallo(v)
+            Assert.EndsWith(F._MeResumenArmado_2.Text, Titulo)
         Finally
             F.Close()
         End Try
