@@ -268,8 +268,19 @@ Partial Public Class FArmadoSoportes
         Resumen(1)
     End Sub
 
+    ' El menú Resumen está oculto en la barra (su desplegable no se puede abrir): sus opciones de
+    ' resumen salen en un menú contextual del botón.
+    Private MenuResumen As ContextMenuStrip
+
     Private Sub BResumen_MouseDown(sender As Object, e As MouseEventArgs) Handles BResumen.MouseDown
-        If e.Button = MouseButtons.Right Then MeResumen.ShowDropDown()
+        If e.Button <> MouseButtons.Right Then Exit Sub
+        If MenuResumen Is Nothing Then
+            MenuResumen = New ContextMenuStrip
+            For Each Opcion As ToolStripMenuItem In {_MeResumenArmado_0, _MeResumenArmado_1, _MeResumenArmado_2}
+                MenuResumen.Items.Add(Opcion.Text, Nothing, Sub() Opcion.PerformClick())
+            Next
+        End If
+        MenuResumen.Show(BResumen, e.Location)
     End Sub
 
     Private Sub _MeResumenArmado_0_Click(sender As Object, e As EventArgs) Handles _MeResumenArmado_0.Click
@@ -468,7 +479,10 @@ Partial Public Class FArmadoSoportes
         Next
     End Sub
 
-    ''' <summary>Multiplica N, My y Mz de las líneas seleccionadas por un coeficiente.</summary>
+    ''' <summary>
+    ''' Multiplica N, My y Mz de las líneas seleccionadas por un coeficiente; los momentos de 2º
+    ''' orden, si ya están, se calculan de nuevo con ellos.
+    ''' </summary>
     Private Sub MeIncEsfuerzos_Click(sender As Object, e As EventArgs) Handles MeIncEsfuerzos.Click
         If LV.SelectedItems.Count = 0 Then MsgBox("Seleccione las líneas") : Exit Sub
         Dim Texto As String = "1"
@@ -479,6 +493,7 @@ Partial Public Class FArmadoSoportes
                 It.SubItems(Col).Text = Format(StrToDouble(It.SubItems(Col).Text) * Coef, Estr.Sesion.FmtEsfuerzos)
             Next
         Next
+        If LV.Items(0).SubItems.Count > _ColMpz Then EfectosSegundoOrden()
     End Sub
 
     Private Sub MeCopiarLista_Click(sender As Object, e As EventArgs) Handles MeCopiarLista.Click
