@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 11: la API de materiales que usan JaldaFen, RenlaVan y STR. Un texto .material con un hormigón
+' Los programas leen materiales: la API de materiales que usan JaldaFen, RenlaVan y STR. Un texto .material con un hormigón
 ' armado EHE-08 y una armadura pasiva se lee con ColMateriales y se comprueban fcd y fyd en situación
 ' persistente y accidental. Cultura fijada: el código pasa "." y "," según la cultura actual.
 Public Class MaterialesTests
@@ -149,7 +149,7 @@ Public Class MaterialesTests
         Assert.Equal(4, EHE08.CalculaDominio(40, 45, 50, 0.0035, A.ey, A.EpsMax))
         Assert.Equal(5, EHE08.CalculaDominio(60, 45, 50, 0.0035, A.ey, A.EpsMax))
     End Sub
-    ' Job 10: diagrama tensión-deformación del hormigón (parábola-rectángulo y rectangular).
+    ' El usuario ve el diagrama tensión-deformación del hormigón (parábola-rectángulo y rectangular).
     <Fact>
     Public Sub DiagramaHormigon_ParabolaRectanguloYRectangular()
         Dim H As New EHE08.Hormigon With {.fck_Nmm2 = 30}

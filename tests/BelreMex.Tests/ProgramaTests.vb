@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Jobs 1, 2, 8, 9 y 10 del programa de materiales: la lista (alta, baja y renumeración), el archivo
+' El usuario trabaja con el programa de materiales: la lista (alta, baja y renumeración), el archivo
 ' .material exportado y vuelto a leer, la conversión de un valor entre unidades (FPreguntarValor), la
 ' pantalla de fluencia y retracción y la impresión de un material en el editor SelraTra.
 Public Class ProgramaTests
@@ -50,7 +50,7 @@ Public Class ProgramaTests
         End Try
     End Sub
 
-    ' Job 6: material genérico dado en las unidades de la biblioteca (kN, m), guardado en N/mm² y kg/m³,
+    ' El usuario da un material genérico en las unidades de la biblioteca (kN, m), guardado en N/mm² y kg/m³,
     ' con su resistencia de cálculo fc/γ.
     <Fact>
     Public Sub MaterialGenerico_EnUnidadesDeLaBiblioteca()
@@ -76,7 +76,7 @@ Public Class ProgramaTests
         End Using
     End Sub
 
-    ' Job 9: FFluencia (la abre EHE08.Fluencia.MostrarPantalla) enseña los datos del objeto que recibe
+    ' El usuario abre FFluencia (la abre EHE08.Fluencia.MostrarPantalla) enseña los datos del objeto que recibe
     ' y sus resultados, lo que se escribe pasa al objeto y se imprime.
     <Fact>
     Public Sub Fluencia_PantallaConLosDatosDelObjeto()
@@ -94,7 +94,7 @@ Public Class ProgramaTests
         End Using
     End Sub
 
-    ' Job 10: un hormigón armado impreso en el editor SelraTra, como lo imprimen RenlaVan y STR.
+    ' El usuario imprime un hormigón armado en el editor SelraTra, como lo imprimen RenlaVan y STR.
     <Fact>
     Public Sub ImprimirMaterial_EnElEditorSelraTra()
         Dim HA As New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "kN", "m", CMaterial.Normativas.Ehe08)

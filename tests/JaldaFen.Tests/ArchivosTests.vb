@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 8: archivos de secciones: exportación XML (lo que hace Archivo > Exportar XML tras elegir el archivo).
+' El usuario guarda y exporta sus secciones: exportación XML (lo que hace Archivo > Exportar XML tras elegir el archivo).
 Public Class ArchivosTests
 
     Public Sub New()
@@ -30,7 +30,7 @@ Public Class ArchivoSecTests
         MITEVEX.Util.lanzarExcepcion = True
     End Sub
 
-    ' Job 8: el texto .SEC grabado (secciones y materiales) se vuelve a leer con la misma geometría.
+    ' El usuario graba y abre sus secciones: el texto .SEC grabado (secciones y materiales) se vuelve a leer con la misma geometría.
     <Fact>
     Public Sub ArchivoSEC_GrabarYLeer()
         Dim Col As New ColSecciones(False)
@@ -54,7 +54,7 @@ Public Class ArchivoSecTests
         Assert.Equal(500.0, L.Materiales(2).AceroPasivo.fyk_Nmm2, 6)
     End Sub
 
-    ' Job 1: la lista de la ventana de secciones muestra nombre, área e inercias de cada sección.
+    ' El usuario abre la ventana de secciones: la lista de secciones muestra nombre, área e inercias de cada sección.
     <Fact>
     Public Sub VentanaSecciones_ListaConPropiedades()
         Dim Col As New ColSecciones(False)
@@ -72,7 +72,7 @@ Public Class ArchivoSecTests
         End Using
     End Sub
 
-    ' Job 9: el listado de las secciones elegidas (FJaldaFen, Imprimir listado) sale por StrPrint en el
+    ' El usuario imprime el listado de las secciones elegidas (FJaldaFen, Imprimir listado): sale por StrPrint en el
     ' editor SelraTra.
     <Fact>
     Public Sub VentanaSecciones_ImprimirListado()

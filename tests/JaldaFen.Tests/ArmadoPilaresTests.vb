@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 3: un tipo de armado de pilares definido en FTiposArmadoDef se aplica a una sección (como hace
+' El usuario aplica a una sección un tipo de armado de pilares definido en FTiposArmadoDef (como hace
 ' STR al dimensionar soportes), y los parámetros de FPilaresArmadoParametros se graban en su .ini y se
 ' vuelven a leer. El .ini está donde lo pone el programa (My.Application.Info.DirectoryPath, que bajo
 ' el anfitrión de pruebas es su carpeta): la prueba deja el que hubiera como estaba.

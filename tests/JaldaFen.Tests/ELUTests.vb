@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 4: agotamiento por solicitaciones normales (ELU) de un rectángulo de 30x50 cm con 4Ø20,
+' El usuario comprueba el agotamiento por solicitaciones normales (ELU) de un rectángulo de 30x50 cm con 4Ø20,
 ' HA-25 y B 500 S, en situación persistente, comparado con valores calculados a mano.
 Public Class ELUTests
 

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Jobs 5 y 6: una carga (flector) sobre la sección y sus tensiones elásticas sin fisuración, como en
+' El usuario pone una carga (flector) sobre la sección y sus tensiones elásticas sin fisuración, como en
 ' FCargas y FCalculoElastico.
 Public Class ElasticoTests
 

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 7: inercia fisurada (lo que calcula FInerciaFisurada) del rectángulo de 30x50 con 4Ø20,
+' El usuario calcula la inercia fisurada (lo que calcula FInerciaFisurada) del rectángulo de 30x50 con 4Ø20,
 ' sección homogeneizada al hormigón con el acero en tracción y compresión.
 Public Class InerciaTests
 

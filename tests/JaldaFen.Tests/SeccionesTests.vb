@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Jobs 1 y 2: propiedades de una sección rectangular de 30x50 (m), sección recortada y sustitución de
+' El usuario define secciones: propiedades de una sección rectangular de 30x50 (m), sección recortada y sustitución de
 ' contornos circulares por poligonales; sistema de coordenadas de los contornos.
 Public Class SeccionesTests
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Trabajo 1: elegir o definir una conexión y conectar (DbCon.ini, app.config, nueva conexión, servidor SQL, usuario y clave)
+' El usuario elige o define una conexión y conecta (DbCon.ini, app.config, nueva conexión, servidor SQL, usuario y clave)
 Public Class ConexionTests
 
     Public Sub New()

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Trabajos 5 y 6: el editor del diccionario (W_Mostrar abre FrmDiccionario: abrir, editar, guardar, cargar de la base
+' El usuario edita el diccionario (W_Mostrar abre FrmDiccionario: abrir, editar, guardar, cargar de la base
 ' viva, comprobar la estructura) y la comprobación o creación de la estructura de una base desde el diccionario
 Public Class DiccionarioTests
 

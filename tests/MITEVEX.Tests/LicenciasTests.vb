@@ -1,4 +1,4 @@
-' Trabajo 8: licencias de uso concurrente guardadas en tablas de la base (__LicenciasServidor). La comprobación queda
+' El usuario pide una licencia de uso concurrente; las licencias van en tablas de la base (__LicenciasServidor). La comprobación queda
 ' como está escrita (pide SQL Server: nombre y versión del servidor, GETDATE()); en MariaDB, con las tablas que su
 ' propio código espera, no concede ninguna licencia, y lo que va detrás de ella cuenta las licencias en uso
 Public Class LicenciasTests

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Trabajo 7: menú de enlaces guardado en la base (G_LinksGrupos, G_LinksDetalle), editado con FLinksLista/FLinksEditar;
+' El usuario mantiene el menú de enlaces guardado en la base (G_LinksGrupos, G_LinksDetalle), editado con FLinksLista/FLinksEditar;
 ' un clic en el menú abre el enlace
 Public Class LinksTests
 

@@ -1,4 +1,4 @@
-' Trabajo 3: mover datos entre conexiones (copiar un registro, sincronizar por campos clave, traspaso con su registro,
+' El usuario mueve datos entre conexiones (copiar un registro, sincronizar por campos clave, traspaso con su registro,
 ' importar DataSet, DataTable o XML) y las plantillas SQL de ReemplazaInstruccionesSql
 Public Class MoverDatosTests
 

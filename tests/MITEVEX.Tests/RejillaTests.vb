@@ -1,4 +1,4 @@
-' Trabajo 2: ver una consulta y editarla (lista, combos, rejilla con su adaptador, páginas, elegir filas, pegar filas,
+' El usuario ve una consulta y la edita (lista, combos, rejilla con su adaptador, páginas, elegir filas, pegar filas,
 ' cambiar un campo de las filas elegidas), en MariaDB y en SQLite
 Public Class RejillaTests
 

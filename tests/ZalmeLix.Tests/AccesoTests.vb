@@ -1,4 +1,4 @@
-' Job 2: la pantalla de acceso FAcceso, contra el sustituto del servicio web STR, que rechaza toda petición de
+' El usuario entra con su usuario y clave en FAcceso, contra el sustituto del servicio web STR, que rechaza toda petición de
 ' licencias: el usuario no se encuentra y el programa lo dice con su propio mensaje.
 Public Class AccesoTests
 

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 1: la comprobación de licencia al arrancar (ClSesion.EstaActivado -> __Registro.EstaRegistradoEquipo) sobre
+' El usuario arranca el programa: comprobación de licencia (ClSesion.EstaActivado -> __Registro.EstaRegistradoEquipo) sobre
 ' el archivo local <CommonApplicationData>/CryptoKey/<Programa>.CryptoKey. En este equipo no hay licencia: la
 ' respuesta es DEMO. Los archivos que escriben estas pruebas llevan un hash que no es el de este equipo y se
 ' borran al terminar; ninguno pasa la comprobación.

@@ -1,4 +1,4 @@
-' Job 3: el gestor de licencias FLicencias y las operaciones de __Registro (registrar, liberar, reactivar, cambiar
+' El usuario gestiona sus licencias: el gestor FLicencias y las operaciones de __Registro (registrar, liberar, reactivar, cambiar
 ' el nº de licencias, correos) contra el sustituto del servicio web STR, que rechaza toda petición de licencias.
 ' Cada una termina en la negativa del propio programa, y ninguna escribe el archivo de licencia local.
 Public Class LicenciasTests
