@@ -1,5 +1,5 @@
 ''' <summary>
-''' Cierra desde la prueba los diálogos modales (MsgBox, MostrarError, FLicencia, FPresentacion...) que abre el
+''' Cierra desde la prueba los diálogos modales (MsgBox, MostrarError, FLicencia, FListaMensajes...) que abre el
 ''' código probado, para que ninguna prueba se quede esperando, y guarda lo que mostraba cada uno. Un temporizador
 ''' de Windows Forms del hilo de la prueba revisa las ventanas abiertas mientras corre el bucle del diálogo.
 ''' Las ventanas que la prueba abre con Show no son modales y no se tocan.
@@ -7,7 +7,7 @@
 Friend NotInheritable Class CerradorDialogos
     Implements IDisposable
 
-    Private ReadOnly _temporizador As New Timer With {.Interval = 50}
+    Private ReadOnly _temporizador As New System.Windows.Forms.Timer With {.Interval = 50}
 
     ''' <summary>Lo que mostró cada diálogo cerrado: "Tipo: texto".</summary>
     Friend ReadOnly Property Dialogos As New List(Of String)
@@ -52,7 +52,7 @@ Friend NotInheritable Class CerradorDialogos
         Next
     End Sub
 
-    ''' <summary>El texto de un MessageBox de Mono, o el título y los textos de la ventana.</summary>
+    ''' <summary>El texto de un MessageBox de Mono, o el título, los textos y los elementos de lista de la ventana.</summary>
     Private Shared Function TextoDe(f As Form) As String
         Dim campo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         If campo IsNot Nothing Then Return CStr(campo.GetValue(f))
@@ -63,6 +63,7 @@ Friend NotInheritable Class CerradorDialogos
     Private Shared Sub AgregarTextos(c As Control, textos As List(Of String))
         For Each h As Control In c.Controls
             If (TypeOf h Is Label OrElse TypeOf h Is TextBoxBase) AndAlso h.Text <> "" Then textos.Add(h.Text)
+            If TypeOf h Is ListBox Then textos.AddRange(CType(h, ListBox).Items.Cast(Of Object).Select(Function(o) o.ToString))
             AgregarTextos(h, textos)
         Next
     End Sub

@@ -543,6 +543,7 @@ Public Class ModeloTests
             Next
             Application.DoEvents()
             ' Sólo FCargasBarras pregunta al abrirse (el tipo de carga); ninguna muestra un error
+            Assert.NotEmpty(C.Dialogos)
             Assert.All(C.Dialogos, Sub(d) Assert.StartsWith("FCargasBarraTipo", d))
         End Using
     End Sub

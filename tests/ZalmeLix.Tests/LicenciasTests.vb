@@ -41,7 +41,7 @@ Public Class LicenciasTests
 
     <Fact>
     Public Sub FLicencias_RegistrarPuesto_ElServicioNoDaLicencias()
-        Using cerrador As New CerradorDialogos, frm As FLicencias = AbrirGestor()
+        Using cerrador As New CerradorDialogos With {.Respuesta = DialogResult.Yes}, frm As FLicencias = AbrirGestor()
             ' Sin licencias contratadas en el servicio: la lista queda sin programas, y sin la pestaña de administración
             Dim contratadas As ListView = Buscar(Of ListView)(frm, "LVContratadas")
             Assert.True(contratadas.Items.Cast(Of ListViewItem).All(Function(i) i.Text = ""))
