@@ -50,7 +50,7 @@ Public Class FVinculo
         Try
             Select Case e.KeyCode
                 Case Keys.F3
-                    PulsarAceptar()
+                    TSB_Grabar_Click(TSB_Grabar, EventArgs.Empty)
                 Case Keys.Escape
                     PulsarCancelar()
             End Select

@@ -91,10 +91,11 @@ Public Class HerramientasTests
         Using f As New FVinculo With {.z_Vinculo = v}
             f.Show()
             Assert.Equal("P-0007", Dialogos.Ctl(f, "LNumero").Text)
-            ' Sin ruta no se graba
+            ' Sin ruta no se graba, ni con el botón ni con F3
             Using d As New Dialogos
                 Dialogos.Pulsar(f, "TSB_Grabar")
-                Assert.Contains(d.Vistas, Function(x) x.StartsWith("MessageBoxForm"))
+                Dialogos.Tecla(f, "FVinculo_KeyDown", Keys.F3)
+                Assert.Equal(2, d.Vistas.Where(Function(x) x.StartsWith("MessageBoxForm")).Count)
             End Using
             ' Archivo sin nombre: toma el nombre del archivo
             DirectCast(Dialogos.Ctl(f, "RaArchivo"), RadioButton).Checked = True
@@ -107,7 +108,7 @@ Public Class HerramientasTests
             DirectCast(Dialogos.Ctl(f, "RaCarpeta"), RadioButton).Checked = True
             Dialogos.Ctl(f, "TNombre").Text = "Fotos"
             Dialogos.Ctl(f, "TRuta").Text = "/datos/fotos"
-            Dialogos.Pulsar(f, "TSB_Grabar")
+            Dialogos.Tecla(f, "FVinculo_KeyDown", Keys.F3)
         End Using
         Dim dt As DataTable = db.DataTable("SELECT DOCUMENTO,NUMERO,NOMBRE,RUTA,TIPO FROM G_VINCULOS ORDER BY CODIGO")
         Assert.Equal(2, dt.Rows.Count)
