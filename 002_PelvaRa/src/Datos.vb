@@ -42,6 +42,12 @@ Public Class Datos
                     ' MySQL/MariaDB: el catálogo es siempre def, la base es TABLE_SCHEMA (sin propietario) y
                     ' INFORMATION_SCHEMA lista todas las bases: sólo la conectada, como en SQL Server
                     If StrDB.TipoConexion = MITEVEX.__DB.TiposConexion.MySql Then Campos = Campos.Replace("TABLE_CATALOG,TABLE_SCHEMA", "TABLE_SCHEMA,''") : From &= " WHERE TABLE_SCHEMA=DATABASE()"
+                    ' SQLite no tiene INFORMATION_SCHEMA: sus tablas y vistas están en sqlite_master (sin catálogo ni propietario)
+                    If StrDB.TipoConexion = MITEVEX.__DB.TiposConexion.SQLite Then
+                        Campos = "'' AS TABLE_CATALOG,'' AS TABLE_SCHEMA,name AS TABLE_NAME" & If(Tipo_TV = "V", ",sql", "")
+                        From = If(Tipo_TV = "V", "sqlite_master WHERE type='view'", "sqlite_master WHERE type='table' AND name NOT LIKE 'sqlite%'")
+                        Where = ""
+                    End If
                     Sql = "SELECT " & Campos & " FROM " & From
                     If Where <> "" Then Sql &= If(From.Contains(" WHERE "), " AND", " WHERE") & " TABLE_TYPE='" & Where & "'"
                     Sql &= " ORDER BY TABLE_CATALOG,TABLE_SCHEMA,TABLE_NAME"

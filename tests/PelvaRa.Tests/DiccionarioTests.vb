@@ -46,6 +46,21 @@ Public Class DiccionarioTests
         Assert.Equal("Ana", db.DimeValorCampo("SELECT NOMBRE FROM DIC_CLIENTES WHERE CODIGO=1"))
     End Sub
 
+    ' SQLite (sin INFORMATION_SCHEMA): cargar el diccionario con la estructura actual lee tablas y vistas de la base
+    <Fact>
+    Public Sub SQLite_CargaTablasYVistas()
+        Dim db As MITEVEX.__DB = SQLite("dicc_carga")
+        Preparar(db)
+        db.EjecutarSql("CREATE TABLE DIC_CLIENTES (CODIGO INT NOT NULL PRIMARY KEY, NOMBRE VARCHAR(40) NULL)")
+        db.EjecutarSql("CREATE VIEW DIC_NOMBRES AS SELECT NOMBRE FROM DIC_CLIENTES")
+        Using d As New Dialogos
+            Assert.True(Dicc.BD_CargarTablasAlDiccionario(db, "T"))
+            Assert.True(Dicc.BD_CargarTablasAlDiccionario(db, "V"))
+        End Using
+        Assert.Equal("CODIGO", Dicc.DimeCamposClave(db, "*", "*", "DIC_CLIENTES"))
+        Assert.Contains("SELECT NOMBRE FROM DIC_CLIENTES", db.DimeValorCampo("SELECT I_SQL FROM ZA_VISTAS WHERE VISTA='DIC_NOMBRES'"))
+    End Sub
+
     ' La ventana del diccionario (SQLite): lista las tablas, edita y graba, ve los campos de una tabla y
     ' comprueba la estructura, con el resultado en FListaMensajes
     <Fact>
