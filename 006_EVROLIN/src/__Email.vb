@@ -92,9 +92,10 @@ Public Class __Email
             End If
         Else
             Dim mensaje As MailMessage
-            mensaje = New MailMessage(de, para, asunto, cuerpo)
-            If CC <> "" Then mensaje.CC.Add(CC)
-            If CCO <> "" Then mensaje.Bcc.Add(CCO)
+            ' Las listas de direcciones van separadas por ";" o por "," (como en el envío de uno por destinatario)
+            mensaje = New MailMessage(de, para.Replace(";", ","), asunto, cuerpo)
+            If CC <> "" Then mensaje.CC.Add(CC.Replace(";", ","))
+            If CCO <> "" Then mensaje.Bcc.Add(CCO.Replace(";", ","))
             If archivosAdjuntos <> "" Then
                 Dim archivo As String
                 Dim archivos() As String

@@ -48,4 +48,19 @@ Public Class EmailTests
         End Try
     End Sub
 
+    ' Un solo correo a varios destinatarios separados por ";", con copia y copia oculta: les llega a todos
+    <Fact>
+    Public Sub Enviar_VariosDestinatariosSeparadosPorPuntoYComa()
+        Dim servidor As New ServidorSmtpPrueba
+        servidor.Arrancar()
+        Try
+            Assert.True(__Email.__Enviar(__Email.__ClienteSmtp("127.0.0.1", servidor.Puerto, True), "str@prueba.es",
+                                         "ana@prueba.es;luis@prueba.es", "Asunto", "Hola", "copia@prueba.es", "oculta@prueba.es"))
+            Assert.Equal({"ana@prueba.es", "copia@prueba.es", "luis@prueba.es", "oculta@prueba.es"},
+                         servidor.Mensajes.Single.Key.OrderBy(Function(d) d).ToArray)
+        Finally
+            servidor.Escucha.Stop()
+        End Try
+    End Sub
+
 End Class
