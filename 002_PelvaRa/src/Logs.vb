@@ -161,7 +161,7 @@ Public Class Logs
                 Sql = StrDB.SQL.ColocarCampoINSERT(Sql, "NUM_REGISTROS", "10000")
                 If StrDB.EjecutarSql(Sql) <> 0 Then
                     Dias = 90
-                    NumRegistros = 0
+                    NumRegistros = 10000
                     Return True
                 Else
                     Return False

@@ -94,6 +94,25 @@ Public Class LogsTests
         Assert.Contains("ARTICULO", copiado)
     End Sub
 
+    ' Configuración en una base nueva: la pantalla enseña lo que guarda la primera lectura, y F3 lo vuelve a grabar
+    <Fact>
+    Public Sub SQLite_ConfiguracionNuevaMuestraLoGuardado()
+        Dim db As MITEVEX.__DB = SQLite("logcfg")
+        Dim log As Logs = LogNuevo(db)
+        log.ComprobarEstructura()
+        Dim visto As String = ""
+        Using d As New Dialogos(Function(v)
+                                    If v.GetType.Name <> "FLogCfg" Then Return False
+                                    visto = Dialogos.Ctl(v, "TDias").Text & "|" & Dialogos.Ctl(v, "TNumeroRegistros").Text
+                                    Dialogos.Tecla(v, "FLogCfg_KeyDown", Keys.F3)
+                                    Return True
+                                End Function)
+            Assert.True(log.PantallaConfiguracion())
+        End Using
+        Assert.Equal("90|10000", visto)
+        Assert.Equal(10000, CInt(db.DimeValorCampos("SELECT NUM_REGISTROS FROM G_LOG_CFG WHERE CODIGO='1'")(0)))
+    End Sub
+
     ' Recorte: más registros recientes que el límite borra los anteriores a la fecha; si no, se quedan
     ' los últimos NUM_REGISTROS por CODIGO (LIMIT en SQLite y MariaDB en vez de TOP)
     <Fact>
