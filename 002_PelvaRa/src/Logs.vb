@@ -202,10 +202,20 @@ Public Class Logs
                 Sql = "DELETE FROM " & _TablaLog & " WHERE FECHA<" & StrDB.SQL.A_Fecha(Fecha)
             Else
                 Dim Cod As Integer = 0
-                ' TOP(n) is SQL Server syntax; MySQL/MariaDB and SQLite take LIMIT n.
+                ' TOP(n) is SQL Server syntax; MySQL/MariaDB and SQLite take LIMIT n, n as a parameter.
                 Sql = "SELECT TOP(" & NumeroRegistros & ") CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC"
-                If StrDB.TipoConexion = __DB.TiposConexion.MySql OrElse StrDB.TipoConexion = __DB.TiposConexion.SQLite Then Sql = "SELECT CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC LIMIT " & NumeroRegistros
-                Dim Tb As DataTable = StrDB.DataTable(Sql)
+                Dim Tb As DataTable
+                If StrDB.TipoConexion = __DB.TiposConexion.MySql OrElse StrDB.TipoConexion = __DB.TiposConexion.SQLite Then
+                    Dim Ad As IDbDataAdapter = StrDB.DataAdapter("SELECT CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC LIMIT @N")
+                    Dim P As IDbDataParameter = Ad.SelectCommand.CreateParameter()
+                    P.ParameterName = "@N" : P.Value = NumeroRegistros
+                    Ad.SelectCommand.Parameters.Add(P)
+                    Dim DS As New DataSet
+                    Ad.Fill(DS)
+                    Tb = DS.Tables(0)
+                Else
+                    Tb = StrDB.DataTable(Sql)
+                End If
                 ' An empty log deletes nothing and returns False.
                 If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return False
                 ' The last row of the descending list is the lowest CODIGO still kept.
