@@ -8,7 +8,6 @@ Public Class ClSesion
     Private _Producto As String
     Private _NombreArchivoEjecutable As String
     Private _registro As __Registro
-    Private _NombreIncorrecto As Boolean
 
     Public ReadOnly Property Registro() As __Registro
         Get
@@ -73,8 +72,7 @@ Public Class ClSesion
             RespNombrePrograma = System.Diagnostics.Process.GetCurrentProcess().MainModule.ModuleName
 
             ' The check runs only when it is not switched off and a name has been set. Any module
-            ' name other than NAME.EXE or NAME.VSHOST.EXE shows a message and closes the application;
-            ' a library cannot use End, so the name is refused and EstaActivado answers False.
+            ' name other than NAME.EXE or NAME.VSHOST.EXE shows a message and ends the process.
             If Not _NoComprobarNombreInstancia And _NombreArchivoEjecutable <> "" Then
                 Dim Nombre As String = RespNombrePrograma.ToUpper
                 If Nombre = _NombreArchivoEjecutable & ".VSHOST.EXE" Then
@@ -82,9 +80,7 @@ Public Class ClSesion
                     If Nombre = _NombreArchivoEjecutable & ".EXE" Then
                     Else
                         MsgBox("Nombre de instancia incorrecto: -" & RespNombrePrograma & "-")
-                        _NombreIncorrecto = True
-                        Application.Exit()
-                        Return ""
+                        Environment.Exit(0)
                     End If
                 End If
             End If
@@ -115,14 +111,13 @@ Public Class ClSesion
             ' Reset on every call so an earlier "PRO" never survives a failed check.
             _Producto = "DEMO"
             Dim NSesiones As Integer = DimeNumeroSesionesConInstanciaIniciada()
-            If _NombreIncorrecto Then Return False
 
             ' Si el ordenador ya esta activado, se carga directamente
             Dim licencialeida As Integer
             If Registro.EstaRegistradoEquipo(_Programa, My.Application.Info.Version.Major,
                                         Date.MinValue, licencialeida, 0, "", "") Then
                 ' PRO needs more licences than running sessions. For example, 3 licences with 2
-                ' sessions gives PRO, while 3 with 3 shows the message and closes the application.
+                ' sessions gives PRO, while 3 with 3 shows the message and ends the program.
                 If licencialeida > 0 And licencialeida > NSesiones Then
                     _Producto = "PRO"
                     Return True
@@ -138,8 +133,7 @@ Public Class ClSesion
                     msg &= vbCrLf
                     msg &= "(Para iniciar se debe cerrar alguna de las sesiones de TerminalServer en las que se está ejecutando el programa)"
                     MsgBox(msg)
-                    Application.Exit()
-                    Return False
+                    Environment.Exit(0)
                 End If
             Else
                 ' Without a registration, demo mode starts only when no other session is running
@@ -147,8 +141,7 @@ Public Class ClSesion
                 If NSesiones < 1 Then
                 Else
                     MsgBox("No se pueden ejecutar varias instancias de " & _Programa & " en modo DEMO")
-                    Application.Exit()
-                    Return False
+                    Environment.Exit(0)
                 End If
                 If NoMostrarPantallaRegistro Then
                     Return False

@@ -5,26 +5,25 @@ Imports BelreMex.EHE08
 ''' Ventana principal: tabla de redondos (área, peso y capacidad con el fyd del acero y la situación),
 ''' conversor de unidades, y las ventanas que abre (materiales, acerca de, pandeo, N-M, armadura mínima,
 ''' fluencia, proyecto, configuración). En el proceso de pruebas la comprobación de licencia de ZalmeLix
-''' rechaza el nombre del ejecutable (no es RENLAVAN.EXE), deja DEMO y cierra las ventanas abiertas:
-''' la carga de FMain llega al final igualmente, y después se llama a cada manejador como lo haría su
-''' botón o su menú. Los diálogos modales se cierran desde la prueba y se comprueba cuál se abrió.
+''' que hace la carga de FMain rechaza el nombre del ejecutable (no es RENLAVAN.EXE) y termina el proceso,
+''' así que las pruebas empiezan detrás de ella y llaman a cada manejador como lo haría su botón o su menú.
+''' Los diálogos modales se cierran desde la prueba y se comprueba cuál se abrió.
 ''' </summary>
 Public Class FMainTests
-
-    Private Const Rechazo As String = "MessageBoxForm: Nombre de instancia incorrecto"
 
     Public Sub New()
         FijarCultura()
     End Sub
 
-    ''' <summary>FMain cargada (tras el rechazo de la licencia), y el cerrador con la lista de diálogos vacía.</summary>
-    Private Shared Function Cargar(C As CerradorDialogos) As FMain
+    ''' <summary>FMain con lo que pone su carga tras la comprobación: el acero, las situaciones y el nº de redondos.</summary>
+    Private Shared Function Cargar() As FMain
         Dim F As New FMain
-        F.Show()
-        ' Application.Exit deja en la cola un mensaje de salida que cerraría el siguiente diálogo modal
-        Application.DoEvents()
-        Assert.StartsWith(Rechazo, C.Todo)
-        C.Dialogos.Clear()
+        GetType(FMain).GetField("Material", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(F,
+            New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonArmado, "kN", "m", BelreMex.CMaterial.Normativas.Ehe08))
+        RellenaComboTiposSituacion(F.CoSituacion)
+        F.CoNRedondos.Items.Add("1")
+        F.CoNRedondos.SelectedIndex = 0
+        F.CoSituacion.SelectedIndex = 0
         Return F
     End Function
 
@@ -33,11 +32,8 @@ Public Class FMainTests
     End Sub
 
     <Fact>
-    Public Sub FMain_TablaDeRedondosYConversor_EnDemo()
-        Using C As New CerradorDialogos, F = Cargar(C)
-            Assert.StartsWith("Producto no activado", F.LInfoLicencia.Text)
-            Assert.Equal(ModActivacion.TipoActivacion.Demo, ModActivacion.gl_Activacion)
-
+    Public Sub FMain_TablaDeRedondosYConversor()
+        Using C As New CerradorDialogos, F = Cargar()
             Dim Fyd = 420 / 1.15                 ' B 420 del hormigón armado por defecto, persistente
             Assert.Equal(Fyd, Num(F.P_Fyd.Text), 2)
             Assert.Equal(8, F.LV.Items.Count)
@@ -83,7 +79,7 @@ Public Class FMainTests
     <InlineData("PropiedadesProyecto_Click", "FProyecto")>
     <InlineData("ConfiguraciónToolStripMenuItem_Click", "FConfiguracion")>
     Public Sub FMain_AbreSuVentana(Manejador_ As String, Ventana As String)
-        Using C As New CerradorDialogos, F = Cargar(C)
+        Using C As New CerradorDialogos, F = Cargar()
             Manejador(F, Manejador_)
             Assert.True(C.Todo.StartsWith(Ventana & ":"), C.Todo)
             Assert.DoesNotContain("Exception", C.Todo)

@@ -71,17 +71,9 @@ Public Class LicenciaLocalTests
     End Sub
 
     <Fact>
-    Public Sub NombreDeEjecutableAjeno_SeRechazaSinTerminarElProceso()
-        Using cerrador As New CerradorDialogos
-            Dim sesion As New ClSesion With {.Programa = ProgramaPrueba, .NombreArchivoEjecutable = "RENLAVAN"}
-            Assert.False(sesion.EstaActivado(True))
-            Assert.Equal("DEMO", sesion.Producto)
-            Assert.Contains("Nombre de instancia incorrecto", cerrador.Todo)
-        End Using
-        ' El proceso de pruebas sigue vivo. Application.Exit dejó su aviso de salida en la cola del hilo, que aquí
-        ' se atiende para que el diálogo siguiente no se cierre solo. Con el nombre del ejecutable propio (dado
-        ' como "nombre.exe") la comprobación corre entera, sin mensaje
-        Application.DoEvents()
+    Public Sub NombreDeEjecutablePropio_SinMensaje()
+        ' Con otro nombre el programa muestra el rechazo y termina (como con End), así que no se prueba aquí.
+        ' Con el nombre del ejecutable propio (dado como "nombre.exe") la comprobación corre entera, sin mensaje
         Dim propio As String = Process.GetCurrentProcess().MainModule.ModuleName.ToLower
         Using cerrador As New CerradorDialogos
             Dim sesion As New ClSesion With {.Programa = ProgramaPrueba, .NombreArchivoEjecutable = propio}
