@@ -5,6 +5,7 @@
 '   PelvaRa.Ejemplo.exe Diccionario         diccionario de datos en ZA_TABLAS / ZA_VISTAS / ZA_COLUMNAS
 '   PelvaRa.Ejemplo.exe Vinculo [documento] vincular un archivo o una carpeta a un documento (G_VINCULOS)
 '   PelvaRa.Ejemplo.exe Conversion          conversor ASCII / decimal / hexadecimal
+'   PelvaRa.Ejemplo.exe Email [para]        enviar un correo (servidor SMTP de Smtp.ini; varios destinatarios separados por ";")
 ' Las conexiones que se eligen son las del App.config (la MariaDB de .ci/run y un archivo SQLite).
 Module Ejemplo
     Sub Main(ByVal args() As String)
@@ -39,8 +40,10 @@ Module Ejemplo
             Case "CONVERSION"
                 Dim f As New FConversionValores
                 f.ShowDialog()
+            Case "EMAIL"
+                MITEVEX.Util.FormEnviarEmail(Para:=argumento)
             Case Else
-                MsgBox("Uso: PelvaRa.Ejemplo.exe Log | LogCfg | Usuario [tabla] | Diccionario | Vinculo [documento] | Conversion")
+                MsgBox("Uso: PelvaRa.Ejemplo.exe Log | LogCfg | Usuario [tabla] | Diccionario | Vinculo [documento] | Conversion | Email [para]")
         End Select
     End Sub
 
