@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-' Job 1: la comprobación de licencia al arrancar (ClSesion.EstaActivado -> __Registro.EstaRegistradoEquipo) sobre
+' El usuario arranca el programa: comprobación de licencia (ClSesion.EstaActivado -> __Registro.EstaRegistradoEquipo) sobre
 ' el archivo local <CommonApplicationData>/CryptoKey/<Programa>.CryptoKey. En este equipo no hay licencia: la
 ' respuesta es DEMO. Los archivos que escriben estas pruebas llevan un hash que no es el de este equipo y se
 ' borran al terminar; ninguno pasa la comprobación.
@@ -71,17 +71,9 @@ Public Class LicenciaLocalTests
     End Sub
 
     <Fact>
-    Public Sub NombreDeEjecutableAjeno_SeRechazaSinTerminarElProceso()
-        Using cerrador As New CerradorDialogos
-            Dim sesion As New ClSesion With {.Programa = ProgramaPrueba, .NombreArchivoEjecutable = "RENLAVAN"}
-            Assert.False(sesion.EstaActivado(True))
-            Assert.Equal("DEMO", sesion.Producto)
-            Assert.Contains("Nombre de instancia incorrecto", cerrador.Todo)
-        End Using
-        ' El proceso de pruebas sigue vivo. Application.Exit dejó su aviso de salida en la cola del hilo, que aquí
-        ' se atiende para que el diálogo siguiente no se cierre solo. Con el nombre del ejecutable propio (dado
-        ' como "nombre.exe") la comprobación corre entera, sin mensaje
-        Application.DoEvents()
+    Public Sub NombreDeEjecutablePropio_SinMensaje()
+        ' Con otro nombre el programa muestra el rechazo y termina (como con End), así que no se prueba aquí.
+        ' Con el nombre del ejecutable propio (dado como "nombre.exe") la comprobación corre entera, sin mensaje
         Dim propio As String = Process.GetCurrentProcess().MainModule.ModuleName.ToLower
         Using cerrador As New CerradorDialogos
             Dim sesion As New ClSesion With {.Programa = ProgramaPrueba, .NombreArchivoEjecutable = propio}

@@ -1,4 +1,4 @@
-' Job 3: el gestor de licencias FLicencias y las operaciones de __Registro (registrar, liberar, reactivar, cambiar
+' El usuario gestiona sus licencias: el gestor FLicencias y las operaciones de __Registro (registrar, liberar, reactivar, cambiar
 ' el nº de licencias, correos) contra el sustituto del servicio web STR, que rechaza toda petición de licencias.
 ' Cada una termina en la negativa del propio programa, y ninguna escribe el archivo de licencia local.
 Public Class LicenciasTests
@@ -41,7 +41,7 @@ Public Class LicenciasTests
 
     <Fact>
     Public Sub FLicencias_RegistrarPuesto_ElServicioNoDaLicencias()
-        Using cerrador As New CerradorDialogos, frm As FLicencias = AbrirGestor()
+        Using cerrador As New CerradorDialogos With {.Respuesta = DialogResult.Yes}, frm As FLicencias = AbrirGestor()
             ' Sin licencias contratadas en el servicio: la lista queda sin programas, y sin la pestaña de administración
             Dim contratadas As ListView = Buscar(Of ListView)(frm, "LVContratadas")
             Assert.True(contratadas.Items.Cast(Of ListViewItem).All(Function(i) i.Text = ""))
