@@ -268,19 +268,8 @@ Partial Public Class FArmadoSoportes
         Resumen(1)
     End Sub
 
-    ' El menú Resumen está oculto en la barra (su desplegable no se puede abrir): sus opciones de
-    ' resumen salen en un menú contextual del botón.
-    Private MenuResumen As ContextMenuStrip
-
     Private Sub BResumen_MouseDown(sender As Object, e As MouseEventArgs) Handles BResumen.MouseDown
-        If e.Button <> MouseButtons.Right Then Exit Sub
-        If MenuResumen Is Nothing Then
-            MenuResumen = New ContextMenuStrip
-            For Each Opcion As ToolStripMenuItem In {_MeResumenArmado_0, _MeResumenArmado_1, _MeResumenArmado_2}
-                MenuResumen.Items.Add(Opcion.Text, Nothing, Sub() Opcion.PerformClick())
-            Next
-        End If
-        MenuResumen.Show(BResumen, e.Location)
+        If e.Button = MouseButtons.Right Then __Menu.__PopUp(BResumen, MeResumen, e.X, e.Y)
     End Sub
 
     Private Sub _MeResumenArmado_0_Click(sender As Object, e As EventArgs) Handles _MeResumenArmado_0.Click

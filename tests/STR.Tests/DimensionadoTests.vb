@@ -231,16 +231,16 @@ Public Class DimensionadoTests
         Dim F = ComprobarSoportes(E)
         Try
             Llamar(F, "BResumen_MouseDown", F.BResumen, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-            ' Un menú a la vista con las tres opciones del resumen, que abren su lista
-            Dim Menu = DirectCast(GetType(FArmadoSoportes).GetField("MenuResumen", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), ContextMenuStrip)
+            ' El menú del resumen a la vista con sus tres opciones, que abren su lista
+            Dim Menu = F._MeResumenArmado_0.Owner
             Assert.True(Menu.Visible)
-            Assert.Equal({F._MeResumenArmado_0.Text, F._MeResumenArmado_1.Text, F._MeResumenArmado_2.Text}, Menu.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            Assert.True({F._MeResumenArmado_1, F._MeResumenArmado_2}.All(Function(i) i.Owner Is Menu AndAlso i.Available))
             Dim Titulo As String = Nothing
             Dim v = AlAbrirse(Of FListaLv)(Sub(L)
                                                Titulo = L.Text
                                                L.Close()
                                            End Sub)
-            Menu.Items(2).PerformClick()
+            F._MeResumenArmado_2.PerformClick()
             SinFallo(v)
             Assert.EndsWith(F._MeResumenArmado_2.Text, Titulo)
         Finally
