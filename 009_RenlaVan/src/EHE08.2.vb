@@ -744,11 +744,11 @@ Partial Public Class EHE08
                     Dim Fck As Double = System.Math.Min(EHE_Mat.Hormigon.fck_Nmm2, 60)
 
                     ' CuantiaL is a fraction, multiplied by 100 here. fck 25, γc 1.5, Chi 1.9 and
-                    ' CuantiaL 0.005 give 0.228·12.5^(1/3) = 0.529 against 0.05·2.619·5 = 0.655,
-                    ' so 0.529 N/mm².
+                    ' CuantiaL 0.005 give 0.228·12.5^(1/3) = 0.529 against the lower bound
+                    ' 0.05·2.619·5 = 0.655, so 0.655 N/mm².
                     RespFctA = 0.18 / EHE_Mat.Hormigon.GammaC(Situacion) * Chi * (100 * CuantiaL * Fck) ^ (1 / 3)
                     RespFctB = 0.75 / 10 / EHE_Mat.Hormigon.GammaC(Situacion) * Chi ^ (1.5) * Fck ^ 0.5
-                    Return System.Math.Min(RespFctA, RespFctB)
+                    Return System.Math.Max(RespFctA, RespFctB)
                 Catch ex As Exception
                     MITEVEX.Util.MostrarError(ex, "")
                 End Try
@@ -759,8 +759,8 @@ Partial Public Class EHE08
                     Dim d_mm As Double = d_m * 1000
                     Dim u1_mm As Double = u1_m * 1000
 
-                    ' N/mm² times mm² gives N, and dividing by 1000 gives kN: 0.529·250·4340/1000
-                    ' = 574 kN.
+                    ' N/mm² times mm² gives N, and dividing by 1000 gives kN: 0.655·250·4340/1000
+                    ' = 711 kN.
                     Frd_kN = Trd_Nmm2 / 1000 * d_mm * u1_mm
 
                 Catch ex As Exception

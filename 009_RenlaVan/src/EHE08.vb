@@ -260,8 +260,8 @@ Partial Public Class EHE08
                 RespIncT_kN = RespIncT_kN - ((Vs_kN / 2) * (1 / Math.Tan(Alfa_rad)))
             End If
             ' kN divided by N/mm² times 10 gives cm². For example, Vd = 100, Vs = 40, θ = 45° and
-            ' fy = 400 give min(2.0, 1.25) = 1.25 cm².
-            Return Math.Min(RespIncT_kN / fy_Nmm2 * 10, (Vd_kN / 2 / fy_Nmm2 * 10)) 'el segundo valor es la AsMinima (Armadura de piel)
+            ' fy = 400 give max(2.0, 1.25) = 2.0 cm².
+            Return Math.Max(RespIncT_kN / fy_Nmm2 * 10, (Vd_kN / 2 / fy_Nmm2 * 10)) 'el segundo valor es la AsMinima (Armadura de piel)
         End Function
     End Class
 #End Region
@@ -547,9 +547,9 @@ Partial Public Class EHE08
                         ' When cotθe ≤ cotθ the second form replaces the first. With both angles
                         ' at 45° both forms give beta = 1.
                         If TetaE <= Teta Then RespBeta = (Teta - 2) / (TetaE - 2)
-                        ' The concrete contribution is clipped at zero so that a high compressive
-                        ' stress term cannot produce negative capacity.
-                        RespVcu = ((0.15 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * fck * RespRo1) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_m2 * RespBeta
+                        ' The concrete contribution is clipped at zero so that a tensile axial
+                        ' stress (σ'cd negative) cannot produce negative capacity.
+                        RespVcu = ((0.15 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * fck * RespRo1) ^ (1 / 3)) + (0.15 * RespSigmacd_Nmm2 * 1000)) * AreaBruta_m2 * RespBeta
                         RespVcu = Math.Max(RespVcu, 0)
                         RespVsuNecesario = Vrd - RespVcu
                         RespVsuNecesario = Math.Max(RespVsuNecesario, 0)
@@ -562,9 +562,9 @@ Partial Public Class EHE08
                             Dim mvarAreaH As Double = (0.25 * Ancho_m * Canto_m ^ 2)
                             Dim mvarFctd As Double = EHE_Mat.Hormigon.fctd(Situacion) * 1000
                             Dim mvarNe As Double = 1
-                            RespVu2 = ((mvarIc * Ancho_m) / mvarAreaH) * (mvarFctd ^ 2 - mvarNe * RespSigmacd_Nmm2 * 1000 * mvarFctd) ^ 0.5
+                            RespVu2 = ((mvarIc * Ancho_m) / mvarAreaH) * (mvarFctd ^ 2 + mvarNe * RespSigmacd_Nmm2 * 1000 * mvarFctd) ^ 0.5
                         Else
-                            RespVu2 = ((0.18 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * RespRo1 * fck) ^ (1 / 3)) - (0.15 * RespSigmacd_Nmm2)) * AreaBruta_m2
+                            RespVu2 = ((0.18 / EHE_Mat.Hormigon.GammaC(Situacion) * 1000 * RespChi * (100 * RespRo1 * fck) ^ (1 / 3)) + (0.15 * RespSigmacd_Nmm2 * 1000)) * AreaBruta_m2
                         End If
                         ' When concrete alone resists Vrd, members deeper than 0.8 m still keep
                         ' ArmaduraNecesaria = True. Their Vsu is then zero or negative, so only

@@ -35,11 +35,12 @@ Public Class CalculadorasTests
     Public Sub ApoyoSimple_TraccionAnclada()
         Using C As New CerradorDialogos, F As New FApoyos
             F.Show()
-            F.TVd_kN.Text = "100" : F.TVs_kN.Text = "40" : F.TTetaGrados.Text = "45" : F.TAlfaGrados.Text = "90"
+            ' Vd 200, Vsu 141,65: T = 129,18 kN; As = T/fyd, no menos que Vd/2/fyd (mínima)
+            F.TVd_kN.Text = "200" : F.TVs_kN.Text = "141.65" : F.TTetaGrados.Text = "45" : F.TAlfaGrados.Text = "90"
             F.BCalcular.PerformClick()
             Dim Fyd = CType(F.z_MaterialArmadura.AceroPasivo, Acero).fyk_Nmm2 / 1.15
-            Assert.Equal(100 - 40 / 2.0, Num(F.LIncT.Text), 2)
-            Assert.Equal(Math.Min(80 / Fyd * 10, 100 / 2 / Fyd * 10), Num(F.LAs.Text), 2)
+            Assert.Equal(129.18, Num(F.LIncT.Text), 2)
+            Assert.Equal(129.175 / Fyd * 10, Num(F.LAs.Text), 2)
             Assert.True(C.Todo = "", C.Todo)
         End Using
     End Sub
@@ -89,13 +90,13 @@ Public Class CalculadorasTests
     Public Sub Punzonamiento_PilarInterior()
         Using C As New CerradorDialogos, F As New FPunzonamiento
             F.Show()
-            F.t_a.Text = "0.3" : F.t_b.Text = "0.3" : F.t_d.Text = "0.25" : F.t_Fsd.Text = "300" : F.t_Cuantia.Text = "5"
+            F.t_a.Text = "0.3" : F.t_b.Text = "0.3" : F.t_d.Text = "0.2" : F.t_Fsd.Text = "400" : F.t_Cuantia.Text = "5"
             F.BCalcular.PerformClick()
             Assert.True(C.Todo = "", C.Todo)
-            Dim U1 = 1.2 + 4 * Math.PI * 0.25
-            Dim Xi = 1 + Math.Sqrt(200 / 250.0)
-            Dim Trd = Math.Min(0.18 / 1.5 * Xi * (100 * 0.005 * 25) ^ (1 / 3), 0.075 / 1.5 * Xi ^ 1.5 * 5)
-            Dim Tsd = 300 * 1.15 * 1000 / (U1 * 1000) / 250
+            Dim U1 = 1.2 + 4 * Math.PI * 0.2
+            ' ξ = 2: τrd = 0,557 queda bajo el mínimo 0,075/γc·ξ^1,5·fcv^0,5 = 0,707, que rige (τsd 0,62)
+            Dim Trd = 0.075 / 1.5 * 2 ^ 1.5 * 5
+            Dim Tsd = 400 * 1.15 * 1000 / (U1 * 1000) / 200
             Assert.Equal(U1, Num(F.LU1.Text), 3)
             Assert.Equal(Trd, Num(F.LTrd.Text), 3)
             Assert.Equal(Tsd, Num(F.LTsd.Text), 3)

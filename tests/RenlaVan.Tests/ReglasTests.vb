@@ -43,6 +43,25 @@ Public Class ReglasTests
         Assert.True(Necesaria)
     End Sub
 
+    ''' <summary>
+    ''' Axil de compresión (art. 44.2.3.2): 30×45, HA-25, Nd 500 kN → σ'cd = 500/(0,30·0,45) = 3,70 N/mm²,
+    ''' que suma 0,15·σ'cd·b·d ≈ 75 kN a Vu2 y a Vcu; sin fisurar, σ'cd·fctd bajo la raíz.
+    ''' </summary>
+    <Fact>
+    Public Sub Cortante_AxilDeCompresionSumaResistencia()
+        Dim M = MaterialHA(), V0, VN As Double
+        Dim V = Function(Nd As Double, ConArmadura As Boolean, NoFisuradas As Boolean)
+                    Dim Vu2, Vcu As Double
+                    EHE08.ELU.Cortante.Calcular(0.3, 0.45, 300, Nd, M, TiposSituacion.Persistente, 10, ConArmadura, NoFisuradas, 8,
+                                                RespVu2:=Vu2, RespVcu:=Vcu)
+                    Return If(ConArmadura, Vcu, Vu2)
+                End Function
+        Assert.Equal(75, V(500, False, False) - V(0, False, False), 3)
+        Assert.Equal(75, V(500, True, False) - V(0, True, False), 3)
+        V0 = V(0, False, True) : VN = V(500, False, True)
+        Assert.Equal(1 + 500 / 0.135 / 1000 / M.Hormigon.fctd(TiposSituacion.Persistente), (VN / V0) ^ 2, 6)
+    End Sub
+
     <Fact>
     Public Sub Punzonamiento_PerimetroSegunPosicion()
         Assert.Equal(0.6 + 0.3 + 2 * Math.PI * 0.25, EHE08.ELU.Punzonamiento.CalculaPerimetroCritico_m(0.3, 0.3, 0.25, "B"), 6)
