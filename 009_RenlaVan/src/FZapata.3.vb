@@ -471,6 +471,9 @@ Partial Public Class FZapata
             End If
 
             For i = 0 To N
+                ' A row with no text at all is the new-row line, still there while
+                ' RellenaHipotesis switches AllowUserToAddRows off, and is no pillar.
+                If Enumerable.Range(0, 6).All(Function(Col) StrGrPilares.Texto(Col, i) = "") Then Continue For
                 C = StrGrPilares.Texto(0, i)
                 Um = StrGrPilares.ValorD(1, i)
                 Vm = StrGrPilares.ValorD(2, i)
@@ -479,6 +482,10 @@ Partial Public Class FZapata
                 Nu = StrGrPilares.ValorI(5, i)
                 z_Zapata.PilaresZapata.Add(C, Um, Vm, L, B, Nu, "")
 
+            Next
+            ' Each hypothesis keeps one set of actions per pillar that stands.
+            For Each H As EHE08.Zapata.HipotesisZapata In z_Zapata.Hipotesis
+                H.RedimensionarArray(z_Zapata.PilaresZapata.Count, True)
             Next
 
             Redibujar()
@@ -529,9 +536,8 @@ Partial Public Class FZapata
                 CoHipotesis.Items.Add(n & ".- " & S)
             Next
 
-            ' While any hypothesis exists, pillar rows cannot be added or deleted. The pillar
-            ' count stays the one passed to PantallaNueva, and AsociarPilares stops discounting
-            ' the new-row line.
+            ' While any hypothesis exists, pillar rows cannot be added or deleted, and
+            ' AsociarPilares stops discounting the new-row line.
             If z_Zapata.Hipotesis.Count > 0 Then
                 StrGrPilares.StrGr.AllowUserToAddRows = False
                 StrGrPilares.StrGr.AllowUserToDeleteRows = False

@@ -201,4 +201,34 @@ Public Class ZapatasTests
             End Using
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Zapata nueva: pilar P1 escrito en la tabla y la celda en la fila nueva; hipótesis nueva y
+    ''' elegida: las acciones son las del único pilar, sin error.
+    ''' </summary>
+    <Fact>
+    Public Sub Ventana_HipotesisNuevaConLosPilaresEscritos()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas
+            Z.Zapatas.Add("Z1")
+            Using F As New FZapata With {.z_Zapatas = Z, .z_NumeroZapata = 1}
+                F.Show()
+                Dim G = F.StrGrPilares.StrGr
+                G.CurrentCell = G(0, 0)
+                G.BeginEdit(True)
+                G.EditingControl.Text = "P1"
+                G.NotifyCurrentCellDirty(True)
+                G.CurrentCell = G(1, 0)
+                G.CurrentCell = G(0, 1)
+                F.TabC.SelectedIndex = 1
+                F.TSB_HipotesisNueva.PerformClick()
+                F.LVHipotesis.Items(0).Selected = True
+                Application.DoEvents()
+                Assert.True(C.Todo.StartsWith("FZapataHipotesis") AndAlso Not C.Todo.Contains("Error"), C.Todo)
+                Assert.Equal(1, Z.Zapatas(1).PilaresZapata.Count)
+                Assert.Equal(1, F.StrGrAccionesPilares.StrGr.RowCount)
+                Assert.Equal("P1", F.StrGrAccionesPilares.StrGr(0, 0).Value)
+            End Using
+        End Using
+    End Sub
 End Class
