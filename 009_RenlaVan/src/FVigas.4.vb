@@ -818,7 +818,7 @@ Partial Public Class FVigas
     End Sub
 
     Private Sub LeerArchivoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LeerArchivoToolStripMenuItem.Click
-        Dim Archivo As String = FormAbrirArchivo("Archivo de armado de STR", "*.FLX", "*.FLX", False)
+        Dim Archivo As String = FormAbrirArchivo("Archivo de armado de STR", "*.FLX", "Armado de STR (*.FLX)|*.FLX", False)
         If Archivo <> "" Then LeerArchivo(Archivo)
     End Sub
 
@@ -826,7 +826,7 @@ Partial Public Class FVigas
         Try
             If Not _Calculado Then Calcular()
             If Not _Calculado Then Exit Sub
-            Dim Archivo As String = FormGuardarArchivo("Archivo DXF", "", "*.dxf")
+            Dim Archivo As String = FormGuardarArchivo("Archivo DXF", "", "DXF (*.dxf)|*.dxf")
             If Archivo = "" Then Exit Sub
             Using Bmp As New Bitmap(Math.Max(P1.Width, 1), Math.Max(P1.Height, 1))
                 Using G As Graphics = Graphics.FromImage(Bmp)
@@ -865,7 +865,7 @@ Partial Public Class FVigas
     Private Sub ListaDeSecciones_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListaDeSeccionesToolStripMenuItem.Click, TSB_Seccion.ButtonClick
         Try
             If Secciones Is Nothing Then Exit Sub
-            Secciones.PantallaEditar()
+            Secciones.PantallaTodos(1)
             For I As Integer = 1 To NBarras
                 If Barras(I).NSeccion >= 1 And Barras(I).NSeccion <= Secciones.Count Then
                     Barras(I).Ancho = Secciones(Barras(I).NSeccion).AnchoMax()

@@ -77,6 +77,39 @@ Public Class VigasTests
     End Sub
 
     ''' <summary>
+    ''' Menús de la ventana: Archivo > Leer archivo y Exportar DXF escriben el nombre en el diálogo de
+    ''' archivos (con su filtro) y lo aceptan; la lista de secciones abre la de JaldaFen sin añadir una.
+    ''' </summary>
+    <Fact>
+    Public Sub Viga_MenusLeerExportarDxfYSecciones()
+        Dim Archivo = EscribirFlx(), Dxf = Path.Combine(Carpeta, "menu.dxf"), Nombre = Archivo
+        Using C As New CerradorDialogos With {.Respuesta = DialogResult.Cancel}, F As New FVigas
+            C.AlAbrir = Function(D)
+                            Dim Hijos = D.Controls.Cast(Of Control)
+                            Dim Boton = Hijos.OfType(Of Button).FirstOrDefault(Function(B) B.Text = "Open" Or B.Text = "Save")
+                            If Boton Is Nothing Then Return False
+                            Hijos.OfType(Of ComboBox).First(Function(Co) Co.GetType Is GetType(ComboBox) AndAlso Co.DropDownStyle = ComboBoxStyle.DropDown).Text = Nombre
+                            Boton.PerformClick()
+                            Return True
+                        End Function
+            F.Show()
+            F.LeerArchivoToolStripMenuItem.PerformClick()
+            Assert.Equal("1", F.LNBarras.Text)
+            Nombre = Dxf
+            F.ExportarDXFItem.PerformClick()
+            Assert.Contains("ENTITIES", File.ReadAllText(Dxf))
+            Assert.EndsWith("MessageBoxForm: DXF Generado", C.Todo)
+            Assert.DoesNotContain("filter", C.Todo)
+
+            C.Dialogos.Clear()
+            F.ListaDeSeccionesToolStripMenuItem.PerformClick()
+            Assert.StartsWith("FJaldaFen", C.Todo)
+            Dim Secciones = CType(GetType(FVigas).GetField("Secciones", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), JaldaFen.ColSecciones)
+            Assert.Equal(1, Secciones.Count)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Alzado impreso en la impresora PDF (título, cercos y barras en la misma página) y medición:
     ''' volumen y encofrado de 0,30 × 0,50 × 5 m, peso de los cercos y cuantía por m³.
     ''' </summary>
