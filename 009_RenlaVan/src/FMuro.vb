@@ -454,7 +454,8 @@ Partial Public Class FMuro
 
             ' Abri la pantalla de zapata
             Dim FZapata1 As New FZapatas
-            Valores_Zapata(FZapata1, Index)
+            ' The wall's values go in after the form's own Load has made its material and defaults.
+            AddHandler FZapata1.Load, Sub() Valores_Zapata(FZapata1, Index)
             Call FZapata1.ShowDialog()
 
         Catch ex As Exception

@@ -72,11 +72,12 @@ Public Class CimentacionTests
             Dim Valores As String = Nothing
             C.AlAbrir = Function(D)
                             Dim Z = TryCast(D, FZapatas)
-                            If Z IsNot Nothing Then Valores = Z.t_n_0.Text & ";" & Z.t_q_0.Text & ";" & Z.t_m_0.Text
+                            If Z IsNot Nothing Then Valores = Z.t_n_0.Text & ";" & Z.t_q_0.Text & ";" & Z.t_m_0.Text & ";" & Z.t_kah.Text
                             Return False
                         End Function
             F.BZapata2.PerformClick()
-            Assert.Equal(F.LN2.Text & ";" & F.LQ2.Text & ";" & F.LM2.Text, Valores)
+            Assert.Equal(F.LN2.Text & ";" & F.LQ2.Text & ";" & F.LM2.Text & ";" & F.t_kah.Text, Valores)
+            Assert.True(C.Todo.StartsWith("FZapatas"), C.Todo)
         End Using
     End Sub
 
