@@ -1108,7 +1108,7 @@ Partial Class FPilares
         Me.l_md_8.Location = New System.Drawing.Point(188, 204)
         Me.l_md_8.Name = "l_md_8"
         Me.l_md_8.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_8.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_8.Size = New System.Drawing.Size(61, 17)
         Me.l_md_8.TabIndex = 93
         Me.l_md_8.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1120,7 +1120,7 @@ Partial Class FPilares
         Me.l_md_7.Location = New System.Drawing.Point(188, 183)
         Me.l_md_7.Name = "l_md_7"
         Me.l_md_7.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_7.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_7.Size = New System.Drawing.Size(61, 17)
         Me.l_md_7.TabIndex = 92
         Me.l_md_7.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1132,7 +1132,7 @@ Partial Class FPilares
         Me.l_md_6.Location = New System.Drawing.Point(188, 162)
         Me.l_md_6.Name = "l_md_6"
         Me.l_md_6.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_6.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_6.Size = New System.Drawing.Size(61, 17)
         Me.l_md_6.TabIndex = 91
         Me.l_md_6.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1144,7 +1144,7 @@ Partial Class FPilares
         Me.l_md_5.Location = New System.Drawing.Point(188, 141)
         Me.l_md_5.Name = "l_md_5"
         Me.l_md_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_5.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_5.Size = New System.Drawing.Size(61, 17)
         Me.l_md_5.TabIndex = 90
         Me.l_md_5.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1156,7 +1156,7 @@ Partial Class FPilares
         Me.l_md_4.Location = New System.Drawing.Point(188, 120)
         Me.l_md_4.Name = "l_md_4"
         Me.l_md_4.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_4.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_4.Size = New System.Drawing.Size(61, 17)
         Me.l_md_4.TabIndex = 89
         Me.l_md_4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1168,7 +1168,7 @@ Partial Class FPilares
         Me.l_md_3.Location = New System.Drawing.Point(188, 99)
         Me.l_md_3.Name = "l_md_3"
         Me.l_md_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_3.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_3.Size = New System.Drawing.Size(61, 17)
         Me.l_md_3.TabIndex = 88
         Me.l_md_3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1180,7 +1180,7 @@ Partial Class FPilares
         Me.l_md_2.Location = New System.Drawing.Point(188, 78)
         Me.l_md_2.Name = "l_md_2"
         Me.l_md_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_2.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_2.Size = New System.Drawing.Size(61, 17)
         Me.l_md_2.TabIndex = 87
         Me.l_md_2.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1192,7 +1192,7 @@ Partial Class FPilares
         Me.l_md_1.Location = New System.Drawing.Point(188, 57)
         Me.l_md_1.Name = "l_md_1"
         Me.l_md_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_1.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_1.Size = New System.Drawing.Size(61, 17)
         Me.l_md_1.TabIndex = 86
         Me.l_md_1.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -1204,7 +1204,7 @@ Partial Class FPilares
         Me.l_md_0.Location = New System.Drawing.Point(188, 36)
         Me.l_md_0.Name = "l_md_0"
         Me.l_md_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_md_0.Size = New System.Drawing.Size(61, 13)
+        Me.l_md_0.Size = New System.Drawing.Size(61, 17)
         Me.l_md_0.TabIndex = 85
         Me.l_md_0.TextAlign = System.Drawing.ContentAlignment.TopRight
         '

@@ -469,7 +469,8 @@ Partial Friend Class FPilares
 		' Errors while drawing are swallowed, so a bad section leaves the panel blank instead of
 		' raising a dialog on every repaint.
 		Try
-			ModSecciones.DibujarSeccion(e.Graphics, Secciones, 1, 1, Nothing, BelreMex.EHE08.TipoElemento.Viga, True)
+			' A new view (scale 0) is centred on the panel by the drawing itself.
+			ModSecciones.DibujarSeccion(e.Graphics, Secciones, 1, 1, New EVROLIN.Dibujo.__Vista("Defecto", Nothing, 0, 0), BelreMex.EHE08.TipoElemento.Viga, True)
 
 		Catch ex As Exception
 		End Try
