@@ -599,7 +599,7 @@ Partial Class FCortante
         Me.l_dl_5.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.l_dl_5.Size = New System.Drawing.Size(94, 13)
         Me.l_dl_5.TabIndex = 66
-        Me.l_dl_5.Text = "(Tracción positiva)"
+        Me.l_dl_5.Text = "(Compresión positiva)"
         '
         'LU
         '
