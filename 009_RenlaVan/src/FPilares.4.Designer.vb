@@ -1229,7 +1229,7 @@ Partial Class FPilares
         Me.l_ok_8.Location = New System.Drawing.Point(260, 204)
         Me.l_ok_8.Name = "l_ok_8"
         Me.l_ok_8.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_8.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_8.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_8.TabIndex = 42
         Me.l_ok_8.Text = "--"
         '
@@ -1254,7 +1254,7 @@ Partial Class FPilares
         Me.l_ok_7.Location = New System.Drawing.Point(260, 183)
         Me.l_ok_7.Name = "l_ok_7"
         Me.l_ok_7.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_7.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_7.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_7.TabIndex = 56
         Me.l_ok_7.Text = "--"
         '
@@ -1279,7 +1279,7 @@ Partial Class FPilares
         Me.l_ok_6.Location = New System.Drawing.Point(260, 162)
         Me.l_ok_6.Name = "l_ok_6"
         Me.l_ok_6.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_6.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_6.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_6.TabIndex = 54
         Me.l_ok_6.Text = "--"
         '
@@ -1304,7 +1304,7 @@ Partial Class FPilares
         Me.l_ok_5.Location = New System.Drawing.Point(260, 141)
         Me.l_ok_5.Name = "l_ok_5"
         Me.l_ok_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_5.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_5.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_5.TabIndex = 52
         Me.l_ok_5.Text = "--"
         '
@@ -1329,7 +1329,7 @@ Partial Class FPilares
         Me.l_ok_4.Location = New System.Drawing.Point(260, 120)
         Me.l_ok_4.Name = "l_ok_4"
         Me.l_ok_4.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_4.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_4.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_4.TabIndex = 50
         Me.l_ok_4.Text = "--"
         '
@@ -1354,7 +1354,7 @@ Partial Class FPilares
         Me.l_ok_3.Location = New System.Drawing.Point(260, 99)
         Me.l_ok_3.Name = "l_ok_3"
         Me.l_ok_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_3.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_3.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_3.TabIndex = 48
         Me.l_ok_3.Text = "--"
         '
@@ -1379,7 +1379,7 @@ Partial Class FPilares
         Me.l_ok_2.Location = New System.Drawing.Point(260, 78)
         Me.l_ok_2.Name = "l_ok_2"
         Me.l_ok_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_2.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_2.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_2.TabIndex = 46
         Me.l_ok_2.Text = "--"
         '
@@ -1404,7 +1404,7 @@ Partial Class FPilares
         Me.l_ok_1.Location = New System.Drawing.Point(260, 57)
         Me.l_ok_1.Name = "l_ok_1"
         Me.l_ok_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_1.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_1.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_1.TabIndex = 44
         Me.l_ok_1.Text = "--"
         '
@@ -1429,7 +1429,7 @@ Partial Class FPilares
         Me.l_ok_0.Location = New System.Drawing.Point(260, 36)
         Me.l_ok_0.Name = "l_ok_0"
         Me.l_ok_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.l_ok_0.Size = New System.Drawing.Size(41, 13)
+        Me.l_ok_0.Size = New System.Drawing.Size(41, 17)
         Me.l_ok_0.TabIndex = 41
         Me.l_ok_0.Text = "--"
         '

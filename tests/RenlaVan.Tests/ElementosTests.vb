@@ -88,8 +88,8 @@ Public Class ElementosTests
             Assert.True(Fcd * B * H * 1000 + N * Math.PI / 4 * (D / 10) ^ 2 * Fyc / 10 >= 1500, C.Todo)
             Assert.True(Num(F.CoDiametroCercos.Text) >= Math.Max(D / 4, 6))
             Assert.True(Num(F.l_sep.Text) <= Math.Min(15 * D / 10, B * 100 - 6))
-            ' En pantalla se ven el dibujo de la sección y el Md (pandeo) de la hipótesis I
-            For Each Ctl As Control In {F.P1, F.l_md_0}
+            ' En pantalla se ven el dibujo de la sección, el Md (pandeo) de la hipótesis I y su estado
+            For Each Ctl As Control In {F.P1, F.l_md_0, F.l_ok_0}
                 Using Bmp As New Bitmap(Ctl.Width, Ctl.Height)
                     Ctl.DrawToBitmap(Bmp, New Rectangle(Point.Empty, Bmp.Size))
                     Assert.True(Enumerable.Range(0, Bmp.Width * Bmp.Height).Any(Function(K) Bmp.GetPixel(K Mod Bmp.Width, K \ Bmp.Width).GetBrightness < 0.3), Ctl.Name)
