@@ -588,8 +588,9 @@ Public Class ColMateriales
 
             Dim SPMaterial() As String = Nothing
 
+            Contenido = Contenido.Replace(vbCrLf, vbLf)
             While Contenido <> ""
-                Dim Linea As String = EVROLIN.Datos.VCad(Contenido, vbCrLf)
+                Dim Linea As String = EVROLIN.Datos.VCad(Contenido, vbLf)
                 If Linea <> "" Then
                     If LeyendoMaterial Then
                         NumNudos += 1

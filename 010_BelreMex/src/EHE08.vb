@@ -35,7 +35,8 @@ Partial Public Class EHE08
     ''' <summary>
     ''' Tipos de elemento estructural (cuantías mínimas, recubrimientos, separaciones). Los
     ''' nombres en mayúsculas son los mismos que en minúsculas, VB no distingue. VigasPunta va
-    ''' detrás de VigasCentrales y delante de los demás: se compara con &gt;=.
+    ''' detrás de VigasCentrales y delante de los demás: se compara con &gt;=. Los nombres del final
+    ''' son el mismo elemento que el tipo que leen las tablas de cuantías mínimas y toman su valor.
     ''' </summary>
     Public Enum TipoElemento
         NO_DEFINIDO
@@ -53,10 +54,6 @@ Partial Public Class EHE08
         VigasCentrales
         VigasPunta
         Viga
-        Pilar
-        Soporte
-        Losa
-        Losas
         LosaNerv
         LosaMacizaAPiezasLarga
         Nervio_Forjado
@@ -64,8 +61,6 @@ Partial Public Class EHE08
         Brochal
         Capitel
         Placa
-        Muro
-        MURO_Vert
         MURO_Horz
         MuroPantalla
         Pantalla
@@ -80,6 +75,12 @@ Partial Public Class EHE08
         ESTRUCTURA_ENTERRADA
         ESTRUCTURA_IN_SITU
         PRETENSADA
+        Pilar = Soportes
+        Soporte = Soportes
+        Losa = Forjados_y_Losas
+        Losas = Forjados_y_Losas
+        Muro = Muros
+        MURO_Vert = Muros
     End Enum
 
     ''' <summary>

@@ -29,7 +29,7 @@ Partial Public Class FHormigon
             LColor.BackColor = M.ColorRelleno
             TMu.Text = Format(M.Mu, "")
             TTerm.Text = Format(M.Term, "")
-            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> 0)
+            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> "")
             TE_Nmm2.Text = Format(M.E_Nmm2, "")
             TG_Nmm2.Text = Format(M.CalcularG_Nmm2(ChGNulo.Checked), "")
             TRo_kgm3.Text = Format(M.Ro_kgm3, "")

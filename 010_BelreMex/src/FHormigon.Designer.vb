@@ -2289,7 +2289,7 @@ Partial Class FHormigon
         Me.Label59.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label59.Size = New System.Drawing.Size(15, 13)
         Me.Label59.TabIndex = 106
-        Me.Label59.Text = "%"
+        Me.Label59.Text = "‰"
         '
         'Label58
         '
@@ -2303,7 +2303,7 @@ Partial Class FHormigon
         Me.Label58.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label58.Size = New System.Drawing.Size(15, 13)
         Me.Label58.TabIndex = 105
-        Me.Label58.Text = "%"
+        Me.Label58.Text = "‰"
         '
         'Temax
         '

@@ -28,7 +28,7 @@ Partial Public Class FHormigonAci
             LColor.BackColor = M.ColorRelleno
             TMu.Text = Format(M.Mu, "")
             TTerm.Text = Format(M.Term, "")
-            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> 0)
+            ChGNulo.Checked = (M.G_Nmm2 = 0 And M.E_Nmm2 <> 0 And M.Id <> "")
             ' E se edita a mano solo si no coincide con la fórmula 4700·√f'c.
             ChEManual.Checked = Math.Abs(H.E_Nmm2 - H.Ec_Nmm2) > 0.5
             TE_Nmm2.Enabled = ChEManual.Checked

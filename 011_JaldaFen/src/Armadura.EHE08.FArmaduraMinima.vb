@@ -267,8 +267,8 @@ Public Class FArmaduraMinima
             LFycd.Text = CType(EHE_Mat.AceroPasivo, EHE08.Acero).fycd(z_Situacion).ToString
 
             LFctm.Text = Format(EHE_Mat.Hormigon.fctm, "0.00")
-            ' fctm,fl depends on depth, so t_h must already be filled.
-            Lfctmfl.Text = Format(EHE_Mat.Hormigon.fctmfl(Canto), "0.00")
+            ' fctm,fl depends on depth, so t_h must already be filled; t_h is in m, fctmfl takes mm.
+            Lfctmfl.Text = Format(EHE_Mat.Hormigon.fctmfl(Canto * 1000), "0.00")
 
             Return True
 

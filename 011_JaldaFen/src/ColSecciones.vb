@@ -1111,6 +1111,7 @@ Public Class ColSecciones
 
             Dim SeccionesPrevias As Integer = Count
 
+            Contenido = Contenido.Replace(vbCrLf, vbLf)
             Do While Contenido <> ""
                 Dim X As Double = 0
                 Dim Y As Double = 0
@@ -1118,7 +1119,7 @@ Public Class ColSecciones
                 Dim L As String
                 ' Each VCad call takes the next token off the front of the string it is given.
                 ' Contenido therefore loses one line per pass, and the loop ends when it is empty.
-                L = VCad(Contenido, vbCrLf)
+                L = VCad(Contenido, vbLf)
                 L = Trim(L)
                 Dim L2 As String = L
                 ' Data lines are turned from the file's point decimals into the local separator
