@@ -96,16 +96,16 @@ Partial Public Class FContorno
 #Region "Tipo y dimensiones"
     ''' <summary>
     ''' Nombres de D(1) a D(6) para cada tipo, como los usa ClContorno.AsignarVertices. Las
-    ''' dimensiones sin nombre se ocultan.
+    ''' dimensiones sin nombre se ocultan. Superior e inferior, como se dibuja: v crece hacia abajo.
     ''' </summary>
     Private Function NombresDimensiones(Tipo As ClContorno.TiposContorno) As String()
         Select Case Tipo
             Case ClContorno.TiposContorno.I
                 Return {"Canto H", "Ancho ala inferior", "Espesor ala inferior", "Ancho ala superior", "Espesor ala superior", "Espesor alma"}
             Case ClContorno.TiposContorno.T
-                Return {"Canto H", "Ancho inferior", "Canto inferior", "Ancho superior"}
-            Case ClContorno.TiposContorno.T_invertida
                 Return {"Canto H", "Ancho superior", "Canto superior", "Ancho inferior"}
+            Case ClContorno.TiposContorno.T_invertida
+                Return {"Canto H", "Ancho inferior", "Canto inferior", "Ancho superior"}
             Case ClContorno.TiposContorno.C, ClContorno.TiposContorno.L, ClContorno.TiposContorno.L_invertida
                 Return {"Canto H", "Ancho total", "Espesor alas", "Espesor alma"}
             Case ClContorno.TiposContorno.C_doble, ClContorno.TiposContorno.L_doble, ClContorno.TiposContorno.L_invertida_doble
@@ -311,10 +311,20 @@ Partial Public Class FContorno
         Next
         z_Contorno.AsignarVertices()
     End Sub
+    ''' <summary>
+    ''' La rejilla se rehace después de terminar su propia edición, no dentro de ella, y vuelve a
+    ''' la celda a la que pasó el usuario.
+    ''' </summary>
     Private Sub DataGr_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGr.CellEndEdit
         If _Vaciando Then Exit Sub
-        AsignaVertices()
-        ListaVertices()
+        BeginInvoke(New Action(Sub()
+                                   Dim G As DataGridView = DataGr.StrGr
+                                   Dim Celda As Point = G.CurrentCellAddress
+                                   AsignaVertices()
+                                   _NoCentrar = False
+                                   ListaVertices()
+                                   If Celda.Y >= 0 And Celda.Y < G.RowCount Then G.CurrentCell = G(Celda.X, Celda.Y)
+                               End Sub))
     End Sub
     Private Sub DataGr_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles DataGr.RowsRemoved
         If _Vaciando Or Not _Iniciado Then Exit Sub
