@@ -311,25 +311,26 @@ Partial Public Class FContorno
         Next
         z_Contorno.AsignarVertices()
     End Sub
-    ''' <summary>
-    ''' La rejilla se rehace después de terminar su propia edición, no dentro de ella, y vuelve a
-    ''' la celda a la que pasó el usuario.
-    ''' </summary>
     Private Sub DataGr_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGr.CellEndEdit
         If _Vaciando Then Exit Sub
-        BeginInvoke(New Action(Sub()
-                                   Dim G As DataGridView = DataGr.StrGr
-                                   Dim Celda As Point = G.CurrentCellAddress
-                                   AsignaVertices()
-                                   _NoCentrar = False
-                                   ListaVertices()
-                                   If Celda.Y >= 0 And Celda.Y < G.RowCount Then G.CurrentCell = G(Celda.X, Celda.Y)
-                               End Sub))
+        BeginInvoke(New Action(AddressOf RehacerVertices))
     End Sub
     Private Sub DataGr_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles DataGr.RowsRemoved
-        If _Vaciando Or Not _Iniciado Then Exit Sub
+        ' Al cerrar la ventana la rejilla se vacía sin ventana que atienda el aviso.
+        If _Vaciando Or Not _Iniciado Or Not IsHandleCreated Then Exit Sub
+        BeginInvoke(New Action(AddressOf RehacerVertices))
+    End Sub
+    ''' <summary>
+    ''' La rejilla se rehace después de terminar su propio evento (fin de edición o fila quitada),
+    ''' no dentro de él, y vuelve a la celda a la que pasó el usuario.
+    ''' </summary>
+    Private Sub RehacerVertices()
+        Dim G As DataGridView = DataGr.StrGr
+        Dim Celda As Point = G.CurrentCellAddress
         AsignaVertices()
+        _NoCentrar = False
         ListaVertices()
+        If Celda.Y >= 0 And Celda.Y < G.RowCount Then G.CurrentCell = G(Celda.X, Celda.Y)
     End Sub
     Private Sub CoTipoContorno_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoTipoContorno.SelectedIndexChanged
         If _Iniciado Then ListaVertices()

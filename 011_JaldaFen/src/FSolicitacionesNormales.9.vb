@@ -388,6 +388,10 @@ Partial Public Class FSolicitacionesNormales
             LMu.Text = "m·kN"
         End If
         LLNd.Text = LNu.Text
+        LU_2.Text = LNu.Text
+        LU_3.Text = LMu.Text
+        LMuz.Text = LMu.Text
+        LvContorno.Columns(1).Text = LvContorno.Columns(1).Text.Split("("c)(0) & "(" & LNu.Text & ")"
         Calcular(True)
     End Sub
     Private Sub t_x_KeyPress(sender As Object, e As KeyPressEventArgs) Handles t_x.KeyPress

@@ -30,7 +30,8 @@ Public Class ArchivoSecTests
         MITEVEX.Util.lanzarExcepcion = True
     End Sub
 
-    ' Job 8: el texto .SEC grabado (secciones y materiales) se vuelve a leer con la misma geometría.
+    ' Job 8: el texto .SEC grabado (secciones y materiales) se vuelve a leer con la misma geometría,
+    ' también con finales de línea LF.
     <Fact>
     Public Sub ArchivoSEC_GrabarYLeer()
         Dim Col As New ColSecciones(False)
@@ -40,6 +41,7 @@ Public Class ArchivoSecTests
         S.Nombre = "R30x50"
         Col.Add(S)
         Dim Texto As String = Col.GrabarSeccionesContenido()
+        Dim TextoLF As String = Texto.Replace(vbCrLf, vbLf)
         Dim L As New ColSecciones(False)
         L.LeerContenido(Texto)
         Assert.Equal(1, L.Count)
@@ -52,6 +54,12 @@ Public Class ArchivoSecTests
         Assert.Equal(ClContorno.TiposContorno.Redondos, L(1).ColContornos(2).TipoContorno)
         Assert.Equal(0.02, L(1).ColContornos(2).D(1), 6)
         Assert.Equal(500.0, L.Materiales(2).AceroPasivo.fyk_Nmm2, 6)
+        ' El mismo texto con finales de línea LF
+        Dim LF As New ColSecciones(False)
+        LF.LeerContenido(TextoLF)
+        Assert.Equal(1, LF.Count)
+        Assert.Equal(2, LF.Materiales.Count)
+        Assert.Equal(2, LF(1).ColContornos.Count)
     End Sub
 
     ' Job 1: la lista de la ventana de secciones muestra nombre, área e inercias de cada sección.

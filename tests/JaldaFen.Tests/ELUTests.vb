@@ -58,3 +58,34 @@ Public Class ELUTests
         Assert.InRange(Math.Abs(Mu), 110, 120)
     End Sub
 End Class
+
+' Ventana de solicitaciones normales (FSolicitacionesNormales) con las fuerzas en T y maximizada:
+' todas sus unidades pasan a T y el recuadro de la sección cabe en su panel.
+Public Class VentanaELUTests
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        MITEVEX.Util.lanzarExcepcion = True
+    End Sub
+
+    <Fact>
+    Public Sub FuerzasEnT_UnidadesYRecuadroDeLaSeccion()
+        Dim S As ClSeccion = ELUTests.Rectangulo4Barras()
+        Dim Mats As New ColMateriales
+        Mats.Add(S.Material)
+        Mats.Add(S.ColContornos(2).Material)
+        Using F As New FSolicitacionesNormales With {.z_Seccion = S, .z_Materiales = Mats, .z_EnT = True, .ShowInTaskbar = False, .WindowState = FormWindowState.Maximized}
+            F.Show()
+            Application.DoEvents()
+            For Each Nombre In {"LNu", "LU_2"}
+                Assert.Equal("T", F.Controls.Find(Nombre, True)(0).Text)
+            Next
+            For Each Nombre In {"LMu", "LMuz", "LU_3"}
+                Assert.Equal("m·T", F.Controls.Find(Nombre, True)(0).Text)
+            Next
+            Assert.Equal("N (T)", CType(F.Controls.Find("LvContorno", True)(0), ListView).Columns(1).Text)
+            ' Centrar encaja la sección en PictSeccion, que ha de verse entero
+            Assert.True(F.PictSeccion.Parent.ClientRectangle.Contains(F.PictSeccion.Bounds))
+        End Using
+    End Sub
+End Class
