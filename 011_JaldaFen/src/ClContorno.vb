@@ -1130,7 +1130,7 @@ Public Class ClContorno
                 Case TiposContorno.T
                     Return "T"
                 Case TiposContorno.T_invertida
-                    Return "T " & My.Resources.UserMsg.Inercia.ToLower
+                    Return "T " & My.Resources.UserMsg.Invertida.ToLower
                 Case TiposContorno.C
                     Return "C"
                 Case TiposContorno.C_doble
@@ -1138,15 +1138,15 @@ Public Class ClContorno
                 Case TiposContorno.U
                     Return "U"
                 Case TiposContorno.n
-                    Return "U " & My.Resources.UserMsg.Inercia.ToLower
+                    Return "U " & My.Resources.UserMsg.Invertida.ToLower
                 Case TiposContorno.L
                     Return "L"
                 Case TiposContorno.L_doble
                     Return My.Resources.UserMsg.Doble & " L"
                 Case TiposContorno.L_invertida
-                    Return "L " & My.Resources.UserMsg.Inercia.ToLower
+                    Return "L " & My.Resources.UserMsg.Invertida.ToLower
                 Case TiposContorno.L_invertida_doble
-                    Return My.Resources.UserMsg.Doble & " L " & My.Resources.UserMsg.Inercia.ToLower
+                    Return My.Resources.UserMsg.Doble & " L " & My.Resources.UserMsg.Invertida.ToLower
                 Case TiposContorno.Cajon
                     Return My.Resources.UserMsg.Cajon
                 Case TiposContorno.Tuberia
@@ -2320,10 +2320,9 @@ Public Class ClContorno
                     Incremento_v += _D(1)
                     Circular = False
                     Me.ColVertices.CrearVertices(12)
-                    ' D(1) is the total depth, D(4) and D(5) the top flange width and thickness,
-                    ' D(6) the web thickness, and D(2) and D(3) the bottom flange width and
-                    ' thickness. The ring runs counter-clockwise from the top-left corner, which
-                    ' gives positive area.
+                    ' D(1) is the total depth, D(4) and D(5) the flange width and thickness at the
+                    ' largest v (drawn at the bottom, v grows downwards), D(6) the web thickness, and
+                    ' D(2) and D(3) the width and thickness of the flange drawn at the top.
                     Me.ColVertices.Item(1).asignarCoordenadas(Incremento_u - _D(4) / 2, Incremento_v, 0, _sistema)
                     Me.ColVertices.Item(2).asignarCoordenadas(Incremento_u - _D(4) / 2, Incremento_v - _D(5), 0, _sistema)
                     Me.ColVertices.Item(3).asignarCoordenadas(Incremento_u - _D(6) / 2, Incremento_v - _D(5), 0, _sistema)

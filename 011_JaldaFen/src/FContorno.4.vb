@@ -101,7 +101,7 @@ Partial Public Class FContorno
     Private Function NombresDimensiones(Tipo As ClContorno.TiposContorno) As String()
         Select Case Tipo
             Case ClContorno.TiposContorno.I
-                Return {"Canto H", "Ancho ala inferior", "Espesor ala inferior", "Ancho ala superior", "Espesor ala superior", "Espesor alma"}
+                Return {"Canto H", "Ancho ala superior", "Espesor ala superior", "Ancho ala inferior", "Espesor ala inferior", "Espesor alma"}
             Case ClContorno.TiposContorno.T
                 Return {"Canto H", "Ancho superior", "Canto superior", "Ancho inferior"}
             Case ClContorno.TiposContorno.T_invertida

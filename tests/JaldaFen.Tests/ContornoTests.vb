@@ -60,6 +60,8 @@ Public Class ContornoTests
             Next
             ' Ala 0.6 x 0.1 arriba y alma 0.2 x 0.4: vg = (0.06 · 0.05 + 0.08 · 0.3) / 0.14
             Assert.Equal("0,1929", Control(F, "LContornoYg").Text)
+            ' y la de ala abajo se llama T invertida (como la ve FSeccion)
+            Assert.Equal("T invertida", ClContorno.DimeNombreTipoContorno(ClContorno.TiposContorno.T_invertida))
         End Using
     End Sub
 End Class
