@@ -194,6 +194,7 @@ Partial Public Class FContorno
             Else
                 z_Contorno.Incremento_v = TIncremento_v.Text.A_Double
             End If
+            _NoCentrar = False
             ListaVertices()
         Catch ex As Exception
         End Try

@@ -64,4 +64,23 @@ Public Class ContornoTests
             Assert.Equal("T invertida", ClContorno.DimeNombreTipoContorno(ClContorno.TiposContorno.T_invertida))
         End Using
     End Sub
+
+    ' Un círculo (un hueco, por ejemplo) llevado a su sitio con Δu se sigue viendo: el dibujo se
+    ' vuelve a encajar, como al escribir el diámetro.
+    <Fact>
+    Public Sub Circular_MovidoConIncrementoSeDibuja()
+        Using F As New FContorno With {.z_Contorno = New ClContorno("m"), .ShowInTaskbar = False}
+            F.Show()
+            CType(Control(F, "BT_15"), RadioButton).Checked = True
+            F.TD0.Text = "0,1"
+            Dim P As Control = Control(F, "PContorno")
+            Using Bmp As New Bitmap(P.Width, P.Height)
+                P.DrawToBitmap(Bmp, New Rectangle(Point.Empty, Bmp.Size))
+                F.TIncremento_u.Text = "0,5"
+                P.DrawToBitmap(Bmp, New Rectangle(Point.Empty, Bmp.Size))
+                ' El borde negro del círculo (las flechas de los ejes son azules)
+                Assert.True(Enumerable.Range(0, Bmp.Width * Bmp.Height).Count(Function(K) Bmp.GetPixel(K Mod Bmp.Width, K \ Bmp.Width).GetBrightness < 0.2) > 100)
+            End Using
+        End Using
+    End Sub
 End Class
