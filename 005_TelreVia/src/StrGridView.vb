@@ -358,6 +358,17 @@ Public Class StrGridView
             MsgBox(ex.ToString)
         End Try
     End Sub
+    ''' <summary>
+    ''' Mono's DataGridView keeps the keys of the cell being edited from the form's KeyPreview (F3 of
+    ''' FGrDatos did nothing while typing); here they go on to the parent, as .NET's DataGridView does.
+    ''' </summary>
+    Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso m.Msg = &H100 AndAlso Me.IsCurrentCellInEditMode AndAlso Me.Parent IsNot Nothing AndAlso
+            CType(Me.EditingControl, IDataGridViewEditingControl).EditingControlWantsInputKey(CType(m.WParam.ToInt32, Keys) Or Control.ModifierKeys, False) Then
+            Return CBool(GetType(Control).GetMethod("ProcessKeyPreview", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me.Parent, New Object() {m}))
+        End If
+        Return MyBase.ProcessKeyPreview(m)
+    End Function
     Private _SeparadorDecimal As String
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Try

@@ -35,4 +35,19 @@ Public Class StrGridTests
         Thread.CurrentThread.CurrentCulture = anterior
     End Sub
 
+    ' F3 de FGrDatos con la celda aún en edición: la tecla llega al KeyPreview del formulario, que graba
+    <Fact>
+    Public Sub CeldaEnEdicion_LaTeclaLlegaAlFormulario()
+        Using frm As New Form With {.KeyPreview = True}
+            Dim teclas As New List(Of Keys)
+            AddHandler frm.KeyDown, Sub(s, e) teclas.Add(e.KeyCode)
+            Dim grid As TelreVia.StrGrid = NuevaRejilla(frm)
+            grid.StrGr.CurrentCell = grid.StrGr(0, 1)
+            grid.StrGr.BeginEdit(True)
+            Dim ed As Control = grid.StrGr.EditingControl
+            ed.WindowTarget.OnMessage(Message.Create(ed.Handle, &H100, New IntPtr(Keys.F3), IntPtr.Zero))
+            Assert.Contains(Keys.F3, teclas)
+        End Using
+    End Sub
+
 End Class
