@@ -10,14 +10,7 @@ Friend Class FLogRegistro
         Try
             Dim Sql As String = "SELECT FECHA,ELEMENTO,ID,ACCION,USUARIO,MAQUINA,OBSERVACION FROM " & z_Log.TablaLog
             Sql &= " WHERE CODIGO=@CODIGO"
-            ' El código va como parámetro de la orden de la conexión
-            Dim Ad As IDbDataAdapter = z_Log.StrDB.DataAdapter(Sql)
-            Dim P As IDbDataParameter = Ad.SelectCommand.CreateParameter()
-            P.ParameterName = "@CODIGO" : P.Value = A_Integer(z_Codigo)
-            Ad.SelectCommand.Parameters.Add(P)
-            Dim DS As New DataSet
-            Ad.Fill(DS)
-            Dim Tb As DataTable = DS.Tables(0)
+            Dim Tb As DataTable = z_Log.TablaConParametro(Sql, "@CODIGO", A_Integer(z_Codigo))
             If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then
                 LInfo.Text = "Registro " & z_Codigo & " no encontrado"
                 Exit Sub

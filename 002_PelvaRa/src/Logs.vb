@@ -206,13 +206,7 @@ Public Class Logs
                 Sql = "SELECT TOP(" & NumeroRegistros & ") CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC"
                 Dim Tb As DataTable
                 If StrDB.TipoConexion = __DB.TiposConexion.MySql OrElse StrDB.TipoConexion = __DB.TiposConexion.SQLite Then
-                    Dim Ad As IDbDataAdapter = StrDB.DataAdapter("SELECT CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC LIMIT @N")
-                    Dim P As IDbDataParameter = Ad.SelectCommand.CreateParameter()
-                    P.ParameterName = "@N" : P.Value = NumeroRegistros
-                    Ad.SelectCommand.Parameters.Add(P)
-                    Dim DS As New DataSet
-                    Ad.Fill(DS)
-                    Tb = DS.Tables(0)
+                    Tb = TablaConParametro("SELECT CODIGO FROM " & _TablaLog & " ORDER BY CODIGO DESC LIMIT @N", "@N", NumeroRegistros)
                 Else
                     Tb = StrDB.DataTable(Sql)
                 End If
@@ -229,5 +223,18 @@ Public Class Logs
             MsgBox("Error leyendo configuración")
             Return False
         End If
+    End Function
+
+    ''' <summary>
+    ''' Tabla de una consulta con un valor como parámetro (Nombre) de la orden de la conexión.
+    ''' </summary>
+    Friend Function TablaConParametro(Sql As String, Nombre As String, Valor As Object) As DataTable
+        Dim Ad As IDbDataAdapter = StrDB.DataAdapter(Sql)
+        Dim P As IDbDataParameter = Ad.SelectCommand.CreateParameter()
+        P.ParameterName = Nombre : P.Value = Valor
+        Ad.SelectCommand.Parameters.Add(P)
+        Dim DS As New DataSet
+        Ad.Fill(DS)
+        Return DS.Tables(0)
     End Function
 End Class
