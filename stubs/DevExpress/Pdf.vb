@@ -1071,7 +1071,7 @@ Namespace DevExpress.Pdf
                             rgb(i) = c.R : rgb(i + 1) = c.G : rgb(i + 2) = c.B
                         Next
                     Next
-                    r.Add(Objeto(nImagen, "<</Type/XObject/Subtype/Image/Width " & bmp.Width & "/Height " & bmp.Height & "/ColorSpace/DeviceRGB/BitsPerComponent 8/Filter/FlateDecode", Comprimir(rgb)))
+                    r.Add(Objeto(nImagen, "<</Type/XObject/Subtype/Image/Width " & bmp.Width & "/Height " & bmp.Height & "/ColorSpace/DeviceRGB/BitsPerComponent 8/Filter/FlateDecode", PdfSharp.Pdf.Filters.Filtering.FlateDecode.Encode(rgb)))
                 End Using
                 ' Giro antihorario en múltiplos de 90: girada 90 o 270, la imagen ocupa el recuadro con el ancho y el alto cambiados
                 Dim g90 = ((giro Mod 360) + 360) Mod 360
@@ -1108,23 +1108,6 @@ Namespace DevExpress.Pdf
 
         Private Shared Function N(x As Double) As String
             Return x.ToString("0.###", Globalization.CultureInfo.InvariantCulture)
-        End Function
-
-        ' Flujo zlib (/FlateDecode): cabecera, deflate y suma Adler-32
-        Private Shared Function Comprimir(datos As Byte()) As Byte()
-            Dim ms As New MemoryStream()
-            ms.WriteByte(&H78) : ms.WriteByte(&H9C)
-            Using z As New Compression.DeflateStream(ms, Compression.CompressionMode.Compress, True)
-                z.Write(datos, 0, datos.Length)
-            End Using
-            Dim a As UInteger = 1, b As UInteger = 0
-            For Each x In datos
-                a = (a + x) Mod 65521UI
-                b = (b + a) Mod 65521UI
-            Next
-            Dim adler = (b << 16) Or a
-            ms.Write({CByte(adler >> 24), CByte((adler >> 16) And 255UI), CByte((adler >> 8) And 255UI), CByte(adler And 255UI)}, 0, 4)
-            Return ms.ToArray
         End Function
 
         Public Shared Function Resumen(algoritmo As HashAlgorithmType) As PdfSharp.Pdf.Signatures.PdfMessageDigestType
