@@ -88,6 +88,8 @@ Public Module Dialogos
                 Try
                     Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
                         t = String.Join(vbLf, doc.GetPages.Select(Function(p) p.Text)).Replace(" ", "")
+                        ' La fuente junta "ff" en una ligadura (U+FB00), que la marca puede llevar
+                        t = t.Replace(ChrW(&HFB00), "ff")
                         Paginas = doc.NumberOfPages
                     End Using
                 Catch ex As Exception
