@@ -13,6 +13,7 @@ Public Class FMainTests
 
     Public Sub New()
         FijarCultura()
+        ModFunciones.LeerConfiguracion()
     End Sub
 
     ''' <summary>FMain con lo que pone su carga tras la comprobación: el acero, las situaciones y el nº de redondos.</summary>
