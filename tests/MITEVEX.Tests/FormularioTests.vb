@@ -55,18 +55,8 @@ Public Class FormularioTests
         For i = 1 To 4
             dt.Rows.Add("P" & i, "Pieza" & i)
         Next
-        Dim salida = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes = If(Directory.Exists(salida), Directory.GetFiles(salida), {})
         Dialogos.AlAbrir(Of FImprimirDT)(Sub(f) Dialogos.Pulsar(f, "TSB_Imprimir"))
-        Assert.True(New Impresora.Lista().Imprimir_DT(dt, "Listado de piezas", "Almacén", "", New Printing.PrinterSettings With {.PrinterName = "PDF"}))
-        Dim nuevo As String = Nothing
-        For i = 1 To 60
-            If Directory.Exists(salida) Then nuevo = Directory.GetFiles(salida).Except(antes).FirstOrDefault
-            If nuevo IsNot Nothing AndAlso New FileInfo(nuevo).Length > 0 Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.NotNull(nuevo)
-        Threading.Thread.Sleep(500)
+        Dim nuevo = Dialogos.PdfImpreso(Function() New Impresora.Lista().Imprimir_DT(dt, "Listado de piezas", "Almacén", "", New Printing.PrinterSettings With {.PrinterName = "PDF"}))
         Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim lineas = pdftotext.StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim).ToList
         File.Delete(nuevo)

@@ -265,20 +265,9 @@ Public Class PdfTests
         Using p As New __PdfProcessor(a)
             Assert.True(p.GirarPagina(2))
         End Using
-        Dim salida = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes = If(Directory.Exists(salida), Directory.GetFiles(salida), {})
         Dim ajustes As New Printing.PrinterSettings With {.PrinterName = "PDF"}
         Assert.True(ajustes.IsValid, "Falta la impresora PDF de cups-pdf")
-        Assert.True(__AppVisorPDF.__Imprimir(a, ajustes))
-        ' cups-pdf deja el trabajo como un PDF nuevo en ~/PDF
-        Dim nuevo As String = Nothing
-        For i = 1 To 60
-            If Directory.Exists(salida) Then nuevo = Directory.GetFiles(salida).Except(antes).FirstOrDefault
-            If nuevo IsNot Nothing AndAlso New FileInfo(nuevo).Length > 0 Then Exit For
-            Thread.Sleep(500)
-        Next
-        Assert.NotNull(nuevo)
-        Thread.Sleep(500)
+        Dim nuevo = Dialogos.PdfImpreso(Function() __AppVisorPDF.__Imprimir(a, ajustes))
         Assert.Equal(2, __PdfProcessor.__NumeroPaginas(nuevo))
         Using t = Process.Start(New ProcessStartInfo("pdftotext", $"-f 2 ""{nuevo}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Assert.Contains("Factura F-002", t.StandardOutput.ReadToEnd)
