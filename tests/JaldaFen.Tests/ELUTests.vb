@@ -60,7 +60,7 @@ Public Class ELUTests
 End Class
 
 ' Ventana de solicitaciones normales (FSolicitacionesNormales) con las fuerzas en T y maximizada:
-' todas sus unidades pasan a T y el recuadro de la sección cabe en su panel.
+' todas sus unidades pasan a T, la cuantía va en % y el recuadro de la sección cabe en su panel.
 Public Class VentanaELUTests
 
     Public Sub New()
@@ -84,6 +84,8 @@ Public Class VentanaELUTests
                 Assert.Equal("m·T", F.Controls.Find(Nombre, True)(0).Text)
             Next
             Assert.Equal("N (T)", CType(F.Controls.Find("LvContorno", True)(0), ListView).Columns(1).Text)
+            ' La cuantía (LCuantia) es un tanto por ciento
+            Assert.Equal("%", F.l_m_10.Text)
             ' Centrar encaja la sección en PictSeccion, que ha de verse entero
             Assert.True(F.PictSeccion.Parent.ClientRectangle.Contains(F.PictSeccion.Bounds))
         End Using
