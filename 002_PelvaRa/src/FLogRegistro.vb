@@ -9,8 +9,13 @@ Friend Class FLogRegistro
     Private Sub FLogRegistro_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
             Dim Sql As String = "SELECT FECHA,ELEMENTO,ID,ACCION,USUARIO,MAQUINA,OBSERVACION FROM " & z_Log.TablaLog
-            Sql &= " WHERE CODIGO=@CODIGO"
-            Dim Tb As DataTable = z_Log.TablaConParametro(Sql, "@CODIGO", A_Integer(z_Codigo))
+            Dim Tb As DataTable
+            ' El servicio web no tiene orden con parámetros: el código va como el entero que es
+            If z_Log.StrDB.TipoConexion = __DB.TiposConexion.StrWS Then
+                Tb = z_Log.StrDB.DataTable(Sql & " WHERE CODIGO=" & A_Integer(z_Codigo).ToString)
+            Else
+                Tb = z_Log.TablaConParametro(Sql & " WHERE CODIGO=@CODIGO", "@CODIGO", A_Integer(z_Codigo))
+            End If
             If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then
                 LInfo.Text = "Registro " & z_Codigo & " no encontrado"
                 Exit Sub

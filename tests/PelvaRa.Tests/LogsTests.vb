@@ -94,6 +94,38 @@ Public Class LogsTests
         Assert.Contains("ARTICULO", copiado)
     End Sub
 
+    ' Sobre el servicio web (su sustituto stubs/WsStr, en este proceso, con la base SQLite del registro)
+    ' Editar también abre la entrada
+    <Fact>
+    Public Sub StrWS_VentanaVeRegistro()
+        LogNuevo(SQLite("logws")).Registrar("PEDIDO", "P7", "BAJA", "LUIS", "segunda")
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "pelvara_logws.sqlite")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start() : Dim puerto As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
+        Dim servidor As New WsStr.ServidorSoap(New WsStr.WS_StrDatos(archivo), puerto)
+        servidor.Iniciar()
+        Task.Run(AddressOf servidor.Atender)
+        Dim ajustes = GetType(EVROLIN.__DB).Assembly.GetType("EVROLIN.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        ajustes.Item("StrLib_WS_STR_WS_StrDatos") = servidor.Direccion
+        Dim db As New MITEVEX.__DB(MITEVEX.__DB.TiposConexion.StrWS, "Database=pruebas")
+        Dim log As New Logs(db)
+        Dim visto As String = ""
+        Using d As New Dialogos(Function(v)
+                                    If v.GetType.Name = "FLogRegistro" Then visto = Dialogos.Ctl(v, "TId").Text & "|" & Dialogos.Ctl(v, "TUsuario").Text
+                                    If v.GetType.Name <> "FLog" Then Return False
+                                    Dialogos.Pulsar(v, "TSB_Lista")
+                                    Dim g As DataGridView = CObj(Dialogos.Ctl(v, "StrGr")).StrGr
+                                    g.CurrentCell = g.Item(0, 0)
+                                    Dialogos.Pulsar(v, "TSB_Editar")
+                                    Dialogos.Pulsar(v, "TSB_Cerrar")
+                                    Return True
+                                End Function)
+            Assert.True(log.PantallaLogs())
+            Assert.True(d.Errores = "", d.Errores)
+        End Using
+        Assert.Equal("P7|LUIS", visto)
+    End Sub
+
     ' Configuración en una base nueva: la pantalla enseña lo que guarda la primera lectura, y F3 lo vuelve a grabar
     <Fact>
     Public Sub SQLite_ConfiguracionNuevaMuestraLoGuardado()
