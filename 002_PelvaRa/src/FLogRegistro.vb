@@ -10,11 +10,12 @@ Friend Class FLogRegistro
         Try
             Dim Sql As String = "SELECT FECHA,ELEMENTO,ID,ACCION,USUARIO,MAQUINA,OBSERVACION FROM " & z_Log.TablaLog
             Dim Tb As DataTable
-            ' El servicio web no tiene orden con parámetros: el código va como el entero que es
-            If z_Log.StrDB.TipoConexion = __DB.TiposConexion.StrWS Then
-                Tb = z_Log.StrDB.DataTable(Sql & " WHERE CODIGO=" & A_Integer(z_Codigo).ToString)
-            Else
+            ' Con parámetro donde la orden lo toma (MySQL, SQLite), como en RecortarLog; en las demás
+            ' (servicio web incluido) el código va como el entero que es
+            If z_Log.StrDB.TipoConexion = __DB.TiposConexion.MySql OrElse z_Log.StrDB.TipoConexion = __DB.TiposConexion.SQLite Then
                 Tb = z_Log.TablaConParametro(Sql & " WHERE CODIGO=@CODIGO", "@CODIGO", A_Integer(z_Codigo))
+            Else
+                Tb = z_Log.StrDB.DataTable(Sql & " WHERE CODIGO=" & A_Integer(z_Codigo).ToString)
             End If
             If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then
                 LInfo.Text = "Registro " & z_Codigo & " no encontrado"
