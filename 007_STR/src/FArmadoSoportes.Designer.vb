@@ -737,6 +737,7 @@ Partial Class FArmadoSoportes
         Me._MeResumenArmado_2.Name = "_MeResumenArmado_2"
         Me._MeResumenArmado_2.Size = New System.Drawing.Size(343, 22)
         Me._MeResumenArmado_2.Text = "Por cada barra, indicando combinación dimensionante"
+        Me._MeResumenArmado_2.Visible = False
         '
         'MeResBarra
         '

@@ -231,18 +231,19 @@ Public Class DimensionadoTests
         Dim F = ComprobarSoportes(E)
         Try
             Llamar(F, "BResumen_MouseDown", F.BResumen, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-            ' El menú del resumen a la vista con sus tres opciones, que abren su lista
+            ' El menú del resumen a la vista con sus dos opciones, que abren su lista; la tercera sigue oculta
             Dim Menu = F._MeResumenArmado_0.Owner
             Assert.True(Menu.Visible)
-            Assert.True({F._MeResumenArmado_1, F._MeResumenArmado_2}.All(Function(i) i.Owner Is Menu AndAlso i.Available))
+            Assert.True({F._MeResumenArmado_0, F._MeResumenArmado_1}.All(Function(i) i.Owner Is Menu AndAlso i.Available))
+            Assert.False(F._MeResumenArmado_2.Available)
             Dim Titulo As String = Nothing
             Dim v = AlAbrirse(Of FListaLv)(Sub(L)
                                                Titulo = L.Text
                                                L.Close()
                                            End Sub)
-            F._MeResumenArmado_2.PerformClick()
+            F._MeResumenArmado_0.PerformClick()
             SinFallo(v)
-            Assert.EndsWith(F._MeResumenArmado_2.Text, Titulo)
+            Assert.EndsWith(F._MeResumenArmado_0.Text, Titulo)
         Finally
             F.Close()
         End Try
