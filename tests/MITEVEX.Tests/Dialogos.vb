@@ -83,19 +83,12 @@ Friend Class Dialogos
         _temporizador.Start()
     End Sub
 
-    ' Imprime en la impresora PDF (cups-pdf) y devuelve el PDF nuevo que el trabajo deja en ~/PDF
-    Public Shared Function PdfImpreso(imprimir As Func(Of Boolean)) As String
-        Dim salida = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes = If(IO.Directory.Exists(salida), IO.Directory.GetFiles(salida), {})
+    ' Imprime en la impresora PDF (cups-pdf) y devuelve el PDF nuevo que el trabajo deja en ~/PDF, el que lleva la marca
+    Public Shared Function PdfImpreso(marca As String, imprimir As Func(Of Boolean)) As String
+        Dim inicio = Now.AddSeconds(-1)
         Assert.True(imprimir())
-        Dim nuevo As String = Nothing
-        For i = 1 To 60
-            If IO.Directory.Exists(salida) Then nuevo = IO.Directory.GetFiles(salida).Except(antes).FirstOrDefault
-            If nuevo IsNot Nothing AndAlso New IO.FileInfo(nuevo).Length > 0 Then Exit For
-            Thread.Sleep(500)
-        Next
+        Dim nuevo = PdfConMarca(marca, inicio)
         Assert.NotNull(nuevo)
-        Thread.Sleep(500)
         Return nuevo
     End Function
 

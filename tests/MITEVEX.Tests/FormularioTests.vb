@@ -56,7 +56,7 @@ Public Class FormularioTests
             dt.Rows.Add("P" & i, "Pieza" & i)
         Next
         Dialogos.AlAbrir(Of FImprimirDT)(Sub(f) Dialogos.Pulsar(f, "TSB_Imprimir"))
-        Dim nuevo = Dialogos.PdfImpreso(Function() New Impresora.Lista().Imprimir_DT(dt, "Listado de piezas", "Almacén", "", New Printing.PrinterSettings With {.PrinterName = "PDF"}))
+        Dim nuevo = Dialogos.PdfImpreso("Listadodepiezas", Function() New Impresora.Lista().Imprimir_DT(dt, "Listado de piezas", "Almacén", "", New Printing.PrinterSettings With {.PrinterName = "PDF"}))
         Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim lineas = pdftotext.StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim).ToList
         File.Delete(nuevo)

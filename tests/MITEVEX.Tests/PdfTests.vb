@@ -267,7 +267,7 @@ Public Class PdfTests
         End Using
         Dim ajustes As New Printing.PrinterSettings With {.PrinterName = "PDF"}
         Assert.True(ajustes.IsValid, "Falta la impresora PDF de cups-pdf")
-        Dim nuevo = Dialogos.PdfImpreso(Function() __AppVisorPDF.__Imprimir(a, ajustes))
+        Dim nuevo = Dialogos.PdfImpreso("FacturaF-002", Function() __AppVisorPDF.__Imprimir(a, ajustes))
         Assert.Equal(2, __PdfProcessor.__NumeroPaginas(nuevo))
         Using t = Process.Start(New ProcessStartInfo("pdftotext", $"-f 2 ""{nuevo}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Assert.Contains("Factura F-002", t.StandardOutput.ReadToEnd)

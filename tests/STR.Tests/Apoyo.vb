@@ -106,54 +106,6 @@ Public Module Apoyo
 
 #Region "Ventanas modales"
 
-    ''' <summary>
-    ''' Un temporizador busca la ventana abierta que cumple Cual y le aplica Accion una vez.
-    ''' Devuelve la función que da el error ocurrido (o Nothing).
-    ''' </summary>
-    Public Function AlAbrirse(Cual As Func(Of Form, Boolean), Accion As Action(Of Form), Optional Segundos As Integer = 60) As Func(Of Exception)
-        Dim fallo As Exception = Nothing
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 150}
-        Dim limite As Date = Now.AddSeconds(Segundos)
-        AddHandler t.Tick, Sub()
-                               Dim frm As Form = Nothing
-                               For Each f As Form In Application.OpenForms
-                                   If f.Visible AndAlso Cual(f) Then frm = f
-                               Next
-                               If frm Is Nothing AndAlso Now < limite Then Return
-                               t.Stop()
-                               t.Dispose()
-                               Try
-                                   If frm Is Nothing Then Throw New TimeoutException("No se abrió la ventana esperada")
-                                   Accion(frm)
-                               Catch ex As Exception
-                                   fallo = ex
-                               End Try
-                           End Sub
-        t.Start()
-        Return Function() fallo
-    End Function
-
-    Public Function AlAbrirse(Of T As Form)(Accion As Action(Of T)) As Func(Of Exception)
-        Return AlAbrirse(Function(f) TypeOf f Is T, Sub(f) Accion(DirectCast(f, T)))
-    End Function
-
-    ''' <summary>Responde a un MsgBox (la ventana de mensaje de Mono) y guarda su texto.</summary>
-    Public Function ResponderMensaje(Respuesta As DialogResult, Optional Textos As List(Of String) = Nothing) As Func(Of Exception)
-        Return AlAbrirse(Function(f) f.GetType.Name = "MessageBoxForm",
-                         Sub(f)
-                             If Textos IsNot Nothing Then
-                                 Dim campo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                 Textos.Add(If(campo Is Nothing, f.Text, CStr(campo.GetValue(f))))
-                             End If
-                             f.DialogResult = Respuesta
-                         End Sub)
-    End Function
-
-    Public Sub SinFallo(fallo As Func(Of Exception))
-        Dim ex = fallo()
-        If ex IsNot Nothing Then Throw New Exception("Fallo en la ventana", ex)
-    End Sub
-
     ''' <summary>Llama a un método privado del formulario: el código que hay detrás de un diálogo de archivo.</summary>
     Public Function Llamar(obj As Object, Metodo As String, ParamArray Args() As Object) As Object
         Return obj.GetType.GetMethod(Metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(obj, Args)

@@ -138,9 +138,10 @@ Public Class CalculoTests
                           If CStr(a) <> "" Then Avisos.Add(CStr(a))
                       Next
                       f.Close()
-                  End Sub, 20)
+                  End Sub)
         ' Como FMain tras FLinInfl: carga en Z global
         Assert.True(E.CalcularLI(False, 3))
+        CancelarEsperas()
         Assert.Empty(Avisos)
         ' Los estados de la carga unidad se quitan al acabar
         Assert.Equal(Estados, E.ColEstados.Count)

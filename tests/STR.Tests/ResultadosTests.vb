@@ -57,7 +57,6 @@ Public Class ResultadosTests
     <Fact>
     Public Sub ImprimirDatosYResultados_ElPdfTieneLasTablas()
         Dim E = VigaCalculada()
-        Dim CarpetaPdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim Inicio As Date = Now.AddSeconds(-1)
         Dim Resultados As Boolean
         Dim v = AlAbrirse(Of FImprimir)(Sub(f)
@@ -82,22 +81,7 @@ Public Class ResultadosTests
         ' Con la estructura calculada los resultados se pueden elegir
         Assert.True(Resultados)
         ' Se busca el PDF que lleva las tablas (la impresora puede estar escribiendo otros a la vez)
-        Dim Texto As String = Nothing
-        For i = 1 To 60
-            Thread.Sleep(500)
-            If Not Directory.Exists(CarpetaPdf) Then Continue For
-            For Each Pdf In Directory.GetFiles(CarpetaPdf, "*.pdf").Where(Function(a) File.GetLastWriteTime(a) >= Inicio)
-                Try
-                    Using Doc = UglyToad.PdfPig.PdfDocument.Open(Pdf)
-                        Dim t = String.Join(" ", Doc.GetPages.Select(Function(p) p.Text)).Replace(" ", "")
-                        If t.Contains("COORDENADASDELOSNUDOS") Then Texto = t
-                    End Using
-                Catch ex As Exception
-                    ' El PDF aún se está escribiendo
-                End Try
-            Next
-            If Texto IsNot Nothing Then Exit For
-        Next
+        Dim Texto As String = TextoDelPdf("COORDENADASDELOSNUDOS", Inicio)
         Assert.NotNull(Texto)
         Assert.Contains("TABLADECONEXIONDELASBARRAS", Texto)
         Assert.Contains("REACCIONES", Texto)

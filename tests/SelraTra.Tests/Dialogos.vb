@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' </summary>
 Public Module Dialogos
 
-    Private ReadOnly Esperas As New List(Of Timer)
+    Private ReadOnly Esperas As New List(Of Windows.Forms.Timer)
 
     ''' <summary>
     ''' Arranca un temporizador que, cuando aparece una ventana abierta que cumple Cual, le aplica Accion
@@ -14,7 +14,7 @@ Public Module Dialogos
     ''' </summary>
     Public Function AlAbrirse(Cual As Func(Of Form, Boolean), Accion As Action(Of Form)) As Func(Of Exception)
         Dim fallo As Exception = Nothing
-        Dim t As New Timer With {.Interval = 150}
+        Dim t As New Windows.Forms.Timer With {.Interval = 150}
         Dim limite As Date = Now.AddSeconds(30)
         Esperas.Add(t)
         AddHandler t.Tick, Sub()
@@ -73,36 +73,6 @@ Public Module Dialogos
         Dim ex = fallo()
         If ex IsNot Nothing Then Throw New Exception("Fallo en la ventana", ex)
     End Sub
-
-    ''' <summary>
-    ''' La impresora cups-pdf deja cada trabajo como un PDF en ~/PDF: devuelve el texto (sin espacios) y las
-    ''' páginas del PDF escrito desde Inicio que lleva Marca, o Nothing si no llega en 30 s.
-    ''' </summary>
-    Public Function TextoDelPdf(Marca As String, Inicio As Date, ByRef Paginas As Integer) As String
-        Dim carpeta As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        For i = 1 To 60
-            Threading.Thread.Sleep(500)
-            If Not IO.Directory.Exists(carpeta) Then Continue For
-            For Each pdf In IO.Directory.GetFiles(carpeta, "*.pdf").Where(Function(a) IO.File.GetLastWriteTime(a) >= Inicio)
-                Dim t As String = Nothing
-                Try
-                    Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
-                        t = String.Join(vbLf, doc.GetPages.Select(Function(p) p.Text)).Replace(" ", "")
-                        ' La fuente junta "ff" en una ligadura (U+FB00), que la marca puede llevar
-                        t = t.Replace(ChrW(&HFB00), "ff")
-                        Paginas = doc.NumberOfPages
-                    End Using
-                Catch ex As Exception
-                    ' El PDF aún se está escribiendo
-                End Try
-                If t IsNot Nothing AndAlso t.Contains(Marca) Then
-                    IO.File.Delete(pdf)
-                    Return t
-                End If
-            Next
-        Next
-        Return Nothing
-    End Function
 
     ''' <summary>
     ''' Contesta al diálogo de guardar archivo de Mono escribiendo la ruta en su nombre de archivo y pulsando Guardar.
