@@ -192,10 +192,13 @@ Partial Public Class EHE08
         ''' <summary>
         ''' Armadura de flexión por metro de ancho y cortante de la hipótesis IHipo (EHE-08 58.4).
         ''' Flexión inferior en la sección de referencia S1, a 0,15 del lado del pilar hacia dentro
-        ''' de su cara, con la tensión máxima del terreno menos la parte uniforme (peso propio,
-        ''' tierras y solera), que no flecta. Flexión superior cuando parte de la planta se despega
-        ''' (tensión mínima nula): el peso uniforme sobre la longitud despegada. Cortante a un canto
-        ''' útil de la cara del pilar, comparado con el que resiste sin armadura transversal (Vu2).
+        ''' de su cara, con el vuelo de cada lado medido desde la cara del pilar más exterior de ese
+        ''' lado, con la tensión máxima del terreno menos la parte uniforme (peso propio, tierras y
+        ''' solera), que no flecta. Con pilares separados, además la zapata como viga entre ellos
+        ''' (MomentosViga): el positivo a la inferior y el negativo a la superior. Flexión superior
+        ''' también cuando parte de la planta se despega (tensión mínima nula): el peso uniforme sobre
+        ''' la longitud despegada. Cortante a un canto útil de la cara del pilar más exterior,
+        ''' comparado con el que resiste sin armadura transversal (Vu2).
         ''' Coef mayora las cargas.
         ''' </summary>
         Private Function CalcularArmadura(ByVal IHipo As Integer, ByVal Coef As Double) As Boolean
@@ -208,26 +211,34 @@ Partial Public Class EHE08
                 If _Res_AreaPlanta_m2 > 0 Then Uniforme += _Res_PesoPropio_kN / _Res_AreaPlanta_m2
                 Dim Sigma As Double = Math.Max(_Res_TensionMax_kg_cm2(IHipo) * 98 - Uniforme, 0)
 
-                'Vuelos desde la cara de los pilares en U y en V
+                'Vuelos desde la cara del pilar más exterior de cada lado (U-, U+, V-, V+) y sección S1 de ese pilar
                 Dim Umax, Umin, Vmax, Vmin As Double
                 _GeometriaPlanta.AnchoMax(Umax, Umin)
                 _GeometriaPlanta.CantoMax(Vmax, Vmin)
-                Dim VueloU, VueloV, S1U, S1V As Double
+                Dim Vuelo(3), S1(3) As Double
                 For I As Integer = 1 To PilaresZapata.Count
                     With PilaresZapata(I)
-                        Dim vU As Double = Math.Max(Umax - (.U + .LargoU / 2), (.U - .LargoU / 2) - Umin)
-                        Dim vV As Double = Math.Max(Vmax - (.V + .AnchoV / 2), (.V - .AnchoV / 2) - Vmin)
-                        VueloU = Math.Max(VueloU, vU)
-                        VueloV = Math.Max(VueloV, vV)
-                        S1U = Math.Max(S1U, vU + 0.15 * .LargoU)
-                        S1V = Math.Max(S1V, vV + 0.15 * .AnchoV)
+                        Dim v() As Double = {(.U - .LargoU / 2) - Umin, Umax - (.U + .LargoU / 2), (.V - .AnchoV / 2) - Vmin, Vmax - (.V + .AnchoV / 2)}
+                        For k As Integer = 0 To 3
+                            If I = 1 OrElse v(k) < Vuelo(k) Then
+                                Vuelo(k) = v(k)
+                                S1(k) = Math.Max(v(k) + 0.15 * If(k < 2, .LargoU, .AnchoV), 0)
+                            End If
+                        Next
                     End With
                 Next
+                Dim VueloU As Double = Math.Max(Vuelo(0), Vuelo(1))
+                Dim VueloV As Double = Math.Max(Vuelo(2), Vuelo(3))
 
-                _Res_MdInf_mKNm(IHipo) = Coef * Sigma * Math.Max(S1U, S1V) ^ 2 / 2
-                _Res_MdSup_mKNm(IHipo) = 0
+                'La zapata como viga entre pilares separados en U o en V: positivo a la inferior, negativo a la superior
+                Dim PosU, NegU, PosV, NegV As Double
+                MomentosViga(IHipo, Coef, True, Umin, Umax, Vmax - Vmin, PosU, NegU)
+                MomentosViga(IHipo, Coef, False, Vmin, Vmax, Umax - Umin, PosV, NegV)
+
+                _Res_MdInf_mKNm(IHipo) = Math.Max(Coef * Sigma * S1.Max() ^ 2 / 2, Math.Max(PosU, PosV))
+                _Res_MdSup_mKNm(IHipo) = Math.Max(NegU, NegV)
                 If _Res_TensionMin_kg_cm2(IHipo) < 0.001 AndAlso _Res_LZ_m(IHipo) > _Res_LE_m(IHipo) Then
-                    _Res_MdSup_mKNm(IHipo) = Coef * Uniforme * (_Res_LZ_m(IHipo) - _Res_LE_m(IHipo)) ^ 2 / 2
+                    _Res_MdSup_mKNm(IHipo) = Math.Max(_Res_MdSup_mKNm(IHipo), Coef * Uniforme * (_Res_LZ_m(IHipo) - _Res_LE_m(IHipo)) ^ 2 / 2)
                 End If
                 _Res_Qud_KNm(IHipo) = Coef * Sigma * Math.Max(VueloU - d, 0)
                 _Res_Qvd_KNm(IHipo) = Coef * Sigma * Math.Max(VueloV - d, 0)
@@ -260,6 +271,40 @@ Partial Public Class EHE08
                 Return False
             End Try
         End Function
+
+        ''' <summary>
+        ''' Momentos (m·kN/m) de la zapata como viga en U (EnU) o en V cuando lleva pilares separados en
+        ''' esa dirección: los axiles mayorados de los pilares, puntuales en sus ejes, contra la reacción
+        ''' lineal del terreno que los equilibra, por metro del ancho B. Entre los ejes de los pilares
+        ''' extremos, Positivo es el mayor que tracciona la cara inferior y Negativo el de la superior.
+        ''' </summary>
+        Private Sub MomentosViga(ByVal IHipo As Integer, ByVal Coef As Double, ByVal EnU As Boolean, ByVal Min As Double, ByVal Max As Double, ByVal B As Double,
+                                 ByRef Positivo As Double, ByRef Negativo As Double)
+            Dim n As Integer = PilaresZapata.Count
+            If n < 2 Or B <= 0 Then Return
+            Dim Xp(n - 1), P(n - 1), R, RX As Double
+            For I As Integer = 1 To n
+                Xp(I - 1) = If(EnU, PilaresZapata(I).U, PilaresZapata(I).V)
+                P(I - 1) = Coef * Hipotesis(IHipo).Pilar_N(I) / B
+                R += P(I - 1)
+                RX += P(I - 1) * Xp(I - 1)
+            Next
+            If Xp.Max() - Xp.Min() < 0.001 Then Return
+            'Reacción del terreno q0 + q1·(x - Xc) (kN/m por m de ancho) con la resultante y el momento de los axiles
+            Dim L As Double = Max - Min, Xc As Double = (Max + Min) / 2
+            Dim q0 As Double = R / L, q1 As Double = 12 * (RX - R * Xc) / L ^ 3
+            'Momento en 1000 puntos entre los pilares extremos y en el eje de cada pilar
+            For j As Integer = 0 To 1000 + n
+                Dim x As Double = If(j <= 1000, Xp.Min() + (Xp.Max() - Xp.Min()) * j / 1000, Xp(j - 1001))
+                Dim s As Double = x - Min
+                Dim M As Double = q0 * s ^ 2 / 2 + q1 * ((x - Xc) * s ^ 2 / 2 - s ^ 3 / 3)
+                For I As Integer = 0 To n - 1
+                    If Xp(I) < x Then M -= P(I) * (x - Xp(I))
+                Next
+                Positivo = Math.Max(Positivo, M)
+                Negativo = Math.Max(Negativo, -M)
+            Next
+        End Sub
 
         ''' <summary>
         ''' Armadura de tracción (cm2) de una sección rectangular de 1 m de ancho y canto útil d (m)

@@ -54,6 +54,28 @@ Public Class ZapatasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Dos pilares de 0,30 en U = ∓0,75 con N 400 y 600: llega a 2,50 × 2,50 × 0,625 y termina.
+    ''' σ = 160 + 150/2,604 = 217,6 kN/m²; en V el vuelo es 1,10, S1 = 1,145, Md inf = 1,5·217,6·1,145²/2
+    ''' = 213,96 (en U los extremos dan 25,5 y la viga 39,4 bajo P2). Como viga, la reacción 240 + 69,12·x
+    ''' kN/m contra 240 kN/m en P1 da −37,57 entre los pilares (cortante nulo en x = −0,025): Md sup.
+    ''' </summary>
+    <Fact>
+    Public Sub Dimensionar_DosPilaresVuelosDesdeElExteriorYVigaEntreEllos()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            Dim Zap = Z.Zapatas.Add("Z1")
+            Zap.PilaresZapata.Add("P1", -0.75, 0, 0.3, 0.3, 1)
+            Zap.PilaresZapata.Add("P2", 0.75, 0, 0.3, 0.3, 2)
+            Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 2)
+            H.Pilar_N(1) = 400 : H.Pilar_N(2) = 600
+            Assert.True(Z.Dimensionar_(True), C.Todo)
+            Assert.Equal({2.5, 2.5, 0.625}, {Zap.GeometriaPlanta.AnchoMax(), Zap.GeometriaPlanta.CantoMax(), Zap.Canto}.Select(Function(X) Math.Round(X, 6)))
+            Assert.Equal(213.96, Zap.Res_MdInf_mKNm(1), 2)
+            Assert.Equal(37.57, Zap.Res_MdSup_mKNm(1), 1)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Tipos_ZapatasDelMismoTipoSeAgrupan()
         Using C As New CerradorDialogos
