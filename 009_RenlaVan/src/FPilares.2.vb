@@ -107,6 +107,7 @@ Partial Friend Class FPilares
             Seccion.ColContornos(1).ColVertices(2).numeroRedondosArmadoPerimetral = t_nrd_0.Text.A_Integer(False)
             Seccion.ColContornos(1).ColVertices(3).numeroRedondosArmadoPerimetral = t_nrd_1.Text.A_Integer(False)
             Seccion.ColContornos(1).ColVertices(4).numeroRedondosArmadoPerimetral = t_nrd_0.Text.A_Integer(False)
+            Seccion.CalculaDistanciasArmaduras_m(0, 0, 0, 0, 0)
 
             P1.Invalidate()
 		Catch ex As Exception
@@ -373,10 +374,10 @@ Partial Friend Class FPilares
 
         'armadura perimetral de la seccion
         Seccion.ColContornos(1).HayArmadoPerimetral = True
-        Seccion.ColContornos(1).ColVertices(1).numeroRedondosArmadoPerimetral = n0
-        Seccion.ColContornos(1).ColVertices(2).numeroRedondosArmadoPerimetral = n1
-        Seccion.ColContornos(1).ColVertices(3).numeroRedondosArmadoPerimetral = n0
-        Seccion.ColContornos(1).ColVertices(4).numeroRedondosArmadoPerimetral = n1
+        Seccion.ColContornos(1).ColVertices(1).numeroRedondosArmadoPerimetral = n1
+        Seccion.ColContornos(1).ColVertices(2).numeroRedondosArmadoPerimetral = n0
+        Seccion.ColContornos(1).ColVertices(3).numeroRedondosArmadoPerimetral = n1
+        Seccion.ColContornos(1).ColVertices(4).numeroRedondosArmadoPerimetral = n0
         Seccion.ColContornos(1).ArmaduraPerimetralDiametro_mm = Diam_mm
         Seccion.ColContornos(1).ArmaduraPerimetralRecubrimientoMecanico_cm = RecubCM
         CantoUtilCM = CantoMaxCM - RecubCM

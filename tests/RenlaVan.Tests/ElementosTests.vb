@@ -99,6 +99,30 @@ Public Class ElementosTests
     End Sub
 
     ''' <summary>
+    ''' Pilar de 5 m con 1200/40 y 800/80 desde 0,30 × 0,30: con los Md de pandeo (131,4 con N 800) la
+    ''' comprobación toma la armadura que se dibuja, n0 en las caras de ancho: 4Ø20 arriba y 4 abajo
+    ''' (d' 0,04) dan a mano, bloque 0,8·x, x = 0,181, Mu = 149 m·kN; con 4Ø16, 114: basta Ø20,
+    ''' 8Ø20 = 25,13 cm². El dibujo muestra esas 8 barras, 4 en cada cara de ancho.
+    ''' </summary>
+    <Fact>
+    Public Sub Pilar_SeDibujaYCompruebaLaMismaArmadura()
+        Using C As New CerradorDialogos, F As New FPilares
+            F.Show()
+            F.t_axil_0.Text = "1200" : F.t_mom_0.Text = "40" : F.t_axil_1.Text = "800" : F.t_mom_1.Text = "80"
+            F.t_l.Text = "5"
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo.Contains("Dimensionado"), C.Todo)
+            Assert.Equal({"0.3", "0.3", "4", "2", "20"}, {F.t_ancho.Text, F.t_canto.Text, F.t_nrd_0.Text, F.t_nrd_1.Text, F.CoDiametroC.Text})
+            Assert.Equal(8 * Math.PI, Num(F.l_as_0.Text), 2)
+            Dim K = F.Secciones.Item(1).ColContornos(1)
+            Assert.Equal(8, K.Armadura_Numero)
+            Assert.Equal(8 * Math.PI, K.Armadura_As_cm2, 2)
+            Dim Caras = Enumerable.Range(1, 8).GroupBy(Function(N) Math.Round(K(N).DistFibraSup_m, 3)).ToDictionary(Function(G) G.Key, Function(G) G.Count)
+            Assert.Equal(New Dictionary(Of Double, Integer) From {{0.04, 4}, {0.26, 4}}, Caras)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Diagrama N-M del pilar dimensionado (ventana de JaldaFen) impreso en la impresora PDF: la
     ''' acción (1500 kN, 60 m·kN) cae dentro del diagrama (CDS ≥ 1), como dijo el dimensionado.
     ''' </summary>
