@@ -14,13 +14,13 @@ Partial Public Class FFlexionSimpleT
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The T section is stored as a trapezoid contour with slots D(1) to D(4) holding H1, B1, H2,
+    ''' The T section is stored as a T contour (flange at the top) with slots D(1) to D(4) holding H1, B1, H2,
     ''' B2 in that order. Swapping arguments changes the shape. B1 receives the effective width and
     ''' B2 the web width.
     ''' </summary>
     Private Sub ASIGNA_SECC_t(ByRef B1 As Double, ByRef B2 As Double, ByRef H1 As Double, ByRef H2 As Double)
         With _Seccion.ColContornos.Item(1)
-            .TipoContorno = JaldaFen.ClContorno.TiposContorno.T_invertida
+            .TipoContorno = JaldaFen.ClContorno.TiposContorno.T
             .D(1) = H1
             .D(2) = B1
             .D(3) = H2

@@ -51,6 +51,35 @@ Public Class ElementosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Cabeza arriba, como se calcula: be 0,80, h 0,60, hf 0,15, bw 0,30, Md 250 → bloque de 0,8·x dentro
+    ''' de la cabeza, Us = fcd·be·0,8·x. El mínimo mecánico (EHE-08 42.3.2) toma W1 de la fibra inferior
+    ''' del alma: yG = (0,12·0,075 + 0,135·0,375)/0,255 = 0,2338 desde arriba, I = 0,008221 m⁴,
+    ''' W1 = I/(0,60 − 0,2338) → As ≥ 0,25·W1/h·fcd/fyd = 4,27 cm² (6,68 con la cabeza abajo).
+    ''' </summary>
+    <Fact>
+    Public Sub Flexion_SeccionT_CabezaArribaComoSeCalcula()
+        Using C As New CerradorDialogos, F As New FFlexionSimpleT
+            F.Show()
+            F.TabSeccion.SelectedIndex = 1
+            F.t_st_0.Text = "0.8" : F.t_st_1.Text = "0.6" : F.t_st_2.Text = "0.15" : F.t_st_3.Text = "0.3"
+            F.CoDiametroT.Text = "16" : F.CoDiametroC.Text = "16"
+            F.t_md.Text = "250"
+            Assert.True(C.Todo = "", C.Todo)
+            Dim D = Num(F.P_d.Text), Fyd = 420 / 1.15, Fcd = 25 / 1.5
+            Dim X = D * (1 - Math.Sqrt(1 - 2 * 250 / (Fcd * 1000 * 0.8 * D ^ 2))) / 0.8
+            Assert.Equal(Fcd * 1000 * 0.8 * 0.8 * X, Num(F.P_Us1.Text), 0)
+            Assert.Equal(Fcd * 1000 * 0.8 * 0.8 * X / Fyd * 10, Num(F.P_As1.Text), 1)
+            Dim I = 0.8 * 0.15 ^ 3 / 12 + 0.12 * (0.2338 - 0.075) ^ 2 + 0.3 * 0.45 ^ 3 / 12 + 0.135 * (0.375 - 0.2338) ^ 2
+            Assert.Equal(0.25 * I / (0.6 - 0.2338) / 0.6 * Fcd / Fyd * 10000, Num(F.P_Asmm.Text), 1)
+            ' El dibujo: la cara de arriba (v mínimo) mide be y la de abajo bw
+            Dim K = CType(GetType(FFlexionSimpleT).GetField("_Seccion", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), JaldaFen.ClSeccion).ColContornos(1)
+            Dim V = Enumerable.Range(1, K.ColVertices.Count).Select(Function(N) K.ColVertices(N))
+            Assert.Equal(0.8, 2 * V.Where(Function(P) P.V = V.Min(Function(Q) Q.V)).Max(Function(P) P.U), 6)
+            Assert.Equal(0.3, 2 * V.Where(Function(P) P.V = V.Max(Function(Q) Q.V)).Max(Function(P) P.U), 6)
+        End Using
+    End Sub
+
     ''' <summary>EHE-08 64.1.2.1: T1d = Fvd·tgθ + Fhd, As = T1d/fyd (fyd ≤ 400), Ase por 0,20·Fvd.</summary>
     <Fact>
     Public Sub MensulaCorta_Tirantes()
