@@ -559,7 +559,7 @@ Partial Public Class EHE08
                         'cortante sin armadura
                         If NoFisuradas Then
                             Dim mvarIc As Double = ((1 / 12) * Ancho_m * Canto_m ^ 3)
-                            Dim mvarAreaH As Double = (0.25 * Ancho_m * Canto_m ^ 2)
+                            Dim mvarAreaH As Double = (0.125 * Ancho_m * Canto_m ^ 2)
                             Dim mvarFctd As Double = EHE_Mat.Hormigon.fctd(Situacion) * 1000
                             Dim mvarNe As Double = 1
                             RespVu2 = ((mvarIc * Ancho_m) / mvarAreaH) * (mvarFctd ^ 2 + mvarNe * RespSigmacd_Nmm2 * 1000 * mvarFctd) ^ 0.5

@@ -31,6 +31,24 @@ Public Class CalculadorasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Sin armadura, sin fisurar (EHE-08 44.2.3.2.1.1): Vu2 = I·b/S·√(fctd² + σ'cd·fctd), con S = b·h²/8
+    ''' del rectángulo, es decir 2·b·h/3·√(...). 0,30 × 0,50, HA-25: fctd = 0,21·25^(2/3)/1,5 = 1,197 N/mm²
+    ''' → 119,70 kN; Nd 300 kN sin armadura longitudinal (σ'cd = 2 N/mm²) → 195,6 kN.
+    ''' </summary>
+    <Fact>
+    Public Sub Cortante_SinArmaduraNoFisurada_Vu2()
+        Using C As New CerradorDialogos, F As New FCortante With {.EHE_Mat = MaterialHA(), .z_DiametroCerco_mm = 8}
+            Dim Fctd = 0.21 * 25 ^ (2 / 3) / 1.5
+            F.CalculaCortante(0.3, 0.5, False, 100, 0, 0, False)
+            Assert.True(F.RaNoFisuradas.Checked)
+            Assert.Equal(2 / 3 * 0.3 * 0.5 * Fctd * 1000, Num(F.P_Vu2a.Text), 2)
+            F.CalculaCortante(0.3, 0.5, False, 100, 300, 0, False)
+            Assert.Equal(2 / 3 * 0.3 * 0.5 * Math.Sqrt(Fctd ^ 2 + 2 * Fctd) * 1000, Num(F.P_Vu2a.Text), 1)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ApoyoSimple_TraccionAnclada()
         Using C As New CerradorDialogos, F As New FApoyos
