@@ -51,6 +51,35 @@ Public Class ElementosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Cabeza arriba, como se calcula: be 0,80, h 0,60, hf 0,15, bw 0,30, Md 250 → bloque de 0,8·x dentro
+    ''' de la cabeza, Us = fcd·be·0,8·x. El mínimo mecánico (EHE-08 42.3.2) toma W1 de la fibra inferior
+    ''' del alma: yG = (0,12·0,075 + 0,135·0,375)/0,255 = 0,2338 desde arriba, I = 0,008221 m⁴,
+    ''' W1 = I/(0,60 − 0,2338) → As ≥ 0,25·W1/h·fcd/fyd = 4,27 cm² (6,68 con la cabeza abajo).
+    ''' </summary>
+    <Fact>
+    Public Sub Flexion_SeccionT_CabezaArribaComoSeCalcula()
+        Using C As New CerradorDialogos, F As New FFlexionSimpleT
+            F.Show()
+            F.TabSeccion.SelectedIndex = 1
+            F.t_st_0.Text = "0.8" : F.t_st_1.Text = "0.6" : F.t_st_2.Text = "0.15" : F.t_st_3.Text = "0.3"
+            F.CoDiametroT.Text = "16" : F.CoDiametroC.Text = "16"
+            F.t_md.Text = "250"
+            Assert.True(C.Todo = "", C.Todo)
+            Dim D = Num(F.P_d.Text), Fyd = 420 / 1.15, Fcd = 25 / 1.5
+            Dim X = D * (1 - Math.Sqrt(1 - 2 * 250 / (Fcd * 1000 * 0.8 * D ^ 2))) / 0.8
+            Assert.Equal(Fcd * 1000 * 0.8 * 0.8 * X, Num(F.P_Us1.Text), 0)
+            Assert.Equal(Fcd * 1000 * 0.8 * 0.8 * X / Fyd * 10, Num(F.P_As1.Text), 1)
+            Dim I = 0.8 * 0.15 ^ 3 / 12 + 0.12 * (0.2338 - 0.075) ^ 2 + 0.3 * 0.45 ^ 3 / 12 + 0.135 * (0.375 - 0.2338) ^ 2
+            Assert.Equal(0.25 * I / (0.6 - 0.2338) / 0.6 * Fcd / Fyd * 10000, Num(F.P_Asmm.Text), 1)
+            ' El dibujo: la cara de arriba (v mínimo) mide be y la de abajo bw
+            Dim K = CType(GetType(FFlexionSimpleT).GetField("_Seccion", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), JaldaFen.ClSeccion).ColContornos(1)
+            Dim V = Enumerable.Range(1, K.ColVertices.Count).Select(Function(N) K.ColVertices(N))
+            Assert.Equal(0.8, 2 * V.Where(Function(P) P.V = V.Min(Function(Q) Q.V)).Max(Function(P) P.U), 6)
+            Assert.Equal(0.3, 2 * V.Where(Function(P) P.V = V.Max(Function(Q) Q.V)).Max(Function(P) P.U), 6)
+        End Using
+    End Sub
+
     ''' <summary>EHE-08 64.1.2.1: T1d = Fvd·tgθ + Fhd, As = T1d/fyd (fyd ≤ 400), Ase por 0,20·Fvd.</summary>
     <Fact>
     Public Sub MensulaCorta_Tirantes()
@@ -95,6 +124,30 @@ Public Class ElementosTests
                     Assert.True(Enumerable.Range(0, Bmp.Width * Bmp.Height).Any(Function(K) Bmp.GetPixel(K Mod Bmp.Width, K \ Bmp.Width).GetBrightness < 0.3), Ctl.Name)
                 End Using
             Next
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Pilar de 5 m con 1200/40 y 800/80 desde 0,30 × 0,30: con los Md de pandeo (131,4 con N 800) la
+    ''' comprobación toma la armadura que se dibuja, n0 en las caras de ancho: 4Ø20 arriba y 4 abajo
+    ''' (d' 0,04) dan a mano, bloque 0,8·x, x = 0,181, Mu = 149 m·kN; con 4Ø16, 114: basta Ø20,
+    ''' 8Ø20 = 25,13 cm². El dibujo muestra esas 8 barras, 4 en cada cara de ancho.
+    ''' </summary>
+    <Fact>
+    Public Sub Pilar_SeDibujaYCompruebaLaMismaArmadura()
+        Using C As New CerradorDialogos, F As New FPilares
+            F.Show()
+            F.t_axil_0.Text = "1200" : F.t_mom_0.Text = "40" : F.t_axil_1.Text = "800" : F.t_mom_1.Text = "80"
+            F.t_l.Text = "5"
+            F.TSB_Calcular.PerformClick()
+            Assert.True(C.Todo.Contains("Dimensionado"), C.Todo)
+            Assert.Equal({"0.3", "0.3", "4", "2", "20"}, {F.t_ancho.Text, F.t_canto.Text, F.t_nrd_0.Text, F.t_nrd_1.Text, F.CoDiametroC.Text})
+            Assert.Equal(8 * Math.PI, Num(F.l_as_0.Text), 2)
+            Dim K = F.Secciones.Item(1).ColContornos(1)
+            Assert.Equal(8, K.Armadura_Numero)
+            Assert.Equal(8 * Math.PI, K.Armadura_As_cm2, 2)
+            Dim Caras = Enumerable.Range(1, 8).GroupBy(Function(N) Math.Round(K(N).DistFibraSup_m, 3)).ToDictionary(Function(G) G.Key, Function(G) G.Count)
+            Assert.Equal(New Dictionary(Of Double, Integer) From {{0.04, 4}, {0.26, 4}}, Caras)
         End Using
     End Sub
 
