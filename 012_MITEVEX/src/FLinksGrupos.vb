@@ -65,7 +65,7 @@ Friend Class FLinksGrupos
             sql = "SELECT Grupo FROM " & Tabla & " ORDER BY Orden,Grupo"
             ' Uses the same ORDER BY as the renumbering, so item index + 1 equals Orden. Subir and
             ' Bajar rely on this.
-            z_Links.Db.LV_Rellenar(LV, sql, Nothing, Nothing, False, 0, False, True)
+            z_Links.Db.LV_Rellenar(LV, sql, Nothing, Nothing, False, 0, False, False)
             Return True
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

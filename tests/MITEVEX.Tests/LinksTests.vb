@@ -60,4 +60,25 @@ Public Class LinksTests
         Next
     End Sub
 
+    ' La ventana de grupos los lista y Subir sube el elegido (y lo deja elegido)
+    <Fact>
+    Public Sub Grupos_ListaYSubeElElegido()
+        Dim lk As New __Links(Bases.SQLite())
+        Assert.True(lk.ComprobarEstructura())
+        Assert.True(lk.GrupoNuevo("Normas"))
+        Assert.True(lk.GrupoNuevo("Proveedores"))
+        Dim antes = "", despues = ""
+        Dialogos.AlAbrir("FLinksGrupos", Sub(f)
+                                             Dim lv = Dialogos.Control(Of ListView)(f, "LV")
+                                             antes = String.Join("|", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                             lv.Items(1).Selected = True
+                                             Dialogos.Pulsar(f, "TSB_Subir")
+                                             despues = String.Join("|", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)) & " > " & lv.SelectedItems(0).Text
+                                             Dialogos.Pulsar(f, "TSB_Cerrar")
+                                         End Sub)
+        Assert.True(lk.PantallaGrupos())
+        Assert.Equal("Normas|Proveedores", antes)
+        Assert.Equal("Proveedores|Normas > Proveedores", despues)
+    End Sub
+
 End Class
