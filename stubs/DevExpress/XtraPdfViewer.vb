@@ -459,7 +459,12 @@ Namespace DevExpress.XtraPdfViewer
 
         Private Sub Abrir()
             Using dlg As New OpenFileDialog With {.Filter = "PDF|*.pdf"}
-                If dlg.ShowDialog(Me) = DialogResult.OK Then LoadDocument(dlg.FileName)
+                Try
+                    If dlg.ShowDialog(Me) = DialogResult.OK Then LoadDocument(dlg.FileName)
+                Catch ex As Exception
+                    ' Un archivo que no se puede abrir (no es PDF, contraseña cancelada) se dice y el visor sigue abierto
+                    MessageBox.Show(ex.GetBaseException().Message, "Visor PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
             End Using
         End Sub
 

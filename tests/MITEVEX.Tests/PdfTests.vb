@@ -259,6 +259,24 @@ Public Class PdfTests
     End Sub
 
     <Fact>
+    Public Sub Ver_AbrirUnArchivoQueNoEsPdfLoDiceYElVisorSigue()
+        Dim malo = Path.Combine(_carpeta, "nota.pdf")
+        File.WriteAllText(malo, "hola")
+        Using v As New __AppVisorPDF(CrearPdf("ver.pdf", 1), __AppVisorPDF.Acciones.Ninguna, Nothing, __AppVisorPDF.TipoMenus.Ribbon, "Visor")
+            v.Show()
+            ElegirArchivo(malo)
+            Dim aviso = ""
+            Dialogos.AlAbrir("MessageBoxForm", Sub(f)
+                                                   aviso = f.Text & ": " & CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                                   f.Close()
+                                               End Sub)
+            PulsarCinta(v, "Abrir")
+            Assert.True(v.Formulario.Visible)
+            Assert.Equal("Visor PDF: Could not find the version header comment at the start of the document.", aviso)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Imprimir_SinVentanaEnLaImpresoraPdf()
         Dim a = CrearPdf("imprimir.pdf", 2)
         ' La página 2 girada se imprime girada entera, con su texto
