@@ -289,13 +289,14 @@ Partial Public Class EHE08
                 R += P(I - 1)
                 RX += P(I - 1) * Xp(I - 1)
             Next
-            If Xp.Max() - Xp.Min() < 0.001 Then Return
+            Dim X0 As Double = Xp.Min(), X1 As Double = Xp.Max()
+            If X1 - X0 < 0.001 Then Return
             'Reacción del terreno q0 + q1·(x - Xc) (kN/m por m de ancho) con la resultante y el momento de los axiles
             Dim L As Double = Max - Min, Xc As Double = (Max + Min) / 2
             Dim q0 As Double = R / L, q1 As Double = 12 * (RX - R * Xc) / L ^ 3
             'Momento en 1000 puntos entre los pilares extremos y en el eje de cada pilar
             For j As Integer = 0 To 1000 + n
-                Dim x As Double = If(j <= 1000, Xp.Min() + (Xp.Max() - Xp.Min()) * j / 1000, Xp(j - 1001))
+                Dim x As Double = If(j <= 1000, X0 + (X1 - X0) * j / 1000, Xp(j - 1001))
                 Dim s As Double = x - Min
                 Dim M As Double = q0 * s ^ 2 / 2 + q1 * ((x - Xc) * s ^ 2 / 2 - s ^ 3 / 3)
                 For I As Integer = 0 To n - 1
