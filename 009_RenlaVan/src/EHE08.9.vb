@@ -133,7 +133,8 @@ Partial Public Class EHE08
 
         ''' <summary>
         ''' Comprueba las dimensiones mínimas antes de cada cálculo del dimensionamiento. Una planta
-        ''' rectangular se amplía hasta los mínimos y hasta el lado mayor del pilar; el canto sube
+        ''' rectangular se amplía hasta los mínimos, hasta el lado mayor del pilar y hasta que contiene
+        ''' todos sus pilares (lo mismo en las dos direcciones); el canto sube
         ''' hasta el mínimo, hasta la relación largo/canto y, con cáliz interior, hasta la profundidad
         ''' del cáliz más 20 cm de losa inferior. Devuelve False si no hay planta o si una planta que
         ''' no es rectangular queda por debajo de los mínimos.
@@ -146,6 +147,15 @@ Partial Public Class EHE08
                 Dim Ancho As Double = _GeometriaPlanta.CantoMax()
                 Dim LargoNec As Double = Math.Max(LargoMin_m, LMaxPilar)
                 Dim AnchoNec As Double = Math.Max(AnchoMin_m, LMaxPilar)
+                ' La planta, centrada como la pone AsignarPlanta, llega a las caras exteriores de cada pilar:
+                ' crece lo mismo en las dos direcciones, como en IncrementaZapata
+                Dim Falta As Double = 0
+                For I As Integer = 1 To PilaresZapata.Count
+                    Falta = Math.Max(Falta, 2 * (Math.Abs(PilaresZapata(I).U) + PilaresZapata(I).LargoU / 2) - Largo)
+                    Falta = Math.Max(Falta, 2 * (Math.Abs(PilaresZapata(I).V) + PilaresZapata(I).AnchoV / 2) - Ancho)
+                Next
+                LargoNec = Math.Max(LargoNec, Largo + Falta)
+                AnchoNec = Math.Max(AnchoNec, Ancho + Falta)
 
                 If Largo < LargoNec Or Ancho < AnchoNec Then
                     Dim C As JaldaFen.ClContorno = ContornoRectangular()

@@ -76,6 +76,30 @@ Public Class ZapatasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Los mismos pilares con N 200 y 200: la planta llega a sus caras exteriores, 2·(0,75 + 0,15) = 1,80
+    ''' (cuadrada), y ahí cabe la tensión. σ = 400/1,80² = 123,46 kN/m²; en V el vuelo es 0,75, S1 = 0,795,
+    ''' Md inf = 1,5·123,46·0,795²/2 = 58,52. Como viga, 185,19 kN/m contra 166,67 kN en cada pilar da en el
+    ''' centro 185,19·0,9²/2 − 166,67·0,75 = −50,00: Md sup. Sin hipótesis también se dimensiona a 1,80.
+    ''' </summary>
+    <Fact>
+    Public Sub Dimensionar_DosPilaresLaPlantaLosContiene()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            Dim Zap = Z.Zapatas.Add("Z1")
+            Zap.PilaresZapata.Add("P1", -0.75, 0, 0.3, 0.3, 1)
+            Zap.PilaresZapata.Add("P2", 0.75, 0, 0.3, 0.3, 2)
+            Assert.True(Z.Dimensionar_(True), C.Todo)
+            Assert.Equal(1.8, Zap.GeometriaPlanta.AnchoMax(), 6)
+            Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 2)
+            H.Pilar_N(1) = 200 : H.Pilar_N(2) = 200
+            Assert.True(Z.Dimensionar_(True), C.Todo)
+            Assert.Equal({1.8, 1.8, 0.5}, {Zap.GeometriaPlanta.AnchoMax(), Zap.GeometriaPlanta.CantoMax(), Zap.Canto}.Select(Function(X) Math.Round(X, 6)))
+            Assert.Equal(58.52, Zap.Res_MdInf_mKNm(1), 2)
+            Assert.Equal(50.0, Zap.Res_MdSup_mKNm(1), 2)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Tipos_ZapatasDelMismoTipoSeAgrupan()
         Using C As New CerradorDialogos
