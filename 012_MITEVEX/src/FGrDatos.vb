@@ -248,7 +248,7 @@ Public Class FGrDatos
                 End If
                 Dim nr As Long
                 ' Returns the number of rows loaded, which is shown in the tooltip and in LInfo.
-                nr = StrBaseDatos.LV_Rellenar(LV, SSQL, DT_Schema, PropColumnas, False, 0, True, True)
+                nr = StrBaseDatos.LV_Rellenar(LV, SSQL, DT_Schema, PropColumnas, False, 0, True, False)
                 ToolTip1.SetToolTip(BMostrar, nr & " registros")
                 LInfo.Text = nr & " registros"
                 ' Selection and focus errors are ignored, so that they never make a successful

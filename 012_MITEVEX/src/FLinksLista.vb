@@ -58,7 +58,7 @@ Friend Class FLinksLista
             Columnas(4).Columna = 4
             Columnas(4).Ancho = 50
 
-            z_LK.Db.LV_Rellenar(LV, Sql, Nothing, Columnas, False, 0, True, True)
+            z_LK.Db.LV_Rellenar(LV, Sql, Nothing, Columnas, False, 0, True, False)
             Return True
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

@@ -37,13 +37,17 @@ Public Class LinksTests
                                                  Dialogos.Pulsar(f, "TSB_Grabar")
                                              End Sub)
             Dim filas As Integer
+            Dim orden As String = ""
             Dialogos.AlAbrir("FLinksLista", Sub(f)
                                                 filas = Dialogos.Control(Of ListView)(f, "LV").Items.Count
+                                                ' Orden es la quinta columna de la lista, no la etiqueta de la fila
+                                                orden = Dialogos.Control(Of ListView)(f, "LV").Items(0).SubItems(4).Text
                                                 Dialogos.Pulsar(f, "TSB_Cerrar")
                                             End Sub)
             Assert.True(lk.PantallaLista())
             Assert.True(Dialogos.QuedanPendientes = 0, String.Join(vbLf, Dialogos.Vistos))
             Assert.Equal(1, filas)
+            Assert.Equal("1", orden)
             ' El menú: un submenú por grupo, con sus enlaces
             Dim menu As New ToolStripMenuItem("Enlaces")
             Assert.True(lk.RellenaMenuGrupos(menu))

@@ -88,15 +88,17 @@ Public Class RejillaTests
         Next
     End Sub
 
-    ' FGrDatos: la lista se rellena al abrirse (la última columna va a la etiqueta de cada fila) y al cerrar queda la fila elegida
+    ' FGrDatos: la lista se rellena al abrirse con todas las columnas de la consulta y al cerrar queda la fila elegida
     <Fact>
     Public Sub ElegirUnDato_FGrDatos()
         For Each db In Bases.Ambas
             Bases.LlenarArticulos(db, "ART_GR")
+            Dim columnas As Integer
             Dialogos.AlAbrir(Of FGrDatos)(Sub(f)
                                               Dim lv = Dialogos.Control(Of ListView)(f, "LV")
                                               ' Se rellena al activarse; sin gestor de ventanas (Xvfb) se pide como el usuario: F5
                                               If lv.Items.Count = 0 Then Dialogos.Pulsar(f, "BMostrar")
+                                              columnas = lv.Columns.Count
                                               lv.Items(0).Selected = False
                                               lv.Items(1).Selected = True
                                               Dialogos.Pulsar(f, "BCerrar")
@@ -104,6 +106,7 @@ Public Class RejillaTests
             Dim nombre As String = ""
             Assert.Equal("B2", db.WPantalla_SeleccionarUnDato("SELECT COD, NOMBRE, Id FROM ART_GR ORDER BY COD", "Artículos", nombre))
             Assert.Equal("Tuerca", nombre)
+            Assert.Equal(3, columnas)
         Next
     End Sub
 
