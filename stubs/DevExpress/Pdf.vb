@@ -389,8 +389,9 @@ Namespace DevExpress.Pdf
         Public Function Abrir(bytes As Byte(), Optional password As String = Nothing) As UglyToad.PdfPig.PdfDocument
             Try
                 Return CType(_abrir.Invoke(Nothing, New Object() {bytes, If(password Is Nothing, Nothing, New UglyToad.PdfPig.ParsingOptions With {.Password = password})}), UglyToad.PdfPig.PdfDocument)
-            Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is UglyToad.PdfPig.Exceptions.PdfDocumentEncryptedException
-                ' El error de PdfPig, no el de la llamada por reflexión: quien abre sabe así que falta la contraseña
+            Catch ex As Reflection.TargetInvocationException When ex.InnerException IsNot Nothing
+                ' El error de PdfPig, no el de la llamada por reflexión: quien abre sabe así por qué no se abre
+                ' (falta la contraseña, no es un PDF...)
                 Throw ex.InnerException
             End Try
         End Function

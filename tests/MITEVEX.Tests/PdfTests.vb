@@ -274,6 +274,9 @@ Public Class PdfTests
             Assert.True(v.Formulario.Visible)
             Assert.Equal("Visor PDF: Could not find the version header comment at the start of the document.", aviso)
         End Using
+        ' Abierto con ese archivo desde el principio (línea de órdenes): el error que llega a MostrarError da el mismo motivo
+        Assert.Equal("Could not find the version header comment at the start of the document.",
+                     Assert.ThrowsAny(Of Exception)(Function() New __AppVisorPDF(malo, __AppVisorPDF.Acciones.Ninguna)).Message)
     End Sub
 
     <Fact>
