@@ -3,6 +3,9 @@
 ' sustituto sólo tiene esa base, no se miran TipoBBDD (2, 6...) ni la cadena de conexión del cliente.
 ' Toda petición de licencias (las tablas GL_), MAIL_Nuevo y STRDB_RegistrarUsoAplicacion se rechazan
 ' siempre, con las respuestas que espera el proxy: cadena vacía, "0", o False con el texto del error.
+' El cliente escribe el SQL para SQL Server (como lo espera el servicio real); antes de ejecutarlo se
+' pasan a SQLite las formas que envía el registro (Logs de PelvaRa): el propietario dbo., las claves
+' INT IDENTITY, las fechas '20261214 23:25:07' y SELECT TOP(n).
 
 Public Class WS_StrDatos
 
@@ -13,6 +16,18 @@ Public Class WS_StrDatos
 
     ''' <summary>Tablas de licencias del servidor (GL_Usuario, GL_LicenciasAsignadas, GL_LicenciasEquipo...).</summary>
     Private Shared ReadOnly _tablasLicencias As New Regex("\bGL_\w", RegexOptions.IgnoreCase)
+
+    ''' <summary>Propietario de SQL Server, con la base delante o sin ella: Base.dbo.Tabla y dbo.Tabla quedan en Tabla.</summary>
+    Private Shared ReadOnly _propietario As New Regex("\b(\w+\.)?dbo\.", RegexOptions.IgnoreCase)
+
+    ''' <summary>Clave autonumérica de SQL Server (la clave la da el PRIMARY KEY(...) de la tabla).</summary>
+    Private Shared ReadOnly _identidad As New Regex("\bINT IDENTITY\(1,1\)", RegexOptions.IgnoreCase)
+
+    ''' <summary>Fecha de SQL Server: 'yyyyMMdd' o 'yyyyMMdd HH:mm:ss'.</summary>
+    Private Shared ReadOnly _fecha As New Regex("'(\d{4})(\d{2})(\d{2})( \d{2}:\d{2}:\d{2})?'")
+
+    ''' <summary>SELECT TOP(n) ... de SQL Server.</summary>
+    Private Shared ReadOnly _top As New Regex("^\s*SELECT\s+TOP\((\d+)\)(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
 
     Private ReadOnly _cadenaConexion As String
 
@@ -25,6 +40,19 @@ Public Class WS_StrDatos
     ''' <summary>True si la instrucción toca las tablas de licencias: esas peticiones se rechazan.</summary>
     Private Shared Function EsPeticionLicencias(ByVal instruccionSql As String) As Boolean
         Return instruccionSql IsNot Nothing AndAlso _tablasLicencias.IsMatch(instruccionSql)
+    End Function
+
+    ''' <summary>
+    ''' El SQL de SQL Server del registro, en SQLite: sin el propietario dbo.; INT IDENTITY(1,1) pasa a
+    ''' INTEGER, que con el PRIMARY KEY(...) de la tabla es el rowid autonumérico; las fechas se
+    ''' escriben 'yyyy-MM-dd HH:mm:ss', que SQLite lee como fechas y ordena por fecha; TOP(n) pasa a
+    ''' LIMIT n al final.
+    ''' </summary>
+    Private Shared Function SqlParaSqlite(ByVal instruccionSql As String) As String
+        instruccionSql = _propietario.Replace(instruccionSql, "")
+        instruccionSql = _identidad.Replace(instruccionSql, "INTEGER")
+        instruccionSql = _fecha.Replace(instruccionSql, "'$1-$2-$3$4'")
+        Return _top.Replace(instruccionSql, "SELECT$2 LIMIT $1")
     End Function
 
 #Region "Datos"
@@ -44,7 +72,7 @@ Public Class WS_StrDatos
     Public Function STRDB_DimeDT(ByVal InstruccionSql As String, ByVal TipoBBDD As Integer, ByVal CadenaConexion As String) As DataTable
         Dim dt As New DataTable(TablaPorDefecto)
         If EsPeticionLicencias(InstruccionSql) Then Return dt
-        Using adap As New SQLiteDataAdapter(InstruccionSql, _cadenaConexion)
+        Using adap As New SQLiteDataAdapter(SqlParaSqlite(InstruccionSql), _cadenaConexion)
             adap.Fill(dt)
         End Using
         Return dt
@@ -59,6 +87,8 @@ Public Class WS_StrDatos
             ElseIf Restricciones Is Nothing Then
                 dt = cnx.GetSchema(Coleccion)
             Else
+                ' El catálogo es la base del cliente (Database= de su cadena): aquí sólo está la del archivo
+                If Restricciones.Length > 0 Then Restricciones(0) = Nothing
                 dt = cnx.GetSchema(Coleccion, Restricciones)
             End If
         End Using
@@ -83,14 +113,14 @@ Public Class WS_StrDatos
 
     ''' <summary>
     ''' Devuelve el número de filas afectadas, o el texto del error. SqlListaTablas y los formatos de
-    ''' fecha no se usan: el SQL llega ya escrito para la base.
+    ''' fecha no se usan: las fechas llegan ya escritas en el SQL (SqlParaSqlite las pasa a SQLite).
     ''' </summary>
     Public Function STRDB_EjecutarSql(ByVal InstruccionSql As String, ByVal TipoBBDD As Integer, ByVal CadenaConexion As String, ByVal SqlListaTablas As String, ByVal FormatoFechas As String, ByVal FormatoFechasConHoras As String, ByVal DelimitadorFechas As String) As String
         If EsPeticionLicencias(InstruccionSql) Then Return "0"
         Try
             Using cnx As New SQLiteConnection(_cadenaConexion)
                 cnx.Open()
-                Using cmd As New SQLiteCommand(InstruccionSql, cnx)
+                Using cmd As New SQLiteCommand(SqlParaSqlite(InstruccionSql), cnx)
                     Return cmd.ExecuteNonQuery().ToString
                 End Using
             End Using

@@ -94,12 +94,13 @@ Public Class LogsTests
         Assert.Contains("ARTICULO", copiado)
     End Sub
 
-    ' Sobre el servicio web (su sustituto stubs/WsStr, en este proceso, con la base SQLite del registro)
-    ' Editar también abre la entrada
+    ' Sobre el servicio web (su sustituto stubs/WsStr, en este proceso) con una base nueva: el registro crea
+    ' sus tablas con el SQL de SQL Server; la lista enseña la fecha, filtra por fecha, Editar abre la entrada
+    ' y el recorte lee la configuración (la primera lectura la graba) y pide los últimos con TOP(n)
     <Fact>
     Public Sub StrWS_VentanaVeRegistro()
-        LogNuevo(SQLite("logws")).Registrar("PEDIDO", "P7", "BAJA", "LUIS", "segunda")
         Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "pelvara_logws.sqlite")
+        If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start() : Dim puerto As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
         Dim servidor As New WsStr.ServidorSoap(New WsStr.WS_StrDatos(archivo), puerto)
@@ -109,21 +110,35 @@ Public Class LogsTests
         ajustes.Item("StrLib_WS_STR_WS_StrDatos") = servidor.Direccion
         Dim db As New MITEVEX.__DB(MITEVEX.__DB.TiposConexion.StrWS, "Database=pruebas")
         Dim log As New Logs(db)
-        Dim visto As String = ""
+        Assert.True(log.Registrar("PEDIDO", "P7", "BAJA", "LUIS", "segunda"))
+        Dim visto As String = "", fecha As Object = Nothing, filas As New List(Of Integer)
         Using d As New Dialogos(Function(v)
                                     If v.GetType.Name = "FLogRegistro" Then visto = Dialogos.Ctl(v, "TId").Text & "|" & Dialogos.Ctl(v, "TUsuario").Text
                                     If v.GetType.Name <> "FLog" Then Return False
                                     Dialogos.Pulsar(v, "TSB_Lista")
                                     Dim g As DataGridView = CObj(Dialogos.Ctl(v, "StrGr")).StrGr
+                                    fecha = g.Item(1, 0).Value
                                     g.CurrentCell = g.Item(0, 0)
                                     Dialogos.Pulsar(v, "TSB_Editar")
+                                    ' Desde hoy sale la entrada; desde mañana, ninguna
+                                    For Each desde As Date In {Today, Today.AddDays(1)}
+                                        Dialogos.Ctl(v, "TFechaDesde").Text = desde.ToShortDateString
+                                        Dialogos.Pulsar(v, "TSB_Lista")
+                                        filas.Add(g.RowCount)
+                                    Next
                                     Dialogos.Pulsar(v, "TSB_Cerrar")
                                     Return True
                                 End Function)
             Assert.True(log.PantallaLogs())
             Assert.True(d.Errores = "", d.Errores)
+            ' Borrar log antiguo: con la entrada reciente no se borra nada
+            Dim borrados As Integer = -1
+            Assert.True(log.RecortarLog(borrados))
+            Assert.Equal(0, borrados)
         End Using
         Assert.Equal("P7|LUIS", visto)
+        Assert.IsType(Of Date)(fecha)
+        Assert.Equal({1, 0}, filas.ToArray)
     End Sub
 
     ' Configuración en una base nueva: la pantalla enseña lo que guarda la primera lectura, y F3 lo vuelve a grabar
