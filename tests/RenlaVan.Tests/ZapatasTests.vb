@@ -31,6 +31,14 @@ Public Class ZapatasTests
         Return Zap
     End Function
 
+    ''' <summary>Una zapata con dos pilares de 0,30 × 0,30 en U = ∓0,75, sin hipótesis.</summary>
+    Private Shared Function ZapataDosPilares(Z As EHE08.Zapatas) As EHE08.Zapata
+        Dim Zap = Z.Zapatas.Add("Z1")
+        Zap.PilaresZapata.Add("P1", -0.75, 0, 0.3, 0.3, 1)
+        Zap.PilaresZapata.Add("P2", 0.75, 0, 0.3, 0.3, 2)
+        Return Zap
+    End Function
+
     ''' <summary>
     ''' Con σadm 2 kg/cm² y N 800 kN la planta crece de 5 en 5 cm hasta que la tensión cabe; la
     ''' anterior no cabía. La tensión media es (N + peso propio + tierras)/A.
@@ -64,9 +72,7 @@ Public Class ZapatasTests
     Public Sub Dimensionar_DosPilaresVuelosDesdeElExteriorYVigaEntreEllos()
         Using C As New CerradorDialogos
             Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
-            Dim Zap = Z.Zapatas.Add("Z1")
-            Zap.PilaresZapata.Add("P1", -0.75, 0, 0.3, 0.3, 1)
-            Zap.PilaresZapata.Add("P2", 0.75, 0, 0.3, 0.3, 2)
+            Dim Zap = ZapataDosPilares(Z)
             Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 2)
             H.Pilar_N(1) = 400 : H.Pilar_N(2) = 600
             Assert.True(Z.Dimensionar_(True), C.Todo)
@@ -86,9 +92,7 @@ Public Class ZapatasTests
     Public Sub Dimensionar_DosPilaresLaPlantaLosContiene()
         Using C As New CerradorDialogos
             Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
-            Dim Zap = Z.Zapatas.Add("Z1")
-            Zap.PilaresZapata.Add("P1", -0.75, 0, 0.3, 0.3, 1)
-            Zap.PilaresZapata.Add("P2", 0.75, 0, 0.3, 0.3, 2)
+            Dim Zap = ZapataDosPilares(Z)
             Assert.True(Z.Dimensionar_(True), C.Todo)
             Assert.Equal(1.8, Zap.GeometriaPlanta.AnchoMax(), 6)
             Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 2)
