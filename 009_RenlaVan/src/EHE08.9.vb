@@ -147,10 +147,11 @@ Partial Public Class EHE08
                 Dim Ancho As Double = _GeometriaPlanta.CantoMax()
                 Dim LargoNec As Double = Math.Max(LargoMin_m, LMaxPilar)
                 Dim AnchoNec As Double = Math.Max(AnchoMin_m, LMaxPilar)
-                ' La planta, centrada como la pone AsignarPlanta, llega a las caras exteriores de cada pilar:
-                ' crece lo mismo en las dos direcciones, como en IncrementaZapata
+                ' La planta rectangular, centrada como la pone AsignarPlanta, llega a las caras exteriores de cada
+                ' pilar: crece lo mismo en las dos direcciones, como en IncrementaZapata
+                Dim C As JaldaFen.ClContorno = ContornoRectangular()
                 Dim Falta As Double = 0
-                For I As Integer = 1 To PilaresZapata.Count
+                For I As Integer = 1 To If(C Is Nothing, 0, PilaresZapata.Count)
                     Falta = Math.Max(Falta, 2 * (Math.Abs(PilaresZapata(I).U) + PilaresZapata(I).LargoU / 2) - Largo)
                     Falta = Math.Max(Falta, 2 * (Math.Abs(PilaresZapata(I).V) + PilaresZapata(I).AnchoV / 2) - Ancho)
                 Next
@@ -158,7 +159,6 @@ Partial Public Class EHE08
                 AnchoNec = Math.Max(AnchoNec, Ancho + Falta)
 
                 If Largo < LargoNec Or Ancho < AnchoNec Then
-                    Dim C As JaldaFen.ClContorno = ContornoRectangular()
                     If C Is Nothing Then Return False
                     Largo = Math.Max(Largo, LargoNec)
                     Ancho = Math.Max(Ancho, AnchoNec)

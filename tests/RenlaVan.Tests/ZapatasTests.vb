@@ -104,6 +104,32 @@ Public Class ZapatasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Una planta circular de 3,00 con el origen en U = 0,70 (de −0,80 a 2,20) y los pilares dentro, en
+    ''' U = 0 y 1,40: se dimensiona y la planta queda como se dibujó (solo la rectangular se amplía).
+    ''' </summary>
+    <Fact>
+    Public Sub Dimensionar_PlantaCircularDescentradaQueContieneLosPilares()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            Dim Zap = Z.Zapatas.Add("Z1")
+            Zap.PilaresZapata.Add("P1", 0, -0.5, 0.3, 0.3, 1)
+            Zap.PilaresZapata.Add("P2", 1.4, -0.5, 0.3, 0.3, 2)
+            With Zap.GeometriaPlanta.ColContornos(1)
+                .TipoContorno = JaldaFen.ClContorno.TiposContorno.Circular
+                .D(1) = 3
+                .U_Origen = 0.7 : .V_Origen = 0
+            End With
+            Dim H = Zap.Hipotesis.Add("H1", TiposSituacion.Persistente, 2)
+            H.Pilar_N(1) = 200 : H.Pilar_N(2) = 200
+            Assert.True(Z.Dimensionar_(True), C.Todo)
+            Dim UMax, UMin As Double
+            Assert.Equal(3, Zap.GeometriaPlanta.AnchoMax(UMax, UMin), 6)
+            Assert.Equal({2.2, -0.8}, {UMax, UMin}.Select(Function(X) Math.Round(X, 6)))
+            Assert.True(Zap.Canto > 0)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Tipos_ZapatasDelMismoTipoSeAgrupan()
         Using C As New CerradorDialogos
