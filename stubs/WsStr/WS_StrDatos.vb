@@ -23,7 +23,7 @@ Public Class WS_StrDatos
     ''' <summary>Clave autonumérica de SQL Server (la clave la da el PRIMARY KEY(...) de la tabla).</summary>
     Private Shared ReadOnly _identidad As New Regex("\bINT IDENTITY\(1,1\)", RegexOptions.IgnoreCase)
 
-    ''' <summary>Fecha de SQL Server: 'yyyyMMdd' o 'yyyyMMdd HH:mm:ss'.</summary>
+    ''' <summary>Fecha de SQL Server: 'yyyyMMdd' o 'yyyyMMdd HH:mm:ss' (se pasa si es una fecha válida).</summary>
     Private Shared ReadOnly _fecha As New Regex("'(\d{4})(\d{2})(\d{2})( \d{2}:\d{2}:\d{2})?'")
 
     ''' <summary>SELECT TOP(n) ... de SQL Server.</summary>
@@ -44,14 +44,15 @@ Public Class WS_StrDatos
 
     ''' <summary>
     ''' El SQL de SQL Server del registro, en SQLite: sin el propietario dbo.; INT IDENTITY(1,1) pasa a
-    ''' INTEGER, que con el PRIMARY KEY(...) de la tabla es el rowid autonumérico; las fechas se
+    ''' INTEGER, que con el PRIMARY KEY(...) de la tabla es el rowid autonumérico; las fechas válidas se
     ''' escriben 'yyyy-MM-dd HH:mm:ss', que SQLite lee como fechas y ordena por fecha; TOP(n) pasa a
     ''' LIMIT n al final.
     ''' </summary>
     Private Shared Function SqlParaSqlite(ByVal instruccionSql As String) As String
         instruccionSql = _propietario.Replace(instruccionSql, "")
         instruccionSql = _identidad.Replace(instruccionSql, "INTEGER")
-        instruccionSql = _fecha.Replace(instruccionSql, "'$1-$2-$3$4'")
+        instruccionSql = _fecha.Replace(instruccionSql, Function(m) If(Date.TryParseExact(m.Value.Trim("'"c), {"yyyyMMdd", "yyyyMMdd HH:mm:ss"},
+            Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing), m.Result("'$1-$2-$3$4'"), m.Value))
         Return _top.Replace(instruccionSql, "SELECT$2 LIMIT $1")
     End Function
 

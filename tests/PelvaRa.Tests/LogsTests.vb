@@ -96,7 +96,8 @@ Public Class LogsTests
 
     ' Sobre el servicio web (su sustituto stubs/WsStr, en este proceso) con una base nueva: el registro crea
     ' sus tablas con el SQL de SQL Server; la lista enseña la fecha, filtra por fecha, Editar abre la entrada
-    ' y el recorte lee la configuración (la primera lectura la graba) y pide los últimos con TOP(n)
+    ' y el recorte lee la configuración (la primera lectura la graba) y pide los últimos con TOP(n); un Id de
+    ' ocho cifras que no es fecha se guarda como se envió
     <Fact>
     Public Sub StrWS_VentanaVeRegistro()
         Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "pelvara_logws.sqlite")
@@ -110,7 +111,7 @@ Public Class LogsTests
         ajustes.Item("StrLib_WS_STR_WS_StrDatos") = servidor.Direccion
         Dim db As New MITEVEX.__DB(MITEVEX.__DB.TiposConexion.StrWS, "Database=pruebas")
         Dim log As New Logs(db)
-        Assert.True(log.Registrar("PEDIDO", "P7", "BAJA", "LUIS", "segunda"))
+        Assert.True(log.Registrar("PEDIDO", "87654321", "BAJA", "LUIS", "segunda"))
         Dim visto As String = "", fecha As Object = Nothing, filas As New List(Of Integer)
         Using d As New Dialogos(Function(v)
                                     If v.GetType.Name = "FLogRegistro" Then visto = Dialogos.Ctl(v, "TId").Text & "|" & Dialogos.Ctl(v, "TUsuario").Text
@@ -136,7 +137,7 @@ Public Class LogsTests
             Assert.True(log.RecortarLog(borrados))
             Assert.Equal(0, borrados)
         End Using
-        Assert.Equal("P7|LUIS", visto)
+        Assert.Equal("87654321|LUIS", visto)
         Assert.IsType(Of Date)(fecha)
         Assert.Equal({1, 0}, filas.ToArray)
     End Sub
