@@ -26,6 +26,8 @@ Partial Public Class FZapata
             Else
                 TNombre.Text = z_Zapata.Nombre
                 CoTipoZapata.Text = z_Zapata.TipoZapata
+                ' Another shape is checked first, so the boxes below do not resize it as a rectangle.
+                If z_Zapata.GeometriaPlanta.TipoContorno <> JaldaFen.ClContorno.TiposContorno.Rectangular Then RaOtraForma.Checked = True
                 ' The Ancho box is loaded from CantoMax and the Largo box from AnchoMax, the same
                 ' pairing BDefinirForma_Click uses.
                 TAncho.Text = z_Zapata.GeometriaPlanta.CantoMax(0, 0, 0).ToString()
@@ -33,8 +35,6 @@ Partial Public Class FZapata
                 If z_Zapata.GeometriaPlanta.TipoContorno = JaldaFen.ClContorno.TiposContorno.Rectangular Then
                     RaRectangular.Checked = True
                     If z_Zapata.Cuadrada Then ChCuadrada.Checked = True
-                Else
-                    RaOtraForma.Checked = True
                 End If
 
                 TCanto.Text = z_Zapata.Canto.ToString()

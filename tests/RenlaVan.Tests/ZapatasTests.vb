@@ -106,7 +106,8 @@ Public Class ZapatasTests
 
     ''' <summary>
     ''' Una planta circular de 3,00 con el origen en U = 0,70 (de −0,80 a 2,20) y los pilares dentro, en
-    ''' U = 0 y 1,40: se dimensiona y la planta queda como se dibujó (solo la rectangular se amplía).
+    ''' U = 0 y 1,40: se dimensiona y la planta queda como se dibujó (solo la rectangular se amplía);
+    ''' abrir su ventana (que abre el editor de la forma) tampoco la mueve.
     ''' </summary>
     <Fact>
     Public Sub Dimensionar_PlantaCircularDescentradaQueContieneLosPilares()
@@ -127,6 +128,15 @@ Public Class ZapatasTests
             Assert.Equal(3, Zap.GeometriaPlanta.AnchoMax(UMax, UMin), 6)
             Assert.Equal({2.2, -0.8}, {UMax, UMin}.Select(Function(X) Math.Round(X, 6)))
             Assert.True(Zap.Canto > 0)
+            Dim VMax, VMin, VMax2, VMin2 As Double
+            Zap.GeometriaPlanta.CantoMax(VMax, VMin)
+            Using F As New FZapata With {.z_Zapatas = Z, .z_NumeroZapata = 1}
+                F.Show()
+                Assert.True(F.RaOtraForma.Checked)
+                Zap.GeometriaPlanta.AnchoMax(UMax, UMin)
+                Zap.GeometriaPlanta.CantoMax(VMax2, VMin2)
+                Assert.Equal({2.2, -0.8, VMax, VMin}.Select(Function(X) Math.Round(X, 6)), {UMax, UMin, VMax2, VMin2}.Select(Function(X) Math.Round(X, 6)))
+            End Using
         End Using
     End Sub
 
