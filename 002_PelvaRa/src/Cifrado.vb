@@ -52,11 +52,11 @@ Public Class Cifrado
         If ClaveEncriptacion = 0 Then ClaveEncriptacion = CInt(Format(Now, "ss"))
         Dim keys() As Byte
         'convirtimos o texto o convertimolo a binario
-        Dim encode As New System.Text.ASCIIEncoding
+        Dim encode As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
         keys = encode.GetBytes(Mensaje)
 
         'ata que ClaveEncriptacion tenga un solo numero
-        Dim random As Integer
+        Dim random As Integer = ClaveEncriptacion
         Dim cadena, num As String
         While ClaveEncriptacion > 9
             random = 0
@@ -71,7 +71,7 @@ Public Class Cifrado
         If (random < 2 Or random > 9) Then random = 2
         'realizamos un ASCII de cada attributo dentro do texto e engadimoslle o valor de random (rango 2 ata 9)
         For i As Integer = 0 To keys.GetUpperBound(0) Step 1
-            keys(i) += CByte(random)
+            keys(i) = CByte((keys(i) + random) Mod 256)
         Next
         'convertimos o array de bytes a un string o cal devolveremolo usando un prefjo indicador para saber que é unha frase Encriptada  
         Return "###STR.CRYP." & Format(Now, "yyyyMMdd") & encode.GetString(keys) & random.ToString & Format(Now, "HHmmss") & "###"
@@ -99,7 +99,7 @@ Public Class Cifrado
                         NCifrado = CInt(SCifrado)
                         Dim cadenaDataCifrado As String = FraseEncriptada.Substring(20)
                         cadenaDataCifrado = cadenaDataCifrado.Substring(0, cadenaDataCifrado.Length - 1) ' quito clave de desifrado
-                        Dim encode As New System.Text.ASCIIEncoding
+                        Dim encode As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
                         Dim keys() As Byte
                         'convertimos o texto USANDO ENCODE o convertimolo a binario
                         keys = encode.GetBytes(cadenaDataCifrado)
@@ -107,7 +107,7 @@ Public Class Cifrado
                         'realizamos un ASCII de cada attributo dentro do texto e quitamolle o valor de random (rango 2 ata 9)
 
                         For i As Integer = 0 To keys.GetUpperBound(0) Step 1
-                            keys(i) -= CByte(NCifrado)
+                            keys(i) = CByte((keys(i) - NCifrado + 256) Mod 256)
                         Next
                         'retornamolo a un string
                         Return encode.GetString(keys)
@@ -132,7 +132,9 @@ Public Class Cifrado
 
     Private Shared Sub EncriptarOriginal(ByVal inName As String, ByVal outName As String, ByVal desKey() As Byte, ByVal desIV() As Byte)
         Dim fin As New FileStream(inName, FileMode.Open, FileAccess.Read)
-        Dim fout As New FileStream(outName, FileMode.OpenOrCreate, FileAccess.Write)
+        Dim fout As FileStream = Nothing
+        Try
+        fout = New FileStream(outName, FileMode.OpenOrCreate, FileAccess.Write)
         fout.SetLength(0)
 
         'documento ORIGINAL LIDO EN BLOQUES DE 4K   ( 8 x 512 )
@@ -155,6 +157,10 @@ Public Class Cifrado
             Console.WriteLine("Processed {0} bytes, {1} bytes total", len, rdlen)
         End While
         encStream.Close()
+        Finally
+            If fout IsNot Nothing Then fout.Close()
+            fin.Close()
+        End Try
 
     End Sub
 
@@ -371,6 +377,7 @@ Public Class Impresora
                         ppd.Document = Pd
                         ppd.WindowState = FormWindowState.Maximized
                         ppd.ShowDialog()
+                        ppd.Dispose()
                     Else
                         Pd.Print()
                     End If
@@ -500,12 +507,15 @@ Public Class Impresora
                     ev.Graphics.DrawRectangle(Lapiz, Rect)
                     Fuente3 = New Font(PrintFont.Name, PrintFont.Size, FontStyle.Bold)
                     ev.Graphics.DrawString(PrintCabecera, PrintFont, Brushes.Black, PosX, PosY + 21)
+                    Fuente3.Dispose()
                 End If
 
                 'Impresión fecha y hora
+                Fuente2.Dispose()
                 Fuente2 = New Font("Verdana", 7, FontStyle.Regular)
                 If PrintFecha Then
                     d = Format(Now, "dd/MM/yyyy HH:mm")
+                    sf.Dispose()
                     sf = New StringFormat
                     sf.Alignment = StringAlignment.Far
                     ev.Graphics.DrawString(d, Fuente2, Brushes.Black, CSng(PosX + AncPag), CSng(PosY + AltPag), sf)
@@ -516,6 +526,10 @@ Public Class Impresora
                     d = "Página " & Format(NumeroPagina)
                     ev.Graphics.DrawString(d, Fuente2, Brushes.Black, CSng(PosX), CSng(PosY + AltPag))
                 End If
+                Fuente1.Dispose()
+                Fuente2.Dispose()
+                sf.Dispose()
+                Lapiz.Dispose()
                 Return True
 
             Catch ex As Exception
