@@ -359,7 +359,7 @@ Public Class Datos
                         Dim Tabla = DR.Item("TABLA").ToString
                         Dim Tabla_schema = DR.Item("TABLA_SCHEMA").ToString
                         If Tabla_schema = "" Then Tabla_schema = Tabla
-                        Dim Campos = DimeCamposClave(StrDB, Base_Dic, Propietario, Tabla)
+                        Dim Campos = DimeCamposClave(StrDB, Base_Dic, Propietario, Tabla_schema)
                         ' The table is registered before its columns are read, so it exists in
                         ' Est even if it has no columns.
                         Dim Tv = Est.IncrementarTablas(P_Base, If(Propietario = "*", "", Propietario), Tabla, Campos, "", Log)
