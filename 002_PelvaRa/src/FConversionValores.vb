@@ -98,7 +98,7 @@ Public Class FConversionValores
                         If h = "" Then Continue For
                         Dim v As Integer = Convert.ToInt32(h, 16)
                         Valores &= " " & v.ToString
-                        ASCII &= " " & Chr(v)
+                        ASCII &= Chr(v)
                     Next
                     TAscii.Text = ASCII
                     TValor.Text = Valores.Trim
