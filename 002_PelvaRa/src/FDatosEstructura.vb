@@ -26,8 +26,11 @@ Public Class FDatosEstructura
     Private Function RellenaLista(ByRef DataGr As DataGridView, ByRef DS As DataSet, SSQL As String) As Boolean
         Try
             If StrDB Is Nothing Then Return False
-            If TSB_GrabarTablas.Enabled AndAlso Not DS Is Nothing AndAlso DS.HasChanges Then
-                If MsgBox("¿Grabo los cambios?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then GrabarTablas()
+            Dim Boton As ToolStripItem = If(DataGr Is DataGrVistas, TSB_GrabarVistas, If(DataGr Is DataGrCampos, TSB_GrabarCampos, TSB_GrabarTablas))
+            If Boton.Enabled AndAlso Not DS Is Nothing AndAlso DS.HasChanges Then
+                If MsgBox("¿Grabo los cambios?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    If Grabar(DataGr, DS) Then Boton.Enabled = False
+                End If
             End If
             StrDB.DataGr_RellenaLista(DataGr, DS, SSQL)
             LInfo.Text = ""
@@ -157,7 +160,7 @@ Public Class FDatosEstructura
         Return False
     End Function
 
-    Private Sub TabC_TabIndexChanged(sender As Object, e As EventArgs) Handles TabC.TabIndexChanged
+    Private Sub TabC_TabIndexChanged(sender As Object, e As EventArgs) Handles TabC.SelectedIndexChanged
         Try
             Select Case TabC.SelectedIndex
                 Case 0
@@ -271,7 +274,7 @@ Public Class FDatosEstructura
         End Try
     End Sub
 
-    Private Sub CoTablas_Click(sender As Object, e As EventArgs) Handles CoTablas.Click
+    Private Sub CoTablas_Click(sender As Object, e As EventArgs) Handles CoTablas.SelectedIndexChanged
         RellenaListaCampos()
     End Sub
 
@@ -331,8 +334,11 @@ Public Class FDatosEstructura
                 ' SELECT * returns from ZA_VISTAS.
                 Dim ST As String = __DataGr.__DimeTexto(DataGrVistas, 8, Fila)
                 ' The cell is overwritten only when the input box returns True. Setting Value from
-                ' code does not raise CellEndEdit, so this step does not enable the save button.
-                If Util.StrInputBox("Vista SQL:", ST, False, False, "", False, True, False, False) Then DataGrVistas(8, Fila).Value = ST
+                ' code does not raise CellEndEdit, so the save button is enabled here.
+                If Util.StrInputBox("Vista SQL:", ST, False, False, "", False, True, False, False) Then
+                    DataGrVistas(8, Fila).Value = ST
+                    TSB_GrabarVistas.Enabled = True
+                End If
             End If
         Catch ex As Exception
             Util.MostrarError(ex, "")
