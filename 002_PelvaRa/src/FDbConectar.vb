@@ -32,6 +32,11 @@ Partial Public Class FDbConectar
                 TEmpresa.Visible = False
             End If
 
+            If z_OcultarUsuario Then
+                LUsuario.Visible = False
+                TUsuario.Visible = False
+            End If
+
             ' TipoCnx wins over sTipo. The text is only read when TipoCnx is Sin_Definir or any
             ' value ordered below it.
             If TipoCnx > Datos.DB.TiposConexion.Sin_Definir Then

@@ -43,6 +43,11 @@ Public Class FDbConectar
                 TEmpresa.Visible = False
             End If
 
+            If z_OcultarUsuario = True Then
+                LUsuario.Visible = False
+                TUsuario.Visible = False
+            End If
+
             ' A TipoCnx of zero or less falls back to sTipo. When neither matches, OleDb stays
             ' selected because the designer checks it.
             If TipoCnx > 0 Then
