@@ -190,6 +190,10 @@ Public Class FDbSeleccionarCnx
                 Dim F As New FDbConectar
                 Dim Nombre As String = LVitm.Text
 
+                While LVitm.SubItems.Count < 5
+                    LVitm.SubItems.Add("")
+                End While
+
                 F.Nombre = Nombre
                 F.sTipo = LVitm.SubItems(1).Text
                 F.CadenaConexion = LVitm.SubItems(2).Text
@@ -222,18 +226,27 @@ Public Class FDbSeleccionarCnx
     End Sub
 
     ''' <summary>
-    ''' This removes rows from LV only, and the legacy file written on closing is built from LV.
+    ''' This removes rows from LV and z_Conexiones, and the legacy file written on closing is built from LV.
     ''' </summary>
     Private Sub BBorrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrar.Click
         Dim RES As MsgBoxResult
         Try
             RES = MsgBox("¿Está seguro de que desea borrar las conexiones seleccionadas?", MsgBoxStyle.YesNo)
             If RES = MsgBoxResult.Yes Then
+                Dim Borrados As New List(Of String)
                 For Each LVitm As ListViewItem In Me.LV.Items
                     If LVitm.Selected Then
+                        Borrados.Add(LVitm.Text)
                         LVitm.Remove()
                     End If
                 Next
+                If Not Me.z_Conexiones Is Nothing Then
+                    Dim Quedan As New Datos.Conexiones()
+                    For Each cnx As Datos.DB In Me.z_Conexiones
+                        If Not Borrados.Contains(cnx.CnxNombre) Then Quedan.Add(cnx)
+                    Next
+                    Me.z_Conexiones = Quedan
+                End If
             End If
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)

@@ -256,6 +256,7 @@ Public Class FDbSeleccionarCnx
             End If
             For Each it As ListViewItem In LV.Items
                 If it.Selected Then
+                    If z_Conexiones IsNot Nothing Then z_Conexiones.Remove(z_Conexiones.DB(it.Text))
                     it.Remove()
                     _hayCambios = True
                 End If
