@@ -45,7 +45,7 @@ Public Class FDbSeleccionarConexion
                     _Cnx(I).Empresa = Configuracion.LeerParametro("Empresa" & I)
                     _Cnx(I).Usuario = Configuracion.LeerParametro("Usuario" & I)
                     _Cnx(I).CadenaConexion = Configuracion.LeerParametro("CadenaConexion" & I)
-                    _Cnx(I).TipoConexion = Datos.DB.DimeTipoConexion(CInt(Configuracion.LeerParametro("TipoConexion" & I)))
+                    _Cnx(I).TipoConexion = Datos.DB.DimeTipoConexion(A_Integer(Configuracion.LeerParametro("TipoConexion" & I)))
                 Else
                     Exit Do
                 End If
@@ -118,7 +118,7 @@ Public Class FDbSeleccionarConexion
             If _DatosCargados = False Then LeerConfiguracionCnx()
             Dim I As Integer, CadConx As String, dlg As FDbServidorSql, Ok As Boolean
             For I = 0 To _Cnx.GetUpperBound(0)
-                If _Cnx(I).Nombre.Trim = NombreConexion.Trim Then
+                If ("" & _Cnx(I).Nombre).Trim = NombreConexion.Trim Then
                     With _Cnx(I)
                         'Verificar si hay que preguntar la cadena de conexion
                         If .CadenaConexion = "{PREGUNTAR}" Then
@@ -126,10 +126,12 @@ Public Class FDbSeleccionarConexion
                             dlg.ShowDialog()
                             If dlg._CadenaConexion <> "" Then
                                 .CadenaConexion = dlg._CadenaConexion
+                                dlg.Dispose()
                                 ' Only the main connection (index 0) has its entered string saved,
                                 ' and only after it connects.
                                 If I = 0 Then Ok = True
                             Else
+                                dlg.Dispose()
                                 MostrarError(New Exception("Datos de conexión sin definir"), "Cadena de conexión sin definir")
                                 Return False
                             End If

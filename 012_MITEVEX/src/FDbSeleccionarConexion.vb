@@ -101,8 +101,10 @@ Public Class FDbSeleccionarConexion
                             ' returns False.
                             If frm._CadenaConexion <> "" Then
                                 .CadenaConexion = frm._CadenaConexion
+                                frm.Dispose()
                                 If p = 0 Then Grabar = True
                             Else
+                                frm.Dispose()
                                 MostrarError(New Exception("Datos de conexión sin definir"),
                                              "Cadena de conexión sin definir")
                                 Return False

@@ -2051,7 +2051,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                     Cnx(nCnx).Empresa = LeerParametro("Empresa" & nCnx)
                     Cnx(nCnx).Usuario = LeerParametro("Usuario" & nCnx)
                     Cnx(nCnx).CadenaConexion = LeerParametro("CadenaConexion" & nCnx)
-                    Cnx(nCnx).TipoConexion = __DB.__DimeTipoConexion(CInt(LeerParametro("TipoConexion" & nCnx)))
+                    Cnx(nCnx).TipoConexion = __DB.__DimeTipoConexion(TallaVik.Extensiones.A_Integer(LeerParametro("TipoConexion" & nCnx)))
                 Else
                     Exit For
                 End If
