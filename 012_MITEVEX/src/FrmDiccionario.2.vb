@@ -129,6 +129,8 @@ Partial Public Class FrmDiccionario
             _Rellenando = True
             _diccionario = Nothing
 
+            If StrGrCampos.StrGr.Columns.Count > 4 Then StrGrCampos.StrGr.GuardarLayout("")
+
             TCodigo.Text = ""
             TPrograma.Text = ""
             TVersionMajor.Text = ""
@@ -596,10 +598,23 @@ Partial Public Class FrmDiccionario
                         .Programa = TPrograma.Text
 
                         ' Any header edit rebuilds the whole header from every box. Boxes 1,
-                        ' 2, 0, 0 give version 1.2.0.0. A negative part makes the Version
-                        ' constructor throw; the handler then stops here, so Empresa,
-                        ' Observacion, Tipo and the save button are not updated for that edit.
-                        Dim v = New Version(A_Integer(TVersionMajor.Text), A_Integer(TVersionMinor.Text), A_Integer(TVersionBuild.Text), A_Integer(TVersionRevision.Text))
+                        ' 2, 0, 0 give version 1.2.0.0. A negative build or revision leaves
+                        ' that part out, as shown for versions with fewer parts. A negative
+                        ' major or minor makes the Version constructor throw; the handler then
+                        ' stops here, so Empresa, Observacion, Tipo and the save button are not
+                        ' updated for that edit.
+                        Dim vMa As Integer = A_Integer(TVersionMajor.Text)
+                        Dim vMi As Integer = A_Integer(TVersionMinor.Text)
+                        Dim vBu As Integer = A_Integer(TVersionBuild.Text)
+                        Dim vRe As Integer = A_Integer(TVersionRevision.Text)
+                        Dim v As Version
+                        If vBu < 0 Then
+                            v = New Version(vMa, vMi)
+                        ElseIf vRe < 0 Then
+                            v = New Version(vMa, vMi, vBu)
+                        Else
+                            v = New Version(vMa, vMi, vBu, vRe)
+                        End If
                         .Version = v
 
                         .Empresa = TEmpresa.Text
