@@ -77,6 +77,7 @@ Public Class frmEmail
                 Return True
             Else
                 Me.Cursor = Cursors.Default
+                If MsgError = "" Then MsgError = "No se ha podido enviar el email"
                 If MsgError <> "" Then
                     MostrarError(New Exception(MsgError), "Error enviando email")
                 End If
