@@ -495,7 +495,7 @@ Public Class FImprimirDT
                 Case Is = HorizontalAlignment.Left
                     A = "Izq"
                 Case Is = HorizontalAlignment.Center
-                    A = "Cent"
+                    A = "Cen"
                 Case Is = HorizontalAlignment.Right
                     A = "Der"
             End Select
