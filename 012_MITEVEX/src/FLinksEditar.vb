@@ -70,7 +70,7 @@ Friend Class FLinksEditar
 
                 Dim mSql As String
                 mSql = "SELECT Nombre,Grupo,Orden,Link,Observacion"
-                mSql += " FROM " + Me.z_Link.TablaLinksDetalle
+                mSql += " FROM " + Me.z_Link.TablaLinksDetalleIncluyendoBBDD
                 mSql += " WHERE Id=" + Me.z_Id.ToString
 
                 Dim mDatos() As Object = Me.z_Link.Db.DimeValorCampos(mSql)

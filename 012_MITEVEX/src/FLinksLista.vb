@@ -35,7 +35,7 @@ Friend Class FLinksLista
             Dim Columnas(4) As Form.Control.LV.PropiedadesColumnas
 
             Sql = "SELECT Id,Grupo,Nombre,Link,Orden"
-            Sql = Sql & " FROM " & z_LK.TablaLinksDetalle
+            Sql = Sql & " FROM " & z_LK.TablaLinksDetalleIncluyendoBBDD
 
             ' An empty _Orden falls back to the same order as an ascending click on the Orden
             ' column.
