@@ -255,13 +255,15 @@ Friend Class FLog
 
                 If St_Codigo <> "" Then
 
-                    Dim F As New FLogRegistro
+                    Using F As New FLogRegistro
 
-                    F.z_Codigo = St_Codigo
+                        F.z_Codigo = St_Codigo
 
-                    F.z_Log = Me.z_Log
+                        F.z_Log = Me.z_Log
 
-                    F.ShowDialog()
+                        F.ShowDialog()
+
+                    End Using
 
                 End If
 
