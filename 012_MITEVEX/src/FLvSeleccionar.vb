@@ -287,7 +287,7 @@ Public Class FLvSeleccionar
 
                     End If
 
-                    If z_NumeroMaximoFilas = LV.Items.Count Then
+                    If z_NumeroMaximoFilas > 0 AndAlso z_NumeroMaximoFilas = LV.Items.Count Then
                         If EVROLIN.Sistema.Idioma.EsIdioma("en") Then
                             TSL_Info.Text = LV.Items.Count & " rows (maximum)"
                         Else
