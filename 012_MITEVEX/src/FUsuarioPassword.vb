@@ -94,7 +94,7 @@ Friend Class FUsuarioPassword
                             LInfo.Text = "El PIN y la confirmación no coinciden"
                         End If
                         GoTo FalloPassword
-                    ElseIf z_Accion = Acciones.RestaurarPin AndAlso z_Password.Length <> 8 Then
+                    ElseIf z_Accion = Acciones.RestaurarPin AndAlso (z_Password.Length <> 8 OrElse Not System.Text.RegularExpressions.Regex.IsMatch(z_Password, "\A[0-9]{8}\z")) Then
                         LInfo.Text = "El PIN debe tener 8 dígitos"
                         GoTo FalloPassword
                     End If
