@@ -83,7 +83,8 @@ Public Class FVinculo
                 If RaArchivo.Checked Then
                     nombre = IO.Path.GetFileName(TRuta.Text)
                 Else
-                    nombre = IO.Path.GetDirectoryName(TRuta.Text)
+                    nombre = IO.Path.GetFileName(TRuta.Text.TrimEnd(IO.Path.DirectorySeparatorChar, IO.Path.AltDirectorySeparatorChar))
+                    If nombre = "" Then nombre = TRuta.Text
                 End If
                 ' Keeps the last 50 characters, so the end of a long path survives; a 60-character
                 ' name loses its first 10.
