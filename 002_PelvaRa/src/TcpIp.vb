@@ -189,6 +189,7 @@ Public Class Utils
                 ' Only the first block is handled. Whatever Available reports when it first
                 ' turns non-zero is read, saved, shown and raised, and then the loop ends.
                 ' Bytes that arrive later on this socket are not read here.
+                Try
                 While StopListener = False
                     If NewSocket.Available > 0 Then
                         ReDim Buff(0 To NewSocket.Available - 1)
@@ -207,8 +208,12 @@ Public Class Utils
                             End If
 
                             If Not Lista Is Nothing Then
-                                Lista.Items.Insert(Lista.Items.Count, TextoLeido)
-                                Lista.SelectedIndex = Lista.Items.Count - 1
+                                Dim Mostrar As New MethodInvoker(Sub()
+                                                                     Lista.Items.Insert(Lista.Items.Count, TextoLeido)
+                                                                     Lista.SelectedIndex = Lista.Items.Count - 1
+                                                                 End Sub)
+                                ' Without a window handle there is no UI thread to invoke on.
+                                If Lista.InvokeRequired Then Lista.Invoke(Mostrar) Else Mostrar()
                             End If
 
                             ' Raised on this worker thread, not on the UI thread.
@@ -220,10 +225,9 @@ Public Class Utils
                     Else
                         Application.DoEvents()
                         If NewSocket.Connected = False Then
-                            ' StopListener is shared by every worker, so a client that
-                            ' disconnects without sending also ends the read loop of all other
-                            ' workers until IniciarEscucha clears the flag.
-                            StopListener = True
+                            ' A client that disconnects without sending ends only the read
+                            ' loop of this worker.
+                            Exit While
                         End If
                     End If
                 End While
@@ -251,6 +255,9 @@ Public Class Utils
                     End If
 
                 End While
+                Catch ex As System.Net.Sockets.SocketException
+
+                End Try
 
                 ' When NoCerrarSocket is True, the accepted socket is left open after the
                 ' reply.
@@ -262,9 +269,7 @@ Public Class Utils
 
                 ' Pairs with the increment in Reloj_Tick, which compares this count against
                 ' the limit.
-                SyncLock (MiSubproceso)
-                    ActiveThreads -= 1
-                End SyncLock
+                System.Threading.Interlocked.Decrement(ActiveThreads)
             End Sub
 
             Private Sub Reloj_Tick(sender As Object, e As EventArgs)
@@ -292,9 +297,7 @@ Public Class Utils
                     Dim Subproceso As System.Threading.Thread = New System.Threading.Thread(StartRequest)
                     Subproceso.Start()
 
-                    SyncLock (Subproceso)
-                        ActiveThreads += 1
-                    End SyncLock
+                    System.Threading.Interlocked.Increment(ActiveThreads)
                     Reloj.Enabled = True
 
                 Catch ex As Exception
@@ -480,6 +483,7 @@ Public Class Utils
 
             Protected Sub StartClient()
                 Dim EnviarHex As Boolean = False
+                Dim Cliente As System.Net.Sockets.TcpClient = Nothing
                 Try
                     Dim Data() As Byte = Nothing
                     Dim Respuesta() As Byte = New Byte(_Mensaje.Length) {}
@@ -487,7 +491,7 @@ Public Class Utils
                     Dim MiSubproceso As System.Threading.Thread = System.Threading.Thread.CurrentThread
                     Dim MiNombre As String = MiSubproceso.Name
 
-                    Dim Cliente As New System.Net.Sockets.TcpClient
+                    Cliente = New System.Net.Sockets.TcpClient
                     Try
                         ' A target containing a dot must be an IP literal, because it goes
                         ' through IPAddress.Parse. A target without a dot is resolved as a
@@ -595,6 +599,7 @@ Public Class Utils
                     _RespuestaError = ex.ToString
 
                 Finally
+                    If Cliente IsNot Nothing Then Cliente.Close()
                     ' Set on every exit path, so callers waiting on Finalizado are released
                     ' even after an error.
                     _Finalizado = True
@@ -614,6 +619,7 @@ Public Class Utils
             End Structure
 
             Private IDClienteActual As System.Net.EndPoint
+            <ThreadStatic()> Private Shared IDClienteDelHilo As System.Net.EndPoint
             Public Event NuevaConexion(ByVal IDTerminal As System.Net.EndPoint)
             Public Event DatosRecibidos(ByVal IDTerminal As System.Net.EndPoint)
             Public Event ConexionTerminada(ByVal IDTerminal As System.Net.EndPoint)
@@ -633,6 +639,7 @@ Public Class Utils
                 tcpLsn = New System.Net.Sockets.TcpListener(PuertoDeEscucha)
                 tcpLsn.Start()
                 tcpThd = New System.Threading.Thread(AddressOf EsperarCliente)
+                tcpThd.IsBackground = True
                 tcpThd.Start()
             End Sub
 
@@ -654,9 +661,11 @@ Public Class Utils
 
             Public Sub Cerrar()
                 Dim Info As InfoDeUnCliente
-                For Each Info In Clientes.Values
-                    Cerrar(Info.Socket.RemoteEndPoint)
-                Next
+                SyncLock Me
+                    For Each Info In New ArrayList(Clientes.Values)
+                        Cerrar(Info.Socket.RemoteEndPoint)
+                    Next
+                End SyncLock
             End Sub
 
             Public Sub EnviarDatos(ByVal IDCliente As System.Net.EndPoint, ByVal Datos As String)
@@ -679,7 +688,12 @@ Public Class Utils
                     ' the reader thread starts, so LeerSocket finds it.
                     Info.Socket = tcpLsn.AcceptSocket()
                     IDClienteActual = Info.Socket.RemoteEndPoint
-                    Info.Thread = New System.Threading.Thread(AddressOf LeerSocket)
+                    Dim IDNuevo As System.Net.EndPoint = IDClienteActual
+                    Info.Thread = New System.Threading.Thread(Sub()
+                                                                  IDClienteDelHilo = IDNuevo
+                                                                  LeerSocket()
+                                                              End Sub)
+                    Info.Thread.IsBackground = True
                     SyncLock Me
                         Clientes.Add(IDClienteActual, Info)
                     End SyncLock
@@ -693,7 +707,7 @@ Public Class Utils
                 Dim cantBytes As Integer = 0
                 Dim Info As InfoDeUnCliente
 
-                Dim IDCliente As System.Net.EndPoint = IDClienteActual
+                Dim IDCliente As System.Net.EndPoint = IDClienteDelHilo
                 Info = CType(Clientes(IDCliente), InfoDeUnCliente)
 
                 Do While True
@@ -703,10 +717,9 @@ Public Class Utils
                             cantBytes = Info.Socket.Receive(Buff, Buff.Length, System.Net.Sockets.SocketFlags.None)
 
                             If cantBytes > 0 Then
-                                ' The whole 101-byte buffer is decoded, not just cantBytes, so
-                                ' a 2-byte "OK" comes back as "OK" followed by 99 Chr(0).
+                                ' Only the cantBytes actually received are decoded.
                                 ' ASCII turns bytes above 127 into "?".
-                                Info.UltimosDatosRecibidos = System.Text.Encoding.ASCII.GetString(Buff)
+                                Info.UltimosDatosRecibidos = System.Text.Encoding.ASCII.GetString(Buff, 0, cantBytes)
                                 ' InfoDeUnCliente is a Structure, so Info is a copy of what
                                 ' the Hashtable holds. Writing it back is what lets
                                 ' ObtenerDatos see the new text.
@@ -743,6 +756,7 @@ Public Class Utils
                     Info.Thread.Abort()
                 Catch ex As Exception
                     SyncLock Me
+                        Info.Socket.Close()
                         Clientes.Remove(IDCliente)
                     End SyncLock
                 End Try
@@ -790,8 +804,11 @@ Public Class Utils
             End Sub
 
             Public Sub Desconectar()
-                _tcpThd.Interrupt()
-                _tcpThd.Abort()
+                Dim Thd As System.Threading.Thread = _tcpThd
+                If Thd IsNot Nothing Then
+                    Thd.Interrupt()
+                    Thd.Abort()
+                End If
                 Stm.Close()
             End Sub
 
