@@ -157,6 +157,7 @@ Public Module Extensiones
 
         If incremento Is Nothing Then Return origen
         If incremento.Length = 0 Then Return origen
+        If origen Is Nothing Then origen = New Object() {}
 
         Dim lEncabezado As Integer = origen.GetUpperBound(0) + 1
         Dim lIncremento As Integer = incremento.GetUpperBound(0) + 1
@@ -177,6 +178,7 @@ Public Module Extensiones
 
         If incremento Is Nothing Then Return origen
         If incremento.Length = 0 Then Return origen
+        If origen Is Nothing Then origen = New String() {}
 
         Dim lEncabezado As Integer = origen.GetUpperBound(0) + 1
         Dim lIncremento As Integer = incremento.GetUpperBound(0) + 1
@@ -196,6 +198,7 @@ Public Module Extensiones
 
         If incremento Is Nothing Then Return origen
         If incremento.Length = 0 Then Return origen
+        If origen Is Nothing Then origen = New Integer() {}
 
         Dim lEncabezado As Integer = origen.GetUpperBound(0) + 1
         Dim lIncremento As Integer = incremento.GetUpperBound(0) + 1
@@ -215,6 +218,7 @@ Public Module Extensiones
 
         If incremento Is Nothing Then Return origen
         If incremento.Length = 0 Then Return origen
+        If origen Is Nothing Then origen = New Double() {}
 
         Dim lEncabezado As Integer = origen.GetUpperBound(0) + 1
         Dim lIncremento As Integer = incremento.GetUpperBound(0) + 1
@@ -234,6 +238,7 @@ Public Module Extensiones
 
         If incremento Is Nothing Then Return origen
         If incremento.Length = 0 Then Return origen
+        If origen Is Nothing Then origen = New System.Windows.Forms.Control() {}
 
         Dim lEncabezado As Integer = origen.GetUpperBound(0) + 1
         Dim lIncremento As Integer = incremento.GetUpperBound(0) + 1
@@ -493,6 +498,7 @@ Public Module Extensiones
                 sumAnt = sum
             Else
                 sumAnt = letra
+                sum = letra
             End If
 
         Next
@@ -603,7 +609,10 @@ Public Module Extensiones
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
             If IsNumeric(valor) Then Return CType(valor, Integer)
 
-            Return CInt(STR_Evalua(valor))
+            Dim respError As String = ""
+            Dim res As Double = STR_Evalua(valor, respError)
+            If respError <> "" Then Throw New Exception(respError)
+            Return CInt(res)
         Catch ex As Exception
             If omitirExcepciones Then Return Integer.MaxValue
             Throw ex
@@ -618,7 +627,10 @@ Public Module Extensiones
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
             If IsNumeric(valor) Then Return CType(valor, Long)
 
-            Return CLng(STR_Evalua(valor))
+            Dim respError As String = ""
+            Dim res As Double = STR_Evalua(valor, respError)
+            If respError <> "" Then Throw New Exception(respError)
+            Return CLng(res)
         Catch ex As Exception
             If omitirExcepciones Then Return Long.MaxValue
             Throw ex
@@ -634,7 +646,10 @@ Public Module Extensiones
             If String.IsNullOrWhiteSpace(valor) Then Return Nothing
             If IsNumeric(valor) Then Return CType(valor, Decimal)
 
-            Return CDec(STR_Evalua(valor))
+            Dim respError As String = ""
+            Dim res As Double = STR_Evalua(valor, respError)
+            If respError <> "" Then Throw New Exception(respError)
+            Return CDec(res)
         Catch ex As Exception
             If omitirExcepciones Then Return Decimal.MaxValue
             Throw ex
@@ -891,6 +906,7 @@ Public Module Extensiones
             If IsNumeric(expresion) Then
                 Return CDbl(expresion)
             Else
+                respError = "Expresión mal definida"
                 Return 0
             End If
 
@@ -1009,11 +1025,11 @@ Public Module Extensiones
             If cont > 100000 Then Exit Do 'Evitar bucles infinitos
             Dim iniCom As Integer = InStr(texto, iniComentario)
             If iniCom > 0 Then
-                Dim finCom As Integer = InStr(texto.Substring(iniCom + 3), finComentario)
+                Dim finCom As Integer = InStr(texto.Substring(iniCom - 1 + iniComentario.Length), finComentario)
                 If finCom = 0 Then Exit Do
 
-                Dim valor = STR_TextoEntreTexto(texto, "<!--", "-->")
-                texto = texto.Replace("<!--" & valor & "-->", "")
+                Dim valor = STR_TextoEntreTexto(texto, iniComentario, finComentario)
+                texto = texto.Replace(iniComentario & valor & finComentario, "")
 
             Else
                 Exit Do
@@ -1176,7 +1192,7 @@ As Integer
             If m_sepDec = "" Then
                 m_sepDec = SYS_SeparadorDecimalNumero
                 If m_sepDec <> SYS_SeparadorDecimalMoneda Then
-                    If InStr(Globalization.CultureInfo.CurrentUICulture.ToString, "ES") > 0 Then
+                    If InStr(Globalization.CultureInfo.CurrentUICulture.ToString, "ES") = 0 Then
 
                         Throw New Exception("Check Windows Decimal Separator: Number " & m_sepDec & vbNewLine & "Currency: " & SYS_SeparadorDecimalMoneda)
                     Else
