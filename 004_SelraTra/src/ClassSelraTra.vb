@@ -66,6 +66,7 @@ Public Class ClassSelraTra
                 EditorTemp.ShowDialog()
                 EditorTemp.Dispose()
             End If
+            Return True
         Catch ex As Exception
             MsgBox("SelraTra.MostrarArchivo(): " & vbNewLine & ex.ToString)
         End Try
@@ -81,6 +82,7 @@ Public Class ClassSelraTra
                 StrEd = New FSelraTra
                 _EditorIniciado = True
             End If
+            Return True
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
