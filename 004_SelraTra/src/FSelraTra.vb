@@ -107,7 +107,7 @@ Public Class FSelraTra
             str = str & vbCrLf & "Sistema operativo: " & CStr(Environment.OSVersion.Platform) & " - " & CStr(Environment.OSVersion.Version.Major) & "." & CStr(Environment.OSVersion.Version.Minor) & "." & CStr(Environment.OSVersion.Version.Revision)
             str = str & vbCrLf & "Ruta del sistema: " & Environment.GetFolderPath(Environment.SpecialFolder.System)
             str = str & vbCrLf & "Ruta de programas: " & Environment.GetFolderPath(Environment.SpecialFolder.Programs)
-            str = str & vbCrLf & "Tiempo desde inicio del sistema: " & CStr(Environment.TickCount / 1000) & " segundos"
+            str = str & vbCrLf & "Tiempo desde inicio del sistema: " & CStr(Stopwatch.GetTimestamp() / Stopwatch.Frequency) & " segundos"
             str = str & vbCrLf & "Ultima fecha ejecución PC: " & Format(EVROLIN.Sistema.ultimaFechaPC, "dd/MM/yyyy HH:mm:ss")
 
             MsgBox(str)
@@ -186,6 +186,7 @@ Public Class FSelraTra
                 _nombreArchivo = Archivo
                 Me.Text = "SelraTra: " & _nombreArchivo
                 _hayCambios = False
+                Return True
             Else
                 MsgBox("No se encontró el archivo:" + vbNewLine + Archivo)
             End If
@@ -803,7 +804,9 @@ Public Class FSelraTra
 
         ' Markers are removed so they do not print as text. PrintPage shows them again after the
         ' last page, following the menu check.
+        Dim cambios As Boolean = _hayCambios
         VisualizarSaltosDePagina(False)
+        _hayCambios = cambios
 
     End Sub
 
@@ -844,7 +847,9 @@ Public Class FSelraTra
             e.HasMorePages = True
         Else
             e.HasMorePages = False
+            Dim cambios As Boolean = _hayCambios
             VisualizarSaltosDePagina(Me.VerSaltosDePaginaMenuItem.Checked)
+            _hayCambios = cambios
         End If
     End Sub
 
@@ -1002,7 +1007,14 @@ Public Class FSelraTra
         Try
             Dim formReemplazar As New FReemplazar
             If formReemplazar.ShowDialog = DialogResult.OK Then
-                RTB.Rtf = RTB.Rtf.Replace(formReemplazar.z_Ini, formReemplazar.z_Fin)
+                If formReemplazar.z_Ini <> "" Then
+                    Dim pos As Integer = RTB.Find(formReemplazar.z_Ini, 0, RichTextBoxFinds.MatchCase)
+                    While pos >= 0
+                        RTB.Select(pos, formReemplazar.z_Ini.Length)
+                        RTB.SelectedText = formReemplazar.z_Fin
+                        pos = RTB.Find(formReemplazar.z_Ini, pos + CStr(formReemplazar.z_Fin).Length, RichTextBoxFinds.MatchCase)
+                    End While
+                End If
             End If
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

@@ -109,7 +109,7 @@ Public Class EditorTests
                           f.ReemplazarMenuItem.PerformClick()
                           SinFallo(r)
                           Assert.StartsWith("Cimiento Z1", f.RTB.Text)
-                          Assert.Contains("Armadura    6 D 16" & vbLf & "————", f.RTB.Text)
+                          Assert.Contains("Armadura    6 D 16" & vbCrLf & "————", f.RTB.Text)
 
                           ' Negrita, tamaño y alineación sobre la selección (modo RTF)
                           f.RTB.Select(0, 8)
