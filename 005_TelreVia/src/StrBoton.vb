@@ -72,6 +72,8 @@ Public Class StrBoton
                 End Select
                 e.Graphics.DrawString(Me.Text, Me.Font, tBrush, xText, yText)
             End If
+            tBrush.Dispose()
+            myPen.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
