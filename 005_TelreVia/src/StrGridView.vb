@@ -201,8 +201,8 @@ Public Class StrGridView
         Else
             ColumnaAnalizar = ColumnaAnterior(Columna)
             FilaAnalizar = Fila - 1
-            ' The first visible column has no previous column, so it also yields (0, 0).
-            If ColumnaAnalizar < 0 Then Return Nothing
+            ' The first visible column has no previous column, so only the row header width is given.
+            If ColumnaAnalizar < 0 Then Return New Point(If(Me.RowHeadersVisible, Me.RowHeadersWidth, 0), 0)
         End If
         Dim ColumnaFinal As Integer = -1
         If ColumnaAnalizar >= 0 Then
@@ -234,10 +234,13 @@ Public Class StrGridView
         If Me.RowHeadersVisible Then x = x + RowHeadersWidth
         Return New Point(x, y)
     End Function
+    Private _MenuColumna As ContextMenuStrip
     Private Function MostrarMenuColumna(Columna As Integer, X As Integer, Y As Integer) As Boolean
         '20/12/2017
         Try
+            If _MenuColumna IsNot Nothing Then _MenuColumna.Dispose()
             Dim ms As ContextMenuStrip = New ContextMenuStrip()
+            _MenuColumna = ms
 
             Dim handler As New System.EventHandler(AddressOf CopiarListado_Click)
             Dim mnuItem As ToolStripItem = ms.Items.Add("Copiar listado", My.Resources.CopyHS, handler)
@@ -352,6 +355,8 @@ Public Class StrGridView
     ''' </summary>
     Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
         Try
+            RemoveHandler Me.EditingControl.TextChanged, AddressOf Dg_TextChanged
+            RemoveHandler Me.EditingControl.KeyDown, AddressOf Dg_KeyDown
             AddHandler Me.EditingControl.TextChanged, AddressOf Dg_TextChanged
             AddHandler Me.EditingControl.KeyDown, AddressOf Dg_KeyDown
         Catch ex As Exception
@@ -1042,6 +1047,7 @@ Public Class StrGridView
             End If
             ' Text with only LF line breaks and no tab is taken as a single value.
             If InStr(Tx, vbCrLf) > 0 Or InStr(Tx, vbTab) > 0 Then
+                If Tx.EndsWith(vbCrLf) Then Tx = Tx.Substring(0, Tx.Length - 2)
                 ' The text is split on CR only; the LF left at the start of each piece is removed
                 ' below.
                 Dim filas() As String = Tx.Split(Chr(13))
@@ -1049,8 +1055,8 @@ Public Class StrGridView
                 Dim fila As Integer = Me.DataGr.CurrentCell.RowIndex
 
                 ' nFilas is the upper bound, one less than the line count. Pasting three lines at
-                ' row 5 gives nFilas = 2 and needs 9 rows. A trailing CRLF adds one more, empty
-                ' element.
+                ' row 5 gives nFilas = 2 and needs 9 rows. A single trailing CRLF is removed before
+                ' the split.
                 Dim nFilas As Integer = filas.GetUpperBound(0)
 
                 Dim Cont As Integer = 0
@@ -1078,7 +1084,7 @@ Public Class StrGridView
                     Dim Cols() As String = srFila.Split(vbTab)
                     For Each srCols As String In Cols
                         If Me.DataGr.Columns.Count - 1 >= columnAPos Then
-                            Me.DataGr.CurrentCell = Me.DataGr(columnAPos, fila)
+                            If Me.DataGr.Columns(columnAPos).Visible Then Me.DataGr.CurrentCell = Me.DataGr(columnAPos, fila)
                             ' Only the row's ReadOnly is checked. Values are written as strings.
                             If Not Me.DataGr.Rows(fila).ReadOnly Then
                                 Me.DataGr.Item(columnAPos, fila).Value = srCols
@@ -1141,10 +1147,13 @@ Public Class StrGridView
                     Next
                 Next
             Else
+                Dim PrimeraCabecera As Boolean = True
                 For c = ColumnaInicial To NumeroColumnas - 1
-                    If c > ColumnaInicial Then
+                    If Not Me.Columns(c).Visible Then Continue For
+                    If Not PrimeraCabecera Then
                         Listado.Append(vbTab)
                     End If
+                    PrimeraCabecera = False
                     Dim ColName As String
 
                     ' The header line uses each column's Name, not HeaderText.

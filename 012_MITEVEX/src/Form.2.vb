@@ -236,8 +236,10 @@ Partial Public Class Form
                         Dim I As Integer
                         ' Full mode starts with a header line built from column Name values, not
                         ' HeaderText.
+                        Dim PrimeraCabecera As Boolean = True
                         For I = NumColumnasFijas To NumColumns - 1
-                            If I > NumColumnasFijas Then Texto.Append(vbTab)
+                            If Not DataGr.Columns(I).Visible Then Continue For
+                            If PrimeraCabecera Then PrimeraCabecera = False Else Texto.Append(vbTab)
                             Dim NombreColumna As String = DataGr.Columns(I).Name
                             Texto.Append(NombreColumna)
                         Next
