@@ -79,6 +79,7 @@ Public Class StrPanel
             MyBase.OnPaint(e)
             Dim Pluma As New Pen(Me.ForeColor, mvarGrosor)
             DibujarContornoOval(e.Graphics, Me.Width, Me.Height, mvarRadio, mvarGrosor, Pluma)
+            Pluma.Dispose()
             Etiqueta.Text = mvarTexto
             Etiqueta.ForeColor = Me.ForeColor
             If mvarCentrarTitulo Then
@@ -97,6 +98,7 @@ Public Class StrPanel
                 Etiqueta.Visible = True
                 ' The first three styles use the label's own border. The other three draw lines on
                 ' the panel surface around the label.
+                e.Graphics.TranslateTransform(0, Etiqueta.Top - mvarGrosor)
                 Select Case mvarBordeTexto
                     Case StrBorderStyle.None
                         Etiqueta.BorderStyle = BorderStyle.None
@@ -105,6 +107,7 @@ Public Class StrPanel
                     Case StrBorderStyle.Fixed3D
                         Etiqueta.BorderStyle = BorderStyle.Fixed3D
                     Case StrBorderStyle.LineasPerimetrales
+                        Etiqueta.BorderStyle = BorderStyle.None
                         Dim Pluma2 = New Pen(Me.ForeColor)
                         Dim Distancia As Integer = 0
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left - Distancia - 1, Distancia, Etiqueta.Left + Etiqueta.Width + Distancia, Distancia)      'Superior
@@ -112,12 +115,14 @@ Public Class StrPanel
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left + Etiqueta.Width + Distancia, Distancia, Etiqueta.Left + Etiqueta.Width + Distancia, Etiqueta.Height + Distancia)     'capa derecha
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left - 1, Etiqueta.Height + 1, Etiqueta.Left + Etiqueta.Width - 1, Etiqueta.Height + 1)   'Inferior
                     Case StrBorderStyle.LineaSuperior
+                        Etiqueta.BorderStyle = BorderStyle.None
                         Dim Pluma2 = New Pen(Me.ForeColor, mvarGrosor)
                         ' Half the line thickness, converted to Integer, keeps a thick line drawn
                         ' at this height entirely inside the control.
                         Dim Distancia As Integer = mvarGrosor / 2
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left - Distancia - 1, Distancia, Etiqueta.Left + Etiqueta.Width + Distancia, Distancia)      'Superior
                     Case StrBorderStyle.LineaSuperiorYLaterales
+                        Etiqueta.BorderStyle = BorderStyle.None
                         Dim Pluma2 = New Pen(Me.ForeColor, mvarGrosor)
                         Dim Distancia As Integer = mvarGrosor / 2
                         ' The side lines stop at the top margin or at the label bottom, whichever
@@ -128,6 +133,7 @@ Public Class StrPanel
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left - Distancia - 1, Distancia, Etiqueta.Left - Distancia - 1, AltoBordeSuperior) 'Capa izq
                         e.Graphics.DrawLine(Pluma2, Etiqueta.Left + Etiqueta.Width + Distancia, Distancia, Etiqueta.Left + Etiqueta.Width + Distancia, AltoBordeSuperior)     'capa derecha
                 End Select
+                e.Graphics.ResetTransform()
             Else
                 Etiqueta.Visible = False
             End If
@@ -155,6 +161,7 @@ Public Class StrPanel
         End Get
         Set(ByVal value As Boolean)
             mvarCentrarTitulo = value
+            OnMargenChanged(New EventArgs)
         End Set
     End Property
     Private mvarCentrarTitulo As Boolean
@@ -310,6 +317,7 @@ Public Class StrPanel
                 Superficie.FillEllipse(FondoPincel, AnchoControl - RadioAdaptado - Radio - mvarMargenDerecha, AltoControl - RadioAdaptado - Radio - mvarMargenInferior, Radio * 2, Radio * 2)
                 Superficie.FillRectangle(FondoPincel, BordeAdaptado + mvarMargenIzquierda, RadioAdaptado + mvarMargenSuperior, AnchoControl - Espesor - mvarMargenDerecha - mvarMargenIzquierda, AltoControl - RadioAdaptado * 2 - mvarMargenInferior - mvarMargenSuperior)
                 Superficie.FillRectangle(FondoPincel, RadioAdaptado + mvarMargenIzquierda, BordeAdaptado + mvarMargenSuperior, AnchoControl - RadioAdaptado * 2 - mvarMargenIzquierda - mvarMargenDerecha, AltoControl - Espesor - mvarMargenSuperior - mvarMargenInferior)
+                FondoPincel.Dispose()
                 ' Gives the caption the fill colour so it does not show a different background
                 ' over the fill.
                 Etiqueta.BackColor = mvarColorRelleno
