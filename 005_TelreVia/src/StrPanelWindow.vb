@@ -117,7 +117,9 @@ Public Class StrPanelWindow
     ''' </summary>
     Private Sub StrPanelWindow_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
-            e.Graphics.FillRectangle(New SolidBrush(PanelFrontal.BackColor), PanelFrontal.Left, PanelFrontal.Top, PanelFrontal.Width, PanelFrontal.Height)
+            Using Pincel As New SolidBrush(PanelFrontal.BackColor)
+                e.Graphics.FillRectangle(Pincel, PanelFrontal.Left, PanelFrontal.Top, PanelFrontal.Width, PanelFrontal.Height)
+            End Using
         Catch ex As Exception
 
         End Try
