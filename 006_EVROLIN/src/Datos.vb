@@ -152,7 +152,7 @@ Public Class Datos
 
     End Function
 
-    Public Shared Function TipoBasicoEs(tipoBasico As TiposBasicos, Optional ByRef esTexto As Boolean = False, Optional ByRef esNumero As Boolean = False, Optional esBoolean As Boolean = False, Optional ByRef esFecha As Boolean = False, Optional ByRef esHora As Boolean = False, Optional ByRef esUnicode As Boolean = False) As Boolean
+    Public Shared Function TipoBasicoEs(tipoBasico As TiposBasicos, Optional ByRef esTexto As Boolean = False, Optional ByRef esNumero As Boolean = False, Optional ByRef esBoolean As Boolean = False, Optional ByRef esFecha As Boolean = False, Optional ByRef esHora As Boolean = False, Optional ByRef esUnicode As Boolean = False) As Boolean
 
         ' All flags are cleared first, so at most one is set. Otro, Color and Archivo return false
         ' with every flag false.
@@ -350,8 +350,10 @@ Public Class Datos
                     oper = "<>"
                 ElseIf InStr(Expresion, ">=") > 0 Or InStr(Expresion, "=>") > 0 Then
                     oper = ">="
+                    If InStr(Expresion, ">=") = 0 Then Expresion = Expresion.Replace("=>", ">=")
                 ElseIf InStr(Expresion, "<=") > 0 Or InStr(Expresion, "=<") > 0 Then
                     oper = "<="
+                    If InStr(Expresion, "<=") = 0 Then Expresion = Expresion.Replace("=<", "<=")
                 ElseIf InStr(Expresion, "=") > 0 Then
                     oper = "="
                 ElseIf InStr(Expresion, ">") > 0 Then
@@ -536,7 +538,7 @@ Public Class Datos
                 If tamaCampo > 0 Then respDataType += "(" & tamaCampo.ToString & ")"
 
 
-            Case "FLOAT", "SINGLE", "DOUBLE", "DECIMAL"
+            Case "FLOAT", "SINGLE", "DOUBLE"
                 respTipoBasico = TiposBasicos.Numero
                 respDataType = "float"
 
@@ -551,7 +553,7 @@ Public Class Datos
             Case "DECIMAL"
                 respTipoBasico = TiposBasicos.Numero
                 respDataType = "decimal"
-                If precision > 0 Then respDataType += "(" & precision.ToString & "," & escala.ToString & ")"
+                If precision > 0 Then respDataType += "(" & precision.ToString & "," & escala.ToString & ")" Else respDataType = "float"
 
             Case "LONG", "INT64", "UINT64", "BIGINT"
                 respTipoBasico = TiposBasicos.Numero
@@ -1278,7 +1280,7 @@ Public Class Datos
 
         pc = CadenaTexto.Split(CChar(Separador))
 
-        If pc Is Nothing Then
+        If pc Is Nothing OrElse pc.Length = 1 Then
             RespCadena = CadenaTexto
             CadenaTexto = ""
             Return RespCadena
@@ -1347,6 +1349,7 @@ Public Class Datos
             ' One character more than the width is taken so that a space right after the limit can
             ' still serve as the break.
             Cadena = Left(Resto, LongitudParrafo + 1)
+            CarSobrante = ""
             PosCR = InStr(Cadena, Chr(13), vbTextCompare)
             If PosCR = 0 Then
                 PosCR = InStr(Cadena, Chr(10), vbTextCompare)
@@ -2328,19 +2331,20 @@ Public Class Datos
                 Loop
                 ClaveEncriptacion = AcumuladorClave
             Loop
+            AcumuladorClave = ClaveEncriptacion
 
             If AcumuladorClave < 2 Or AcumuladorClave > 9 Then
                 AcumuladorClave = 2
             End If
 
-            Dim ASCII As New System.Text.ASCIIEncoding
+            Dim ASCII As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
             Dim ToByteArray As Byte()
             Dim FromByteArray As String
 
             ToByteArray = ASCII.GetBytes(Mensaje)
 
             For n = 0 To ToByteArray.GetUpperBound(0)
-                ToByteArray(n) += CByte(AcumuladorClave)
+                ToByteArray(n) = CByte((ToByteArray(n) + AcumuladorClave) Mod 256)
             Next
 
             FromByteArray = ASCII.GetString(ToByteArray)
@@ -2392,7 +2396,7 @@ Public Class Datos
 
             Frase = Frase.Substring(0, Frase.Length - 1)
 
-            Dim ASCII As New System.Text.ASCIIEncoding
+            Dim ASCII As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
             Dim ToByteArray As Byte()
             Dim FromByteArray As String
 
@@ -2400,7 +2404,7 @@ Public Class Datos
             ToByteArray = ASCII.GetBytes(Frase)
 
             For n = 0 To ToByteArray.GetUpperBound(0)
-                ToByteArray(n) -= CByte(AcumuladorClave)
+                ToByteArray(n) = CByte((ToByteArray(n) - AcumuladorClave + 256) Mod 256)
             Next
 
             FromByteArray = ASCII.GetString(ToByteArray)
@@ -2412,7 +2416,9 @@ Public Class Datos
         Private Shared Sub __EncriptarOriginal(inName As String, outName As String, desKey As Byte(), desIV As Byte())
             'Create the file streams to handle the input and output files.
             Dim fin = New IO.FileStream(inName, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim fout = New IO.FileStream(outName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim fout As IO.FileStream = Nothing
+            Try
+            fout = New IO.FileStream(outName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
             fout.SetLength(0)
             'Create variables to help with read and write.
             'This is intermediate storage for the encryption.
@@ -2445,6 +2451,10 @@ Public Class Datos
 
             'You must close the write stream before the input stream.
             encStream.Close()
+            Finally
+                If fout IsNot Nothing Then fout.Close()
+                fin.Close()
+            End Try
         End Sub
 
     End Class
@@ -2998,7 +3008,7 @@ Public Class Datos
                         Case "11"
                             RespTexto = "onze"
                         Case "12"
-                            RespTexto = "douce"
+                            RespTexto = "douze"
                         Case "13"
                             RespTexto = "treize"
                         Case "14"
