@@ -99,6 +99,7 @@ Partial Public Class Dibujo
             Imagen = New Drawing.Bitmap(rutaArchivoImagen)
         End Try
         SD.DrawImage(Imagen, X, Y)
+        Imagen.Dispose()
 
         Return True
     End Function
@@ -186,8 +187,13 @@ Partial Public Class Dibujo
     Public Shared Function DibujaImagenR(ByRef SD As Drawing.Graphics,
         ByVal X As Single, ByVal Y As Single, ByVal ancho As Single, ByVal alto As Single,
         ByVal imagen As Drawing.Image, Optional ByVal mantenerProporciones As Boolean = False) As Boolean
-        If mantenerProporciones Then imagen = RedimensionaImagen(imagen, New Drawing.Size(CInt(ancho), CInt(alto)), True)
-        SD.DrawImage(imagen, X, Y, ancho, alto)
+        If mantenerProporciones Then
+            Using redimensionada As Drawing.Image = RedimensionaImagen(imagen, New Drawing.Size(CInt(ancho), CInt(alto)), True)
+                SD.DrawImage(redimensionada, X, Y, CSng(redimensionada.Width), CSng(redimensionada.Height))
+            End Using
+        Else
+            SD.DrawImage(imagen, X, Y, ancho, alto)
+        End If
 
         Return True
     End Function
@@ -286,31 +292,35 @@ Partial Public Class Dibujo
             rectangulo = SD.ClipBounds
         End If
 
-        ' Both transforms are prepended, so a point (x, y) is drawn at (w - x, h - y). A rectangle
-        ' at the origin is therefore painted in place, mirrored on both axes. The gradient and the
+        ' Both transforms are prepended, so a point (x, y) is drawn at (2X + w - x, 2Y + h - y),
+        ' where X and Y are the rectangle's corner. The rectangle is therefore painted in place,
+        ' mirrored on both axes. The gradient and the
         ' optional text below are both drawn under this transform.
         SD.RotateTransform(180)
-        SD.TranslateTransform(-rectangulo.Width, -rectangulo.Height)
+        SD.TranslateTransform(-(2 * rectangulo.X + rectangulo.Width), -(2 * rectangulo.Y + rectangulo.Height))
 
         Dim mydégradé As Drawing.Drawing2D.LinearGradientBrush
 
         mydégradé = New Drawing.Drawing2D.LinearGradientBrush(rectangulo, color1, color2, modoGradiente)
         SD.FillRectangle(mydégradé, rectangulo)
+        mydégradé.Dispose()
 
         ' texto
         If texto <> "" Then
 
-            If fuente Is Nothing Then
+            Dim fuenteCreada As Boolean = fuente Is Nothing
+            If fuenteCreada Then
                 ' A default font is created only when there is text to draw.
                 fuente = New Drawing.Font("Arial Black", 25)
             End If
             If brochaTexto Is Nothing Then brochaTexto = Drawing.Brushes.Brown
             DibujaTextoVertical(SD, brochaTexto, fuente, texto, Xtexto, Ytexto)
+            If fuenteCreada Then fuente.Dispose()
         End If
 
         ' The two transforms are undone in reverse order, which gives back the transform the
         ' caller had before.
-        SD.TranslateTransform(rectangulo.Width, rectangulo.Height)
+        SD.TranslateTransform(2 * rectangulo.X + rectangulo.Width, 2 * rectangulo.Y + rectangulo.Height)
         SD.RotateTransform(-180)
 
         Return True
@@ -323,9 +333,10 @@ Partial Public Class Dibujo
     Public Shared Function DibujaTextoVertical(ByRef SD As Drawing.Graphics, ByRef brocha As Drawing.Brush, ByRef fuente As Drawing.Font,
     ByVal texto As String, ByVal X As Single, ByVal Y As Single,
     Optional ByRef respIncrementoY As Single = 0) As Boolean
-        Dim FC As New Drawing.StringFormat
-        FC.FormatFlags = Drawing.StringFormatFlags.DirectionVertical
-        Return DibujaTexto(SD, brocha, fuente, texto, X, Y, FC, respIncrementoY)
+        Using FC As New Drawing.StringFormat
+            FC.FormatFlags = Drawing.StringFormatFlags.DirectionVertical
+            Return DibujaTexto(SD, brocha, fuente, texto, X, Y, FC, respIncrementoY)
+        End Using
     End Function
 
     Public Shared Function DibujaTexto(ByRef SD As Drawing.Graphics, ByRef brocha As Drawing.Brush, ByRef fuente As Drawing.Font,
@@ -833,8 +844,9 @@ Partial Public Class Dibujo
             FC.LineAlignment = Drawing.StringAlignment.Near
         End If
 
-        Dim rect As New Drawing.RectangleF(X1, Y1, X2, Y2)
+        Dim rect As New Drawing.RectangleF(X1, Y1, X2 - X1, Y2 - Y1)
         SD.DrawString(texto, fuente, brocha, rect, FC)
+        FC.Dispose()
 
         Return True
     End Function
@@ -971,7 +983,7 @@ Partial Public Class Dibujo
                     End If
                 Case Drawing.GraphicsUnit.Pixel
                     ' 1 píxel
-                    Return mm_a_PixelX(SD, 1)
+                    Return mm_a_PixelX(SD, valor_mm)
                 Case Drawing.GraphicsUnit.Document
                     ' 1/300 de pulgada
                     Return mm_a_pulgada(valor_mm) * 300
@@ -999,18 +1011,18 @@ Partial Public Class Dibujo
             Select Case SD.PageUnit
                 Case Drawing.GraphicsUnit.Display
                     If esImpresora Then
-                        Return Pulgada_a_mm(valor * 100)
+                        Return Pulgada_a_mm(valor / 100)
                     Else
                         Return PixelX_a_mm(SD, valor)
                     End If
                 Case Drawing.GraphicsUnit.Pixel
                     Return PixelX_a_mm(SD, valor)
                 Case Drawing.GraphicsUnit.Document ' 1/300 de pulgada
-                    Return Pulgada_a_mm(valor * 300)
+                    Return Pulgada_a_mm(valor / 300)
                 Case Drawing.GraphicsUnit.Inch  'Pulgada
                     Return Pulgada_a_mm(valor)
                 Case Drawing.GraphicsUnit.Point ' 1/72 de pulgada
-                    Return Pulgada_a_mm(valor * 72)
+                    Return Pulgada_a_mm(valor / 72)
                 Case Drawing.GraphicsUnit.Millimeter 'mm
                     Return valor
                 Case Drawing.GraphicsUnit.World 'mm
