@@ -1048,6 +1048,12 @@ Partial Public Class Dibujo
                 Dim Y1 As Single = Me.Vista.Ysc(Y1w)
                 Dim Y2 As Single = Me.Vista.Ysc(Y2w)
 
+                radio = CSng(radio * Me.Vista.EscalaX)
+                If radio1 > 0 Then radio1 = CSng(radio1 * Me.Vista.EscalaX)
+                If radio2 > 0 Then radio2 = CSng(radio2 * Me.Vista.EscalaX)
+                If radio3 > 0 Then radio3 = CSng(radio3 * Me.Vista.EscalaX)
+                If radio4 > 0 Then radio4 = CSng(radio4 * Me.Vista.EscalaX)
+
                 Return Dibujo.DibujaRectangulo_EsquinasRedondeadas(
                     Me.Superficie, Me.DimePluma(pluma), X1, Y1, X2, Y2, radio, texto, fuente, Me.DimeBrochaTexto(brochaTexto), alineacion,
                             radio1, radio2, radio3, radio4, paddingGrosor, rellenar, Me.DimeBrochaRelleno(brochaRelleno))
@@ -1940,6 +1946,7 @@ Partial Public Class Dibujo
             Dim X_O, Z_O, EscX, EscZ As Double
 
             Centrar = sh_Centrar(Screen, W2D, X_O, Z_O, EscX, EscZ, porcBorde, ejeX_SentidoIzquierda, ejeZ_SentidoArriba, DosEscalas)
+            If Not Centrar Then Exit Function
 
             Me._XsOrigen = X_O
             Me._YsOrigen = Z_O
