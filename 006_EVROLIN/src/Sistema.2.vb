@@ -82,9 +82,14 @@ Partial Public Class Sistema
             Public Shared Function sh_HayConexion(host As String,
                                                 optional puerto As Integer = 21) As Boolean
                 Dim client As New TcpClient
-                client.Connect(host, puerto)
-                client.Close()
-                Return True
+                Try
+                    client.Connect(host, puerto)
+                    Return True
+                Catch ex As SocketException
+                    Return False
+                Finally
+                    client.Close()
+                End Try
             End Function
 
             Function BorrarArchivos(fileUri As String,
@@ -160,7 +165,20 @@ Partial Public Class Sistema
                                       Optional ByRef RespStatusDescription As String = "") As Boolean
                 Dim request As FtpWebRequest = sh_ObjetoFtp(serverUri, usuario, password)
                 request.Method = "DELE"
-                Dim response As FtpWebResponse = request.GetResponse()
+                Dim response As FtpWebResponse
+                Try
+                    response = request.GetResponse()
+                Catch ex As WebException
+                    Dim errResponse As FtpWebResponse = TryCast(ex.Response, FtpWebResponse)
+                    If errResponse IsNot Nothing Then
+                        RespStatusCode = errResponse.StatusCode
+                        RespStatusDescription = errResponse.StatusDescription
+                        errResponse.Close()
+                    Else
+                        RespStatusDescription = ex.Message
+                    End If
+                    Return False
+                End Try
                 RespStatusCode = response.StatusCode
                 RespStatusDescription = response.StatusDescription
                 response.Close()
@@ -205,14 +223,18 @@ Partial Public Class Sistema
                 For Each archivo As String In Sistema.Archivo.ListaArchivos(rutaLocal, False)
                     Dim nombreArchivo As String = IO.Path.GetFileName(archivo)
                     Dim uriArchivoDestino As String = uriDestino & nombreArchivo
-                    If EnviarArchivo(archivo,
-                                     uriArchivoDestino,
-                                     borrarOrigen,
-                                     borrarDestino) Then
-                        numeroArchivosOk += 1
-                    Else
+                    Try
+                        If EnviarArchivo(archivo,
+                                         uriArchivoDestino,
+                                         borrarOrigen,
+                                         borrarDestino) Then
+                            numeroArchivosOk += 1
+                        Else
+                            numeroArchivosKo += 1
+                        End If
+                    Catch ex As Exception
                         numeroArchivosKo += 1
-                    End If
+                    End Try
                 Next
                 If numeroArchivosKo = 0 And numeroArchivosOk >= 0 Then Return True
                 Return False
@@ -343,7 +365,7 @@ Partial Public Class Sistema
                                 carpetas(N) = R
                             Else
                                 archivos(N) = R
-                                tamaBytes(N) = CInt(peso)
+                                tamaBytes(N) = CInt(Math.Min(CLng(peso), Integer.MaxValue))
                             End If
                             fechas(N) = fechaN
                         End If
@@ -487,11 +509,15 @@ Partial Public Class Sistema
                             numeroArchivosKo += 1
                             Continue For
                         End If
-                        If DescargarArchivo(FicheroCompletoFTP, rutaCompletaLocalArchivo, borrarOrigen, borrarDestinoAntes) Then
-                            numeroArchivosOk += 1
-                        Else
+                        Try
+                            If DescargarArchivo(FicheroCompletoFTP, rutaCompletaLocalArchivo, borrarOrigen, borrarDestinoAntes) Then
+                                numeroArchivosOk += 1
+                            Else
+                                numeroArchivosKo += 1
+                            End If
+                        Catch ex As Exception
                             numeroArchivosKo += 1
-                        End If
+                        End Try
                     End If
                 Next
                 If numeroArchivosKo = 0 And numeroArchivosOk >= 0 Then Return True
