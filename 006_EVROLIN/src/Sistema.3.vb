@@ -53,7 +53,7 @@ Partial Public Class Sistema
                     Return nombreTemp
                 End If
             Next
-            Return System.IO.Path.GetTempFileName & extension
+            Return System.IO.Path.GetTempPath & System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetRandomFileName) & extension
         End Function
 
         '''<summary>Gets a value indicating whether the file is read-only.<para />
@@ -106,9 +106,10 @@ Partial Public Class Sistema
         ''' <returns>True si el archivo esta siendo utilizado por otra aplicación o 
         ''' proceso.</returns>
         Public Shared Function EstaAbierto(ByVal archivo As String) As Boolean
-            'si no se puede escribir es que está siendo utilizado por otra aplicación.
+            'si no se puede abrir en exclusiva es que está siendo utilizado por otra aplicación.
+            If Not System.IO.File.Exists(archivo) Then Return False
             Try
-                Dim stream As FileStream = System.IO.File.OpenWrite(archivo)
+                Dim stream As FileStream = New FileStream(archivo, FileMode.Open, FileAccess.Read, FileShare.None)
                 stream.Close()
                 Return False
             Catch ex As IOException
@@ -156,6 +157,8 @@ Partial Public Class Sistema
 
             If System.IO.File.Exists(rutaFinalArchivo) Then
                 If sobreescribirSiYaExiste Then
+                    ' Si el origen ya está en el destino no hay nada que mover.
+                    If String.Equals(IO.Path.GetFullPath(rutaArchivo), IO.Path.GetFullPath(rutaFinalArchivo), StringComparison.OrdinalIgnoreCase) Then Return True
                     ' Si existe el archivo destino, lo borramos antes de mover el origen.
                     System.IO.File.Delete(rutaFinalArchivo)
                 Else
@@ -278,6 +281,7 @@ Partial Public Class Sistema
                     Else
                         texto = texto.Substring(0, numeroMaximoCaracteres)
                     End If
+                    If texto.EndsWith(Environment.NewLine, StringComparison.Ordinal) Then texto = texto.Substring(0, texto.Length - Environment.NewLine.Length)
                     GrabarTexto(archivo, texto)
                 End If
             End If
@@ -302,11 +306,12 @@ Partial Public Class Sistema
                                             Optional numeroMaximoCaracteres As Integer = 0,
                                             Optional codificacion As System.Text.Encoding = Nothing
                                        ) As Boolean
-            If numeroMaximoCaracteres > 0 Then
-                Recortar(archivo, numeroMaximoCaracteres)
-            End If
             Dim txto As String = LeerTodo(archivo, codificacion)
+            If numeroMaximoCaracteres > 0 Then
+                If txto.Length > numeroMaximoCaracteres Then txto = txto.Substring(0, numeroMaximoCaracteres)
+            End If
             txto = texto & txto
+            If txto.EndsWith(Environment.NewLine, StringComparison.Ordinal) Then txto = txto.Substring(0, txto.Length - Environment.NewLine.Length)
             Return GrabarTexto(archivo, txto, , codificacion)
         End Function
 
