@@ -178,21 +178,31 @@ Imports TallaVik
         Public Shared ReadOnly Property NombreProcesador() As String
             Get
                 Dim ProcN As String = ""
+                Dim key As Microsoft.Win32.RegistryKey = Nothing
                 Try
-                    Dim key As Microsoft.Win32.RegistryKey
                     key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE")
-                    key = key.OpenSubKey("DESCRIPTION")
-                    key = key.OpenSubKey("SYSTEM")
-                    key = key.OpenSubKey("CentralProcessor")
-                    key = key.OpenSubKey("0")
+                    key = AbrirSubClave(key, "DESCRIPTION")
+                    key = AbrirSubClave(key, "SYSTEM")
+                    key = AbrirSubClave(key, "CentralProcessor")
+                    key = AbrirSubClave(key, "0")
                     ProcN = key.GetValue("ProcessorNameString").ToString()
                     If ProcN = "" Then ProcN = "DFEx345"
                 Catch ex As Exception
                     If ProcN = "" Then ProcN = "DFEx346"
+                Finally
+                    If key IsNot Nothing Then key.Close()
                 End Try
                 Return ProcN
             End Get
         End Property
+
+        Private Shared Function AbrirSubClave(padre As Microsoft.Win32.RegistryKey, nombre As String) As Microsoft.Win32.RegistryKey
+            Try
+                Return padre.OpenSubKey(nombre)
+            Finally
+                padre.Close()
+            End Try
+        End Function
 
 
     End Class
@@ -220,7 +230,9 @@ Imports TallaVik
         ''' de windows. Ej: "DOMAIN\MACHINE$"
         ''' </summary>
         Public Shared Function GetWindowsUserName() As String
-            Return GetWindowsUser.Name
+            Using identidad As WindowsIdentity = GetWindowsUser()
+                Return identidad.Name
+            End Using
         End Function
 
         ''' <summary>
@@ -228,7 +240,9 @@ Imports TallaVik
         ''' En modo anónimo siempre devuelve FALSE.
         ''' </summary>
         Public Shared Function GetWindowsUserIsGuest() As Boolean
-            Return GetWindowsUser.IsGuest
+            Using identidad As WindowsIdentity = GetWindowsUser()
+                Return identidad.IsGuest
+            End Using
         End Function
 
         ''' <summary>
