@@ -84,7 +84,16 @@ Partial Public Class __DB
                         Case TiposConexion.Oracle
                             DB += " NUMBER(12,3) "
                     End Select
-                Case "INTEGER", "INT32", "INT64"
+                Case "INT64"
+                    Select Case TipoDB
+                        Case TiposConexion.OleDB, TiposConexion.ODBC, TiposConexion.MySql
+                            DB += " bigint "
+                        Case TiposConexion.SQL, TiposConexion.StrWS, TiposConexion.SQLite
+                            DB += " [bigint] "
+                        Case TiposConexion.Oracle
+                            DB += " NUMBER(19,0) "
+                    End Select
+                Case "INTEGER", "INT32"
                     Select Case TipoDB
                         Case TiposConexion.OleDB, TiposConexion.ODBC, TiposConexion.MySql
                             DB += " int "
@@ -93,7 +102,18 @@ Partial Public Class __DB
                         Case TiposConexion.Oracle
                             DB += " NUMBER(7,0) "
                     End Select
-                Case "INT16", "BYTE", "BYTE[]"
+                Case "BYTE[]"
+                    Select Case TipoDB
+                        Case TiposConexion.OleDB, TiposConexion.ODBC
+                            DB += " image "
+                        Case TiposConexion.MySql
+                            DB += " longblob "
+                        Case TiposConexion.SQL, TiposConexion.StrWS, TiposConexion.SQLite
+                            DB += " [image] "
+                        Case TiposConexion.Oracle
+                            DB += " BLOB "
+                    End Select
+                Case "INT16", "BYTE"
                     Select Case TipoDB
                         Case TiposConexion.OleDB, TiposConexion.ODBC, TiposConexion.MySql
                             DB += " smallint "
@@ -234,7 +254,12 @@ Partial Public Class __DB
                 If [Group] = 0 Then [Group] = Microsoft.VisualBasic.InStr(DB.ToUpper, " ORDER BY ", CompareMethod.Text)
 
                 Dim Pegar As String
-                If Where > 0 Then Pegar = " AND " Else Pegar = " WHERE "
+                If Where > 0 Then Pegar = ") AND (" Else Pegar = " WHERE "
+                If Where > 0 Then
+                    DB = DB.Substring(0, Where + 6) & "(" & DB.Substring(Where + 6)
+                    If [Group] > Where Then [Group] += 1
+                    Cnd = Cnd & ")"
+                End If
                 If [Group] = 0 Then
                     DB += Pegar & Cnd
                 Else
