@@ -271,14 +271,16 @@ Partial Public Class __DB
                         Cmd.Transaction = DirectCast(_MyTrans, OleDbTransaction)
                         N = Cmd.ExecuteNonQuery()
                     Else
-                        Dim MyCon As New System.Data.OleDb.OleDbConnection(CnxCadenaCompleta)
+                        Using MyCon As New System.Data.OleDb.OleDbConnection(CnxCadenaCompleta)
                         MyCon.Open()
-                        Dim cmd As New OleDbCommand(InstruccionSql, MyCon)
+                        Using cmd As New OleDbCommand(InstruccionSql, MyCon)
                         If CnxTimeOut_s > 0 Then cmd.CommandTimeout = CnxTimeOut_s
                         N = cmd.ExecuteNonQuery()
                         MyCon.Close()
                         cmd.Dispose()
                         MyCon.Dispose()
+                        End Using
+                        End Using
                     End If
                 Case TiposConexion.SQL
                     If _hayTransaccion And excluirDeLaTransaccion = False Then
@@ -287,14 +289,16 @@ Partial Public Class __DB
                         Cmd.Transaction = DirectCast(_MyTrans, SqlTransaction)
                         N = Cmd.ExecuteNonQuery()
                     Else
-                        Dim MyCon As New System.Data.SqlClient.SqlConnection(CnxCadenaCompleta)
+                        Using MyCon As New System.Data.SqlClient.SqlConnection(CnxCadenaCompleta)
                         MyCon.Open()
-                        Dim cmd As New SqlCommand(InstruccionSql, MyCon)
+                        Using cmd As New SqlCommand(InstruccionSql, MyCon)
                         If CnxTimeOut_s > 0 Then cmd.CommandTimeout = CnxTimeOut_s
                         N = cmd.ExecuteNonQuery()
                         MyCon.Close()
                         cmd.Dispose()
                         MyCon.Dispose()
+                        End Using
+                        End Using
                     End If
                 Case TiposConexion.ODBC
                     If _hayTransaccion And excluirDeLaTransaccion = False Then
@@ -304,14 +308,16 @@ Partial Public Class __DB
                         N = Cmd.ExecuteNonQuery()
                     Else
 
-                        Dim MyCon As New System.Data.Odbc.OdbcConnection(CnxCadenaCompleta)
+                        Using MyCon As New System.Data.Odbc.OdbcConnection(CnxCadenaCompleta)
                         MyCon.Open()
-                        Dim cmd As New OdbcCommand(InstruccionSql, MyCon)
+                        Using cmd As New OdbcCommand(InstruccionSql, MyCon)
                         If CnxTimeOut_s > 0 Then cmd.CommandTimeout = CnxTimeOut_s
                         N = cmd.ExecuteNonQuery()
                         MyCon.Close()
                         cmd.Dispose()
                         MyCon.Dispose()
+                        End Using
+                        End Using
 
                     End If
                 Case TiposConexion.Oracle
@@ -321,14 +327,16 @@ Partial Public Class __DB
                         Cmd.Transaction = DirectCast(_MyTrans, System.Data.OracleClient.OracleTransaction)
                         N = Cmd.ExecuteNonQuery()
                     Else
-                        Dim MyCon As New System.Data.OracleClient.OracleConnection(CnxCadenaCompleta)
+                        Using MyCon As New System.Data.OracleClient.OracleConnection(CnxCadenaCompleta)
                         MyCon.Open()
-                        Dim cmd As New System.Data.OracleClient.OracleCommand(InstruccionSql, MyCon)
+                        Using cmd As New System.Data.OracleClient.OracleCommand(InstruccionSql, MyCon)
                         If CnxTimeOut_s > 0 Then cmd.CommandTimeout = CnxTimeOut_s
                         N = cmd.ExecuteNonQuery()
                         MyCon.Close()
                         cmd.Dispose()
                         MyCon.Dispose()
+                        End Using
+                        End Using
                     End If
                 Case TiposConexion.MySql
                     If _hayTransaccion And excluirDeLaTransaccion = False Then
@@ -365,14 +373,16 @@ Partial Public Class __DB
                         Cmd.Transaction = DirectCast(_MyTrans, SQLite.SQLiteTransaction)
                         N = Cmd.ExecuteNonQuery()
                     Else
-                        Dim MyCon As New SQLite.SQLiteConnection(CnxCadenaCompleta)
+                        Using MyCon As New SQLite.SQLiteConnection(CnxCadenaCompleta)
                         MyCon.Open()
-                        Dim cmd As New SQLite.SQLiteCommand(InstruccionSql, MyCon)
+                        Using cmd As New SQLite.SQLiteCommand(InstruccionSql, MyCon)
                         If CnxTimeOut_s > 0 Then cmd.CommandTimeout = CnxTimeOut_s
                         N = cmd.ExecuteNonQuery()
                         MyCon.Close()
                         cmd.Dispose()
                         MyCon.Dispose()
+                        End Using
+                        End Using
                     End If
 
             End Select
@@ -449,7 +459,7 @@ Partial Public Class __DB
                                     Values = ""
                                 Else
                                     Valor = Values.Substring(0, x - 1)
-                                    Values = Values.Substring(x).Trim
+                                    Values = Values.Substring(x - 1).Trim
                                 End If
                             End If
                             Valor = Valor.Replace("~~", "'")
@@ -520,6 +530,7 @@ Partial Public Class __DB
                                         x = InStr(Values, "'", CompareMethod.Text)
                                         Valor = Values.Substring(0, x - 1)
                                         Values = Values.Substring(x).Trim
+                                        If Values.StartsWith(",") Then Values = Values.Substring(1).Trim
                                     Else
                                         x = InStr(Values, ",", CompareMethod.Text)
                                         If x = 0 Then
