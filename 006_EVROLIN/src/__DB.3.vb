@@ -545,7 +545,7 @@ Partial Public Class __DB
                 Pos = InStr(NombreTabla.ToUpper, " AS ", CompareMethod.Text)
                 If Pos = 0 Then
                 Else
-                    NombreTabla = NombreTabla.Substring(Pos).Trim
+                    NombreTabla = NombreTabla.Substring(Pos + 3).Trim
                 End If
             End If
         End If
