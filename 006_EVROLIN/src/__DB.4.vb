@@ -29,9 +29,10 @@ Partial Public Class __DB
             End If
             If Contenido <> "" Then
                 ' Written as UTF-16 (Encoding.Unicode) followed by a line break.
-                Dim oFrN As New System.IO.StreamWriter(Archivo, Anexar, System.Text.Encoding.Unicode)
-                oFrN.WriteLine(Contenido)
-                oFrN.Close()
+                Using oFrN As New System.IO.StreamWriter(Archivo, Anexar, System.Text.Encoding.Unicode)
+                    oFrN.WriteLine(Contenido)
+                    oFrN.Close()
+                End Using
             End If
             Return True
         Else
@@ -55,9 +56,10 @@ Partial Public Class __DB
                     Throw New Exception("El archivo ya existe: " & Archivo)
                 End If
             End If
-            Dim oFrN As New System.IO.StreamWriter(Archivo, Anexar, System.Text.Encoding.Unicode)
-            oFrN.WriteLine(Contenido)
-            oFrN.Close()
+            Using oFrN As New System.IO.StreamWriter(Archivo, Anexar, System.Text.Encoding.Unicode)
+                oFrN.WriteLine(Contenido)
+                oFrN.Close()
+            End Using
             Return True
         Else
             Return False
@@ -193,7 +195,7 @@ Partial Public Class __DB
             If Valor Is "NULL" Then
                 If Microsoft.VisualBasic.IsDBNull(valorActual) Then Return True
             Else
-                If Valor.Equals(valorActual) Then Return True
+                If Object.Equals(Valor, valorActual) Then Return True
             End If
         End If
 
@@ -328,7 +330,8 @@ Partial Public Class __DB
         If String.IsNullOrWhiteSpace(valorTexto) Then Return valorTexto
 
         With Me
-            Select Case .Info.DimeDataType(tabla, campo, Tipo, Long_As, dtSchema)
+            .Info.DimeDataType(tabla, campo, Tipo, Long_As, dtSchema)
+            Select Case Tipo
                 Case Datos.TiposBasicos.Texto, Datos.TiposBasicos.Unicode
                     ' A length of zero or less is taken as no known limit, and the text is kept
                     ' whole.
@@ -397,9 +400,9 @@ Partial Public Class __DB
             ' Each prefixed column is replaced by its formatted value aliased with the column
             ' name, for example ",ID,COD,FECHA," becomes ",ID,<value> AS COD,FECHA,".
             For I = 1 To PosCE
-                Formateado = Info.FormateaValor(tablaDestino, CE(I), CD(I)) & " AS " & CE(I)
-                Formateado = Formateado.ToUpper
-                Origen = Origen.Replace("," & CE(I) & ",", "," & Formateado & ",")
+                Formateado = Info.FormateaValor(tablaDestino, CE(I), CD(I)) & " AS "
+                Formateado = Formateado & CE(I).ToUpper
+                Origen = Origen.Replace("," & CE(I).ToUpper & ",", "," & Formateado & ",")
             Next I
 
             ' Strips the guard commas added above.
@@ -490,7 +493,7 @@ Partial Public Class __DB
                                            ByVal TablaRDes As String,
                                            ByVal TablaODes As String,
                                            Optional ByRef log() As String = Nothing) As Boolean
-        Dim TablasLOri() As String = Nothing, TablasLDes() As String = Nothing
+        Dim TablasLOri() As String = New String() {}, TablasLDes() As String = New String() {}
         Dim Pos As Integer
 
         If TablaLOri <> "" Then
@@ -639,7 +642,7 @@ Partial Public Class __DB
             Dim valor As Object
             For c As Integer = 0 To dt.Columns.Count - 1
                 ' The column list is built on the first pass and reused for every later row.
-                If Numfilas = 0 Then
+                If row Is dt.Rows(0) Then
                     If c > 0 Then
                         camposList &= ","
                     End If
@@ -758,9 +761,9 @@ Partial Public Class __DB
         ' apart.
         NomTabla = SQL.ColocarPrefijoTabla("ZZZ_CFG_" & System.Environment.MachineName)
 
-        ' These string-to-date conversions follow the current culture.
-        FechaCorta = "31/12/2005"
-        FechaMedia = "31/12/2005 23:50:59"
+        ' These dates do not depend on the current culture.
+        FechaCorta = New DateTime(2005, 12, 31)
+        FechaMedia = New DateTime(2005, 12, 31, 23, 50, 59)
 
         '== Borrar la tabla si existe
         Try
