@@ -316,8 +316,8 @@ Partial Public Class __DB
         End If
 
         ' Sorting by id and then line keeps each id's rows together and in ascending order. With
-        ' distinct line numbers, a new number is never above the old one, and an earlier row has
-        ' already vacated it. So 1, 3, 7 become 1, 2, 3 without two rows sharing a number.
+        ' distinct line numbers, a lowered number has already been vacated by an earlier row. So
+        ' 1, 3, 7 become 1, 2, 3 without two rows sharing a number.
         cmd &= " ORDER BY " & CampoId & "," & CampoLin
 
         Dim dt = DataTable(cmd, Nothing, "Table", False)
@@ -325,6 +325,7 @@ Partial Public Class __DB
 
         Dim anterior = ""
         Dim nReal = 0, nNuevo As Integer
+        Dim pendientes As New System.Collections.Generic.List(Of String)
 
         For Each r As DataRow In dt.Rows
             nReal += 1
@@ -338,6 +339,13 @@ Partial Public Class __DB
             Dim nAmodificar = CInt(r(1))
             If nAmodificar <> nNuevo Then
                 cmd = "UPDATE " & TablaLin & " SET " & CampoLin & "=" & nNuevo.ToString & " WHERE " & CampoId & "='" & id2.Replace("'", "''") & "' AND " & CampoLin & "=" & nAmodificar.ToString
+                ' A raised number may still belong to a later row of the id, so these updates run
+                ' after the loop, last row first.
+                If nNuevo > nAmodificar Then
+                    pendientes.Insert(0, cmd)
+                    anterior = id2
+                    Continue For
+                End If
                 Dim RV = EjecutarSql(cmd, False)
                 ' An update that touches no row throws. This method opens no transaction of its
                 ' own, so earlier renumbering is not undone here.
@@ -349,6 +357,12 @@ Partial Public Class __DB
             End If
 
             anterior = id2
+        Next
+
+        For Each cmdPendiente In pendientes
+            Dim RV = EjecutarSql(cmdPendiente, False)
+            If RV = 0 Then Throw New Exception("ERROR AL EJECUTAR " & cmdPendiente & vbNewLine & "Se alteraron " & RV.ToString & " registros")
+            NF += 1
         Next
 
         dt.Clear()
@@ -443,13 +457,14 @@ Partial Public Class __DB
                     If TipoActual = "SYSTEM.STRING" Then
                         cadena = cadena & "='" & _Valor.ToString.Replace("'", "''") & "' "
                     ElseIf TipoActual = "SYSTEM.DATETIME" Then
-                        cadena = cadena & "=" & SQL.A_Fecha(DateValue(_Valor.ToString), False) & " "
+                        cadena = cadena & "=" & SQL.A_Fecha(CDate(_Valor), True) & " "
                     Else
+                        Dim ValorClave As String = _Valor.ToString
                         If SeparadorDecimales <> "." Then
-                            NuevoFormateado = NuevoFormateado.Replace(".", "")
-                            NuevoFormateado = NuevoFormateado.Replace(SeparadorDecimales, ".")
+                            ValorClave = ValorClave.Replace(".", "")
+                            ValorClave = ValorClave.Replace(SeparadorDecimales, ".")
                         End If
-                        cadena = cadena & "=" & _Valor.ToString & " "
+                        cadena = cadena & "=" & ValorClave & " "
                     End If
                 End If
             Next N1
@@ -525,9 +540,9 @@ Partial Public Class __DB
         Dim err = False
 
         Try
+            If CamposDestino = "*" Then CamposDestino = ""
+            If CamposDestino <> "" Then CamposDestino = "(" & CamposDestino & ")"
             For n = 0 To UF
-                If CamposDestino = "*" Then CamposDestino = ""
-                If CamposDestino <> "" Then CamposDestino = "(" & CamposDestino & ")"
                 ' The same source field list and condition are applied to every table pair.
                 cmd = "INSERT INTO " & TablasDestino(n) & CamposDestino & " SELECT " & CamposOrigen & " FROM " & TablasOrigen(n) & Condicion
                 NRAf(n) = EjecutarSql(cmd, False)
