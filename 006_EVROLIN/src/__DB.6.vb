@@ -465,8 +465,9 @@ Partial Public Class __DB
             Dim Original_BaseDatos As String = IS_BaseDatosActual(Original_Propietario)
             Dst.ReadXml(Archivo)
             Schema = Dst.Tables(0)
+            Schema.Columns.Add("STR_OrdinalNum", GetType(Integer), "Convert(ColumnOrdinal, 'System.Int32')")
 
-            For Each rowAdding As DataRow In Schema.Select("", "TableName,ColumnOrdinal")
+            For Each rowAdding As DataRow In Schema.Select("", "TableName,STR_OrdinalNum")
                 Dim TablaMia As String = rowAdding.Item("TableName").ToString
                 Dim CampoMio As String = rowAdding.Item("ColumnName").ToString
 
@@ -475,7 +476,7 @@ Partial Public Class __DB
                         If EsCreateTable And ClaveTabla <> "" Then
                             Sql = Sql.Substring(0, Sql.Length - 1)
                             Sql = Sql & ",CONSTRAINT PK_" & TablaAnterior & " PRIMARY KEY(" & ClaveTabla & "))"
-                        Else
+                        ElseIf Not EsCreateTable Then
                             If Existecampo_SqlFinal <> "" Then
                                 Sql = Sql & Existecampo_SqlFinal
                             Else
@@ -516,8 +517,8 @@ Partial Public Class __DB
                         If Existecampo_SqlFinal <> "" Then Existecampo_SqlFinal = Existecampo_SqlFinal & ","
                         'modificacion 16/9/2013
                         Dim nMax As Integer = rowAdding.Item("ColumnSize")
-                        Dim precision As Integer = rowAdding.Item("NumericPrecision")
-                        Dim escala As Integer = rowAdding.Item("NumericScale")
+                        Dim precision As Integer = If(Schema.Columns.Contains("NumericPrecision"), rowAdding.Item("NumericPrecision"), 0)
+                        Dim escala As Integer = If(Schema.Columns.Contains("NumericScale"), rowAdding.Item("NumericScale"), 0)
                         Dim tipoString As String = rowAdding.Item("DataType").ToString
                         Dim tipo As Datos.TiposBasicos = Datos.TiposBasicos.Otro
                         TipoEnSql = Datos.TipoSqlDadoDataType(tipoString, nMax, precision, escala, EsOracle, tipo)
@@ -530,7 +531,7 @@ Partial Public Class __DB
                 If EsCreateTable And ClaveTabla <> "" Then
                     Sql = Sql.Substring(0, Sql.Length - 1)
                     Sql = Sql & ",CONSTRAINT PK_" & TablaAnterior & " PRIMARY KEY(" & ClaveTabla & "))"
-                Else
+                ElseIf Not EsCreateTable Then
                     If Existecampo_SqlFinal <> "" Then
                         Sql = Sql & Existecampo_SqlFinal
                     Else
