@@ -260,6 +260,7 @@ Partial Public Class __DB
 
                 Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Microsoft SQL Server", False)
                 RegKval = Reg.GetValue("InstalledInstances")
+                Reg.Close()
 
                 Return RegKval
             Catch ex As Exception
@@ -615,13 +616,13 @@ Partial Public Class __DB
                             Observacion = .Observacion
                             ' Observacion holds entries separated by ";". An entry that starts
                             ' with "SQL=" (in any case) sets the query, and a later entry replaces
-                            ' an earlier one. The entry must be longer than 5 characters, so
-                            ' "SQL=x" is ignored. Example: "SQL=SELECT 1;X" gives "SELECT 1".
+                            ' an earlier one. The entry must be longer than 5 characters, except
+                            ' "SQL=.", so "SQL=x" is ignored. Example: "SQL=SELECT 1;X" gives "SELECT 1".
                             If Observacion <> "" Then
                                 vecObs = Observacion.Split(";")
                                 For Each Sec As String In vecObs
                                     If Sec <> "" Then
-                                        If Sec.Length > 5 Then
+                                        If Sec.Length > 5 OrElse Sec.ToUpper = "SQL=." Then
                                             If Sec.Substring(0, 4).ToUpper = "SQL=" Then
                                                 Sec = Sec.Substring(4)
                                                 vecDefinicion(i).sql = Sec
