@@ -74,7 +74,7 @@ Partial Public Class __DB
                                         Dim obs$() = observ.Split(";")
                                         For Each o In obs
                                             If o <> "" Then
-                                                If o.Length > 5 Then
+                                                If o.Length > 5 OrElse o.ToUpper = "SQL=." Then
                                                     If o.Substring(0, 4).ToUpper = "SQL=" Then
                                                         o = o.Substring(4)
                                                         cmp0.sql = o
@@ -507,7 +507,7 @@ Partial Public Class __DB
         ''' Devuelve Campo=Valor, comprobando el tipo basico
         ''' </summary>
         Public Function CampoIgualValor(ByVal Campo$, ByVal Tipo$, ByVal Valor As Object, Optional OperadorCampoNulo$ = " IS ") As String
-            Return __CampoIgualValor(Campo, Tipo, Valor, OperadorCampoNulo, TiposConexion.SQL)
+            Return __CampoIgualValor(Campo, Tipo, Valor, OperadorCampoNulo, tipoConexion)
         End Function
         ''' <summary>
         ''' Devuelve Campo=Valor, comprobando el tipo basico

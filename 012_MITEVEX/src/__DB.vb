@@ -851,7 +851,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                                 If sql <> "" Then
                                     sql = sql & ","
                                 End If
-                                sql = sql & __SQL.__CampoIgualValor(campo, tipoCampo, valor, "=", TiposConexion.SQL)
+                                sql = sql & __SQL.__CampoIgualValor(campo, tipoCampo, valor, "=", dbDestino.TipoConexion)
                                 HayDiferencias = True
                             Next
                             If HayDiferencias Then
@@ -1483,7 +1483,7 @@ Public Class __DB : Inherits EVROLIN.__DB
             Dim valorCampo As Object = DrOrigen(CampoOrigen)
             Dim tipoCampo As String = dc.DataType.ToString
             '20200825 ponia "", Creo que estaba mal
-            Dim valorCampoSql As String = __SQL.__A_SQL(tipoCampo, valorCampo, TiposConexion.SQL)
+            Dim valorCampoSql As String = __SQL.__A_SQL(tipoCampo, valorCampo, BaseDestino.TipoConexion)
             '20230126 correcciones para reemplazar con las comillas actuales
             'En formato TABultimoValorTABvalor (si uiltimoValor va con comillas habrá que escribirle comillas a TABvalorTAB)
             Dim resto As String = ReemplazaCampoTABiniTABfin_con_comillas
