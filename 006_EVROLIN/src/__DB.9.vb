@@ -314,6 +314,8 @@ Partial Public Class __DB
 
                 Do While Aux1 <> ""
 
+                    Operando = ""
+
                     If yaestaCampo Then
                         Condiciones = Condiciones & " OR "
                     End If
