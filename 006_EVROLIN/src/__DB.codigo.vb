@@ -280,14 +280,20 @@ Partial Public Class __DB
                         _hayTransaccion = False
                         _nivelTransaccion = 0
                         If _DeboHacerRollBack Then
-                            _MyTrans.Rollback()
-                            _MyTransCnx.Close()
-                            _MyTransCnx.Dispose()
+                            Try
+                                _MyTrans.Rollback()
+                            Finally
+                                _MyTransCnx.Close()
+                                _MyTransCnx.Dispose()
+                            End Try
                             Return False
                         Else
-                            _MyTrans.Commit()
-                            _MyTransCnx.Close()
-                            _MyTransCnx.Dispose()
+                            Try
+                                _MyTrans.Commit()
+                            Finally
+                                _MyTransCnx.Close()
+                                _MyTransCnx.Dispose()
+                            End Try
                             Return True
                         End If
                     Else
@@ -306,9 +312,12 @@ Partial Public Class __DB
                     If _nivelTransaccion = 1 Then
                         _hayTransaccion = False
                         _nivelTransaccion = 0
-                        _MyTrans.Rollback()
-                        _MyTransCnx.Close()
-                        _MyTransCnx.Dispose()
+                        Try
+                            _MyTrans.Rollback()
+                        Finally
+                            _MyTransCnx.Close()
+                            _MyTransCnx.Dispose()
+                        End Try
                     Else
                         _nivelTransaccion -= 1
                         If _nivelTransaccion < 0 Then
@@ -343,7 +352,14 @@ Partial Public Class __DB
 
     Public ReadOnly Property EstoyConectado() As Boolean
         Get
-            Return __EstoyConectado(Conexion())
+            Using Cnn As IDbConnection = Conexion()
+                Try
+                    If Cnn IsNot Nothing Then Cnn.Open()
+                Catch ex As Exception
+                    Return False
+                End Try
+                Return __EstoyConectado(Cnn)
+            End Using
         End Get
     End Property
 
