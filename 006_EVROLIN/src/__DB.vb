@@ -112,7 +112,7 @@ Partial Public Class __DB
             ' Reached only when every row was inserted. The DELETE runs through dbOrigen with
             ' the same Condicion used to select the rows.
             If BorrarOrigen Then
-                dbOrigen.EjecutarSql("DELETE FROM " & TablaOrigen & " WHERE " & Condicion)
+                dbOrigen.EjecutarSql("DELETE FROM " & TablaOrigen & If(Condicion <> "", " WHERE " & Condicion, ""))
             End If
 
             If UsarTransaccion Then Transaccion("C")
