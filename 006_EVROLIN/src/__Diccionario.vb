@@ -179,6 +179,14 @@ Public Class __Diccionario
 
     Private Function LeerCampos(ByVal DS1 As DataSet) As Boolean
         _DtCamposLeido = DS1.Tables("UtDiccionarioCampos")
+        If Not _DtCamposLeido Is Nothing AndAlso _DtCamposLeido.Columns.Contains("Orden") Then
+            Dim dtTipado As DataTable = _DtCamposLeido.Clone()
+            dtTipado.Columns("Orden").DataType = GetType(Integer)
+            For Each drOrigen As DataRow In _DtCamposLeido.Rows
+                dtTipado.ImportRow(drOrigen)
+            Next
+            _DtCamposLeido = dtTipado
+        End If
         If Not _DtCamposLeido Is Nothing Then
             Dim TablaCarga As DiccTabla = Nothing
             Dim PropietarioAnterior As String = ""
@@ -247,7 +255,7 @@ Public Class __Diccionario
                         ' reads on this instance, skip the column without throwing again. It is
                         ' never reset.
                         If Not _SinColumnaFechaObsoleto Then
-                            If IsDate(dr("FechaObsoleto")) Then tc.FechaObsoleto = CDate(dr("FechaObsoleto"))
+                            If IsDate(dr("FechaObsoleta")) Then tc.FechaObsoleto = CDate(dr("FechaObsoleta"))
                         End If
                     Catch ex As Exception
                         _SinColumnaFechaObsoleto = True
@@ -1085,7 +1093,7 @@ Public Class __Diccionario
                         ' text and is not added again, because don is no longer Nothing.
                         If don.InstruccionSql.Trim <> VistaQuery.Trim Then
                             Dim SqlDiccCompara As String = VistaQuery
-                            Dim p As Integer = InStr(don.InstruccionSql, "SELECT ", CompareMethod.Text)
+                            Dim p As Integer = InStr(SqlDiccCompara, "SELECT ", CompareMethod.Text)
                             Dim p2 As Integer = 12 + don.Propietario.Length + 1 + don.Vista.Length + 3
                             If p >= p2 - 1 And p <= p2 + 4 Then ' Varia en función de si lleva o no la palabra "Create" y si la va con excesivos espacios entre medias
                                 SqlDiccCompara = SqlDiccCompara.Substring(p - 1)
