@@ -203,7 +203,7 @@ Public Class __Estructura
                     .AdmiteNulos = AdmiteNulos
                     .OrigenTabla = OrigenTabla
                     .OrigenCampo = OrigenCampo
-                    If EsPrimary = True Or Unico = True Then AdmiteNulos = False
+                    If EsPrimary = True Or Unico = True Then .AdmiteNulos = False
 
 
                 End With
@@ -356,7 +356,7 @@ Public Class __Estructura
                             End If
                         End If
                     Else
-                        If NombreCampo.ToUpper = "[SQL]" Then
+                        If NombreCampo.ToUpper = "SQL" Then
                             ' Las tablas con el campo SQL, sólo para Sqlite
                         Else
                             Select Case db.TipoConexion
@@ -549,20 +549,20 @@ Public Class __Estructura
                         ' Tablas
 
                         NombreCampo = "FK_" & NombreTabla & "_" & Campos(i).Nombre
+                        ' These characters become underscores, so the name is one bare
+                        ' identifier. For example, "FK_Pedido Lineas_IdCliente" becomes
+                        ' "FK_Pedido_Lineas_IdCliente".
+                        NombreCampo = NombreCampo.Replace(" ", "_")
+                        NombreCampo = NombreCampo.Replace("""", "_")
+                        NombreCampo = NombreCampo.Replace("'", "_")
+                        NombreCampo = NombreCampo.Replace("`", "_")
+                        NombreCampo = NombreCampo.Replace(".", "_")
                         ' The constraint is named FK_<table>_<column>. When one by that name
                         ' exists, it is left unchanged.
                         If db.Info.ExisteClaveExterna(Nothing, Propietario, Tabla, NombreCampo) Then
 
                         Else
 
-                            ' These characters become underscores, so the name is one bare
-                            ' identifier. For example, "FK_Pedido Lineas_IdCliente" becomes
-                            ' "FK_Pedido_Lineas_IdCliente".
-                            NombreCampo = NombreCampo.Replace(" ", "_")
-                            NombreCampo = NombreCampo.Replace("""", "_")
-                            NombreCampo = NombreCampo.Replace("'", "_")
-                            NombreCampo = NombreCampo.Replace("`", "_")
-                            NombreCampo = NombreCampo.Replace(".", "_")
 
                             iSql = "ALTER TABLE " & Tabla
                             iSql = iSql & " ADD CONSTRAINT " & NombreCampo
@@ -732,7 +732,7 @@ Public Class __Estructura
                             ' the log use Propietario.Procedimiento.
                             If Propietario <> "" Then Procedimiento = Propietario & "." & Procedimiento
                         Case Else
-                            If db.Info.IS_ExisteProcedimiento(BaseDatos, Propietario, Procedimiento, "") Then HayProcedimiento = True
+                            If db.Info.IS_ExisteProcedimiento(Procedimiento, BaseDatos, Propietario, "") Then HayProcedimiento = True
                     End Select
 
                     If HayProcedimiento Then
@@ -976,6 +976,7 @@ Public Class __Estructura
                 ' An exception from one table is logged and the rest are still checked.
                 If _Tablas(i).ComprobarTabla(db, log) = False Then HayCambios = True
             Catch ex As Exception
+                HayCambios = True
                 Array_Incrementar(log, "Tabla:" & _Tablas(i).NombreTabla & "--" & ex.ToString)
             End Try
         Next
@@ -999,6 +1000,7 @@ Public Class __Estructura
                 Try
                     If Vistas(i).ComprobarVista(db, log) = False Then NumeroVistasPendientes += 1
                 Catch ex As Exception
+                    NumeroVistasPendientes += 1
                     s = ex
                 End Try
             Next
