@@ -39,6 +39,8 @@ Public Class __StrFileSystemWatcher
                     Exit Do
                 End Using
             Catch ex As Exception
+                ' Si el archivo ya no existe o es un directorio, dejar de esperar
+                If Not File.Exists(e.FullPath) Then Return
                 ' Si no se puede abrir el archivo, esperar un poco antes de volver a intentarlo
                 Threading.Thread.Sleep(100)
             End Try
