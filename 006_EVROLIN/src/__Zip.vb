@@ -59,14 +59,14 @@ Public Class __Zip
                 fi.Extension <> ".gz" Then
                 ' Create the compressed file.
                 Using outFile As FileStream = File.Create(fi.FullName & ".gz")
-                    Using Compress As GZipStream = New GZipStream(outFile, CompressionMode.Compress)
+                    Using Compress As GZipStream = New GZipStream(outFile, CompressionMode.Compress, True)
                         ' Copy the source file into 
                         ' the compression stream.
                         inFile.CopyTo(Compress)
-
-                        Console.WriteLine("Compressed {0} from {1} to {2} bytes.", _
-                            fi.Name, fi.Length.ToString(), outFile.Length.ToString())
                     End Using
+
+                    Console.WriteLine("Compressed {0} from {1} to {2} bytes.", _
+                        fi.Name, fi.Length.ToString(), outFile.Length.ToString())
                 End Using
             End If
         End Using
