@@ -66,12 +66,14 @@ Partial Public Class Sistema
         ''' <param name="url">Dirección de la página ha analizar</param>
         Public Shared Function LeerHtmlPaginaWeb(url As String) As String
             Dim req As WebRequest = WebRequest.Create(url)
-            Dim resp As WebResponse = req.GetResponse()
-            Dim sr As New StreamReader(resp.GetResponseStream())
-            Dim respText As String = sr.ReadToEnd()
-            sr.Close()
-            resp.Close()
-            Return respText
+            Using resp As WebResponse = req.GetResponse()
+                Using sr As New StreamReader(resp.GetResponseStream())
+                    Dim respText As String = sr.ReadToEnd()
+                    sr.Close()
+                    resp.Close()
+                    Return respText
+                End Using
+            End Using
         End Function
 
 
