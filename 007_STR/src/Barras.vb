@@ -276,7 +276,7 @@ Public Class CCargaBarra
             ' The ByRef L is set to the bar length even when the formula has no L. L1 relies on it
             ' for its bound.
             L = _Estr.ColBarras(Barra).L
-            If InStr(sValor, "L") Then sValor = sValor.Replace("L", L.ToString)
+            If InStr(sValor, "L") Then sValor = sValor.Replace("L", L.ToString(System.Globalization.CultureInfo.InvariantCulture))
             If InStr(sValor, "A") Then
                 Dim A As Integer = _Estr.ColBarras(Barra).Seccion
                 ' Section 0 means the bar has no section, and 0 takes the place of A.
