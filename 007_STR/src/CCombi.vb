@@ -105,7 +105,7 @@ Public Class CCombi
     Public Function TieneEnvolventes() As Boolean
         Try
             Dim I, _Count As Integer
-            _Count = _ColCombiElem.Count
+            _Count = ColCombiElem.Count
             ' The collection is read with indices 1 to Count.
             For I = 1 To _Count
                 If _ColCombiElem(I).Tipo = 1 Then Return (True)
@@ -206,7 +206,7 @@ Public Class CCombi
                 BorrarDatosPDelta()
             End If
 
-            _CalculadoSegundoOrden = True
+            _CalculadoSegundoOrden = _CalcularSegundoOrden
             Return (True)
 
         Catch ex As Exception
