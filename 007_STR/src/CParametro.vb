@@ -74,7 +74,7 @@ Public Class CParametro
                 If Param = ListaParametros(i).Parametro.ToUpper Then
                     Dim ValorReemplazo = ListaParametros(i).Valor(ListaParametros, Iteracion)
                     ' Every occurrence of the same bracketed name is replaced in one pass.
-                    Expresion = Expresion.Replace($"[{ContenidoEntreCorchetes}]", ValorReemplazo.ToString)
+                    Expresion = Expresion.Replace($"[{ContenidoEntreCorchetes}]", Convert.ToString(ValorReemplazo, System.Globalization.CultureInfo.InvariantCulture))
                     Exit For
                 End If
             Next
