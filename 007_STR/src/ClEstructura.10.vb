@@ -174,6 +174,7 @@ Partial Public Class ClEstructura
                 ' pen draw one pixel wide. The hinges above use Sesion.PlumaBarras before its
                 ' width is changed here.
                 PB.Width = 0
+                If Negro Then PB.Dispose()
 
                 'DIBUJAR SECCIONES __________________________________________________________________
 
