@@ -223,8 +223,10 @@ Partial Public Class ClEstructura
                         FL.ShowDialog()
 
                     End If
+                    FU.Dispose()
 
                 End If
+                FL.Dispose()
             Else
                 MsgBox("Seleccione antes los nudos")
             End If
@@ -455,7 +457,7 @@ Partial Public Class ClEstructura
     End Function
 
 
-    Function Pointer_On_Member(ByRef Barra As Integer, ByVal CXPantalla As Double, ByVal CZPantalla As Double, Optional ByVal RespBarra2 As Integer = 0) As Boolean
+    Function Pointer_On_Member(ByRef Barra As Integer, ByVal CXPantalla As Double, ByVal CZPantalla As Double, Optional ByRef RespBarra2 As Integer = 0) As Boolean
         Try
 
             Barra = 0
