@@ -650,12 +650,12 @@ Partial Public Class ClEstructura
     Function Barra_DividirEnDos(Ib As Integer, xLocal As Double) As Boolean
         Try
             If Barra_PuedoDividir(Ib) Then
-                ' xLocal is measured from the negative end and must lie in (0, L].
+                ' xLocal is measured from the negative end and must lie in (0, L).
                 If xLocal <= 0 Then
                     Exit Function
                 End If
                 Dim L As Double = Me.ColBarras(Ib).L
-                If xLocal > L Then
+                If xLocal >= L Then
                     Exit Function
                 End If
                 Dim N1 As CNudo, X1 As Double, Y1 As Double, Z1 As Double
@@ -706,6 +706,9 @@ Partial Public Class ClEstructura
         Try
             ' A zero or negative distance would never reach the exit test of the loop.
             If Distancia <= 0 Then
+                Exit Function
+            End If
+            If Not Barra_PuedoDividir(Ib) Then
                 Exit Function
             End If
             ' The length and both end coordinates are read before the first piece shortens Ib, so
