@@ -266,8 +266,10 @@ Partial Public Class ClEstructura
                     MaxCon = VxC
                 Case 2
                     MaxCon = VmC
-                Case 3, 4
+                Case 3
                     MaxCon = Math.Max(Math.Abs(VxC), Math.Abs(VmC))
+                Case 4
+                    MaxCon = Math.Min(Math.Abs(VxC), Math.Abs(VmC))
             End Select
             Hay = True
             Resp = True
@@ -485,6 +487,7 @@ Partial Public Class ClEstructura
                     End With
                 Next
             Next
+            Resp = True
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
