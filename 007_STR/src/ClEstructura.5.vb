@@ -336,6 +336,11 @@ Partial Public Class ClEstructura
                 formulario.z_Materiales = ColSeccion.Materiales
                 formulario.ShowDialog()
 
+                Dim MateOld(Me.ColBarras.Count) As Integer
+                For I As Integer = 1 To Me.ColBarras.Count
+                    MateOld(I) = Me.ColBarras.Item(I).Mate
+                Next
+
                 ' After the dialog, each material's Orden holds the position it had before. Bars
                 ' are remapped from the old position to the new one. An old material that is no
                 ' longer found maps to 0.
@@ -351,7 +356,7 @@ Partial Public Class ClEstructura
 
                     If ImateNew <> ImateOld Then
                         For I As Integer = 1 To Me.ColBarras.Count
-                            If Me.ColBarras.Item(I).Mate = ImateOld Then Me.ColBarras.Item(I).Mate = ImateNew
+                            If MateOld(I) = ImateOld Then Me.ColBarras.Item(I).Mate = ImateNew
                         Next
                     End If
 
