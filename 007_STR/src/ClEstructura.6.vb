@@ -32,6 +32,7 @@ Partial Public Class ClEstructura
             F.NudosDesplazados = NudosDesplazados
             F.Estr = Me
             Call F.ShowDialog()
+            F.Dispose()
             ' A cancelled calculation returns False and leaves mvarEstaCalculada unchanged. The
             ' flag is cleared so the next call starts clean.
             If cancelarCalculo Then
@@ -221,8 +222,8 @@ Partial Public Class ClEstructura
     End Function
     ''' <summary>
     ''' Iterates one combination until the node displacements (global) and/or bar axial forces
-    ''' (local) settle, or the iteration limit is hit. It returns True only when converged without
-    ''' error.
+    ''' (local) settle, or the iteration limit is hit. It returns True when it converged or hit the
+    ''' iteration limit without error.
     ''' </summary>
     Private Function CalculoPDeltaCombi(ByRef Combi As Integer, _
                                         ByVal MaxIteraciones As Integer, _
@@ -393,13 +394,13 @@ Partial Public Class ClEstructura
                             End If
 
                             ' The limit is tested before convergence, so calculation
-                            ' MaxIteraciones + 1 always ends the loop with Flag set, even if it
-                            ' met the tolerances.
+                            ' MaxIteraciones + 1 always ends the loop as the iteration limit, even
+                            ' if it met the tolerances.
                             If Iteraciones > MaxIteraciones Then
                                 MensajeMaxIter = "Se ha alcanzado el número máximo de iteraciones: " & MaxIteraciones
                                 IteracionesMaxAlcanzadas = True
                                 FInfo.NuevaLinea(" *** " & MensajeMaxIter)
-                                Flag = True
+                                Flag = False
                                 Exit Do
                             ElseIf Iteraciones >= MinIteraciones Then
                                 ' Convergence needs both active criteria. Global uses a strict <
@@ -416,6 +417,13 @@ Partial Public Class ClEstructura
                             End If
                         Else
                             FInfo.NuevaLinea("ERROR AL CALCULAR O CALCULO NO TERMINADO")
+                            If NudosIncrementados Then
+                                For i1 = 1 To ColNudos.Count
+                                    For i_i = 1 To 3
+                                        ColNudos(i1).Incrementar(i_i, -i_N_MovimientoPrev(i1, i_i))
+                                    Next
+                                Next
+                            End If
                             Flag = True
                             Exit Do
                         End If
