@@ -281,6 +281,7 @@ Partial Public Class ClEstructura
         Try
             Dim F As New FMalla With {.Estr = Me}
             F.ShowDialog()
+            Return True
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
