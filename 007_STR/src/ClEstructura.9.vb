@@ -363,11 +363,11 @@ Partial Public Class ClEstructura
 
         Dim Esf(3) As Double
 
-        Dim Fa As Font = New Font("SansSerif", 8, FontStyle.Regular)
-
         B = Me.mvarColBarras(Ib)
 
         If Not (Barra_EstaVisible(Ib)) Then Exit Sub
+
+        Dim Fa As Font = New Font("SansSerif", 8, FontStyle.Regular)
 
         With Me.mvarColNudos.Item(B.NNeg)
             .DimeCoordenadas(XPB, YPB, ZPB, 0, 0)
@@ -567,6 +567,8 @@ Partial Public Class ClEstructura
             End If
         End If
 
+        Fa.Dispose()
+
     End Sub
 
 
@@ -623,10 +625,13 @@ Partial Public Class ClEstructura
                 End If
             End If
 
+            DrawArea.Dispose()
+
             'DESACTIVAR BARRA DE STATUS
             If BarraProgreso IsNot Nothing Then BarraProgreso.Visible = False
             'REGENERA LA PICTUREBOX con la imagen actual
             Pict.Invalidate()
+            Return True
 
         Catch ex As Exception
             MostrarError(ex, "")
@@ -720,6 +725,7 @@ Partial Public Class ClEstructura
 
             Return True
         Catch ex As Exception
+            MostrarError(ex, "")
         Finally
             ' The cursor goes back to the default even when drawing fails.
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
