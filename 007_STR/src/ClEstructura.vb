@@ -555,7 +555,7 @@ Partial Public Class ClEstructura
         Try
             ' The old view must be saved before the active one is replaced, or VO would get the
             ' new view.
-            Me.mvarVO = mvarVA.Clonar
+            Me.mvarVO = VA.Clonar
             Me.mvarVA = VFF.Clonar
 
             ' Projects the nodes with the new active view, since passing Nothing means mvarVA. Bar
