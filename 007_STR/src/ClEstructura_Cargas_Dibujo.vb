@@ -447,9 +447,9 @@ Partial Public Class ClEstructura
                             Continue For
                         End If
 
-                        ' Like is applied with the member's name as the pattern and NombreBarras
+                        ' Like is applied with NombreBarras as the pattern and the member's name
                         ' as the text.
-                        If NombreBarras = "" Or NombreBarras Like mvarColBarras.Item(i).Nombre Then
+                        If NombreBarras = "" Or mvarColBarras.Item(i).Nombre Like NombreBarras Then
 
                             If i = BarraAnterior Then
                                 ' A 0.001 tolerance allows landing on the member end, and RespX is
