@@ -395,11 +395,12 @@ Public Class ColBarras : Implements System.Collections.IEnumerable
     End Function
     Public Function MostrarPantalla(ByRef Estr As ClEstructura, Optional ByVal Elemento As Integer = 0) As Boolean
         Try
-            Dim Frm As New FNudosBarras
-            Frm.Estr = Estr
-            Frm.Accion = 2
-            Frm.Elemento = Elemento
-            Frm.ShowDialog()
+            Using Frm As New FNudosBarras
+                Frm.Estr = Estr
+                Frm.Accion = 2
+                Frm.Elemento = Elemento
+                Frm.ShowDialog()
+            End Using
             ' The dialog may change geometry, so lengths and directions are recomputed after it
             ' closes.
             Estr.ColBarras.CalcularAlineaciones(Estr)
