@@ -533,6 +533,7 @@ Public Class ColNudos
                     mayor = False
                 ElseIf .X = X Then
                     If .Y < Y Then
+                        mayor = False
                     ElseIf .Y = Y Then
                         If .Z < Z Then
                             mayor = False
@@ -567,6 +568,8 @@ Public Class ColNudos
                     ElseIf .X > xNodo Then
                         cambia = False
                     End If
+                Else
+                    cambia = False
                 End If
                 If cambia = True Then
                     xNodo = .X
