@@ -248,10 +248,10 @@ Public Class ColTiposEstado
                                     For i = 1 To Num
                                         Rst = VCad(lx, "")
 
-                                        If gl_SepDec <> "." Then
-                                            ' This reverses the write step and applies to every
-                                            ' field, so a "." inside a code or name is also
-                                            ' replaced by the local separator.
+                                        If gl_SepDec <> "." AndAlso UCase(Lin(i)).StartsWith("CHI") Then
+                                            ' This reverses the write step and applies only to
+                                            ' the numeric CHI fields, so codes and names keep
+                                            ' their text as written.
                                             Rst = Rst.Replace(".", gl_SepDec)
                                         End If
                                         Select Case UCase(Lin(i))
@@ -281,6 +281,7 @@ Public Class ColTiposEstado
                         End If
                     End If
                 Next
+                LeerArchivo = True
             End If
         Catch e As Exception
             MostrarError(e, "")
