@@ -149,6 +149,7 @@ Public Class Dibujo
             SD.DrawRectangle(_Pluma, X1, Y1, IncX, IncY)
             X = X1 + IncX
             Y = Y1 + IncY
+            Return True
         Catch ex As Exception
             Util.MostrarError(ex, "")
 
