@@ -13,6 +13,7 @@ Public Class FApoyos
     ''' A value of -1 means every selected node; any other value is an index into Estr.ColNudos.
     ''' </summary>
     Public NumeroNudo As Integer ' Para saber si se asigna al seleccionado o al un nudo concreto
+    Private Cargado As Boolean ' Valores del nudo ya cargados en los controles
     '─────────────────────────────────────────────────────────────────────────────
     Private Sub FApoyos_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
@@ -170,11 +171,12 @@ Public Class FApoyos
     End Function
     Private Sub FApoyo_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         Try
+            If Cargado Then Exit Sub
             Dim I As Integer
             Select Case NumeroNudo
                 ' In selection mode nothing is read from the nodes, and the designer defaults (all
-                ' fixed) stay in place. Activated can fire more than once, and each time it
-                ' reloads the node's current values into the controls.
+                ' fixed) stay in place. Activated can fire more than once, but the node's current
+                ' values are loaded into the controls only the first time.
                 Case Is <> -1
                     For I = 1 To 6
                         Dim C_S As CheckBox = Nothing
@@ -203,6 +205,7 @@ Public Class FApoyos
                         End If
                     Next
             End Select
+            Cargado = True
         Catch ERR As Exception
             Call MostrarError(ERR, "")
         End Try
@@ -212,6 +215,7 @@ Public Class FApoyos
         ' before each showing.
         NumeroNudo = 0
         Estr = Nothing
+        Cargado = False
     End Sub
     Private Sub _t_f_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _t_f_6.KeyPress, _t_f_5.KeyPress, _t_f_4.KeyPress, _t_f_3.KeyPress, _t_f_2.KeyPress, _t_f_1.KeyPress
         Call KeyPress_CorrigeComa(e)
