@@ -48,6 +48,8 @@ Partial Public Class FArmadoSoportes
                 'betay
                 Dim LJ0 As Double
                 Dim LJ1 As Double
+                If Extremo = 0 Then L = 0
+                If Extremo = 1 Then L = B.L
                 ' With no second-order method selected, these six length and beta columns are left
                 ' out. The list must be rebuilt after changing this option, or the _Col indices
                 ' will point at the wrong subitems.
@@ -127,6 +129,7 @@ Partial Public Class FArmadoSoportes
                 B = Nothing
             Next
         Catch ex As Exception
+            Call MITEVEX.Util.MostrarError(ex)
         End Try
     End Function
 
