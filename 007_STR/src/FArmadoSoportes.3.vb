@@ -32,7 +32,7 @@ Partial Public Class FArmadoSoportes
 
             Dim i As Integer
             Dim Cont As Integer = 0
-            Dim Acc As New FSolicitacionesNormales
+            Using Acc As New FSolicitacionesNormales
             Dim Sec As ClSeccion = Nothing
             Dim AxMx, AxMy, AxMz As Double
             Dim MaxOrden As Integer = -999999
@@ -119,6 +119,7 @@ Partial Public Class FArmadoSoportes
                 Acc.ShowDialog()
 
             End If
+            End Using
 
         Catch ex As Exception
             Call MostrarError(ex, "")
