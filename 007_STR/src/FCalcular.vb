@@ -44,7 +44,7 @@ Public Class FCalcular
             Else
                 Me.Close()
             End If
-            If Cancelar_Calculo = True Then Estr.cancelarCalculo = True
+            If Cancelar_Calculo = True AndAlso Estr IsNot Nothing Then Estr.cancelarCalculo = True
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
@@ -427,7 +427,7 @@ Public Class FCalcular
             ' solved and the columns run from 0 to 13.
             ReDim MatrizCargas(dgl + 1, Estr.ColEstados.Count - ini_Estados_Li + 1)
             ReDim KE(dgl, gdlBanda + Estr.GDL - 1)
-            If (Check_Data = Salir) Then System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default : Exit Sub
+            If (Check_Data = Salir) Then System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default : Anular_estados_li(ini_Estados_Li) : Exit Sub
             'Matriz de rigidez
             Info(1)
             Estr.Stiff_3DFRAME(KE)
