@@ -9,9 +9,9 @@ Public Class FCalculoPDelta
 #Region "Declaraciones"
     Public z_Tolerancia As Double
     Public z_MaxIteraciones As Integer
-    Public z_MinIteraciones As Integer
-    Public z_IncrAxil As Double
-    Public z_UComprMin As Double
+    Public z_MinIteraciones As Integer = 3
+    Public z_IncrAxil As Double = 0.001
+    Public z_UComprMin As Double = 0.01
     Public z_PDeltaGlobal As Boolean
     Public z_PDeltaLocal As Boolean
     Public z_UdLongi As String
@@ -23,9 +23,10 @@ Public Class FCalculoPDelta
             If z_UdLongi <> "" Then LUdLongi.Text = z_UdLongi
             TTolerancia.Text = Format(CDbl(z_Tolerancia))
             TIteraciones.Text = Format(z_MaxIteraciones)
-            ' This replaces the designer text "1/100" with 0.01.
-            TUComprMin.Text = Format(CDbl(0.01))
-            TIncrAxil.Text = Format(CDbl(0.001))
+            TIteracionesMin.Text = Format(z_MinIteraciones)
+            ' This replaces the designer text "1/100" with the caller's value.
+            TUComprMin.Text = Format(CDbl(z_UComprMin))
+            TIncrAxil.Text = Format(CDbl(z_IncrAxil))
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)
