@@ -47,10 +47,10 @@ Public Class FCargaMovil
             End If
             Cursor.Current = Cursors.WaitCursor
             Dim Estado_Ini As Integer 'Estado inicial de la posición de la carga
-            ' A start of 0, or one beyond the next free number, falls back to appending. With 5
+            ' A start of 0 or less, or one beyond the next free number, falls back to appending. With 5
             ' states, 9 becomes 6. A value such as 3 reuses states 3, 4 and so on, and adds loads
             ' to them.
-            If t_est_ini.Text.A_Integer(False) = 0 Or t_est_ini.Text.A_Integer(False) > Estr.ColEstados.Count + 1 Then
+            If t_est_ini.Text.A_Integer(False) <= 0 Or t_est_ini.Text.A_Integer(False) > Estr.ColEstados.Count + 1 Then
                 Estado_Ini = Estr.ColEstados.Count + 1
             Else
                 Estado_Ini = t_est_ini.Text.A_Integer(False)
