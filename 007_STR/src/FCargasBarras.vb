@@ -411,7 +411,9 @@ Partial Public Class FCargasBarras
 
             ' The main drawing is refreshed only when the caller supplied a picture box.
             If Me.PictDibCargas IsNot Nothing Then
-                Estr.DibujarCargas(Me.PictDibCargas.CreateGraphics)
+                Using G As System.Drawing.Graphics = Me.PictDibCargas.CreateGraphics
+                    Estr.DibujarCargas(G)
+                End Using
             End If
             ' In selection mode Met holds the result of the last selected bar. With nothing
             ' selected it stays False and no message is shown.
@@ -438,6 +440,7 @@ Partial Public Class FCargasBarras
             Dim L2 As Double
             '___________________________________________
             SD = Me.pict_cargas.CreateGraphics()
+            Using SD
             ' Drawing through CreateGraphics is not kept, so a repaint of the picture box erases
             ' the preview until the next input.
             SD.Clear(Color.White)
@@ -499,6 +502,7 @@ Partial Public Class FCargasBarras
                     Dim Ancho As Double = Estr.ColBarras(Ib).AnchoTributario
                     Call Estr.DibujarCargaRepartidaBarra(SD, Ib, Pz, Pz, Ic, Estr.Sesion.PlumaCargasSuperficiales, L1, L2, Estr.VA, True, Ancho, "")
             End Select
+            End Using
             '_____________________________________________________________________________
         Catch ex As Exception
             MostrarError(ex, "")
