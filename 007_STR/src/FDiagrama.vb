@@ -162,8 +162,8 @@ Public Class FDiagrama
 
             xx = texto.A_Double(False)
 
-            ' x is checked only against the bar length.
-            If xx > Estr.ColBarras(bar).L Then
+            ' x is checked against zero and the bar length.
+            If xx < 0 Or xx > Estr.ColBarras(bar).L Then
                 MsgBox("x incorrecta. Máximo =" & Estr.ColBarras(bar).L)
                 Tx.Focus()
                 Exit Sub
@@ -201,6 +201,7 @@ Public Class FDiagrama
                     Me.CConco.Visible = False
                     Me.CConco.CheckState = CheckState.Unchecked
                     Me.ch_tipo_def.Visible = False
+                    Me.FrDespla.Visible = False
                     Me.FrTensiones.Visible = True
                 Case Else
                     Me.CConco.Visible = True
