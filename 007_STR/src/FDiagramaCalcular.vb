@@ -7,6 +7,7 @@ Public Class FDiagramaCalcular
     Public Estr As ClEstructura
     Public FormTop As Integer, FormLeft As Integer
     Public Superficie As Drawing.Graphics
+    Private Calculando As Boolean
 
     Private Sub FDiagramaCalcular_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
@@ -42,6 +43,7 @@ Public Class FDiagramaCalcular
     End Sub
     Private Sub f_diag_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         Try
+            If Calculando Then Exit Sub
 
             Dim NC As String
 
@@ -59,12 +61,14 @@ Public Class FDiagramaCalcular
             Estr.cancelarCalculo = False
             ' The caller must set Tag before showing the form; only "1" runs the calculation.
             NC = Me.Tag.ToString
+            Calculando = True
 
             Select Case NC
                 Case "1" : Calculo_Diagrama()
             End Select
 
             Estr.cancelarCalculo = False
+            Calculando = False
             System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
 
             Me.Close()
