@@ -164,8 +164,12 @@ Partial Public Class FEjes
             Else
                 If (Eje.V2 - Eje.V1) <> 0 Then
                     Dim Alfa As Double = Math.Atan((Eje.W2 - Eje.W1) / (Eje.V2 - Eje.V1))
-                    Dim DV As Double = Despla * Math.Cos(Alfa)
-                    Dim DW As Double = Despla * Math.Sin(Alfa)
+                    Dim DV As Double = -Despla * Math.Sin(Alfa)
+                    Dim DW As Double = Despla * Math.Cos(Alfa)
+                    NV1 = Eje.V1 + DV
+                    NV2 = Eje.V2 + DV
+                    NW1 = Eje.W1 + DW
+                    NW2 = Eje.W2 + DW
                 End If
             End If
             Dim nPF As New CEje
