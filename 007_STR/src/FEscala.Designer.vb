@@ -43,6 +43,7 @@ Partial Class FEscala
         '
         'TEscala
         '
+        Me.TEscala.DecimalPlaces = 2
         Me.TEscala.Location = New System.Drawing.Point(70, 28)
         Me.TEscala.Maximum = New Decimal(New Integer() {-1981284353, -1966660860, 0, 0})
         Me.TEscala.Name = "TEscala"
