@@ -85,7 +85,7 @@ Partial Public Class FExportarResultados
                 Texto = Texto & vbCrLf &
                 "* NOMBRE_AUTOR=" & Estr.TituloAutor
                 Texto = Texto & vbCrLf &
-                "* FECHA=" & Format(Now, "dd/MM/yyyy hh:mm")
+                "* FECHA=" & Format(Now, "dd/MM/yyyy HH:mm")
 
                 Texto = Texto & vbCrLf
 
@@ -98,21 +98,28 @@ Partial Public Class FExportarResultados
                 For i = 0 To 3
                     Dim chTodos As CheckBox = Nothing
                     Dim TNumHip As TextBox = Nothing
+                    Dim chHipo As CheckBox = Nothing
 
                     Select Case i
                         Case 0
                             chTodos = Me._ChTodos_0
                             TNumHip = Me._TNumeroHipo_0
+                            chHipo = Me._ChHipo_0
                         Case 1
                             chTodos = Me._ChTodos_1
                             TNumHip = Me._TNumeroHipo_1
+                            chHipo = Me._ChHipo_1
                         Case 2
                             chTodos = Me._ChTodos_2
                             TNumHip = Me._TNumeroHipo_2
+                            chHipo = Me._ChHipo_2
                         Case 3
                             chTodos = Me._ChTodos_3
                             TNumHip = Me._TNumeroHipo_3
+                            chHipo = Me._ChHipo_3
                     End Select
+
+                    If Not chHipo.Checked Then Continue For
 
                     If chTodos.Checked Then
                         Dim numero As Integer = Estr.DimeNumeroTotalHipotesis(i)
@@ -267,8 +274,8 @@ Partial Public Class FExportarResultados
                             End If
                         End If
 
-                        Linea = Linea & STR_PonEspacios(Format(PGL_y, Estr.Sesion.FmtDistancia), 15, True, False)
                         Linea = Linea & STR_PonEspacios(Format(PGL_x, Estr.Sesion.FmtDistancia), 15, True, False)
+                        Linea = Linea & STR_PonEspacios(Format(PGL_y, Estr.Sesion.FmtDistancia), 15, True, False)
 
 
                         Linea = Linea &

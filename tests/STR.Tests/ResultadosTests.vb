@@ -139,6 +139,7 @@ Public Class ResultadosTests
         Dim v = AlAbrirse(Of FExportarResultados)(Sub(f)
                                                      f.TArchivo.Text = Archivo
                                                      f.ChReacciones.Checked = True
+                                                     f._ChHipo_0.Checked = True
                                                      f._ChTodos_0.Checked = True
                                                      f.BAceptar.PerformClick()
                                                  End Sub)
