@@ -234,7 +234,7 @@ Public Class FFijarSepNudos
                 End If
 
                 Dim Nudo As CNudoAtado
-                For I = 1 To Estr.ColGruposNudosAtados.Item(Indice).ColNudosAtados.Count
+                For I = Estr.ColGruposNudosAtados.Item(Indice).ColNudosAtados.Count To 1 Step -1
                     Nudo = Estr.ColGruposNudosAtados.Item(Indice).ColNudosAtados.Item(I)
                     ' Group entries numbered beyond the current node count are removed from the
                     ' group instead of being selected.
