@@ -267,6 +267,7 @@ Partial Public Class FHipo
             If IdE > 0 Then
                 ' The flag follows _OTipo_1 whichever button raised the event, so both calls leave
                 ' the same value.
+                If Estr.ColEnvol(IdE).EstadosNoExcluyentes <> _OTipo_1.Checked Then Estr.HayCambios = True
                 Estr.ColEnvol(IdE).EstadosNoExcluyentes = _OTipo_1.Checked
                 If _OTipo_0.Checked Then
                     LInfoEnvol.Text = "En cada punto, tomamos el estado que hace el valor analizado pésimo."
@@ -632,6 +633,8 @@ Partial Public Class FHipo
             Estr.HayCambios = True
             RellenaListaEstados()
 
+            F.Dispose()
+
         Catch ex As System.Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
@@ -742,6 +745,7 @@ Partial Public Class FHipo
                 ' The number in the prompt is the position in ColCombi taken from the list.
                 If MsgBox("¿Desea borrar la combinación actual (" & Combi & ")?", vbYesNo) = vbYes Then
                     Estr.ColCombi.Remove(Combi, Estr)
+                    Estr.HayCambios = True
                     RellenaListaCombinaciones()
                 End If
             End If
