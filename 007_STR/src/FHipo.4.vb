@@ -235,6 +235,7 @@ Partial Public Class FHipo
 
 
                 ChDimPilares.Enabled = True
+                Rellena_Env_El()
                 If LVEnv.Items.Count > 0 Then
                     ChSegundoOrden.Enabled = False
                 Else
