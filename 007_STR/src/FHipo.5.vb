@@ -157,6 +157,7 @@ Partial Public Class FHipo
 
             End If
         Catch ex As Exception
+            Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -250,6 +251,7 @@ Partial Public Class FHipo
 
                     End If
                 Next
+                Estr.HayCambios = True
                 RellenarListaCargas()
             End If
         Catch ex As Exception
