@@ -654,6 +654,9 @@ final:
                         Else
                             Str_M &= STR_PonEspacios(Format(Fy_c, Estr.Sesion.FmtEsfuerzos), Sep, True, False)
                         End If
+                    Else
+                        str &= STR_PonEspacios("", Sep, True, False)
+                        Str_M &= STR_PonEspacios("", Sep, True, False)
                     End If
                 End If
             Next
@@ -701,6 +704,7 @@ final:
             Next
 
             IMPR_LINEA(Device, 0, "")
+            Return True
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
