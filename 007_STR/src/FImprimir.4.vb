@@ -435,10 +435,10 @@ Partial Public Class FImprimir
             ' members print. An indeterminate state matches neither test, so no member rows are
             ' printed.
             If ChSoloSeleccion.CheckState = System.Windows.Forms.CheckState.Unchecked Or (ChSoloSeleccion.CheckState = System.Windows.Forms.CheckState.Checked And Estr.ColBarras(i).Selected = True) Then
-                ' The step is NPI/(Npi - 1) rounded by CInt, so about Npi evenly spaced points are
-                ' printed per member. With NPI = 20 and Npi = 5 the step is 5 and j takes 0, 5,
-                ' 10, 15, 20, which covers both ends.
-                For j = 0 To Estr.NPI Step CInt(Estr.NPI / (Npi - 1))
+                ' The step is NPI/(Npi - 1) rounded by CInt and kept at least 1, so about Npi evenly
+                ' spaced points are printed per member. With NPI = 20 and Npi = 5 the step is 5 and j
+                ' takes 0, 5, 10, 15, 20, which covers both ends.
+                For j = 0 To Estr.NPI Step Max(1, CInt(Estr.NPI / (Npi - 1)))
                     ' Tit is reused as the row buffer for one point, so it must be cleared before
                     ' each point.
                     Tit = ""
