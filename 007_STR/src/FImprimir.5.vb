@@ -612,7 +612,9 @@ Partial Public Class FImprimir
             End If
 
             ' Courier New is fixed-pitch, so columns padded with spaces line up.
+            Dim FuenteAnterior As System.Drawing.Font = _FuenteNormal
             _FuenteNormal = New System.Drawing.Font("Courier New", T_letra, Estilo)
+            If FuenteAnterior IsNot Nothing Then FuenteAnterior.Dispose()
 
 
             Estilo = Nothing
@@ -627,7 +629,9 @@ Partial Public Class FImprimir
             End If
 
             ' The subtitle font reuses the normal text size; only its style differs.
+            FuenteAnterior = _FuenteSubTitulo
             _FuenteSubTitulo = New System.Drawing.Font("Courier New", T_letra, Estilo)
+            If FuenteAnterior IsNot Nothing Then FuenteAnterior.Dispose()
 
             ' The title size defaults to 10 when its box is not numeric.
             T_letra = 10
@@ -651,7 +655,9 @@ Partial Public Class FImprimir
             ' An empty font name falls back to Courier New.
             If NombreFuente = "" Then NombreFuente = "Courier New"
 
+            FuenteAnterior = _FuenteTitulo
             _FuenteTitulo = New System.Drawing.Font(NombreFuente, T_letra, Estilo)
+            If FuenteAnterior IsNot Nothing Then FuenteAnterior.Dispose()
 
             Return True
         Catch ex As Exception
