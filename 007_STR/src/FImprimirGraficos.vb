@@ -377,17 +377,17 @@ Public Class FImprimirGraficos
     End Sub
     Private Function PreguntaAnchoAltoPapel() As Boolean
         Try
-            Dim V As Integer
+            Dim V As Double
             ' Both values must be positive for the size to change; otherwise the function returns
             ' False. PaperSize rejects new dimensions unless it is a custom size, and the catch
             ' then reports the error.
-            V = InputBox("Ancho de papel (cm):", , Format(_PSetting.DefaultPageSettings.PaperSize.Width / 10, "0.00")).A_Integer(False)
+            V = InputBox("Ancho de papel (cm):", , Format(_PSetting.DefaultPageSettings.PaperSize.Width * 2.54 / 100, "0.00")).A_Double(False)
             If V > 0 Then
-                Dim Horiz As Integer
-                Horiz = InputBox("Alto de papel (cm):", , Format(_PSetting.DefaultPageSettings.PaperSize.Height / 10, "0.00")).A_Integer(False)
+                Dim Horiz As Double
+                Horiz = InputBox("Alto de papel (cm):", , Format(_PSetting.DefaultPageSettings.PaperSize.Height * 2.54 / 100, "0.00")).A_Double(False)
                 If Horiz > 0 Then
-                    _PSetting.DefaultPageSettings.PaperSize.Height = Horiz
-                    _PSetting.DefaultPageSettings.PaperSize.Width = V
+                    _PSetting.DefaultPageSettings.PaperSize.Height = CInt(Horiz / 2.54 * 100)
+                    _PSetting.DefaultPageSettings.PaperSize.Width = CInt(V / 2.54 * 100)
                     CaractImpresora()
                     Return True
                 End If
@@ -528,8 +528,9 @@ Public Class FImprimirGraficos
             ' Texto
             VTexto = TTexto.Text
             If VTexto <> "" Then
-                Dim fuente_mini As New Font("Courier New", 8, FontStyle.Regular)
-                e.Graphics.DrawString(VTexto, fuente_mini, Brushes.Black, 30, 30)
+                Using fuente_mini As New Font("Courier New", 8, FontStyle.Regular)
+                    e.Graphics.DrawString(VTexto, fuente_mini, Brushes.Black, 30, 30)
+                End Using
             End If
             '
             Dim GrosorBarras As Single, GrosorBarrasSel As Single
