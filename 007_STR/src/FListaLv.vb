@@ -68,8 +68,13 @@ Public Class FListaLv
                     'Puede que la línea tenga menos columnas que el listview
                     I.SubItems.Insert(a, New ListViewItem.ListViewSubItem(Nothing, EVROLIN.Datos.VCad(Linea, vbTab)))
                 End If
-                ' Stops filling columns once Linea is empty.
-                If Linea = "" Then Exit For
+                ' Once Linea is empty, the remaining columns get empty subitems.
+                If Linea = "" Then
+                    For b = a + 1 To LV.Columns.Count - 1
+                        I.SubItems.Add("")
+                    Next b
+                    Exit For
+                End If
             Next a
             ' On an exception every Function here skips its Return and gives back False, the
             ' Boolean default.
