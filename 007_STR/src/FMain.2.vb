@@ -578,6 +578,7 @@ Partial Public Class FMain
             ' The part before zero is drawn only when the screen origin is to the right of the
             ' left edge.
             If Estruct.VA.XsOrigen > 0 Then DibujarReglaTramo(SD, C2, 0, -Paso, Pincel, FuenteRegla, True)
+            SD.Dispose()
 
             ImagenY = New Bitmap(PictReglaV.ClientRectangle.Width, PictReglaV.ClientRectangle.Height)
             SD = Graphics.FromImage(ImagenY)
@@ -588,6 +589,9 @@ Partial Public Class FMain
             C2 = CSng(Estruct.VA.YsOrigen + Oy * Estruct.VA.EscalaX) - PanelReglaIzquierda.Top - 1
             DibujarReglaTramo(SD, C2, PictReglaV.ClientRectangle.Height, Paso, Pincel, FuenteRegla, False)
             If Estruct.VA.YsOrigen > 0 Then DibujarReglaTramo(SD, C2, 0, -Paso, Pincel, FuenteRegla, False)
+            SD.Dispose()
+            Pincel.Dispose()
+            FuenteRegla.Dispose()
 
             PictReglaH.Invalidate()
             PictReglaV.Invalidate()
@@ -756,7 +760,9 @@ Partial Public Class FMain
                     End Select
 
                     ' Only this bar is redrawn, straight onto P1, with no full redraw.
-                    Estruct.DibujarBarra(P1.CreateGraphics, NBarra, False, False, False, False, False)
+                    Dim gp As Graphics = P1.CreateGraphics
+                    Estruct.DibujarBarra(gp, NBarra, False, False, False, False, False)
+                    gp.Dispose()
                 Else
                     MsgBox("La barra no puede ser seleccionada ya que " & _
                            "no está presente en la vista actual")
@@ -784,16 +790,20 @@ Partial Public Class FMain
                         Estruct.ColNudos(Nudo).Selected = True
                         Estruct.ColNudos.Hay_seleccion = True
 
-                        Estruct.DibujarNudo(P1.CreateGraphics, Nudo, True, _
+                        Dim gp As Graphics = P1.CreateGraphics
+                        Estruct.DibujarNudo(gp, Nudo, True, _
                                             SegundoClick, Estruct.Sesion.PlumaSeleccion, False, False, 0, False)
+                        gp.Dispose()
 
                     Case True 'ESTÁ SELECCIONADO
 
                         Estruct.ColNudos(Nudo).Selected = False
                         Estruct.ColNudos.CheckSiHaySeleccion()
 
-                        Estruct.DibujarNudo(P1.CreateGraphics, Nudo, True, _
+                        Dim gp As Graphics = P1.CreateGraphics
+                        Estruct.DibujarNudo(gp, Nudo, True, _
                                             SegundoClick, Estruct.Sesion.PlumaNudos, False, False, 0, False)
+                        gp.Dispose()
 
                 End Select
 
@@ -827,8 +837,10 @@ Partial Public Class FMain
                         Estruct.ColBarras.CheckSiHaySeleccion()
                 End Select
 
-                Estruct.DibujarBarra(P1.CreateGraphics, Barra, _
+                Dim gp As Graphics = P1.CreateGraphics
+                Estruct.DibujarBarra(gp, Barra, _
                                                         Estruct.Sesion.DibujarBarras, False, False, False, False)
+                gp.Dispose()
 
                 Return True
             End If
