@@ -166,7 +166,9 @@ Partial Public Class FMain
             TSC_Material.Text = ""
             TSC_Seccion.Text = ""
             Text = "STR Cálculo de estructuras"
-            D_GRID(Estruct, P1.CreateGraphics)
+            Using g As System.Drawing.Graphics = P1.CreateGraphics
+                D_GRID(Estruct, g)
+            End Using
             DibujarRegla()
             ' Clearing these boxes fires CambiarCoordenada, which reads Estruct.PlanoTrabajo. This
             ' therefore has to happen before Estruct is set to Nothing.
