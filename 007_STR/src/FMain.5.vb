@@ -209,7 +209,12 @@ Partial Public Class FMain
         Dim Rad As Double
         Try
             If Not Relativo Then
-                Rad = InputBox("Giro de las barras seleccionadas en grados (º):").A_Double(False)
+                Dim SuxGiro As String = InputBox("Giro de las barras seleccionadas en grados (º):")
+                If SuxGiro = "" Then
+                    DarMensaje("Cancelado")
+                    Exit Function
+                End If
+                Rad = SuxGiro.A_Double(False)
             Else
                 Rad = InputBox("Giro relativo de las barras seleccionadas en grados (º):").A_Double(False)
             End If
@@ -424,10 +429,11 @@ Partial Public Class FMain
                                 ' The diagram window opens only when there is a current load
                                 ' hypothesis, that is, when its number is above 0.
                                 If Estruct.HipotesisActualNumero > 0 Then
-                                    Dim F As New FDiag
-                                    F.Barra = CInt(NN)
-                                    F.Estr = Estruct
-                                    F.ShowDialog()
+                                    Using F As New FDiag
+                                        F.Barra = CInt(NN)
+                                        F.Estr = Estruct
+                                        F.ShowDialog()
+                                    End Using
                                     Redibujar()
                                 End If
                             End If
