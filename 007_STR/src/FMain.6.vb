@@ -96,6 +96,7 @@ Partial Public Class FMain
             Dim D As Double
             Dim e1 As Integer, i As Integer
             Dim e As Boolean
+            e1 = -1
 
             ' The call fills world coordinates in the order X, Y, Z into Px, X and Py. Plane 0
             ' compares (Px, Py), that is X and Z. Plane 1 compares (X, Py), that is Y and Z. Plane
@@ -116,7 +117,7 @@ Partial Public Class FMain
                             Case 2
                                 DD = DimeDistancia_PuntoARecta2D(Px, X, X1, Y1, X2, Y2)
                         End Select
-                        If e1 = 0 Or DD < D Then
+                        If e1 = -1 Or DD < D Then
                             e1 = i
                             D = DD
                         End If
@@ -125,7 +126,7 @@ Partial Public Class FMain
             Next
 
 
-            If e1 > 0 Then
+            If e1 >= 0 Then
                 For i = 0 To Estruct.ColEjes.Count - 1
                     If e1 = i Then
                         Continue For
@@ -396,6 +397,7 @@ Partial Public Class FMain
                                         End If
                                         Texto += "(" & Estruct.Ud_Fza & ")"
                                         Dim S1 As String = InputBox("CARGA:", "LOAD:")
+                                        If S1.Trim = "" Then Exit Sub
                                         ' When the system decimal separator is not "." and the
                                         ' text has no such separator but has a ".", the dot is
                                         ' replaced. For example, with a comma separator "1.5" is
@@ -471,6 +473,7 @@ Partial Public Class FMain
                             Dibujo.Linea(g, Pens.DarkGreen, CX - 0.2, CZ, CX + 0.2, CZ, "")
                             Dibujo.Linea(g, Pens.DarkGreen, CX, CZ - 0.2, CX, CZ + 0.2, "")
                             Dibujo.Circulo(g, CX, CZ, 0.15, False)
+                            g.Dispose()
 
 
                             ' Phase 153 does not change the phase, so each further click pastes
