@@ -23,8 +23,9 @@ Partial Public Class FMain
                 ' this way.
                 If LoadMag <> 0 Then
                     If Estruct.CargaSeleccionNudos(Num_Estado, Fase - 50, LoadMag) Then
-                        Dim Grafico As System.Drawing.Graphics = P1.CreateGraphics
-                        Estruct.DibujarCargas(Grafico)
+                        Using Grafico As System.Drawing.Graphics = P1.CreateGraphics
+                            Estruct.DibujarCargas(Grafico)
+                        End Using
                     End If
                 Else
                     Util.DarMensaje("Cancelado")
@@ -385,9 +386,8 @@ Partial Public Class FMain
                         MsgBox("Operación cancelada. Ya existe el archivo " & Ruta)
                     Else
                         ' Image.Save with only a path does not choose the encoder from the
-                        ' extension, so the default name Dibujo.bmp alone does not make the file a
-                        ' bitmap.
-                        Estruct.Imagen.Save(Ruta)
+                        ' extension, so the bitmap format is given explicitly.
+                        Estruct.Imagen.Save(Ruta, System.Drawing.Imaging.ImageFormat.Bmp)
                     End If
                 End If
             End If
