@@ -236,9 +236,8 @@ Partial Public Class FMain
 	Private Sub NombrarZapatasSegunEjesMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NombrarZapatasSegunEjesMenuItem.Click
 		Try
 			Dim prefijo As String = "Z-"
-			' InputBox returns an empty string on cancel, so renaming then goes ahead with no
-			' prefix.
-			prefijo = InputBox("Prefijo a colocar antes del nombre de los ejes:", , prefijo)
+			' Cancel abandons the renaming; an empty prefix leaves the bare axis names.
+			If Not MITEVEX.Util.StrInputBox("Prefijo a colocar antes del nombre de los ejes:", prefijo, False, False, "", True, False, False, False) Then Exit Sub
 			Dim n = 0
 			For i As Integer = 1 To Estruct.Zapatas.Zapatas.Count
 				Dim zapata = Estruct.Zapatas.Zapatas(i)
