@@ -291,12 +291,13 @@ Inherits System.Windows.Forms.Form
     Public Function Dib_Pret(ByRef SD As System.Drawing.Graphics, ByVal Est As Integer, ByVal Ib As Integer, ByVal Tramo As Integer, Optional ByRef XOri As Single = 0.0!, Optional ByRef ZOri As Single = 0.0!, Optional ByRef Escala As Double = 0.0#) As Boolean
 
         Dim Hs As Double
+        Dim F1 As System.Drawing.Font = Nothing
+        Dim pen As Drawing.Pen = Nothing
 
         Try
-            Dim F1 As New System.Drawing.Font("Courier New", 8)
+            F1 = New System.Drawing.Font("Courier New", 8)
 
             Dim r As System.Drawing.Rectangle
-            Dim pen As Drawing.Pen
 
             If Ib = 0 Then GoTo Salir
             Dim lng As Double = Estr.ColBarras.Item(Ib).L
@@ -365,6 +366,9 @@ Inherits System.Windows.Forms.Form
             End With
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
+        Finally
+            If pen IsNot Nothing Then pen.Dispose()
+            If F1 IsNot Nothing Then F1.Dispose()
         End Try
 Salir:
 	End Function
