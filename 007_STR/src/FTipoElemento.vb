@@ -59,6 +59,7 @@ Public Class FTipoElemento
                     Betay = _TBeta_0.Text.A_Double(False)
                     ' A zero factor is rejected and the form stays open for correction.
                     If Betay = 0 Then
+                        TipoElem = ""
                         MsgBox("Beta y incorrecto")
                         Exit Sub
                     End If
@@ -66,6 +67,7 @@ Public Class FTipoElemento
                 If _ChBeta_1.Checked Then
                     Betaz = _TBeta_1.Text.A_Double(False)
                     If Betaz = 0 Then
+                        TipoElem = ""
                         MsgBox("Beta z incorrecto")
                         Exit Sub
                     End If
