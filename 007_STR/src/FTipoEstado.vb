@@ -51,9 +51,8 @@ Public Class FTipoEstado
             CodTip = CodTip.Replace(" ", "_")
             Dim NomTip As String = TNombre.Text
             NomTip = NomTip.Replace(" ", "_")
-            ' Spaces become underscores before the blank check, so a code of only spaces passes as
-            ' "___".
-            If CodTip = "" Or NomTip = "" Then
+            ' The blank check uses the text as typed, so a code or name of only spaces counts as empty.
+            If TCodigo.Text.Trim() = "" Or TNombre.Text.Trim() = "" Then
                 MsgBox("Debe indicar el código y nombre")
                 Exit Function
             End If
