@@ -82,11 +82,12 @@ Public Class FVista3D
 
 
             ' Drawn straight onto Pict, so the next repaint of Pict replaces it.
-            Dim g As System.Drawing.Graphics = Pict.CreateGraphics()
+            Using g As System.Drawing.Graphics = Pict.CreateGraphics()
 
-            g.Clear(Estr.Sesion.ColorFondo)
+                g.Clear(Estr.Sesion.ColorFondo)
 
-            Estr.DibujarBarras(g, False, False)
+                Estr.DibujarBarras(g, False, False)
+            End Using
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -171,9 +172,9 @@ Public Class FVista3D
             ' 30.12°.
             _T_R_0.Text = Format(VFF.escalaX3D, "0.000##")
             _T_R_1.Text = Format(VFF.escalaY3D, "0.000##")
-            ' With Zup checked, the Z scale is shown with its sign flipped.
+            ' With Zup checked, the Z scale is shown negative, so a refresh does not flip it again.
             If _o_z_1.Checked = True Then
-                _T_R_2.Text = Format(-VFF.escalaZ3D, "0.000##")
+                _T_R_2.Text = Format(-Math.Abs(VFF.escalaZ3D), "0.000##")
             Else
                 _T_R_2.Text = Format(VFF.escalaZ3D, "0.000##")
             End If
@@ -201,6 +202,7 @@ Public Class FVista3D
     End Sub
 
     Private Sub O_z_CheckedChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles _o_z_0.CheckedChanged, _o_z_1.CheckedChanged
+        If Not DirectCast(eventSender, RadioButton).Checked Then Exit Sub
         ' The negated text is written back to escalaZ3D through _T_R_2_TextChanged.
         _T_R_2.Text = Format(-TallaVik.Extensiones.A_Double(_T_R_2.Text, False), "")
         Draw_View()
@@ -282,10 +284,10 @@ Public Class FVista3D
                 Dim Angulo As Double
 
                 ' Atan only covers -90° to 90°, so the quadrant is added below. Screen Y grows
-                ' downward, so the angle runs clockwise from +X. A pointer straight above or below
-                ' the centre gives 0.
+                ' downward, so the angle runs clockwise from +X. A pointer straight below the
+                ' centre gives 90°, straight above gives 270°.
                 If e.X - _Centro_X = 0 Then
-                    Angulo = 0
+                    Angulo = If(e.Y > _Centro_Y, Math.PI / 2, If(e.Y < _Centro_Y, Math.PI * 3 / 2, 0))
                 Else
                     Angulo = Math.Atan((e.Y - _Centro_Y) / (e.X - _Centro_X))
 
@@ -294,7 +296,7 @@ Public Class FVista3D
                     If e.X > _Centro_X And e.Y < _Centro_Y Then
                         Angulo = Angulo + Math.PI * 2
                     End If
-                    If e.X < _Centro_X And e.Y < _Centro_Y Then
+                    If e.X < _Centro_X And e.Y <= _Centro_Y Then
                         Angulo = Angulo + Math.PI
                     End If
                     ' Left and below the centre: Atan is negative, and adding π puts it between
@@ -333,11 +335,11 @@ Public Class FVista3D
 
             ejes = Pens.Black
 
-            ' Axis length is 45% of the clip height. A height of 100 gives 45, with an arrow head
+            ' Axis length is 45% of the box height. A height of 100 gives 45, with an arrow head
             ' of 45/7 ≈ 6.4.
-            Longitud = CInt(e.Graphics.ClipBounds.Height * 0.45)
-            Centro_X = e.Graphics.ClipBounds.Width / 2
-            Centro_Y = e.Graphics.ClipBounds.Height / 2
+            Longitud = CInt(P_view.ClientSize.Height * 0.45)
+            Centro_X = P_view.ClientSize.Width / 2
+            Centro_Y = P_view.ClientSize.Height / 2
 
             Flecha = Longitud / 7
 
@@ -375,8 +377,8 @@ Public Class FVista3D
 
             axis = Pens.Black
 
-            anchura = e.Graphics.ClipBounds.Width
-            dia = e.Graphics.ClipBounds.Height
+            anchura = P_diana.ClientSize.Width
+            dia = P_diana.ClientSize.Height
 
             Dim Menor As Single = Math.Min(anchura, dia)
 
