@@ -76,8 +76,9 @@ Public Class FVistaCompleta
                 Case 10
                     ' Only between the two pan clicks, this previews the structure moved from the
                     ' first click to the cursor, drawn straight on the control.
-                    Dim G As Graphics = P2.CreateGraphics
-                    Estr.DibujarEstructuraDesplazada(G, New PointF(Aux_1, Aux_2), New PointF(e.X, e.Y))
+                    Using G As Graphics = P2.CreateGraphics
+                        Estr.DibujarEstructuraDesplazada(G, New PointF(Aux_1, Aux_2), New PointF(e.X, e.Y))
+                    End Using
             End Select
 
         Catch ex As Exception
