@@ -350,7 +350,10 @@ Module ModCalculo
                 PIVOT = KKK(L, 1)
                 If Math.Abs(PIVOT) < 0.0001 Then
                     ERROR_PIVOTE_BAJO(PIVOT, L, ListaError)
-                    If PIVOT = 0.0001 Then KKK(L, 1) = 0.0001
+                    If PIVOT = 0 Then
+                        PIVOT = 0.0001
+                        KKK(L, 1) = 0.0001
+                    End If
                 End If
 
                 For I = 1 To NSB
@@ -430,9 +433,12 @@ Module ModCalculo
                 LInfo.Text = VUELTA & " / " & NEC
 
 
-                ' A low pivot is only reported, never replaced. Floating division by zero does not
-                ' throw, so the Catch would not see it.
-                If Math.Abs(KKK(VUELTA, 1)) < 0.0001 Then ERROR_PIVOTE_BAJO(KKK(VUELTA, 1), VUELTA, ListaError)
+                ' A low pivot is reported; a zero one is then replaced by 0.0001, as in GAUSS.
+                ' Floating division by zero does not throw, so the Catch would not see it.
+                If Math.Abs(KKK(VUELTA, 1)) < 0.0001 Then
+                    ERROR_PIVOTE_BAJO(KKK(VUELTA, 1), VUELTA, ListaError)
+                    If KKK(VUELTA, 1) = 0 Then KKK(VUELTA, 1) = 0.0001
+                End If
 
                 ' REDUCIR ECUACIONES---- POR ENCIMA DE LA DIAGONAL
                 For Ec = 2 To NSB
