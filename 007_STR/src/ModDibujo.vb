@@ -181,6 +181,9 @@ Module ModDibujo
                 Dibujo.Linea(SD, myPen, X_Izda, ZO + ZI - Margen_debajo)
                 Dibujo.Linea(SD, myPen, X_Izda, 2 * Esc + Z_Arriba)
             End If
+            myPen.Dispose()
+            ' Dibujo keeps the last pen for the calls that take none; it must not keep a disposed one.
+            Dibujo._Pluma = Nothing
 
 
             If VerTextos Then
@@ -193,6 +196,7 @@ Module ModDibujo
                 EVROLIN.Dibujo.DibujaTexto(SD, Brushes.Black, myfont, Titulo2, X_Izda + (4.0) * Esc, Z_Arriba + (1.15) * Esc)
 
 
+                myfont.Dispose()
                 myfont = New Font("Arial", 7, FontStyle.Regular)
 
                 ' This shows the full four-part version, unlike the dashed Major-Minor-Revision
@@ -209,6 +213,7 @@ Module ModDibujo
                 If Fecha <> "" Then
                     Dibujo.Texto(SD, Brushes.Black, XO + XI - Margen_derecha - 3.0 * Esc, Z_Arriba + (1.4) * Esc, Fecha)
                 End If
+                myfont.Dispose()
             End If
 
         Catch ex As Exception
