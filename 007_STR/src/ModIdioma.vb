@@ -5,7 +5,7 @@ Module ModIdioma
             Dim strControl As String
             ' Only the form's direct child controls are swapped, not those nested in containers.
             For Each c As Control In Formulario.Controls
-                strControl = c.Tag.ToString
+                strControl = Convert.ToString(c.Tag)
                 If strControl <> "" Then
                     ' The old caption goes to the tag, so calling again swaps back.
                     c.Tag = c.Text
@@ -13,7 +13,7 @@ Module ModIdioma
                 End If
             Next
             If TrFormulario Then
-                strControl = Formulario.Tag.ToString
+                strControl = Convert.ToString(Formulario.Tag)
                 If strControl <> "" Then
                     Formulario.Tag = Formulario.Text
                     Formulario.Text = strControl
