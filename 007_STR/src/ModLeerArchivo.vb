@@ -60,8 +60,8 @@ Module ModLeerArchivo
       ' skipped.
       Dim ActEsf As ParteArchivo
       Dim Max_Compo As Integer
-      ' Column names are stored from index 1, so a header holds at most 20. A 21st item raises
-      ' inside LeerComposicion, which reports the error and keeps Max_Compo at 20.
+      ' Column names are stored from index 1. LeerComposicion enlarges the array when a header
+      ' holds more than 20.
       Dim Compo(20) As String 'dimensionado con 20 pero en 2009 ya hay mas de 20 en cargas
       Dim tipo_estr As Integer
       ' Gdl stays 0 unless a section sets it: 1 for the old STRUCTURE.TYPE format, 2 for
@@ -985,6 +985,7 @@ Module ModLeerArchivo
                         Dim lin2 = "   : " & Lin
                         MsgBox("Error leyendo linea " & lin2)
                   End Select
+                  If i > UBound(Compo) Then ReDim Preserve Compo(i)
                   Compo(i) = Lin
                   ' An empty header never sets Max_Compo, so the previous columns remain in force.
                   ' A shorter header hides the extra stale entries.
@@ -1121,7 +1122,7 @@ Module ModLeerArchivo
    Private Sub LeerGrupo(ByRef Estr As ClEstructura, ByVal Linea As String, ByVal Compo() As String,
                          ByVal Max_Compo As Integer)
 
-      Dim gr As Integer, tipo As Integer, numer As Integer
+      Dim gr As Integer, tipo As Integer, numer As Integer, bNombre As Boolean
 
       Try
          For i = 1 To Max_Compo
@@ -1135,6 +1136,7 @@ Module ModLeerArchivo
                   End If
                   ' The name is the whole remaining line.
                   Estr.ColGrupos.Add(Linea, 0, "")
+                  bNombre = True
                Case "TIPO"
                   tipo = VCad(Linea, "").A_Integer
                Case "NUMERO"
@@ -1142,7 +1144,7 @@ Module ModLeerArchivo
             End Select
          Next i
 
-         Estr.ColGrupos(gr).ColElemGrupo.Add(tipo, numer, "")
+         If Not bNombre Then Estr.ColGrupos(gr).ColElemGrupo.Add(tipo, numer, "")
 
       Catch ex As Exception
          MITEVEX.Util.MostrarError(ex, "")
