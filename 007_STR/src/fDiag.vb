@@ -47,13 +47,15 @@ Public Class FDiag
                 Exit Sub
             End If
             '   comprueba si las leyes se han redistribuido:
-            If Estr.MomentosRedistribuidos Then
+            If Estr.MomentosRedistribuidos And Not _Cargado Then
                 MsgBox("Se mostrará la ley sin redistrubución de esfuerzos.")
             End If
 
             ' Row 0 holds the left value and row 1 the right value. Each row has n_puntos + 1
             ' points, from x = 0 to x = _Lg.
             ReDim _V1(1, n_puntos)
+            _VMax = 0
+            _VMin = 0
             Dim K As Integer
             For K = 0 To n_puntos
                 ' Setting the text raises t_x_TextChanged at once, which fills both value labels.
@@ -234,6 +236,9 @@ Public Class FDiag
             Dim M1 = CSng(_l_d_1.Text.A_Double)
             e.Graphics.DrawLine(Pens.Blue, X_O + x * EscX, Y_O, X_O + x * EscX, Y_O + M0 * EscY)
             e.Graphics.DrawLine(Pens.Blue, X_O + x * EscX, Y_O, X_O + x * EscX, Y_O + M1 * EscY)
+            fuente.Dispose()
+            brocha.Dispose()
+            lapiz.Dispose()
         Catch ex As Exception
             MostrarError(ex)
         End Try
