@@ -98,7 +98,7 @@ Public Class ClRegistro
             Dim Frm As FAcceso
 
             Frm = New FAcceso
-            Frm.ShowDialog()
+            Return Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MostrarError(ex)

@@ -53,7 +53,7 @@ Public Class __Registro
     Public Function MostrarPantallaAcceso() As Boolean
         Try
             Dim frm As New FAcceso(StrWS)
-            frm.ShowDialog()
+            Return frm.ShowDialog() = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
@@ -774,6 +774,8 @@ Public Class __Registro
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                If _strWS IsNot Nothing Then _strWS.Dispose()
+                _strWS = Nothing
             End If
         End If
         Me.disposedValue = True
