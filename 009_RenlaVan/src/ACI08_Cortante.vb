@@ -59,7 +59,7 @@ Public Class ACI08_Cortante
     ''' </summary>
     Public ReadOnly Property Alfa As Double
         Get
-            If Ltransf_m = 0 Then
+            If Ltransf_m = 0 OrElse Lx_m = 0 Then
                 Return 1
             Else
                 ' The ratio is clamped to 1. For example, Lx = 0.3 with Ltransf = 0.605 gives
