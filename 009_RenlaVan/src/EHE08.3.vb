@@ -312,6 +312,7 @@ Partial Public Class EHE08
                     Dim F As New FMensulaCorta
                     F.EHE_Mat = EHE_Mat
                     F.ShowDialog()
+                    F.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                 End Try
@@ -431,14 +432,14 @@ Partial Public Class EHE08
                     If CoTgTeta = 0 Or CoTgTeta > 2 Then Exit Try
 
                     Dim Info As String = ""
-                    If Not DimensionesOK(Canto_H_m, CantoUtil_d_m, d1_m, DistanciaCarga_a_m, CoTgTeta, Info) Then
-                    End If
+                    Dim DimensionesCorrectas As Boolean = DimensionesOK(Canto_H_m, CantoUtil_d_m, d1_m, DistanciaCarga_a_m, CoTgTeta, Info)
 
                     ' Eight arguments select the private overload that fills T1d, As1, T2d and
-                    ' As2.
+                    ' As2. The ties are filled even when the dimensions fail, so the screen shows
+                    ' them; the result is then False.
                     Calcular(Fvd_kN, Fhd_kN, fyd_Nmm2, CoTgTeta, RespT1d, RespAs1, RespT2d, RespAs2)
 
-                    Return True
+                    Return DimensionesCorrectas
                 Catch ex As Exception
                     MITEVEX.Util.MostrarError(ex, "")
                 End Try
