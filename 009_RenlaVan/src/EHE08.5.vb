@@ -403,6 +403,8 @@ Partial Public Class EHE08
                 ' raises them, keeping the worst case.
                 _Res_Caliz_CercosSup_D = 0
                 _Res_Caliz_CercosSup_N = 0
+                _Res_Caliz_ArmVertical_D = 0
+                _Res_Caliz_ArmVertical_N = 0
 
                 'Analizamos cada una de las hipótesis realizando todos los cálculos
                 For IHipo As Integer = 1 To NHipo
@@ -753,6 +755,7 @@ Partial Public Class EHE08
                                 Case 16 : ØV = 12
                                 Case 20 : ØV = 16
                                 Case 25 : ØV = 20
+                                Case Else : EstriboUSaturado = True
                             End Select
                         Else
                             EstriboUSaturado = True
