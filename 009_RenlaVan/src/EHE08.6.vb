@@ -325,6 +325,7 @@ Partial Public Class EHE08
 
                 Dim col As BelreMex.ColMateriales = Nothing
                 PlantaZapata.PantallaEditar(col, True, False)
+                Return True
 
             Catch ex As Exception
                 Util.MostrarError(ex, "")
