@@ -222,8 +222,31 @@ Partial Public Class EHE08
                     Texto = Texto.Replace("$$ACaliz$", "N/D")
                     Texto = Texto.Replace("$$LPilar$", "N/D")
                     Texto = Texto.Replace("$$APilar$", "N/D")
+                    Texto = Texto.Replace("$$LCaliz_m$", "N/D")
+                    Texto = Texto.Replace("$$ACaliz_m$", "N/D")
+                    Texto = Texto.Replace("$$LPilar_m$", "N/D")
+                    Texto = Texto.Replace("$$APilar_m$", "N/D")
                     Texto = Texto.Replace("$$Pilar$", "N/D")
-                    Texto = Texto.Replace("$$Pilar$", "N/D")
+                    Texto = Texto.Replace("$$UPilar$", "N/D")
+                    Texto = Texto.Replace("$$VPilar$", "N/D")
+                    Texto = Texto.Replace("$$L1$", "N/D")
+                    Texto = Texto.Replace("$$L2$", "N/D")
+                    Texto = Texto.Replace("$$A1$", "N/D")
+                    Texto = Texto.Replace("$$A2$", "N/D")
+                    Texto = Texto.Replace("$$L1C$", "N/D")
+                    Texto = Texto.Replace("$$L2C$", "N/D")
+                    Texto = Texto.Replace("$$A1C$", "N/D")
+                    Texto = Texto.Replace("$$A2C$", "N/D")
+                    Texto = Texto.Replace("$$L1_m$", "N/D")
+                    Texto = Texto.Replace("$$L2_m$", "N/D")
+                    Texto = Texto.Replace("$$A1_m$", "N/D")
+                    Texto = Texto.Replace("$$A2_m$", "N/D")
+                    Texto = Texto.Replace("$$L1C_m$", "N/D")
+                    Texto = Texto.Replace("$$L2C_m$", "N/D")
+                    Texto = Texto.Replace("$$A1C_m$", "N/D")
+                    Texto = Texto.Replace("$$A2C_m$", "N/D")
+                    Texto = Texto.Replace("$$UPilar_m$", "N/D")
+                    Texto = Texto.Replace("$$VPilar_m$", "N/D")
                     Texto = Texto.Replace("$$NombrePilar$", "N/D")
 
                 End If
@@ -400,7 +423,7 @@ Partial Public Class EHE08
                               Optional VerEjes As Boolean = False) As Boolean
             Try
                 ' A pen width of 0 draws one pixel wide whatever the transform.
-                Dim pEjes As New Pen(Color.Black, 0)
+                Using pEjes As New Pen(Color.Black, 0)
                 ' Without a view nothing can be projected, so it returns False before drawing.
                 If Vista Is Nothing Then
                     Return False
@@ -458,7 +481,7 @@ Partial Public Class EHE08
                 Next
 
 
-                Dim fuente As Font = New Font("Courier New", 7, FontStyle.Regular)
+                Using fuente As Font = New Font("Courier New", 7, FontStyle.Regular)
 
                 If VerEjes Then
 
@@ -467,12 +490,13 @@ Partial Public Class EHE08
                     Vista.Tr_W3D_SCREEN(0, 0, 0, U0, V0)
                     Dim Ux, Vx As Single
                     Vista.Tr_W3D_SCREEN(1, 0, 0, Ux, Vx)
-                    Dim pU As New Pen(Color.Blue, 0)
+                    Using pU As New Pen(Color.Blue, 0)
                     ' The arrow size scales with EscalaX, so it is 7 at an EscalaX of 120.
                     DibujaFlecha(Superficie, pU, U0, V0, Ux, Vx, 7 * Vista.EscalaX / 120, "U", fuente)
                     Dim Uy, Vy As Single
                     Vista.Tr_W3D_SCREEN(0, 1, 0, Uy, Vy)
                     DibujaFlecha(Superficie, pU, U0, V0, Uy, Vy, 7 * Vista.EscalaX / 120, "V", fuente)
+                    End Using
                 End If
 
 
@@ -483,7 +507,7 @@ Partial Public Class EHE08
                     If _Res_Ok(Hipotesis) Then
 
                         Dim N As Integer = 0
-                        Dim pT As New Pen(Color.Red, 0)
+                        Using pT As New Pen(Color.Red, 0)
                         Dim Xc, Yc, xo, yo As Single
 
                         For k As Integer = 1 To Me._GeometriaPlantaT(Hipotesis).ColContornos.Count
@@ -533,6 +557,7 @@ Partial Public Class EHE08
                             DibujaLinea(Superficie, pT, xo, yo, Xc, Yc)
 
                         Next
+                        End Using
 
                     Else
                         DibujaTexto(Superficie, Brushes.Red, fuente, "Imposible calcular ley de tensiones." & vbCrLf &
@@ -542,6 +567,8 @@ Partial Public Class EHE08
                 End If
 
                 Return True
+                End Using
+                End Using
 
             Catch ex As Exception
                 MITEVEX.Util.MostrarError(ex)
