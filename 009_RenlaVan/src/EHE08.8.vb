@@ -27,7 +27,7 @@ Partial Public Class EHE08
                 Me.GeometriaPlanta.Dibuja(Superficie, True, True, 0, True, Vista, Escala, NoBorrarLoAnterior, 0)
 
                 ' With width 0, GDI+ draws a one-pixel line whatever the scale of the surface.
-                Dim Lapiz As New Pen(Color.Black, 0)
+                Using Lapiz As New Pen(Color.Black, 0)
 
                 'Dibuja muretes
                 Dim Xinf_sc As Double
@@ -39,7 +39,7 @@ Partial Public Class EHE08
                     Xinf_sc = Vista.Xsc(Me._Muro1i.X)
                     Yinf_sc = Vista.Ysc(Me._Muro1i.Y)
                     Ysup_sc = Vista.Ysc(Me._Muro1s.Y)
-                    DibujaLinea(Superficie, Pens.Black, Xinf_sc, (Yinf_sc), Xinf_sc, (Ysup_sc))
+                    DibujaLinea(Superficie, Lapiz, Xinf_sc, (Yinf_sc), Xinf_sc, (Ysup_sc))
                     Xinf_sc = Vista.Xsc(Me._Muro2i.X)
                     Yinf_sc = Vista.Ysc(Me._Muro2i.Y)
                     Ysup_sc = Vista.Ysc(Me._Muro2s.Y)
@@ -68,6 +68,7 @@ Partial Public Class EHE08
                         Superficie.DrawPolygon(Lapiz, Vertices)
                     End With
                 Next
+                End Using
 
             Catch ex As Exception
             End Try
@@ -480,7 +481,7 @@ Partial Public Class EHE08
             ''' </summary>
             Public Function PantallaEditar() As Boolean
                 Try
-                    Dim dlgFormHip As New FZapataHipotesis
+                    Using dlgFormHip As New FZapataHipotesis
                     dlgFormHip.z_Nombre = Me._Nombre
                     dlgFormHip.z_Tipo = Me._Tipo
                     If dlgFormHip.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -490,6 +491,7 @@ Partial Public Class EHE08
                     Else
                         Exit Function
                     End If
+                    End Using
                 Catch ex As Exception
                     MITEVEX.Util.MostrarError(ex, "")
                 End Try
@@ -555,13 +557,14 @@ Partial Public Class EHE08
             ''' </summary>
             Public Function PantallaNueva(ByVal NumeroPilares As Integer) As Boolean
                 Try
-                    Dim dlgFormHip As New FZapataHipotesis
+                    Using dlgFormHip As New FZapataHipotesis
                     If dlgFormHip.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         Add(dlgFormHip.z_Nombre, dlgFormHip.z_Tipo, NumeroPilares)
                         Return True
                     Else
                         Exit Function
                     End If
+                    End Using
                 Catch ex As Exception
                     MITEVEX.Util.MostrarError(ex, "")
                 End Try
