@@ -28,6 +28,7 @@ Partial Public Class FCortante
             t_ancho.Text = Format(Ancho_m, "")
             t_canto.Text = Format(Canto_m, "")
             TRamas.Text = Format(NRamas, "")
+            RellenaComboUnidades()
             If EnTon = True Then CoUds.SelectedIndex = 1
             t_as.Text = Format(AsL, "")
             t_vd.Text = Format(Vrd, "")
@@ -61,9 +62,7 @@ Partial Public Class FCortante
             CoSituacion.SelectedIndex = 0
             LInfo.Text = ""
 
-            CoUds.Items.Add("kN")
-            CoUds.Items.Add("t")
-            CoUds.SelectedIndex = 0
+            RellenaComboUnidades()
 
             ' Zero or a negative value leaves the combo at its default after filling.
             If z_DiametroCerco_mm > 0 Then
@@ -73,6 +72,13 @@ Partial Public Class FCortante
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+    End Sub
+    Private Sub RellenaComboUnidades()
+        If CoUds.Items.Count = 0 Then
+            CoUds.Items.Add("kN")
+            CoUds.Items.Add("t")
+            CoUds.SelectedIndex = 0
+        End If
     End Sub
     Private Sub ImprimirCortante(ByVal StrEd As SelraTra.ClassSelraTra)
         Try
@@ -224,6 +230,7 @@ Partial Public Class FCortante
             t_as.Text = AsLongi
 
             ' Index 1 is tonnes and index 0 is kN, matching the order the items are added in Load.
+            RellenaComboUnidades()
             If EsEnToneladas = True Then CoUds.SelectedIndex = 1 Else CoUds.SelectedIndex = 0
         Catch ex As Exception
             MsgBox(ex.ToString)
