@@ -60,7 +60,7 @@ Partial Public Class FCortante
 
     Private Sub TSB_ApoyoSimple_Click(sender As Object, e As EventArgs) Handles TSB_ApoyoSimple.Click
         Try
-            Dim f As New FApoyos
+            Using f As New FApoyos
             f.TTetaGrados.Text = TTeta_1.Text
             f.TAlfaGrados.Text = TAlfa.Text
             ' The dialog receives the displayed texts, not parsed numbers; the shear value comes
@@ -69,6 +69,7 @@ Partial Public Class FCortante
             f.z_MaterialArmadura = EHE_Mat
             ' Modal call; nothing is read back from the dialog after it closes.
             f.ShowDialog()
+            End Using
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
