@@ -405,7 +405,7 @@ Partial Public Class FFlexionSimpleT
         End Try
     End Sub
     ''' <summary>
-    ''' This clears the calculated values only. P_Mlim is not cleared here, and input boxes are left
+    ''' This clears the calculated values only, and input boxes are left
     ''' untouched.
     ''' </summary>
     Private Sub LimpiarTodo()
@@ -426,6 +426,7 @@ Partial Public Class FFlexionSimpleT
         P_Asmgc.Text = ""
         _p_asmax_0.Text = ""
         _p_AsMax_1.Text = ""
+        P_Mlim.Text = ""
         t_nt_0.Text = ""
         t_nt_1.Text = ""
     End Sub
