@@ -211,7 +211,7 @@ Partial Public Class FFlexionSimpleT
             Case 1    'T
                 LUcAla.Visible = True
                 P_Uc_ala.Visible = True
-                LUcAlaUd.Visible = False
+                LUcAlaUd.Visible = True
                 LUcAlma.Text = "Uc alma"
                 Me.Text = "Dimensionamiento a flexión simple - Sección en T"
                 ' The cracking form is only given a rectangular width and depth, so its button is
@@ -519,9 +519,12 @@ Partial Public Class FFlexionSimpleT
             Dim BM As New Bitmap(450, 150)
             Dim SD As System.Drawing.Graphics
             SD = Graphics.FromImage(BM)
-
-            Dibujar(SD, New System.Drawing.RectangleF(0, 0, 250, 150))
-            DibujarDeformada(SD, New PointF(250, 0), 200)
+            Try
+                Dibujar(SD, New System.Drawing.RectangleF(0, 0, 250, 150))
+                DibujarDeformada(SD, New PointF(250, 0), 200)
+            Finally
+                SD.Dispose()
+            End Try
 
             Prn.DibujaImagen("N", BM)
 
@@ -584,6 +587,7 @@ Partial Public Class FFlexionSimpleT
             Fis.CoDiametroT.Text = CoDiametroT.Text
 
             Fis.ShowDialog()
+            Fis.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
