@@ -32,7 +32,11 @@ Public Class FKa
             B = Math.Sin(radAlfa) * Math.Sin(radAlfa - radBeta) / Math.Sin((Math.PI / 2) + radBeta)
             Ka = Math.Sin(radAlfa + (Math.PI / 2)) / (1 + Math.Sqrt(B))
             Ka = Ka ^ 2
-            p_ka.Text = Format(Ka, "0.0000")
+            If Double.IsNaN(Ka) Then
+                p_ka.Text = ""
+            Else
+                p_ka.Text = Format(Ka, "0.0000")
+            End If
 
         Catch ex As Exception
             ' An empty label marks the inputs as invalid; BCerrar will not close while it is
