@@ -91,7 +91,7 @@ Public Class FMain
                         ' Matches ".VIG" or ".FLX" anywhere in the path. The first such file opens
                         ' the beam dialog, and End then ends the program, so the main window never
                         ' appears.
-                        If InStr(F, ".VIG") > 0 Or InStr(F, ".FLX") > 0 Then
+                        If InStr(F, ".VIG", CompareMethod.Text) > 0 Or InStr(F, ".FLX", CompareMethod.Text) > 0 Then
                             Dim FV As New FVigas
                             FV.ArchivoArmado = F
                             FV.ShowDialog()
@@ -489,7 +489,7 @@ Public Class FMain
         Try
             ' The help file is looked for next to the executable. Shell returns without waiting
             ' for the viewer to close.
-            Shell("winhlp32 " & Application.StartupPath & "\RenlaVan.hlp", AppWinStyle.NormalFocus, False, -1)
+            Shell("winhlp32 """ & Application.StartupPath & "\RenlaVan.hlp""", AppWinStyle.NormalFocus, False, -1)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
