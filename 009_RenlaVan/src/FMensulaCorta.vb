@@ -93,6 +93,8 @@ Public Class FMensulaCorta
             Dim fcd As Double = EHE_Mat.Hormigon.fcd_Nmm2(situacion) 'N/mm2
             Dim Sup_Apoyo_cm2 As Double = TApoyoSuperficie.Text.A_Double(False) 'cm²
             Dim CtgTeta As Double = DimeCtgTeta()
+            ' The user angle is checked here and not while it is typed.
+            If CtgTeta > 2 Then MsgBox("ERROR: Cotg(Teta) no puede ser mayor de 2")
 
             'comprueba las dimensiones
             Correcto = CompruebaDimensiones(H_m, d_m, d1_m, a_m, CtgTeta)
