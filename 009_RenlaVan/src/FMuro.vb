@@ -245,7 +245,7 @@ Partial Public Class FMuro
 
             ' One form is filled and read back for every check point and is never shown. Inside
             ' each pass the inputs must be set before its result controls are read.
-            Dim Zapata1 As FZapatas = New FZapatas
+            Using Zapata1 As FZapatas = New FZapatas
             ' Sin mostrarla no hay Load: material, densidad y coeficientes por defecto aquí.
             Zapata1.FZapatas_Load(Zapata1, EventArgs.Empty)
 
@@ -309,6 +309,7 @@ Partial Public Class FMuro
 
             ' This is read after the loop, so it reflects the last check point, index 2.
             L_DEF.Text = Zapata1.L_DEF.Text
+            End Using
 
 
         Catch ex As Exception
@@ -516,7 +517,7 @@ Partial Public Class FMuro
         Dim lv As Double = t_dl.Text.A_Double
 
         ' The liquid load on the footing goes only to check points 1 and 3, which include liquid.
-        Dim mpv5 As Double = hv * lv
+        Dim mpv5 As Double = If(ChLiquido.Checked, hv * lv, 0)
         Lp1 = (t_q.Text.A_Double)
 
         ' tierras
@@ -534,7 +535,7 @@ Partial Public Class FMuro
         ' This is the equivalent soil load on the footing, and it goes only to check points 2 and
         ' 3, which include earth. Example: q 10, dd 18, ht 3, hnf 1 and ds 10 give 10 + 36 + 10 =
         ' 56.
-        qd1 = Lp1 + d1 * (ht - hnf) + LpZ * hnf ' peso equivalente del terreno
+        qd1 = If(ChTierras.Checked, Lp1 + d1 * (ht - hnf) + LpZ * hnf, 0) ' peso equivalente del terreno
 
         Select Case Index
 
