@@ -219,6 +219,14 @@ Partial Friend Class FPilares
             Diam_mm = CoDiametroC.Text.A_Double(False)
             SAncho = t_ancho.Text.A_Double(False)
             SCanto = t_canto.Text.A_Double(False)
+            Call DatosSeccionRectangular(Seccion, SAncho, SCanto)
+
+            Dim TAxiles() As Control = {t_axil_0, t_axil_1, t_axil_2, t_axil_3, t_axil_4, t_axil_5, t_axil_6, t_axil_7, t_axil_8}
+            Dim TMomentos() As Control = {t_mom_0, t_mom_1, t_mom_2, t_mom_3, t_mom_4, t_mom_5, t_mom_6, t_mom_7, t_mom_8}
+            For k As Integer = 0 To 8
+                Axiles(k) = TAxiles(k).Text.A_Double(False)
+                Momentos(k) = TMomentos(k).Text.A_Double(False)
+            Next
 
             ' A buckling failure only warns; the ultimate check still runs.
             If Calcula_Pandeo(SAncho, SCanto) = False Then
@@ -389,7 +397,7 @@ Partial Friend Class FPilares
         For k As Integer = 0 To 8
             Nt = Axiles(k)
             ' Md is written by Calcula_Pandeo, so that must run before this check; Axiles holds
-            ' the values last read in Dimensiona.
+            ' the values last read from the boxes, in Dimensiona or ComprobarArmaduraActual.
             Mt = Md(k)
             Encontrado = False
             Dim LabelOk As Label = Nothing
