@@ -93,7 +93,7 @@ Public Class FTorsion
                         LInfo.Text = "Ángulo bielas compresión de hormigón incorrecto"
                         TTeta.ForeColor = Color.Red
                     Case Else
-                        TTeta.ForeColor = Color.FromKnownColor(KnownColor.Control)
+                        TTeta.ForeColor = Color.FromKnownColor(KnownColor.WindowText)
                 End Select
             End If
 
@@ -166,9 +166,9 @@ Public Class FTorsion
             If Td <= Tu1 / 5 Then
                 st = 0.75 * Radio_11 * 1
             ElseIf Td <= Tu1 * 2 / 3 Then
-                st = 0.75 * Radio_11 * 1
+                st = 0.6 * Radio_11 * 1
             Else
-                st = 0.75 * Radio_11 * 1
+                st = 0.3 * Radio_11 * 1
             End If
             ' 100 / Separacion0 turns a count per metre into a spacing in cm, so 5 per metre gives
             ' 20 cm. If Separacion0 is zero, the Double division gives infinity and Min keeps st.
@@ -410,9 +410,10 @@ Public Class FTorsion
     Private Sub TSB_Cortante_Click(sender As Object, e As System.EventArgs) Handles TSB_Cortante.Click
         Try
 
-            Dim f = New FCortante
-            f.EHE_Mat = EHE_Mat
-            f.ShowDialog()
+            Using f = New FCortante
+                f.EHE_Mat = EHE_Mat
+                f.ShowDialog()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.ToString)
