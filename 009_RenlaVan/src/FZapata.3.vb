@@ -137,7 +137,7 @@ Partial Public Class FZapata
             StrGrPilares.StrGr.Columns(2).ValueType = Type.GetType("System.Double")
             StrGrPilares.StrGr.Columns(3).ValueType = Type.GetType("System.Double")
             StrGrPilares.StrGr.Columns(4).ValueType = Type.GetType("System.Double")
-            StrGrPilares.StrGr.Columns(5).ValueType = Type.GetType("System.Integer")
+            StrGrPilares.StrGr.Columns(5).ValueType = Type.GetType("System.Int32")
 
             ' Hipótesis
             LVHipotesis.Columns.Add("Número", 70)
