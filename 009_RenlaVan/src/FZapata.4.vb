@@ -231,9 +231,11 @@ Partial Public Class FZapata
                 V.StartPosition = FormStartPosition.CenterParent
                 V.WindowState = FormWindowState.Maximized
                 V.ShowDialog()
+                V.Dispose()
             Else
                 Pd.Print()
             End If
+            Pd.Dispose()
             Return True
         Catch ex As Exception
             MsgBox(ex.ToString())
@@ -274,6 +276,7 @@ Partial Public Class FZapata
 
             Call EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, Fuente, "STR Hormigón - Cálculo de zapatas", 30, 15, Nothing, 0)
 
+            Fuente.Dispose()
             Fuente = New Font("Courier New", 12, FontStyle.Regular)
             Call EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, Fuente, Titulo, 30, 20, Nothing, 0)
 
@@ -281,6 +284,9 @@ Partial Public Class FZapata
             EVROLIN.Dibujo.DibujaTexto(e.Graphics, Brushes.Black, FuenteC, "STR Cálculo de estructuras - www.calculo-estructuras.example", 30, AltoM - 6, Nothing, 0)
 
             EVROLIN.Dibujo.DibujaLineaR(e.Graphics, Lapiz, 25, AltoM - 7, 175, 0)
+            Lapiz.Dispose()
+            Fuente.Dispose()
+            FuenteC.Dispose()
 
             Dim VD As EVROLIN.Dibujo.__Vista
             VD = New EVROLIN.Dibujo.__Vista("")
@@ -356,7 +362,7 @@ Partial Public Class FZapata
 
     Private Sub TSB_ZoomMas_Click(sender As Object, e As EventArgs) Handles TSB_ZoomMas.Click
         Try
-            _VistaPe.ZoomMas(New RectangleF(Pict3D.Left, Pict3D.Top, Pict3D.Width, Pict3D.Height), 10)
+            _VistaPe.ZoomMas(New RectangleF(0, 0, Pict3D.Width, Pict3D.Height), 10)
             Pict3D.Invalidate()
         Catch ex As Exception
         End Try
@@ -364,7 +370,7 @@ Partial Public Class FZapata
 
     Private Sub TSB_ZoomMenos_Click(sender As Object, e As EventArgs) Handles TSB_ZoomMenos.Click
         Try
-            _VistaPe.ZoomMenos(New RectangleF(Pict3D.Left, Pict3D.Top, Pict3D.Width, Pict3D.Height), 10)
+            _VistaPe.ZoomMenos(New RectangleF(0, 0, Pict3D.Width, Pict3D.Height), 10)
             Pict3D.Invalidate()
         Catch ex As Exception
         End Try
@@ -383,7 +389,8 @@ Partial Public Class FZapata
             Gr.Clear(Color.White)
             '-- Dibujar en el bitmap
             DibujaZapata3D(Gr)
-            '-- Añadir al portapapeles 
+            Gr.Dispose()
+            '-- Añadir al portapapeles (BM no se libera: el portapapeles lo guarda y puede leerlo después)
             Clipboard.SetImage(BM)
 
         Catch ex As Exception
