@@ -60,6 +60,7 @@ Partial Public Class FZapatas
 				p.WindowState = FormWindowState.Maximized
 				
 				p.ShowDialog()
+				p.Dispose()
 				
 			Else
 				
