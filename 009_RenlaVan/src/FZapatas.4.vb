@@ -80,7 +80,7 @@ Partial Public Class FZapatas
             ' the effective length that balances the resultant r, which is column load plus Ex
             ' plus both surcharges over their overhangs. Example: r=200, Az=0, Ay=2, Ancho=2 gives
             ' cp = 2·200/2/10/2 = 10. Otherwise cp and escp stay 0.
-            If Az = 0 Or Ay = 0 Then
+            If (Az = 0 Or Ay = 0) And (Az + Ay) <> 0 Then
                 '2. second method for non-symetrical foundations
                 Dim r As Double = N + Ex + (Q_i + Q_Ai) * cs * Ancho + (Q_d + Q_Ad) * [As] * Ancho
                 'width of the effective footing
@@ -151,8 +151,8 @@ Partial Public Class FZapatas
             qvr = [As] * Esc - 0.2
             If qvs < 0 Then
                 qvs = 0
-                If qvr = 0 Then qvr = 0
             End If
+            If qvr < 0 Then qvr = 0
 
             If Q_d <> 0 Then
                 'distancias del centro del pilar
@@ -396,6 +396,7 @@ Partial Public Class FZapatas
             F.TCanto.Text = t_canto.Text
             F.TAncho.Text = t_ancho.Text
             F.ShowDialog()
+            F.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
