@@ -336,7 +336,7 @@ Partial Public Class FZapatas
     End Sub
     Private Sub TSB_CopiarDibujo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_CopiarDibujo.Click
         Dim bmp As Bitmap
-        Dim g As Graphics
+        Dim g As Graphics = Nothing
         Try
             bmp = New Bitmap(P_I.Width, P_I.Height)
             g = Graphics.FromImage(bmp)
@@ -349,6 +349,9 @@ Partial Public Class FZapatas
             Clipboard.SetImage(bmp)
         Catch ex As Exception
             Util.MostrarError(ex, "")
+        Finally
+            ' The bitmap is not disposed: the clipboard keeps it and may read it later.
+            If g IsNot Nothing Then g.Dispose()
         End Try
     End Sub
     Private Sub TSB_DiagramaImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSB_DiagramaImprimir.Click
@@ -396,6 +399,10 @@ Partial Public Class FZapatas
             Dibujo.DibujaTexto(e.Graphics, Brushes.Black, F2, "Tecna Cálculo de estructuras - www.tecna.example", 30, LargoHoja - 6, Nothing, 0)
 
             Dibujo.DibujaLineaR(e.Graphics, Pe, 25, LargoHoja - 7, 175, 0)
+            Pe.Dispose()
+            F.Dispose()
+            F1.Dispose()
+            F2.Dispose()
 
 
             Dim XO, ZO, Escala As Double
