@@ -50,7 +50,7 @@ Module ModFunciones
             If Device = 2 Then 'En pantalla
                 OsX_m = OsX_m + 10
                 OsY_m = OsY_m + 8.5
-                EscalaX = EscalaX * 1.5
+                EscalaX = 1.5
                 '1-No me documenté, pero esto ocurre en la Pestaña3 del pagina CROQUIS, que son los datos a espaldas del usuario
                 '2-Device=2 Sólo puede estar en la Pestaña en la que estamos, ya que en la del Listado no se usa el Build
             End If
