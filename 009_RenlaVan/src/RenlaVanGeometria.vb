@@ -106,19 +106,19 @@ Public Class StrDXF
             PrintLine(NumeroArchivo, "  8")
             PrintLine(NumeroArchivo, CAPA)
             PrintLine(NumeroArchivo, " 10")
-            PrintLine(NumeroArchivo, Format(X1))
+            PrintLine(NumeroArchivo, X1.ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 20")
             ' Y is mirrored about 50, so drawing Y grows downward; for example Y1 = 20 is written
             ' as 80.
-            PrintLine(NumeroArchivo, Format(100 - Y1))
+            PrintLine(NumeroArchivo, (100 - Y1).ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 30")
-            PrintLine(NumeroArchivo, Format(Z1))
+            PrintLine(NumeroArchivo, Z1.ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 11")
-            PrintLine(NumeroArchivo, Format(X2))
+            PrintLine(NumeroArchivo, X2.ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 21")
-            PrintLine(NumeroArchivo, Format(100 - Y2))
+            PrintLine(NumeroArchivo, (100 - Y2).ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 31")
-            PrintLine(NumeroArchivo, Format(Z2))
+            PrintLine(NumeroArchivo, Z2.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Catch ex As System.Exception
             MsgBox(ex.ToString())
         End Try
@@ -131,13 +131,13 @@ Public Class StrDXF
             PrintLine(NumeroArchivo, "  8")
             PrintLine(NumeroArchivo, Capa)
             PrintLine(NumeroArchivo, " 10")
-            PrintLine(NumeroArchivo, Format(X1))
+            PrintLine(NumeroArchivo, X1.ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 20")
             ' The insertion point drops by 1.3 times the text height below the mirrored Y. For
             ' example, Y1 = 10 and height "2.5" give 100 - 10 - 3.25 = 86.75.
-            PrintLine(NumeroArchivo, Format(100 - Y1 - (AlturaTexto.A_Double(False) * 1.3)))
+            PrintLine(NumeroArchivo, (100 - Y1 - (AlturaTexto.A_Double(False) * 1.3)).ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 30")
-            PrintLine(NumeroArchivo, Format(Z1))
+            PrintLine(NumeroArchivo, Z1.ToString(System.Globalization.CultureInfo.InvariantCulture))
             PrintLine(NumeroArchivo, " 40")
             ' The height string is written exactly as passed, while the offset above uses its
             ' parsed value.
