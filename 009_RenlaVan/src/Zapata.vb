@@ -13,9 +13,9 @@ Partial Public Class EHE08
     ''' stay in CLP.
     ''' </summary>
     Public Function Imprimir(CLP As StrPrint.StrPrint, ByRef Zap As Zapatas) As Boolean
+        Dim BM As New Bitmap(250, 150)
+        Dim g = Graphics.FromImage(BM)
         Try
-            Dim BM As New Bitmap(250, 150)
-            Dim g = Graphics.FromImage(BM)
             Dim St As String
 
             'Nombre de la zapata
@@ -290,8 +290,13 @@ Partial Public Class EHE08
                     CLP.DibujaTexto("N", "                 Cercos inferiores: Ø" & Me.Res_Caliz_CercosInf_D.ToString & " a " & Me.Res_Caliz_CercosInf_S.ToString())
             End Select
 
+            Return True
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)
+            Return False
+        Finally
+            g.Dispose()
+            BM.Dispose()
         End Try
     End Function
 #End Region
