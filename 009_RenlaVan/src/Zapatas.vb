@@ -59,6 +59,7 @@ Partial Public Class EHE08
 
                 ' The summary dialog is modal and is always shown, even when nothing was sized.
                 Miz.ShowDialog()
+                Miz.Dispose()
                 Return Resultado
 
             Catch ex As Exception
@@ -396,6 +397,7 @@ Partial Public Class EHE08
                 Datos += vbCrLf + "- LargoMin(m)=" + LargoMin_m.ToString
                 Datos += vbCrLf + "- AnchoMin(m)=" + AnchoMin_m.ToString
                 Datos += vbCrLf + "- CantoMin(m)=" + CantoMin_m.ToString
+                Datos += vbCrLf + "- ArmadoPasos=" + ArmadoPasos
                 Datos += vbCrLf + "- CoefRozamiento=" + CoefRozamiento.ToString
                 Datos += vbCrLf + "- DensidadTerreno(kN/m3)=" + DensidadTerreno_kN_m3.ToString
                 Datos += vbCrLf + "- Kah=" + Kah.ToString
