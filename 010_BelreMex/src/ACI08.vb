@@ -648,7 +648,7 @@ Public Class ACI08
         ''' </summary>
         Default Public ReadOnly Property fctmfl(Canto_mm As Double) As Double
             Get
-                Return Math.Max(fctm, (1.6 - Canto_mm) / (1000) * fctm)
+                Return Math.Max(fctm, (1.6 - Canto_mm / 1000) * fctm)
             End Get
         End Property
         Public ReadOnly Property ecu As Double
@@ -904,6 +904,8 @@ Public Class ACI08
                                 Select Case Var
                                     Case "f'c(N/mm2)"
                                         Me.fc_Nmm2 = Linea.A_Double(False)
+                                    Case "Hormigonado_vertical"
+                                        Me.HormigonadoVertical = (Linea.Trim = "S")
                                     Case "f'ci(min)(N/mm2)"
                                         Me.fci_Min_Nmm2 = Linea.A_Double(False)
                                     Case "f'ci(max)(N/mm2)"
@@ -985,6 +987,8 @@ Public Class ACI08
                                         End Select
                                     Case "Densidad(kg/m3)"
                                         Me.Densidad_kg_m3 = Linea.A_Double(False)
+                                    Case "Vida_util"
+                                        Me.VidaUtil = CInt(Linea.A_Double(False))
                                     Case "Tipo_ejecucion"
                                         Select Case Linea.Trim
                                             Case "Prefabricado"
