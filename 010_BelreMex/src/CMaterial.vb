@@ -574,12 +574,13 @@ Public Class CMaterial
     Shared Function MostrarPantallaSeleccionarTipoMaterial() As TipoMaterial
         Try
 
-            Dim F As New XF_SeleccionarTipoMaterial
-            If F.ShowDialog = DialogResult.OK Then
-                Return F.z_TipoMaterial
-            Else
-                Return TipoMaterial.SinDefinir
-            End If
+            Using F As New XF_SeleccionarTipoMaterial
+                If F.ShowDialog = DialogResult.OK Then
+                    Return F.z_TipoMaterial
+                Else
+                    Return TipoMaterial.SinDefinir
+                End If
+            End Using
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try
@@ -592,22 +593,28 @@ Public Class CMaterial
         Try
             Select Case Me.Tipo
                 Case TipoMaterial.ArmaduraActiva, TipoMaterial.ArmaduraPasiva, TipoMaterial.Acero
-                    With New FAcero
-                        .z_Acero = Me
-                        Return .ShowDialog
-                    End With
+                    Using fAc As New FAcero
+                        With fAc
+                            .z_Acero = Me
+                            Return .ShowDialog
+                        End With
+                    End Using
                 Case TipoMaterial.HormigonArmado, TipoMaterial.HormigonPretensado, TipoMaterial.Hormigon
                     Select Case Norma
                         Case Normativas.Aci08
-                            With New FHormigonAci
-                                .z_Hormigon = Me
-                                Return .ShowDialog()
-                            End With
+                            Using fHa As New FHormigonAci
+                                With fHa
+                                    .z_Hormigon = Me
+                                    Return .ShowDialog()
+                                End With
+                            End Using
                         Case Else
-                            With New FHormigon
-                                .z_Hormigon = Me
-                                Return .ShowDialog()
-                            End With
+                            Using fHe As New FHormigon
+                                With fHe
+                                    .z_Hormigon = Me
+                                    Return .ShowDialog()
+                                End With
+                            End Using
                     End Select
 
                 Case Else
