@@ -222,7 +222,7 @@ Public Class ColMateriales
                         Color = Color.Replace("]", "")
                         Texto &= STR_PonEspacios(" " & Color, Separacion, True, False)
                     End If
-                    ImprimeLinea(Contenido, Texto)
+                    ImprimeLinea(Contenido, Texto, True)
 
                     ' Block order matters for reinforced concrete: concrete first, then the
                     ' passive steel block that the reader sends to AceroPasivo.
@@ -285,7 +285,8 @@ Public Class ColMateriales
             ' The file always uses a point as decimal separator. With a comma locale, data
             ' lines first lose their points, taken as group separators, then the comma becomes
             ' a point: "21.000,5" turns into "21000,5" and then "21000.5". Lines starting with
-            ' "*" or ">" keep their points, so tags such as "* MATERIALS.FORCE_UNIT" survive.
+            ' "*" or ">" keep their points, so tags such as "* MATERIALS.FORCE_UNIT" survive, and
+            ' so do the material rows, sent with DejarPunto, whose names and Ids may hold points.
             If gl_SepDec <> "." Then 'no tiene punto
                 If Left(Linea, 1) <> "*" And Left(Linea, 1) <> ">" Then
                     If Not DejarPunto Then Linea = Linea.Replace(".", "")
@@ -332,7 +333,7 @@ Public Class ColMateriales
     ''' </summary>
     Public Function PantallaCambiarUnidades() As Boolean
         Try
-            Dim Frm = New FUds
+            Using Frm As New FUds
             Frm.z_UdFza = UdFuerza
             Frm.z_UdLong = UdLongitud
             Dim Rp = Frm.ShowDialog()
@@ -341,6 +342,7 @@ Public Class ColMateriales
                 UdLongitud = Frm.z_UdLong
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
@@ -512,6 +514,7 @@ Public Class ColMateriales
                 Frm.z_Materiales = Me
                 Frm.MdiParent = FormPadre
                 Frm.Show()
+                Return True
             End If
 
         Catch ex As Exception
@@ -743,7 +746,7 @@ Public Class ColMateriales
                                                                     If gl_SepDec <> "." Then SpUds(J) = SpUds(J).Replace(".", gl_SepDec)
                                                                     i = A_Double(SpUds(J), False)
                                                                 Case "NAME"
-                                                                    Nombre = SpUds(J)
+                                                                    Nombre = If(SpUds(J) = "_", "", SpUds(J))
                                                                 Case "ID"
                                                                     StrId = SpUds(J)
                                                                     ' A bare "_" is the writer's placeholder for an
