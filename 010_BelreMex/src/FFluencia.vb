@@ -96,7 +96,7 @@ Public Class FFluencia
         Calcular()
     End Sub
 
-    Private Sub t_a_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_a.Leave
+    Private Sub t_a_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles t_a.Leave, t_h.Leave
         p_info.Text = ""
     End Sub
 
