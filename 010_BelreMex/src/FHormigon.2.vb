@@ -630,33 +630,35 @@ Partial Public Class FHormigon
 
     Private Sub l_fck_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles l_fck.DoubleClick, LL_fck.DoubleClick
         Try
-            Dim f As New FPreguntarValor
-            ' The value entered here is converted from kg/cm2 to the unit shown in l_fck, and the
-            ' result replaces the fck text.
-            f.z_UdFinal = l_fck.Text
-            f.z_UdInicial = "kg/cm2"
-            f.z_Variable = "fck"
-            f.z_ValorInicial = t_fck.Text.A_Double
+            Using f As New FPreguntarValor
+                ' The value entered here is converted from kg/cm2 to the unit shown in l_fck, and the
+                ' result replaces the fck text.
+                f.z_UdFinal = l_fck.Text
+                f.z_UdInicial = "kg/cm2"
+                f.z_Variable = "fck"
+                f.z_ValorInicial = t_fck.Text.A_Double
 
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                t_fck.Text = f.z_Valor.ToString
-            End If
+                If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    t_fck.Text = f.z_Valor.ToString
+                End If
+            End Using
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub ll_e_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ll_e.DoubleClick, l_e.DoubleClick
         Try
-            Dim f As New FPreguntarValor
-            ' Same conversion for E. Writing TE_Nmm2 then runs its handler, which updates E and G.
-            f.z_UdFinal = ll_e.Text
-            f.z_UdInicial = "kg/cm2"
-            f.z_Variable = "Mod.elasticidad E"
-            f.z_ValorInicial = TE_Nmm2.Text.A_Double
+            Using f As New FPreguntarValor
+                ' Same conversion for E. Writing TE_Nmm2 then runs its handler, which updates E and G.
+                f.z_UdFinal = ll_e.Text
+                f.z_UdInicial = "kg/cm2"
+                f.z_Variable = "Mod.elasticidad E"
+                f.z_ValorInicial = TE_Nmm2.Text.A_Double
 
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                TE_Nmm2.Text = f.z_Valor.ToString
-            End If
+                If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    TE_Nmm2.Text = f.z_Valor.ToString
+                End If
+            End Using
         Catch ex As Exception
 
         End Try
