@@ -603,13 +603,14 @@ Partial Public Class FHormigonAci
 
         Try
 
-            Dim f As New FPreguntarValor
-            f.z_UdFinal = l_fck.Text
-            f.z_UdInicial = "kg/cm2"
-            f.z_Variable = "fck"
-            f.z_ValorInicial = CoFc.Text.A_Double
+            Using f As New FPreguntarValor
+                f.z_UdFinal = l_fck.Text
+                f.z_UdInicial = "kg/cm2"
+                f.z_Variable = "fck"
+                f.z_ValorInicial = CoFc.Text.A_Double
 
-            If f.ShowDialog = System.Windows.Forms.DialogResult.OK Then CoFc.Text = f.z_Valor.ToString()
+                If f.ShowDialog = System.Windows.Forms.DialogResult.OK Then CoFc.Text = f.z_Valor.ToString()
+            End Using
 
         Catch ex As Exception
         End Try
@@ -622,13 +623,14 @@ Partial Public Class FHormigonAci
 
         Try
 
-            Dim f As New FPreguntarValor
-            f.z_UdFinal = ll_e.Text
-            f.z_UdInicial = "kg/cm2"
-            f.z_Variable = "Mod.elasticidad E"
-            f.z_ValorInicial = TE_Nmm2.Text.A_Double
+            Using f As New FPreguntarValor
+                f.z_UdFinal = ll_e.Text
+                f.z_UdInicial = "kg/cm2"
+                f.z_Variable = "Mod.elasticidad E"
+                f.z_ValorInicial = TE_Nmm2.Text.A_Double
 
-            If f.ShowDialog = System.Windows.Forms.DialogResult.OK Then TE_Nmm2.Text = f.z_Valor.ToString()
+                If f.ShowDialog = System.Windows.Forms.DialogResult.OK Then TE_Nmm2.Text = f.z_Valor.ToString()
+            End Using
 
         Catch ex As Exception
         End Try
@@ -684,9 +686,10 @@ Partial Public Class FHormigonAci
 
         Try
 
-            Dim f As New FDiagrama
+            Using f As New FDiagrama
 
-            f.ShowDialog()
+                f.ShowDialog()
+            End Using
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
