@@ -120,9 +120,9 @@ Public Class FMaterialDef
 
                 TId.Text = .Id
                 TNombre.Text = .Nombre
+                TMu.Text = Format(.Mu, "")
                 TE_Nmm2.Text = Format(.E_Nmm2, "")
                 TRo_kgm3.Text = Format(.Ro_kgm3, "")
-                TMu.Text = Format(.Mu, "")
                 TTerm.Text = Format(.Term, "")
                 ' This is set after E, whose change chain has already written a derived G. The
                 ' stored G therefore replaces it here.
@@ -264,6 +264,7 @@ Public Class FMaterialDef
             ' The copy fires TResistenciaTraccion_TextChanged, which recomputes the tension design
             ' values.
             If ChTC.Checked Then
+                TFT_Nmm2.Text = TFC_Nmm2.Text
                 TResistenciaTraccion.Text = TResistenciaCompresion.Text
             End If
             CalcularEpsilon()
