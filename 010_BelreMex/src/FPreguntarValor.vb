@@ -107,7 +107,7 @@ Public Class FPreguntarValor
         End Try
     End Sub
 
-    Private Sub TValor_TextChanged(sender As Object, e As EventArgs) Handles TValor.TextChanged
+    Private Sub TValor_TextChanged(sender As Object, e As EventArgs) Handles TValor.TextChanged, CoUd.SelectedIndexChanged
         Try
             LError.Text = ""
             ' Setting TValor.Text in Load raises this handler, which is what first fills LValor.
