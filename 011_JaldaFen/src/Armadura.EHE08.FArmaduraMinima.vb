@@ -99,7 +99,7 @@ Public Class FArmaduraMinima
         ' Stirrup diameter is a quarter of the compressed bar, rounded up. The Select then lifts
         ' odd results up to 19 to the next size among 6, 8, 10, 12, 16, 20, and anything under 6
         ' becomes 6. For example, a 25 mm bar gives 6.25, then 7, then 8 mm.
-        D1 = CInt(DiamC / 4)
+        D1 = CInt(Int(DiamC / 4))
         'REdondea
         If D1 <> DiamC / 4 Then D1 = D1 + 1
         Select Case D1
