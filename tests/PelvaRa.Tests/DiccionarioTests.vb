@@ -44,6 +44,13 @@ Public Class DiccionarioTests
         Assert.DoesNotContain(If(log, {}), Function(l) l.Contains("ERROR"))
         db.EjecutarSql("INSERT INTO DIC_CLIENTES (CODIGO,NOMBRE) VALUES (1,'Ana')")
         Assert.Equal("Ana", db.DimeValorCampo("SELECT NOMBRE FROM DIC_CLIENTES WHERE CODIGO=1"))
+
+        ' Una tabla con la estructura de otra (TABLA_SCHEMA) se crea con la clave de esa otra
+        db.EjecutarSql("DROP TABLE IF EXISTS DIC_CLIENTES_2")
+        db.EjecutarSql("INSERT INTO ZA_TABLAS (BASE,PROPIETARIO,TABLA,TABLA_SCHEMA) VALUES ('*','*','DIC_CLIENTES_2','DIC_CLIENTES')")
+        Assert.True(Dicc.ComprobarEstructura(db, err, log))
+        Assert.Equal("CODIGO", db.DimeValorCampo("SELECT COLUMN_NAME FROM INFORMATION_SCHEMA.KEY_COLUMN_USAGE WHERE TABLE_SCHEMA=DATABASE() AND TABLE_NAME='DIC_CLIENTES_2' AND CONSTRAINT_NAME='PRIMARY'"))
+        db.EjecutarSql("DROP TABLE DIC_CLIENTES_2")
     End Sub
 
     ' SQLite (sin INFORMATION_SCHEMA): cargar el diccionario con la estructura actual lee tablas y vistas de la base

@@ -124,7 +124,7 @@ Public Class TcpIpTests
             Esperar(Function() conectado IsNot Nothing)
             cliente.EnviarDatos("PEDIDO 12")
             Esperar(Function() datosDe IsNot Nothing)
-            Assert.Equal("PEDIDO 12", servidor.ObtenerDatos(CType(datosDe, IPEndPoint)).TrimEnd(Chr(0)))
+            Assert.Equal("PEDIDO 12", servidor.ObtenerDatos(CType(datosDe, IPEndPoint)))
             servidor.EnviarDatos("SERVIDO")
             Esperar(Function() llegado = "SERVIDO")
             Assert.Equal("SERVIDO", llegado)
