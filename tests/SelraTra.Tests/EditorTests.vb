@@ -99,6 +99,7 @@ Public Class EditorTests
         ed.AgregarLinea("Zapata Z1   Canto   0.60 m")
         ed.AgregarLinea("Armadura    6 D 16")
         ed.AgregarLinea("————")
+        ed.AgregarLinea("Sección rectangular")
         ConEditor(ed, Sub(f)
                           ' Buscar y reemplazar
                           Dim r = AlAbrirse(Of FReemplazar)(Sub(d)
@@ -109,6 +110,15 @@ Public Class EditorTests
                           f.ReemplazarMenuItem.PerformClick()
                           SinFallo(r)
                           Assert.StartsWith("Cimiento Z1", f.RTB.Text)
+                          ' Un texto con tilde también se encuentra y se reemplaza
+                          Dim r2 = AlAbrirse(Of FReemplazar)(Sub(d)
+                                                                 d.TTextoIni.Text = "Sección"
+                                                                 d.TTextoFin.Text = "Pieza"
+                                                                 d.BAceptar.PerformClick()
+                                                             End Sub)
+                          f.ReemplazarMenuItem.PerformClick()
+                          SinFallo(r2)
+                          Assert.Contains("Pieza rectangular", f.RTB.Text)
                           Assert.Contains("Armadura    6 D 16" & vbCrLf & "————", f.RTB.Text)
 
                           ' Negrita, tamaño y alineación sobre la selección (modo RTF)
