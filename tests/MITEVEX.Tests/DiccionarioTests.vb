@@ -130,4 +130,21 @@ Public Class DiccionarioTests
         db.EjecutarSql("DROP TABLE OTRA_TABLA")
     End Sub
 
+    ' Guardar y volver a leer el diccionario: los campos (más de diez) salen en su orden y conservan su fecha de obsolescencia
+    <Fact>
+    Public Sub GrabarYLeer_OrdenDeCamposYFechaObsoleta()
+        Dim dic = Diccionario()
+        Dim t = dic.DimeTabla("DIC_ART")
+        For i As Integer = 3 To 11
+            t.Campos.Add(New EVROLIN.__Diccionario.DiccTabla.DiccCampo With {.Campo = "C" & i, .Tipo = "INT", .Orden = i})
+        Next
+        t.Campos(1).FechaObsoleto = New Date(2025, 6, 30)
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "mitevex_" & Guid.NewGuid.ToString("N") & ".XmlDiccionario")
+        Assert.True(dic.Grabar(archivo))
+        Dim leido As New __Diccionario
+        Assert.True(leido.Leer(archivo))
+        Assert.Equal("COD,NOMBRE,C3,C4,C5,C6,C7,C8,C9,C10,C11", String.Join(",", leido.DvCampos("", "DIC_ART").Cast(Of DataRowView).Select(Function(r) r("Campo").ToString)))
+        Assert.Equal(New Date(2025, 6, 30), leido.DimeTabla("DIC_ART").Campos.Single(Function(c) c.Campo = "NOMBRE").FechaObsoleto)
+    End Sub
+
 End Class

@@ -114,4 +114,20 @@ Public Class MoverDatosTests
         Next
     End Sub
 
+    ' Sincronizar una tabla con fechas de MariaDB a SQLite: las fechas llegan en el formato de SQLite, nuevas y cambiadas
+    <Fact>
+    Public Sub SincronizarTablas_FechasEnElDestino()
+        Dim origen = Bases.MariaDB(), destino = Bases.SQLite()
+        For Each db In {origen, destino}
+            db.EjecutarSql("DROP TABLE IF EXISTS ART_FE")
+            db.EjecutarSql("CREATE TABLE ART_FE (COD VARCHAR(10), ALTA DATETIME)")
+        Next
+        origen.EjecutarSql("INSERT INTO ART_FE (COD, ALTA) VALUES ('A1', '2026-01-02 10:30:00'), ('B2', '2026-03-04 08:15:00')")
+        destino.EjecutarSql("INSERT INTO ART_FE (COD, ALTA) VALUES ('B2', '2025-01-01 00:00:00')")
+        __DB.__SincronizarTablas(origen, destino, "ART_FE", "ART_FE", "COD", "COD,ALTA")
+        Dim fechas = destino.DataTable("SELECT COD, strftime('%d/%m/%Y %H:%M', ALTA) FROM ART_FE ORDER BY COD").AsEnumerable.Select(Function(r) r(0).ToString & "=" & r(1).ToString)
+        Assert.Equal("A1=02/01/2026 10:30|B2=04/03/2026 08:15", String.Join("|", fechas))
+        origen.EjecutarSql("DROP TABLE ART_FE")
+    End Sub
+
 End Class
