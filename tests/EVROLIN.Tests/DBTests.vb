@@ -136,4 +136,18 @@ Public Class DBTests
         Next
     End Sub
 
+    ' Exportar el esquema de una base SQLite e importarlo en otra: la tabla sin clave se crea, con sus columnas en orden
+    <Fact>
+    Public Sub SCH_ImportarSchema_TablaSinClave()
+        Dim archivos = {"a", "b", "xml"}.Select(Function(x) IO.Path.Combine(IO.Path.GetTempPath(), "evrolin_sch_" & Guid.NewGuid.ToString("N") & "." & x)).ToArray
+        Dim origen As New __DB(__DB.TiposConexion.SQLite, "Data Source=" & archivos(0))
+        Dim destino As New __DB(__DB.TiposConexion.SQLite, "Data Source=" & archivos(1))
+        origen.EjecutarSql("CREATE TABLE EVR_SIN_CLAVE (C1 INT, C2 INT, C3 INT, C4 INT, C5 INT, C6 INT, C7 INT, C8 INT, C9 INT, C10 INT, C11 VARCHAR(10))")
+        destino.EjecutarSql("CREATE TABLE EVR_OTRA (X INT)")
+        Assert.True(origen.Info.SCH_GenerarSchema(archivos(2)))
+        Assert.True(destino.Info.SCH_ImportarSchema(archivos(2)))
+        Dim dt = destino.DataTable("SELECT * FROM EVR_SIN_CLAVE")
+        Assert.Equal("C1,C2,C3,C4,C5,C6,C7,C8,C9,C10,C11", String.Join(",", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
+    End Sub
+
 End Class
