@@ -28,6 +28,9 @@ Public Class DatosTests
         Assert.False(Datos.ValidarExpresion("A=B"))
         Assert.True(Datos.ValidarExpresion("<REG_EX>^A\d+</REG_EX>a12"))
         Assert.True(Datos.ValidarExpresion(""))
+        ' El operador escrito al revés se acepta igual
+        Assert.True(Datos.ValidarExpresion("2=>1"))
+        Assert.False(Datos.ValidarExpresion("2=<1"))
     End Sub
 
     <Fact>
@@ -47,6 +50,9 @@ Public Class DatosTests
         Dim parrafo As String = Datos.ConvertirTextoEnParrafo("uno dos tres cuatro cinco", 10, lineas)
         Assert.Equal(4, lineas)
         Assert.Equal({"uno dos", "tres", "cuatro", "cinco"}, parrafo.Split(CChar(vbLf)).Select(Function(l) l.Trim).ToArray)
+        ' Corte sin espacio y después un salto de línea: la letra pasada a la línea siguiente sale una vez
+        parrafo = Datos.ConvertirTextoEnParrafo("abcdefgh" & vbLf & "xy", 5, lineas)
+        Assert.Equal({"abcde", "fgh", "xy"}, parrafo.Split(CChar(vbLf)).Select(Function(l) l.Trim).ToArray)
     End Sub
 
     <Fact>
@@ -71,6 +77,7 @@ Public Class DatosTests
         Assert.Equal("Mil doscientos treinta y cuatro coma cincuenta y seis", n.CantidadEnLetra(1234.56, Datos.__Numero_A_Texto.Idiomas.Espanol, 2))
         Assert.Equal("One thousand two hundred and thirty-four point fifty-six", n.CantidadEnLetra(1234.56, Datos.__Numero_A_Texto.Idiomas.Ingles, 2))
         Assert.Equal("Vingt et un", n.CantidadEnLetra(21, Datos.__Numero_A_Texto.Idiomas.Frances))
+        Assert.Equal("Douze", n.CantidadEnLetra(12, Datos.__Numero_A_Texto.Idiomas.Frances))
         Assert.Equal("Un millón", n.CantidadEnLetra(1000000, Datos.__Numero_A_Texto.Idiomas.Espanol))
     End Sub
 
@@ -81,6 +88,13 @@ Public Class DatosTests
         Assert.Equal(":JGDI*fahe+", Datos.__CodigosBarras.__Ean8_T("9638507"))
         Assert.Equal("", Datos.__CodigosBarras.__Ean8_T("12345"))
         Assert.EndsWith("b+", Datos.__CodigosBarras.__Ean13_T("400638133393"))
+    End Sub
+
+    <Fact>
+    Public Sub TipoSql_DecimalConservaPrecisionYEscala()
+        Assert.Equal("decimal(10,2)", Datos.TipoSqlDadoDataType("System.Decimal", 0, 10, 2))
+        ' Sin precisión conocida sigue siendo float, que no pierde los decimales
+        Assert.Equal("float", Datos.TipoSqlDadoDataType("System.Decimal", 0, 0, 0))
     End Sub
 
     <Fact>

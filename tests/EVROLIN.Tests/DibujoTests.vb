@@ -53,6 +53,18 @@ Public Class DibujoTests
     End Sub
 
     <Fact>
+    Public Sub Convertir_MilimetrosYUnidadesDeLaSuperficie()
+        Using bm As New Bitmap(10, 10), g As Graphics = Graphics.FromImage(bm)
+            g.PageUnit = GraphicsUnit.Pixel
+            Assert.Equal(10 * g.DpiX / 25.4, Dibujo.Convertir.mm_a_SD(10, g, False), 3)
+            g.PageUnit = GraphicsUnit.Point
+            Assert.Equal(25.4, Dibujo.Convertir.SD_a_mm(g, 72, True), 3)
+            g.PageUnit = GraphicsUnit.Document
+            Assert.Equal(25.4, Dibujo.Convertir.SD_a_mm(g, 300, True), 3)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Vista_ProyectaCentraAmpliaYLocaliza()
         Dim v As New Dibujo.__Vista("Prueba", Dibujo.__Vista.TiposVista.AlzadoXZ)
         Dim pantalla As New RectangleF(0, 0, 800, 600)

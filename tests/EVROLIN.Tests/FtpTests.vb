@@ -25,6 +25,8 @@ Public Class FtpTests
         Dim raiz As String = Path.Combine(Path.GetTempPath(), "evrolin_ftp_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(raiz, "sub"))
         Dim puerto As Integer = PuertoLibre()
+        ' Sin servidor escuchando la comprobación responde False
+        Assert.False(Sistema.Archivo.__FTP.sh_HayConexion("127.0.0.1", puerto))
         Dim servidor As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p " & puerto & " -w -d " & raiz) With {.UseShellExecute = False, .RedirectStandardError = True})
         Try
             Dim limite As Date = Now.AddSeconds(10)
@@ -60,6 +62,10 @@ Public Class FtpTests
             Assert.Equal("contenido ftp", File.ReadAllText(bajado))
             Assert.True(ftp.BorrarArchivo(url & "subido.txt"))
             Assert.False(File.Exists(Path.Combine(raiz, "subido.txt")))
+            ' Borrar lo que ya no existe: False con el código 550 del servidor
+            Dim codigo As FtpStatusCode
+            Assert.False(ftp.BorrarArchivo(url & "subido.txt", codigo))
+            Assert.Equal(FtpStatusCode.ActionNotTakenFileUnavailable, codigo)
         Finally
             servidor.Kill()
         End Try

@@ -68,6 +68,16 @@ Public Class SistemaTests
         Assert.True(Sistema.Archivo.MoverArchivo_aCarpeta(archivo, destino, rutaFinal))
         Assert.Equal(Path.Combine(destino, "a.txt"), rutaFinal)
         Assert.True(File.Exists(rutaFinal))
+        ' Moverlo, sobrescribiendo, a la carpeta en la que ya está no lo pierde
+        Assert.True(Sistema.Archivo.MoverArchivo_aCarpeta(rutaFinal, destino, rutaFinal, True))
+        Assert.True(File.Exists(rutaFinal))
+
+        ' Insertar recortando en Latin 1: lo que queda se relee en la misma codificación
+        Dim latin As Text.Encoding = Text.Encoding.GetEncoding(28591)
+        Dim log As String = Path.Combine(destino, "log.txt")
+        Assert.True(Sistema.Archivo.GrabarTexto(log, "línea ñ", , latin))
+        Assert.True(Sistema.Archivo.InsertarTexto(log, "nueva ", 5, latin))
+        Assert.Equal("nueva línea" & Environment.NewLine, Sistema.Archivo.LeerTodo(log, latin))
 
         Dim nOk As Integer
         Assert.True(Sistema.Archivo.BorrarArchivos(Path.Combine(carpeta, "*.txt"), False, nOk))
