@@ -35,6 +35,21 @@ Public Class StrGridTests
         Thread.CurrentThread.CurrentCulture = anterior
     End Sub
 
+    ' Pegar una fila copiada de una hoja de cálculo (acaba en salto de línea) no toca la fila siguiente
+    <Fact>
+    Public Sub Pegar_FilaDeHojaDeCalculoNoBorraLaSiguiente()
+        Using frm As New Form
+            Dim grid As TelreVia.StrGrid = NuevaRejilla(frm)
+            grid.StrGr.CurrentCell = grid.StrGr(0, 0)
+            Clipboard.SetText("C" & vbTab & "7" & vbCrLf)
+            grid.StrGr.Pegar()
+            Assert.Equal("C", grid.Texto(0, 0))
+            Assert.Equal("7", grid.Texto(1, 0))
+            Assert.Equal("B", grid.Texto(0, 1))
+            Assert.Equal("3", grid.Texto(1, 1))
+        End Using
+    End Sub
+
     ' F3 de FGrDatos con la celda aún en edición: la tecla llega al KeyPreview del formulario, que graba
     <Fact>
     Public Sub CeldaEnEdicion_LaTeclaLlegaAlFormulario()
