@@ -103,6 +103,27 @@ Public Class ModeloTests
         Assert.Equal(3, E.ColBarras.Count)
     End Sub
 
+    <Fact>
+    Public Sub Geometria_EjeParaleloAUnEjeInclinado()
+        Dim E = Portico()
+        E.ColEjes.Add(New CEje With {.Nombre = "A", .V1 = 0, .W1 = 0, .V2 = 4, .W2 = 3})
+        Using F As New FEjes With {.Estr = E}
+            F.Show()
+            F.LV.Items(0).Selected = True
+            F.TDistancia.Text = "5"
+            F.BGenerar.PerformClick()
+        End Using
+        Assert.Equal(2, E.ColEjes.Count)
+        ' A 5 m del eje (0,0)-(4,3), por su perpendicular: (-3,4)-(1,7)
+        With E.ColEjes(1)
+            Assert.Equal("B", .Nombre)
+            Assert.Equal(-3, .V1, 9)
+            Assert.Equal(4, .W1, 9)
+            Assert.Equal(1, .V2, 9)
+            Assert.Equal(7, .W2, 9)
+        End With
+    End Sub
+
 #End Region
 
 #Region "Edición de la geometría"
@@ -167,6 +188,17 @@ Public Class ModeloTests
         End Using
         Assert.Equal(3, E.ColBarras.Count)
         Assert.Equal(4, E.ColNudos.Count)
+
+        ' Tampoco en tramos de una longitud dada: la carga puntual se copiaría a cada tramo
+        Using C As New CerradorDialogos, F As New FDividirBarras With {.Estr = E, ._Barra = 2}
+            F.Show()
+            F.RaDistancia.Checked = True
+            F.TDistancia.Text = "2"
+            F.BAceptar.PerformClick()
+            Assert.Contains("No puedo dividir barras cargadas: Barra 2", C.Todo)
+        End Using
+        Assert.Equal(3, E.ColBarras.Count)
+        Assert.Equal(2, E.ColEstados(1).ColCargasBarra.Count)
     End Sub
 
     <Fact>
@@ -485,6 +517,14 @@ Public Class ModeloTests
         Assert.Equal(ClTipoEstado.TiposEstado.Variable, Leidos(2).Tipo)
         Assert.Equal(0.7, Leidos(2).Chi1, 9)
         Assert.Equal(1.35, Leidos(1).Chi0, 9)
+
+        ' El punto de un código o de un nombre no es el separador decimal, y la lectura se da por buena
+        Tipos.Add("N.1", "Nieve.h1000", 1.5, 0.5, 0.2, ClTipoEstado.TiposEstado.Variable)
+        Assert.True(Tipos.GrabarArchivo(Archivo, False))
+        Assert.True(Leidos.LeerArchivo(Archivo))
+        Assert.Equal("N.1", Leidos(3).Codigo)
+        Assert.Equal("Nieve.h1000", Leidos(3).Nombre)
+        Assert.Equal(0.5, Leidos(3).Chi1, 9)
     End Sub
 
     <Fact>
