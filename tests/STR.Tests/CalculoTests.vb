@@ -158,4 +158,26 @@ Public Class CalculoTests
         ModGlobal.Fase = 0
     End Sub
 
+    <Fact>
+    Public Sub EnvolventeDeCombinaciones_ConcomitanteDelMinimoValorAbsoluto()
+        ' Ménsula vertical de 5 m con cargas en Z en la cabeza: A -10, B 2 y D -5. La combinación 1
+        ' es la envolvente excluyente de A y B (axil de 2 a 10 en valor absoluto); la 2, el estado D
+        Dim Cargas As String = ">CASE NAME TYPE" & vbCrLf & " 1 A _" & vbCrLf & " 2 B _" & vbCrLf & " 3 D _" & vbCrLf &
+                               ">CASE PZ NODE" & vbCrLf & " 1 -10 2" & vbCrLf & " 2 2 2" & vbCrLf & " 3 -5 2"
+        Dim Otros As String = String.Join(vbCrLf, {
+            "* CASES.ENVELOPES", ">ENVOL NAME TYPE", " 1 AB 0", "", ">ENVOL CASE INCLUDE", " 1 1 -1", " 1 2 -1", "",
+            "* COMBINATIONS", ">COMBI NAME DIM_COLUMNS DIM_FOUNDATION TYPE PDELTA", " 1 C1 0 0 ELU-P 0", " 2 C2 0 0 ELU-P 0", "",
+            ">COMBI CASE COEF MAIN", " 2 3 1 1", "", ">COMBI ENVOL COEF MAIN", " 1 1 1 1", "",
+            "* COMBI.ENVELOPES", ">ENV_CO NAME", " 1 EC", "", ">ENV_CO COMBI INCLUDE", " 1 1 -1", " 1 2 -1", ""})
+        Dim E = LeerModelo(Modelo(" 1 0 0 0" & vbCrLf & " 2 0 0 5", " 1 1 2 1 0", " 1 1 1 1 1 1 1", Cargas, Otros))
+        Assert.Empty(Calcular(E))
+        Assert.Equal(5, Math.Abs(Esfuerzo(E, 3, 1, 1, 2.5)), 6)
+        ' Con el axil concomitante de menor valor absoluto (criterio 4) manda la combinación 1, con
+        ' su estado B (2), y no la 2 (5)
+        Dim VMax, VMin As Double
+        Assert.True(E.DimeValorEsfuerzoPunto(VMax, VMin, 3, 1, 1, 1, 2.5, 1, 4))
+        Assert.Equal(2, Math.Abs(VMax), 6)
+        Assert.Equal(VMax, VMin, 6)
+    End Sub
+
 End Class
