@@ -168,6 +168,27 @@ Public Class ArchivoTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Los grupos, como los escribe STR al grabar: una fila por grupo con su nombre y otra por elemento
+    ''' (tipo 1 nudo, 2 barra). Cada grupo tiene sólo sus elementos.
+    ''' </summary>
+    <Fact>
+    Public Sub LeerArchivoAscii_GruposConSusElementos()
+        Dim Texto = File.ReadAllText(Path.Combine(AppContext.BaseDirectory, "Portico.str")) & vbCrLf & String.Join(vbCrLf, {
+            "* GROUPS", ">GROUP NAME", " 1 Apoyos", " 2 Pilares", "",
+            ">GROUP TIPO NUMERO", " 1 1 1", " 1 1 4", " 2 2 1", " 2 2 3"}) & vbCrLf
+        Using C As New CerradorDialogos
+            Dim Estr = Leer(Archivo(Texto))
+            Assert.Empty(C.Dialogos)
+            Assert.Equal(2, Estr.ColGrupos.Count)
+            Assert.Equal("Pilares", Estr.ColGrupos(2).Nombre)
+            For Each g In {1, 2}
+                Assert.Equal({g, g}, Estr.ColGrupos(g).ColElemGrupo.Cast(Of CElemGrupo).Select(Function(e) e.Tipo).ToArray)
+            Next
+            Assert.Equal({1, 4}, Estr.ColGrupos(1).ColElemGrupo.Cast(Of CElemGrupo).Select(Function(e) e.Numero).ToArray)
+        End Using
+    End Sub
+
     ''' <summary>Con coma decimal, las líneas de datos pasan sus puntos a comas; encabezados y comentarios no.</summary>
     <Fact>
     Public Sub LeeLinea_SeparadorDecimalComa()

@@ -45,6 +45,19 @@ Public Class CalculoTests
         Assert.True(Esfuerzo(E, 1, 5, 1, 0) * Esfuerzo(E, 1, 5, 1, 3) < 0)
     End Sub
 
+    ''' <summary>
+    ''' Viga biapoyada con el giro X libre en los dos apoyos: el giro de la barra sobre su eje es un
+    ''' mecanismo (pivote nulo). El cálculo lo avisa y sigue; lo demás sale como en la viga biapoyada.
+    ''' </summary>
+    <Fact>
+    Public Sub VigaConTorsionLibre_AvisaDelMecanismoYDaLasReacciones()
+        Dim E = LeerModelo(Modelo(Viga2Nudos, " 1 1 2 1 0", " 1 1 1 1 0 0 0" & vbCrLf & " 2 0 1 1 0 0 0", CargaUniforme))
+        Assert.Contains(Calcular(E), Function(a) a.StartsWith("Matriz de rigidez singular"))
+        Assert.Equal(30, Math.Abs(Reaccion(E, 1, 3)), 6)
+        Assert.Equal(30, Math.Abs(Reaccion(E, 2, 3)), 6)
+        Assert.Equal(45, Math.Abs(Esfuerzo(E, 1, 5, 1, 3)), 6)
+    End Sub
+
     <Fact>
     Public Sub Portico_CumpleElEquilibrioGlobal()
         ' Pilares de 4 m en X = 0 y X = 6, viga de 6 m; 20 kN en X en la cabeza del pilar 1 y
