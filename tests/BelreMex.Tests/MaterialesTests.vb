@@ -112,11 +112,20 @@ Public Class MaterialesTests
 
     <Fact>
     Public Sub HormigonAci_DensidadSeConservaAlGrabarYLeer()
-        Dim H As New ACI08.Hormigon With {.Densidad_kg_m3 = 2400}
+        Dim H As New ACI08.Hormigon With {.Densidad_kg_m3 = 2400, .HormigonadoVertical = True}
         Dim Lineas = H.Grabar().Replace(vbCrLf, vbLf).Split(Chr(10))
         Dim L As New ACI08.Hormigon
         Assert.True(L.Leer(Lineas))
         Assert.Equal(2400.0, L.Densidad_kg_m3, 6)
+        Assert.True(L.HormigonadoVertical)
+    End Sub
+
+    <Fact>
+    Public Sub HormigonAci_FlexotraccionSegunElCanto()
+        Dim H As New ACI08.Hormigon With {.fc_Nmm2 = 25}
+        ' fctm,fl = max(1.6 − h/1000; 1)·fctm: h = 500 mm da 1.1·fctm; desde 600 mm, fctm
+        Assert.Equal(1.1 * H.fctm, H.fctmfl(500), 6)
+        Assert.Equal(H.fctm, H.fctmfl(800), 6)
     End Sub
 
     <Fact>
@@ -172,6 +181,8 @@ Public Class MaterialesTests
         Dim Col As New ColMateriales
         Dim HP As New CMaterial(CMaterial.TipoMaterial.HormigonPretensado, "kN", "m", CMaterial.Normativas.Ehe08)
         HP.Nombre = "HP_40"
+        ' Con coma decimal el punto de un Id no es un separador de miles
+        HP.Id = "HP.40"
         HP.Hormigon.fck_Nmm2 = 40
         HP.AceroPasivo.fyk_Nmm2 = 500
         HP.AceroActivo.fyk_Nmm2 = 1500
@@ -181,6 +192,7 @@ Public Class MaterialesTests
         Assert.True(L.LeerContenidoArchivo(Col.TextoGrabarMateriales(22, False), RespError), RespError)
         Dim M As CMaterial = L.Item(1)
         Assert.Equal(CMaterial.TipoMaterial.HormigonPretensado, M.Tipo)
+        Assert.Equal("HP.40", M.Id)
         Assert.Equal(40.0, M.Hormigon.fck_Nmm2, 6)
         Assert.Equal(500.0, M.AceroPasivo.fyk_Nmm2, 6)
         Assert.Equal(1500.0, M.AceroActivo.fyk_Nmm2, 6)
