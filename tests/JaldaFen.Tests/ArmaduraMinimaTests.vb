@@ -23,6 +23,9 @@ Public Class ArmaduraMinimaTests
             Next
             ' HA-25, h = 0.50 m: (1.6 − 0.5)·2.565
             Assert.Equal("2,82", F.Lfctmfl.Text)
+            ' Cercos de al menos un cuarto de la barra comprimida: Ø30 pide 7,5 mm, luego Ø8
+            F.CoDiametroC.Text = "30"
+            Assert.Equal("8", F.P_Cerco.Text)
         End Using
     End Sub
 End Class
