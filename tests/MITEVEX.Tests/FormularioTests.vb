@@ -67,4 +67,22 @@ Public Class FormularioTests
         Next
     End Sub
 
+    ' Listado de una lista con una columna centrada: se imprime con su ancho, como las demás
+    <Fact>
+    Public Sub Listado_ListaConColumnaCentrada()
+        Dim lv As New ListView With {.View = View.Details}
+        lv.Columns.Add("COD", 60) : lv.Columns.Add("ZONA", 80, HorizontalAlignment.Center)
+        For i = 1 To 3
+            lv.Items.Add("P" & i).SubItems.Add("Zona" & i)
+        Next
+        Dialogos.AlAbrir(Of FImprimirDT)(Sub(f) Dialogos.Pulsar(f, "TSB_Imprimir"))
+        Dim nuevo = Dialogos.PdfImpreso("Listadodezonas", Function() New Impresora.Lista().Imprimir_LV(lv, "Listado de zonas", "", "", New Printing.PrinterSettings With {.PrinterName = "PDF"}))
+        Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim texto = pdftotext.StandardOutput.ReadToEnd
+        File.Delete(nuevo)
+        For i = 1 To 3
+            Assert.Matches("P" & i & "\s+Zona" & i, texto)
+        Next
+    End Sub
+
 End Class
