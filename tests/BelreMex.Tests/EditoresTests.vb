@@ -34,4 +34,17 @@ Public Class EditoresTests
             Assert.Equal("‰", Texto(F, "Label58"))
         End Using
     End Sub
+
+    ' Material genérico con tracción igual a compresión: al cambiar la compresión se guarda la misma tracción
+    <Fact>
+    Public Sub MaterialGenerico_TraccionIgualACompresionAlGuardar()
+        Dim M As New CMaterial(CMaterial.TipoMaterial.Otro, "kN", "m", CMaterial.Normativas.SinDefinir) With {.Id = "M1", .Traccion = True, .Compresion = True, .TIgualC = True, .FC_Nmm2 = 20, .FT_Nmm2 = 20}
+        Using F As New FMaterialDef With {._Material = M, .ShowInTaskbar = False}
+            F.Show()
+            F.Controls.Find("TFC_Nmm2", True)(0).Text = "30"
+            CType(F.Controls.Find("BAceptar", True)(0), Button).PerformClick()
+        End Using
+        Assert.Equal(30.0, M.FC_Nmm2, 6)
+        Assert.Equal(30.0, M.FT_Nmm2, 6)
+    End Sub
 End Class
