@@ -112,12 +112,13 @@ Public Class MaterialesTests
 
     <Fact>
     Public Sub HormigonAci_DensidadSeConservaAlGrabarYLeer()
-        Dim H As New ACI08.Hormigon With {.Densidad_kg_m3 = 2400, .HormigonadoVertical = True}
+        Dim H As New ACI08.Hormigon With {.Densidad_kg_m3 = 2400, .HormigonadoVertical = True, .VidaUtil = 100}
         Dim Lineas = H.Grabar().Replace(vbCrLf, vbLf).Split(Chr(10))
         Dim L As New ACI08.Hormigon
         Assert.True(L.Leer(Lineas))
         Assert.Equal(2400.0, L.Densidad_kg_m3, 6)
         Assert.True(L.HormigonadoVertical)
+        Assert.Equal(100, L.VidaUtil)
     End Sub
 
     <Fact>
