@@ -80,6 +80,27 @@ Public Class CalculadorasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Pretensado con Lx 0 (sin longitud de transferencia, ACI 318-08 11.3.3.2): fpc = Pinf/A =
+    ''' 1000/0,2 = 5 N/mm² entero, Vcw = (0,29·√f'c + 0,3·fpc)·bw·dp.
+    ''' </summary>
+    <Fact>
+    Public Sub CortanteAci_PretensadoSinLongitudDeTransferencia()
+        Using C As New CerradorDialogos, F As New FCortanteAci
+            F.z_Material = New BelreMex.CMaterial(BelreMex.CMaterial.TipoMaterial.HormigonPretensado, "kN", "m", BelreMex.CMaterial.Normativas.Aci08)
+            F.Show()
+            F.TVu_kN.Text = "300" : F.Tbw_m.Text = "0.3" : F.Td_m.Text = "0.5"
+            F.ChPretensado.Checked = True
+            F.TAps.Text = "10" : F.Tdp_m.Text = "0.45" : F.TMu_mkN.Text = "100" : F.TMd_mkN.Text = "20"
+            F.TAchf_m2.Text = "0.2" : F.TYchf_m.Text = "0.3" : F.TIchf_m4.Text = "0.01" : F.TPinf_kN.Text = "1000"
+            F.Tdb_mm.Text = "12.7" : F.TLx_m.Text = "0"
+            F.BCalcular.PerformClick()
+            Dim Fc = F.z_Material.HormigonAci.fc_Nmm2
+            Assert.Equal((0.29 * Math.Sqrt(Fc) + 0.3 * 5) * 0.3 * 0.45 * 1000, Num(F.LVcw.Text), 1)
+            Assert.True(C.Todo = "", C.Todo)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Fisuracion_AberturaWkSegunArt49()
         Using C As New CerradorDialogos, F As New FFisuracion

@@ -78,6 +78,17 @@ Public Class CimentacionTests
             F.BZapata2.PerformClick()
             Assert.Equal(F.LN2.Text & ";" & F.LQ2.Text & ";" & F.LM2.Text & ";" & F.t_kah.Text, Valores)
             Assert.True(C.Todo.StartsWith("FZapatas"), C.Todo)
+            ' Sin líquido marcado, la zapata de la sección 1 no lleva líquido aunque sus casillas
+            ' (ocultas) tengan valores, como los esfuerzos del muro
+            F.t_hl.Text = "2" : F.t_dl.Text = "10"
+            Dim Liquido As String = Nothing
+            C.AlAbrir = Function(D)
+                            Dim Z = TryCast(D, FZapatas)
+                            If Z IsNot Nothing Then Liquido = Z.t_qad_0.Text
+                            Return False
+                        End Function
+            F.BZapata1.PerformClick()
+            Assert.Equal(0.0, Num(Liquido))
         End Using
     End Sub
 

@@ -148,6 +148,12 @@ Public Class ElementosTests
             Assert.Equal(8 * Math.PI, K.Armadura_As_cm2, 2)
             Dim Caras = Enumerable.Range(1, 8).GroupBy(Function(N) Math.Round(K(N).DistFibraSup_m, 3)).ToDictionary(Function(G) G.Key, Function(G) G.Count)
             Assert.Equal(New Dictionary(Of Double, Integer) From {{0.04, 4}, {0.26, 4}}, Caras)
+            ' Al imprimir se comprueba con las cargas que hay en pantalla: con N 3000 esa armadura no basta
+            ' ("No" a grabar el informe si llegara a abrirse el editor)
+            F.t_axil_0.Text = "3000"
+            C.Respuesta = DialogResult.No
+            F.TSB_Imprimir.PerformClick()
+            Assert.Equal("MAL DIMENSIONADO", F.LInformacion.Text)
         End Using
     End Sub
 

@@ -195,7 +195,7 @@ Public Class ZapatasTests
     <Fact>
     Public Sub ArchivoZap_GrabarYLeer()
         Using C As New CerradorDialogos
-            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2.5, .ProyectoNombre = "Nave 3", .LargoMin_m = 1.2, .CoefRozamiento = 0.55}
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2.5, .ProyectoNombre = "Nave 3", .LargoMin_m = 1.2, .CoefRozamiento = 0.55, .ArmadoPasos = "10;20"}
             Z.EHE_Mat.Hormigon.fck_Nmm2 = 30
             Dim Archivo = Path.Combine(Carpeta, "p.zap")
             Assert.True(Z.ArchivoGrabar(Archivo))
@@ -206,7 +206,31 @@ Public Class ZapatasTests
             Assert.Equal(2.5, L.TensionAdm_kg_cm2)
             Assert.Equal(1.2, L.LargoMin_m)
             Assert.Equal(0.55, L.CoefRozamiento)
+            Assert.Equal("10;20", L.ArmadoPasos)
             Assert.Equal(30, L.EHE_Mat.Hormigon.fck_Nmm2)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Zapata con cáliz calculada con un momento grande y después con uno pequeño: la armadura
+    ''' vertical del cáliz es la de una zapata igual calculada solo con el pequeño.
+    ''' </summary>
+    <Fact>
+    Public Sub Caliz_ArmaduraVerticalDelUltimoCalculo()
+        Using C As New CerradorDialogos
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            Dim Calcula = Function(Zap As EHE08.Zapata, MV As Double)
+                              Zap.TipoConexion = EHE08.Zapata.TipoDeConexion.CalizInterior
+                              Zap.AsignarDimensionMinima(2.5, 2.5, 0.8, 0)
+                              Zap.Hipotesis(1).Pilar_MV(1) = MV
+                              Assert.True(Zap.Calcular(Z), C.Todo)
+                              Return Zap.Res_Caliz_ArmVertical_N & "Ø" & Zap.Res_Caliz_ArmVertical_D
+                          End Function
+            Dim Antes = NuevaZapata(Z, "Z1", 800)
+            Dim Grande = Calcula(Antes, 600)
+            Dim Pequena = Calcula(NuevaZapata(Z, "Z2", 800), 20)
+            Assert.NotEqual(Grande, Pequena)
+            Assert.Equal(Pequena, Calcula(Antes, 20))
         End Using
     End Sub
 
