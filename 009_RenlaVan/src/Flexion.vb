@@ -290,19 +290,13 @@ Partial Public Class EHE08
                         Iter = 0
                     CalcularDiscreta:
                         Iter = Iter + 1
-                        ' After 100 passes a message is shown and, as when the bars do not fit,
-                        ' As1 is 0 and the diameters are restored before returning.
+                        ' After 100 passes a message is shown and the pass ends as when the bars
+                        ' do not fit.
                         If Iter = 100 Then
                             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                             MsgBox("ERROR EN CALCULO A FLEXION")
-                            As1 = 0
-                            If DAux <> 0 Then
-                                DAux = mvarDC
-                                mvarDC = mvarDT_mm
-                                mvarDT_mm = DAux
-                            End If
-                            Exit Sub
-                        ElseIf Disposicion(Bc, H, DpNueva, DNueva, N) Then
+                        End If
+                        If Iter < 100 AndAlso Disposicion(Bc, H, DpNueva, DNueva, N) Then
                             Tipo = CalculaArmadura_T(Y, Q, H, W, DNueva, Md_mKN, DpNueva, mvarIncTcortante, Uc_ala_kN, Uc_alma_kN, Us1_kN, Us2_kN, X_fn, As1, As2)
                             N1 = NumeroRedondos(As1, mvarDT_mm)
                             If N = N1 Then
@@ -415,19 +409,13 @@ Partial Public Class EHE08
                         Iter = 0
                     CalcularDiscreta:
                         Iter = Iter + 1
-                        ' After 100 passes a message is shown and, as when the bars do not fit,
-                        ' As1 is 0 and the diameters are restored before returning.
+                        ' After 100 passes a message is shown and the pass ends as when the bars
+                        ' do not fit.
                         If Iter = 100 Then
                             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                             MsgBox("ERROR EN CALCULO A FLEXION", MsgBoxStyle.OkOnly)
-                            As1 = 0
-                            If DAux <> 0 Then
-                                DAux = mvarDC
-                                mvarDC = mvarDT_mm
-                                mvarDT_mm = DAux
-                            End If
-                            Exit Sub
-                        ElseIf Disposicion(AnchoInferior_m, H, DpNueva, DNueva, N) Then
+                        End If
+                        If Iter < 100 AndAlso Disposicion(AnchoInferior_m, H, DpNueva, DNueva, N) Then
                             Tipo = CalculaArmadura_T(Y, X, H, W, DNueva, Md_mKN, DpNueva, mvarIncTcortante, Uc_ala_kN, Uc_alma_kN, Us1_kN, Us2_kN, X_fn, As1, As2, Mlim_mKN)
                             N1 = NumeroRedondos(As1, mvarDT_mm)
                             If N = N1 Then
