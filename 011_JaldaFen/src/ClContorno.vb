@@ -906,11 +906,12 @@ Public Class ClContorno
                         Next
                     Case True
 
-                        If Me.SignoCambiado(Seccion_UdLon) Then Recubrimiento = -Recubrimiento
+                        Dim RecubrimientoCirc As Double = Recubrimiento
+                        If Me.SignoCambiado(Seccion_UdLon) Then RecubrimientoCirc = -Recubrimiento
                         Dim NumRedondos As Integer
                         NumRedondos = Me.ColVertices.Item(I).numeroRedondosArmadoPerimetral
                         Dim RecoNe As Double
-                        RecoNe = Me.ColVertices.Item(I).radio - Recubrimiento
+                        RecoNe = Me.ColVertices.Item(I).radio - RecubrimientoCirc
                         Dim Ue As Double = Me.ColVertices.Item(I).U
                         Dim Ve As Double = Me.ColVertices.Item(I).V
                         If RespectoEjesContorno Then
@@ -1025,6 +1026,7 @@ Public Class ClContorno
                                     Br = Brushes.White
                                 End If
                                 Superficie.FillPolygon(Br, Coordenadas)
+                                If Area > 0 Then Br.Dispose()
                             End If
                             If Coordenadas.Length > 1 Then Superficie.DrawPolygon(Pluma, Coordenadas)
                         Loop
@@ -1058,6 +1060,7 @@ Public Class ClContorno
                                 Br = New SolidBrush(ColorFondo)
                             End If
                             Superficie.FillEllipse(Br, xc - Radio, yc - Radio, diam, diam)
+                            If Not negativo Then Br.Dispose()
                         End If
                         Superficie.DrawEllipse(Pluma, xc - Radio, yc - Radio, diam, diam)
                     Next
@@ -1084,6 +1087,7 @@ Public Class ClContorno
                 Dim Estimacionrg As Double = (Math.Sqrt(_Area) / 3)
                 EVROLIN.Dibujo.DibujaFlecha(Superficie, Plx, xo, yo, xo + Estimacionrg * Vista.EscalaX, yo, TamanoFlecha, "u", Fuente)
                 EVROLIN.Dibujo.DibujaFlecha(Superficie, Plx, xo, yo, xo, yo + Estimacionrg * Vista.EscalaZ, TamanoFlecha, "v", Fuente)
+                Plx.Dispose()
             End If
 
 
@@ -1114,6 +1118,8 @@ Public Class ClContorno
                 Next
             End If
         Catch ex As Exception
+        Finally
+            If Fuente IsNot Nothing Then Fuente.Dispose()
         End Try
     End Function
 #End Region
@@ -2064,6 +2070,7 @@ Public Class ClContorno
                 End If
             Else
                 Dim inicio As Integer = 1
+                Dim AreaSubAcumulada As Double = 0
                 Dim I As Integer
                 For I = 1 To Me.ColVertices.Count
                     Dim vertice As __Vertice = Me.ColVertices.Item(I)
@@ -2127,8 +2134,9 @@ Public Class ClContorno
                         If mvarNumeroSubContornos = 1 Then
                             mvarAreaSubContorno(mvarNumeroSubContornos) = RespAx
                         Else
-                            mvarAreaSubContorno(mvarNumeroSubContornos) = RespAx - mvarAreaSubContorno(mvarNumeroSubContornos - 1)
+                            mvarAreaSubContorno(mvarNumeroSubContornos) = RespAx - AreaSubAcumulada
                         End If
+                        AreaSubAcumulada = RespAx
                     End If
                 Next I
 
@@ -2628,6 +2636,7 @@ Public Class ClContorno
                     For I = 1 To 6
                         _D(I) = _D(I) * Coef
                     Next
+                    AsignarVertices()
 
             End Select
 
