@@ -271,7 +271,7 @@ doble:
             Q = ColContornos.Count
             For I As Int32 = 1 To Q
                 ' Acero ends up as the last contour with prestressing steel.
-                CM = Me.ColContornos(I).Material
+                CM = ColContornos(I).Material
                 If CM Is Nothing Then Continue For
                 If CM.Tipo = BelreMex.CMaterial.TipoMaterial.AceroPretensado Then Acero = CM
             Next
