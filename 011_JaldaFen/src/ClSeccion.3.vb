@@ -116,7 +116,7 @@ Partial Public Class ClSeccion
                     End If
 
                     'Axil a aplicar en etapa inicial (pueden cambiar las subsecciones al final)
-                    da = -OBJ.ValorAccion_T * Math.Cos(OBJ.Pret_AlfaGrados)
+                    da = -OBJ.ValorAccion_T * Math.Cos(OBJ.Pret_AlfaGrados * Math.PI / 180)
                     ' A percentage becomes a fraction, e.g. 5 -> 0.05. The final-stage force Dmd
                     ' is the initial force reduced by that share: da = -100, 5% gives Dmd = -95.
                     PorcRel = OBJ.Pret_PorcRelajacion / 100
@@ -439,9 +439,11 @@ Partial Public Class ClSeccion
                     If Res_f IsNot Nothing Then Res_f(C) = Nothing
                 End If
             Next
+            Return True
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
+            Return False
         End Try
 
     End Function
@@ -642,7 +644,7 @@ Partial Public Class ClSeccion
                 Dim EpsiliGR(1) As Double
                 Dim KCarga(1) As Double
 
-                CalculoElasticoCarga(SeccCalculo, NCarga, Res_i, Res_f, E_tm2, EpsiliGR, KCarga)
+                If Not CalculoElasticoCarga(SeccCalculo, NCarga, Res_i, Res_f, E_tm2, EpsiliGR, KCarga) Then Return False
                 EpsilonGR(NCarga, 0) = EpsiliGR(0)
                 Curvatura(NCarga, 0) = KCarga(0)
                 EpsilonGR(NCarga, 1) = EpsiliGR(1)

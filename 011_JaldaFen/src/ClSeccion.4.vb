@@ -56,7 +56,7 @@ Partial Public Class ClSeccion
 
                 'CalculoElasticoSinFisuracion:
                 Dim ResCalculoEstatico(,,) As ClSeccion.ResCalculoEstatico = Nothing
-                CalculoElasticoSinFisuracion(SeccCalculo, ResCalculoEstatico, EpsilonGRCargas, CurvaturaCargas)
+                If Not CalculoElasticoSinFisuracion(SeccCalculo, ResCalculoEstatico, EpsilonGRCargas, CurvaturaCargas) Then Return Nothing
                 SeccCalculo(0).RellenaDTCargas(ResCalculoEstatico, DT)
 
                 'Restultados acumulados en el dia cero y a infinito:
