@@ -118,7 +118,7 @@ Partial Public Class ClSeccion
                 If SeccCalculo(0).ColContornos(i).Material.Tipo = TipoMaterial.HORMIGON_ARMADO Then
                     MsgBox("Para el cálculo con fisuración puede indicar materiales tipo 'HORMIGON', pero no materiales tipo 'HORMIGON ARMADO' en un mismo contorno." &
                            vbNewLine & "Modifique la sección para definir contornos de hormigón y de armadura pasiva por separado")
-                    Exit For
+                    Return False
                 End If
             Next
 
