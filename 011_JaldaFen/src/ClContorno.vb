@@ -830,7 +830,7 @@ Public Class ClContorno
             If Not NoCentrar Then Me.Centrar(Superficie, RespectoEjesContorno, RespVista)
             Return Dibuja(Superficie, RespectoEjesContorno, RespVista, Rellenar, Ejes, BordeNegrita, PonerCdg, True, Nothing, NumerarVertices)
         Catch ex As Exception
-            MsgBox(ex.InnerException)
+            MsgBox(If(ex.InnerException, ex).ToString)
         End Try
     End Function
     Public Function Dibuja(ByRef Superficie As Graphics, ByVal RespectoEjesContorno As Boolean, ByVal Ancho As Single, ByVal Alto As Single, Optional ByVal Rellenar As Boolean = False, Optional ByVal Ejes As Boolean = False, Optional ByVal BordeNegrita As Boolean = False, Optional ByVal PonerCdg As Boolean = False, Optional ByVal NumerarVertices As Boolean = False) As Boolean
@@ -839,7 +839,7 @@ Public Class ClContorno
             Me.Centrar(Ancho, Alto, RespectoEjesContorno, RespVista)
             Return Dibuja(Superficie, RespectoEjesContorno, RespVista, Rellenar, Ejes, BordeNegrita, PonerCdg, True, Nothing, NumerarVertices)
         Catch ex As Exception
-            MsgBox(ex.InnerException)
+            MsgBox(If(ex.InnerException, ex).ToString)
         End Try
     End Function
     Public Function Centrar(ByVal Superficie As Graphics, ByVal RespectoEjesContorno As Boolean, ByRef Vista As EVROLIN.Dibujo.__Vista) As Boolean

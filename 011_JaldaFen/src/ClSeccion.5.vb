@@ -127,6 +127,7 @@ Partial Public Class ClSeccion
                 Next
             End If
         Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex)
         End Try
     End Function
 	''' <summary>
@@ -365,7 +366,7 @@ Partial Public Class ClSeccion
             Centrar(Ancho, Alto, Vista)
             Return Dibuja(Superficie, Vista, Rellenar, Ejes, Contorno, PonerCdg, NoBorrar, Subseccion)
         Catch ex As Exception
-            MsgBox(ex.InnerException) 'I.E. para que salte el error de VerticesDejados
+            MsgBox(If(ex.InnerException, ex).ToString) 'I.E. para que salte el error de VerticesDejados
         End Try
     End Function
 	''' <summary>
@@ -378,7 +379,7 @@ Partial Public Class ClSeccion
             End If
             Return Dibuja(Superficie, RespVista, Rellenar, Ejes, Contorno, PonerCdg, NoBorrar, Subseccion)
         Catch ex As Exception
-            MsgBox(ex.InnerException)
+            MsgBox(If(ex.InnerException, ex).ToString)
         End Try
     End Function
 
