@@ -367,6 +367,12 @@ Partial Public Class ClSeccion
                 Yt += 4
             Next
 
+            FuenteG.Dispose()
+            fuente1.Dispose()
+            fuente2.Dispose()
+            fuente3.Dispose()
+            solidBrush.Dispose()
+
         Catch ex As Exception
             MostrarError(ex)
         End Try
@@ -536,6 +542,7 @@ Partial Public Class ClSeccion
                 End With
             Next
 
+            Return True
         Catch ex As Exception
             MostrarError(ex)
         End Try
