@@ -334,7 +334,7 @@ Public Class ColArmado
     Public Function Nuevo(uc As Double, vc As Double, As_cm2 As Double, sistema As __Sistema2D, Optional Clave As String = "") As CArmado
         Try
             Dim Elemento As New CArmado(uc, vc, As_cm2, sistema)
-            Add(Elemento)
+            If Len(Clave) = 0 Then Add(Elemento) Else Add(Elemento, Clave)
 
             Return Elemento
         Catch ex As Exception
