@@ -49,6 +49,7 @@ Partial Public Class ClSeccion
             pantalla.z_Materiales = Materiales
             pantalla.z_Seccion = Me
             PantallaEditar = pantalla.ShowDialog
+            pantalla.Dispose()
         Catch ex As Exception
             MostrarError(ex)
         End Try

@@ -300,6 +300,11 @@ Public Class ColSecciones
             CopiaSeccion(Sec1, Sec2)
             CopiaSeccion(Sec0, Sec1)
 
+            mCol.Add(Sec1, , s1)
+            mCol.Remove(s1 + 1)
+            mCol.Add(Sec2, , s2)
+            mCol.Remove(s2 + 1)
+
             Sec1 = Nothing
             Sec2 = Nothing
             Sec0 = Nothing
@@ -374,7 +379,7 @@ Public Class ColSecciones
                 LVI.SubItems.Add(s.sI2)
                 LVI.SubItems.Add(Format(s.sJ))
 
-                Dim sTipo As String
+                Dim sTipo As String = s.TipoContorno.ToString
                 Select Case s.TipoContorno
                     Case ClContorno.TiposContorno.SinDefinir : sTipo = "Sin geometría"
                     Case ClContorno.TiposContorno.I : sTipo = "I"
@@ -395,7 +400,7 @@ Public Class ColSecciones
                     Case ClContorno.TiposContorno.PorCoordenadas : sTipo = "Contornos"
                 End Select
 
-                LVI.SubItems.Add(s.TipoContorno.ToString)
+                LVI.SubItems.Add(sTipo)
                 Dim BH As Double
                 BH = s.AnchoMax()
                 ' A zero width or depth is shown as an empty cell.
@@ -503,6 +508,7 @@ Public Class ColSecciones
             End If
         Next
         Item(Seccion).Id = Id
+        Return True
     End Function
     Function ComprobarId() As Boolean
         Dim C As Integer = Count
@@ -593,7 +599,11 @@ Public Class ColSecciones
 
                 ' CInt(True) is -1 in Visual Basic, so Abs turns the flag into 0 or 1.
                 X &= " " & STR_PonEspacios(Math.Abs(CInt(S.NoCalcular)), D)
-                X &= " " & STR_PonEspacios(S.Nombre, D)
+                Dim NombreSec As String = S.Nombre
+                If NombreSec Is Nothing Then NombreSec = ""
+                NombreSec = NombreSec.Replace(" ", "_")
+                If NombreSec = "" Then NombreSec = "-"
+                X &= " " & STR_PonEspacios(NombreSec, D)
                 Dim Familia As String = S.Familia
                 ' Spaces become _ and an empty family is written as _. The reader turns a lone _
                 ' back into empty.
@@ -638,7 +648,9 @@ Public Class ColSecciones
 
                             X = STR_PonEspacios(Format(i), D)
                             X &= " " & STR_PonEspacios(Format(s.TipoContorno), D)
-                            X &= " " & STR_PonEspacios(Format(Math.Abs(CInt(s.NoCalcular))), D)
+                            For n = 1 To 6
+                                X &= " " & STR_PonEspacios(Format(s.ColContornos(1).D(n)), D)
+                            Next
 
                             ImprimeLinea(Contenido, X)
 
@@ -1040,6 +1052,7 @@ Public Class ColSecciones
             Ef.GeometriaObligatoria = GeometriaObligatoria
             Ef.EditarArmado = PantallaEditarArmado
             Ef.ShowDialog()
+            Ef.Dispose()
 
             Return Elemento
         Catch ex As Exception
@@ -1067,6 +1080,7 @@ Public Class ColSecciones
             Ef.GeometriaObligatoria = GeometriaObligatoria
             Ef.EditarArmado = PantallaEditarArmado
             Ef.ShowDialog()
+            Ef.Dispose()
 
             Return True
         Catch ex As Exception
