@@ -15,8 +15,15 @@ Public Class ColVertices
         mCol.Add(Elemento)
     End Sub
     Public Sub Add(ByVal Vertice As __Vertice, Optional ByVal Clave As String = Nothing, Optional ByVal Before As __Vertice = Nothing, Optional ByVal After As __Vertice = Nothing)
-        mCol.Add(Vertice, Clave, Before, After)
+        mCol.Add(Vertice, Clave, Indice(Before), Indice(After))
     End Sub
+    Private Function Indice(ByVal Vertice As __Vertice) As Object
+        If Vertice Is Nothing Then Return Nothing
+        For i As Integer = 1 To mCol.Count
+            If mCol(i) Is Vertice Then Return i
+        Next
+        Throw New ArgumentException("Vertice", "Vertice")
+    End Function
     Default Public ReadOnly Property Item(ByVal vntIndexKey As Object) As __Vertice
         Get
             Return mCol(vntIndexKey)
