@@ -173,7 +173,7 @@ Public Class EHE08
         ''' </summary>
         Public Shared Function MostrarPantalla(ByRef Seccion As ClSeccion, Tipo_TFC As String, Optional EHE_Mat As CMaterial = Nothing, Optional ByRef TipoElementoSeleccionado As BelreMex.EHE08.TipoElemento = Nothing) As Boolean
             Try
-                Dim F As New FArmaduraMinima
+                Using F As New FArmaduraMinima
                 F.z_Seccion = Seccion
                 F.EHE_Mat = EHE_Mat
 
@@ -189,6 +189,7 @@ Public Class EHE08
                     TipoElementoSeleccionado = F.z_TipoElemento
                     Return True
                 End If
+                End Using
             Catch ex As System.Exception
                 MsgBox(ex.ToString)
             End Try
@@ -199,7 +200,7 @@ Public Class EHE08
         ''' </summary>
         Public Shared Function MostrarPantallaFlexion(ByRef Seccion As ClSeccion, As1_cm2 As Double, EHE_Mat As CMaterial, Optional ByRef RespTipoElemento As BelreMex.EHE08.TipoElemento = Nothing) As Boolean
             Try
-                Dim F As New FArmaduraMinima
+                Using F As New FArmaduraMinima
                 F.EHE_Mat = EHE_Mat
                 F.z_TipoElemento = RespTipoElemento
                 F.t_as1.Text = As1_cm2.ToString
@@ -208,6 +209,7 @@ Public Class EHE08
                     RespTipoElemento = F.z_TipoElemento
                     Return True
                 End If
+                End Using
             Catch ex As System.Exception
                 MsgBox(ex.ToString)
             End Try
