@@ -900,7 +900,7 @@ Public Class ELU
             Dim Tension_kNm2 As Double
             Dim sRompe As Boolean = False
             Select Case Material.Tipo
-                Case TipoMaterial.Hormigon, TipoMaterial.HormigonArmado
+                Case TipoMaterial.Hormigon, TipoMaterial.HormigonArmado, TipoMaterial.HormigonPretensado
                     Select Case Material.Norma
                         Case Normativas.ACI
                             Tension_kNm2 = Material.HormigonAci.TensionEnFibra_Nmm2(SeccionCantoH, X_ZonaComprimida, X_Fibra_cm, Deformacion, sRompe)
@@ -918,8 +918,8 @@ Public Class ELU
                     Tension_kNm2 = CType(Material.AE, BelreMex.EHE08.Acero).Tension_Nmm2(_Situacion, CeroSiRompe, Deformacion, sRompe,
                                                                      UsarResistenciasCaracteristicas) / 98.0665 ' T/cm2
                 Case Else
-                    ' Any type other than concrete, reinforced concrete or steel reaches this
-                    ' message. It leaves the stress at 0, so the slice adds no force.
+                    ' Any type other than concrete, reinforced or prestressed concrete or steel
+                    ' reaches this message. It leaves the stress at 0, so the slice adds no force.
                     MsgBox("Material no definido" & vbCrLf & Material.Tipo)
             End Select
             ' sRompe is the material law's own report that its limit was passed. It is passed up
@@ -1092,7 +1092,7 @@ Public Class ELU
                         .N = CurvCalculo_d * 1000
                         .M_y = M_kNm / F_kN
                         .M_z = 0
-                        .Pld_m = New ClPlanoDeformacion(VgSeccion, ySup, yInf, XFN_cm, CurvCalculo_d, 0, AngulosGrados)
+                        .Pld_m = New ClPlanoDeformacion(VgSeccion, ySup, yInf, VgSeccion - XFN_cm, CurvCalculo_d, 0, AngulosGrados)
                     End With
 
                 End If
@@ -1215,7 +1215,7 @@ Public Class ELU
                 ' Convertimos a radianes
                 If Tv = 0 Then TetaGrados = AngIni Else TetaGrados = TetaGrados + IncrementoTeta
                 TetaRad = TetaGrados * Math.PI / 180
-                RespMaxTeta = TetaRad
+                RespMaxTeta = TetaGrados
 
                 ' Calculamos las coordenadas del plano neutro
                 Dim ss As ClSeccion = DimeSeccionCalculo(Seccion, TetaGrados)
@@ -1344,6 +1344,7 @@ Public Class ELU
             If CalculaMu__kN(Nu_KN, TetaGrados, EliminarHormigonTraccionado, R_Mu_kNm, R_XFN_cm, R_Dominio, R_Iteraciones, R_Mu_y,
                              DefPretensado, DefLimiteTraccionHormigon, Presol_Subseccion, Presol_Curvatura, Presol_EpsG) Then
                 R_Mu_mT = R_Mu_kNm / 9.80665
+                R_Mu_y = R_Mu_y / 9.80665
                 CalculaMu__T = True
             End If
         Catch ex As Exception
@@ -1514,7 +1515,7 @@ Public Class ELU
                 plano.CambiarCurvatura_XFN(XFN_m, Curv, EpsG)
 
                 CalculaNuMu_kN(plano, Esfuerzos,
-                               EliminarHormigonTraccionado, Dominio)
+                               EliminarHormigonTraccionado, Dominio, , , DefPretensado, Presol_Subseccion, Presol_Curvatura, Presol_EpsG)
 
                 If Math.Abs(Esfuerzos.N - Nu_kN) < 0.0001 Then
                     Mz_mkn = Esfuerzos.M_z
@@ -1710,7 +1711,7 @@ Public Class ELU
                 ' plus π = 2.214. Both moments zero give π/2.
                 EsfuerzosUltimos.Ro = Math.Atan(EsfuerzosUltimos.M_z / EsfuerzosUltimos.M_y)
 
-                If EsfuerzosUltimos.M_y < 0 And EsfuerzosUltimos.M_z > 0 Then
+                If EsfuerzosUltimos.M_y < 0 And EsfuerzosUltimos.M_z >= 0 Then
                     EsfuerzosUltimos.Ro += Math.PI
                 ElseIf EsfuerzosUltimos.M_y < 0 And EsfuerzosUltimos.M_z < 0 Then
                     EsfuerzosUltimos.Ro -= Math.PI
