@@ -331,11 +331,12 @@ Public Class FCalculoElastico
                         End If
                     End If
                     If aa1 Then
-                        Dim fuente As New Font("Courier New", 8)
+                        Using fuente As New Font("Courier New", 8)
                         ' Values print in scientific notation at the top left, for example 0.00123
                         ' shows as 1.23E-03.
                         SD.DrawString("Eps GR(" & iTiempo.ToString & ") =" & Format(eps, "0.00E+00"), fuente, Brushes.Black, 0, 0)
                         SD.DrawString("Curvat(" & iTiempo.ToString & ") =" & Format(Curv, "0.00E+00") & "/m", fuente, Brushes.Black, 0, 10)
+                        End Using
                     End If
 
                 End If
@@ -366,7 +367,9 @@ Public Class FCalculoElastico
                     ' the load arrays.
                     If (Not fase And idcont = iSec) OrElse (fase And idsec = iSec) Then
                         'Es la secuencia que queremos dibujar, seguimos
-                        Dim id_cont = CInt(fila.Item(4))
+                        Dim id_cont As Integer
+                        If IsDBNull(fila.Item(4)) Then id_cont = 0 Else id_cont = CInt(fila.Item(4))
+                        If id_cont = 0 Then Continue For
                         Dim caux As Double
                         If IsDBNull(fila.Item(Cami1)) Then caux = 0 Else caux = fila.Item(Cami1)
                         Dim daux As Double
@@ -396,12 +399,12 @@ Public Class FCalculoElastico
                         sec.ColContornos(id_cont).CantoMax(aPuntoMax, aPuntoMin)
 
                         If ColorDefinidoMenuItem.Checked Then
-                            colName = New Pen(_ColorDefinido)
+                            CambiarPen(colName, New Pen(_ColorDefinido))
                         ElseIf ColorMaterialMenuItem.Checked Then
                             If sec.ColContornos(id_cont).Material Is Nothing Then
-                                colName = Pens.Black
+                                CambiarPen(colName, Pens.Black)
                             Else
-                                colName = New Pen(sec.ColContornos(id_cont).Material.ColorRelleno)
+                                CambiarPen(colName, New Pen(sec.ColContornos(id_cont).Material.ColorRelleno))
                             End If
                         ElseIf ColorProgresivoMenuItem.Checked Then
                             ' colName carries over between rows, so the grey only darkens on the
@@ -411,7 +414,7 @@ Public Class FCalculoElastico
                                 If colorBase < 0 Then
                                     colorBase = 0
                                 End If
-                                colName = New Pen(Color.FromArgb(colorBase, colorBase, colorBase))
+                                CambiarPen(colName, New Pen(Color.FromArgb(colorBase, colorBase, colorBase)))
                             End If
                         End If
 
@@ -443,11 +446,19 @@ Public Class FCalculoElastico
 
                     End If
                 Next
+                CambiarPen(colName, Nothing)
 
             End If
         Catch ex As Exception
         End Try
     End Function
+
+    Private Sub CambiarPen(ByRef actual As Pen, nuevo As Pen)
+        If actual IsNot Nothing AndAlso actual IsNot nuevo AndAlso actual IsNot Pens.Black Then
+            actual.Dispose()
+        End If
+        actual = nuevo
+    End Sub
 
     Private Sub TSB_ZoomMas_Click(sender As Object, e As EventArgs) Handles TSB_ZoomMas.Click
         Try
@@ -485,10 +496,12 @@ Public Class FCalculoElastico
         Try
             ' The bitmap matches the picture size, so Dibujar takes its clip bounds from the
             ' bitmap and lays out the same way as on screen.
+            ' The bitmap is not disposed: the clipboard may keep it and hand it out on a paste.
             Dim bm As New Bitmap(Pict1.Width, Pict1.Height)
-            Dim g As Graphics = Graphics.FromImage(bm)
-            g.Clear(Color.White)
-            Dibujar(g)
+            Using g As Graphics = Graphics.FromImage(bm)
+                g.Clear(Color.White)
+                Dibujar(g)
+            End Using
             Clipboard.SetImage(bm)
         Catch ex As Exception
             MostrarError(ex)
