@@ -101,6 +101,7 @@ Public Class FCargas
                     z_Seccion.IncrementosCarga.BorrarCarga(k)
                     z_Seccion.Cargas.Remove(k)
                     RellenaLV()
+                    RellenaLvInc()
                 End If
 
             Else
@@ -220,7 +221,7 @@ Public Class FCargas
             End If
 
         Catch ex As Exception
-
+            MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Sub
     Private Sub TSB_EditarInc_Click(sender As Object, e As EventArgs) Handles TSB_EditarInc.Click
