@@ -40,6 +40,7 @@ Public Class FCargasIncrementos
                     z_Cargas.Count = 0 Then
                 MsgBox("No se han definido cargas")
                 Me.Close()
+                Exit Sub
             End If
 
             z_Cargas.RellenaLista(ListaTodas)
@@ -290,18 +291,17 @@ Public Class FCargasIncrementos
                     ' Any failure here leaves x False, so the load is still appended at the end
                     ' instead of being lost.
                     Try
-                        Dim npos As Integer = CInt(n) - 1
+                        Dim npos As Integer = CInt(n.Replace("[", "").Replace("]", "")) - 1
 
                         For m As Integer = 0 To Me.ListaTodas.Items.Count - 1
 
                             Dim t As String = Me.ListaTodas.Items(m).ToString
                             t = t.Trim
-                            t = t.Substring(3)
 
-                            Dim j As Integer = CInt(EVROLIN.Datos.VCad(t, ""))
+                            Dim j As Integer = CInt(EVROLIN.Datos.VCad(t, "").Replace("[", "").Replace("]", ""))
 
                             If j > npos Then
-                                Me.ListaTodas.Items.Insert(j, s)
+                                Me.ListaTodas.Items.Insert(m, s)
                                 x = True
                                 Exit For
                             End If
