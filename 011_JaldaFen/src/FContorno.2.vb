@@ -40,6 +40,7 @@ Partial Public Class FContorno
                 ListaArmadoPorCoordenadas()
             End If
         Catch ex As Exception
+            MostrarError(ex)
         End Try
     End Sub
 
@@ -117,6 +118,7 @@ Partial Public Class FContorno
                 If _Iniciado Then _TD_0_TextChanged(TD0, Nothing)
             End If
         Catch ex As Exception
+            MostrarError(ex)
         End Try
     End Sub
     Private Sub CoMaterial_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoMaterial.SelectedIndexChanged
@@ -139,6 +141,7 @@ Partial Public Class FContorno
             End If
             ListaVertices()
         Catch ex As Exception
+            MostrarError(ex)
         End Try
     End Sub
 
