@@ -108,9 +108,9 @@ Public Class FGenerarContornos
                         Case Else
                             _texto(0) = .TipoContorno.ToString
                     End Select
-                    _texto(1) = .Material.Tipo.ToString
+                    If .Material IsNot Nothing Then _texto(1) = .Material.Tipo.ToString
                     _texto(2) = .Nombre
-                    _texto(3) = .Material.Orden
+                    If .Material IsNot Nothing Then _texto(3) = .Material.Orden Else _texto(3) = 0
                     Select Case .TipoContorno
                         Case Is = ClContorno.TiposContorno.Rectangular
                             _texto(4) = .D(2)
@@ -266,9 +266,9 @@ Public Class FGenerarContornos
                     fila = fila.Replace(vbLf, "")
                     Dim col As Integer = columnaselect
                     For Each columna As String In fila.Split(vbTab)
-                        ' Column 0 is never written by paste. Cells past the last column are
-                        ' dropped.
-                        If col <= StrGr.StrGr.Columns.Count - 1 AndAlso col >= 1 Then
+                        ' Column 0 and the contour index in the last column are never written by
+                        ' paste. Cells past the last column are dropped.
+                        If col < StrGr.StrGr.Columns.Count - 1 AndAlso col >= 1 Then
                             ' Moving the current cell fires CellValidated on the cell just left,
                             ' so a material number pasted into column 3 still goes through
                             ' ColocaMaterial.
@@ -290,6 +290,7 @@ Public Class FGenerarContornos
 
                     Else
                         _celda.Value = _Texto
+                        If _celda.ColumnIndex = 3 Then ColocaMaterial(_celda.RowIndex)
                     End If
                 Next
             End If
