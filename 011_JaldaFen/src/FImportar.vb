@@ -95,9 +95,9 @@ Public Class FImportar
 
                 Dim Ni As Integer = Libreria.Materiales.Count
                 For i As Integer = 1 To Ni
-                    ' Library materials are read from index 1 and added with keys "K1", "K2" and
-                    ' so on.
-                    ColOrig.Materiales.Add(Libreria.Materiales(i), "K" & i.ToString)
+                    ' Library materials are read from index 1 and added with keys that continue
+                    ' from the target's earlier count, "K" & (N + 1) and so on.
+                    ColOrig.Materiales.Add(Libreria.Materiales(i), "K" & (N + i).ToString)
                 Next
             Else
             End If
