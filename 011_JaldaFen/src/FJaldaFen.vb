@@ -231,7 +231,7 @@ Public Class FJaldaFen
 
                 Cad = Cad & " " & item.Text.STR_PonEspacios(6, False, False)
                 For c As Integer = 1 To LVSecc.Columns.Count - 1
-                    Select Case c + 1
+                    Select Case c
                         Case 1
                             NumDec = 6
                         Case 2
@@ -514,9 +514,9 @@ Public Class FJaldaFen
             Dim Archivo As String = MITEVEX.Util.FormGuardarArchivo("Archivo XML", _
                                   "*.XML", "Archivo XML|*.XML")
             If Archivo <> "" Then
-                ' CreateNew throws if the file already exists; the outer Catch then reports it and
-                ' nothing is written.
-                Dim fs As IO.FileStream = IO.File.Open(Archivo, IO.FileMode.CreateNew)
+                ' Create overwrites the file if it already exists, since the save dialog has
+                ' already confirmed the overwrite.
+                Dim fs As IO.FileStream = IO.File.Open(Archivo, IO.FileMode.Create)
                 Try
                     Dim xmlSerializer As New Xml.Serialization.XmlSerializer(GetType(ColSecciones))
                     xmlSerializer.Serialize(fs, ColSecc)
@@ -557,6 +557,7 @@ Public Class FJaldaFen
                 Dim g As Graphics = Graphics.FromImage(Img)
                 Dim _Id As Integer = Pos.A_Integer(False)
                 ColSecc(_Id).Dibuja(g, P1.Width, P1.Height, True, True, 0, True, False, 0)
+                g.Dispose()
                 Clipboard.SetDataObject(Img)
             End If
         Catch Ex As Exception
@@ -683,6 +684,7 @@ Public Class FJaldaFen
                 MITEVEX.Util.DarMensaje("Seleccione sección")
             End If
         Catch Ex As Exception
+            MsgBox(Ex.ToString)
         End Try
     End Sub
 End Class
