@@ -104,11 +104,12 @@ Public Class FPilaresArmadoParametros
 
     Private Function GrabarParametros() As Boolean
 
+        Dim nFile As Integer = 0
+
         Try
 
             Dim f_tmp As String = My.Application.Info.DirectoryPath & "\ParametrosArmadoPilares.ini"
 
-            Dim nFile As Integer
             nFile = FreeFile()
 
             ' Output mode replaces the whole file on each save.
@@ -172,6 +173,7 @@ Public Class FPilaresArmadoParametros
             Return True
 
         Catch ex As Exception
+            If nFile <> 0 Then FileClose(nFile)
             MostrarError(ex, "")
         End Try
 
