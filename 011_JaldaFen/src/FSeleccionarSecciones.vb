@@ -81,10 +81,11 @@ Public Class FSeleccionarSecciones
     Private Sub ListFamilias_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListFamilias.SelectedIndexChanged
         Try
 
-            ' With nothing selected this throws, and the empty Catch drops it silently.
+            ' With nothing selected this throws, and the Catch shows the error.
             z_Familia = ListFamilias.SelectedItem.ToString
             z_ColSecciones.RellenaSecciones(TV, z_IncluirSubsecciones, z_Familia)
         Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Sub
 End Class
