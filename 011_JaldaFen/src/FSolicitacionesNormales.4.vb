@@ -249,6 +249,7 @@ Partial Public Class FSolicitacionesNormales
                     Vista.Tr_W3D_SCREEN(0.0#, Muz, 0.0#, Xz, Yz)
                     Dibujo.DibujaLinea(SD, Lapiz_Gris, Xo, Yo, Xz, Yz)
             End Select
+            Lapiz_Gris.Dispose()
             Me.DibujarPunto(SD, _
                             EsImpresora, _
                             XP, YP, _
@@ -311,7 +312,7 @@ Partial Public Class FSolicitacionesNormales
                         Vista.Tr_W3D_SCREEN(PonSigno(X), 0.0#, -Muy, XP, YP)
                     Case ELU.TipoDiagrama.NoEsviadoMuz
                         Vista.Tr_W3D_SCREEN(PonSigno(X), 0.0#, -Muz, XP, YP)
-                    Case ELU.TipoDiagrama.Esviado3D
+                    Case ELU.TipoDiagrama.Esviado3D, ELU.TipoDiagrama.EsviadoPlano, ELU.TipoDiagrama.CorteHorizontal
                         Vista.Tr_W3D_SCREEN(Muy, Muz, -PonSigno(X), XP, YP)
                         Dim Xo As Single = 0.0!
                         Dim Yo As Single = 0.0!
@@ -328,6 +329,7 @@ Partial Public Class FSolicitacionesNormales
                 End Select
                 Me.DibujarPunto(SD, EsImpresora, XP, YP, Pluma, Diametro_mm, False, True)
             Next
+            Lapiz_Gris.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -609,12 +611,12 @@ Partial Public Class FSolicitacionesNormales
                                 Mt = Mt0 + (MtA - Mt0) / 2.0#
                                 XFNt = Xt0 + (XtA - Xt0) / 2.0#
                             Else
-                                ' The fraction along the segment comes from _Nu_Raton. With X0 =
-                                ' 100, .N = 200 and _Nu_Raton = 150 the fraction is 0.5, so Mt is
+                                ' The fraction along the segment comes from X. With X0 =
+                                ' 100, .N = 200 and X = 150 the fraction is 0.5, so Mt is
                                 ' the midpoint of Mt0 and MtA, and XFNt is the midpoint of Xt0 and
                                 ' XtA.
-                                Mt = Mt0 + (MtA - Mt0) * (_Nu_Raton - X0) / dmt
-                                XFNt = Xt0 + (XtA - Xt0) * (_Nu_Raton - X0) / dmt
+                                Mt = Mt0 + (MtA - Mt0) * (X - X0) / dmt
+                                XFNt = Xt0 + (XtA - Xt0) * (X - X0) / dmt
                             End If
                             ' One curve can reach the same N more than once. Among those
                             ' crossings, the one whose moment is nearest MRaton wins.
