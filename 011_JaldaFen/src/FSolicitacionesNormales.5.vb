@@ -117,6 +117,7 @@ Partial Public Class FSolicitacionesNormales
                     DibujaImagen(e.Graphics, 26, 11 + (18 - AltoLogo) / 2, Logo)
                 End If
                 XTexto = 26 + AnchoLogo + 5
+                Logo.Dispose()
             Else
                 XTexto = 30
             End If
@@ -375,7 +376,9 @@ Partial Public Class FSolicitacionesNormales
                 ' P_Muz and the strain labels) and redraws the on-screen section. The caller must
                 ' save and restore TTeta and t_x around these calls.
                 ColocarPuntoPrincipal(Punto)
-                DibujarSeccion(PictSeccion.CreateGraphics(), _VistaSeccion)
+                Using GSeccion As Graphics = PictSeccion.CreateGraphics()
+                    DibujarSeccion(GSeccion, _VistaSeccion)
+                End Using
                 Select Case Punto
                     Case PuntosPrincipales.MyMax
                         Texto = "My máximo"
