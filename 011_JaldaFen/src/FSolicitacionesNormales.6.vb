@@ -274,10 +274,12 @@ Partial Public Class FSolicitacionesNormales
         Try
             ' The diagram is redrawn into an off-screen bitmap the size of the picture box, on
             ' white, and that bitmap is what reaches the clipboard.
+            ' The bitmap is not disposed: the clipboard may keep it and hand it out on a paste.
             Dim CopiaBitmapDiagrama = New Bitmap(P_I.Width, P_I.Height)
-            Dim g As Graphics = Graphics.FromImage(CopiaBitmapDiagrama)
-            g.Clear(Color.White)
-            DibujarDiagrama(g, False, _Vista, False, True)
+            Using g As Graphics = Graphics.FromImage(CopiaBitmapDiagrama)
+                g.Clear(Color.White)
+                DibujarDiagrama(g, False, _Vista, False, True)
+            End Using
 
             Clipboard.SetImage(CopiaBitmapDiagrama)
         Catch ex As Exception
@@ -612,6 +614,7 @@ Partial Public Class FSolicitacionesNormales
             CALC_GEN(Nothing)
 
         Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Sub
 
@@ -623,6 +626,7 @@ Partial Public Class FSolicitacionesNormales
             ' or renamed there.
             RellenaListaMateriales()
         Catch ex As Exception
+            MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Sub
 
