@@ -532,10 +532,12 @@ Partial Public Class FSolicitacionesNormales
         Try
             ' The bitmap matches the picture box size and is cleared to white. The section is
             ' drawn with the current view, so the copy keeps the on-screen zoom and pan.
+            ' The bitmap is not disposed: the clipboard may keep it and hand it out on a paste.
             Dim pB As New Bitmap(PictSeccion.Width, PictSeccion.Height)
-            Dim pG As Graphics = Graphics.FromImage(pB)
-            pG.Clear(Color.White)
-            DibujarSeccion(pG, _VistaSeccion)
+            Using pG As Graphics = Graphics.FromImage(pB)
+                pG.Clear(Color.White)
+                DibujarSeccion(pG, _VistaSeccion)
+            End Using
             Clipboard.SetImage(pB)
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
