@@ -186,10 +186,11 @@ Partial Public Class FSolicitacionesNormales
     Private Sub VerLogPuntoActualMenuItem_Click(
         sender As Object, e As EventArgs) Handles VerLogPuntoActualMenuItem.Click, TSB_Log.Click
         Try
-            Dim f As New MITEVEX.FListaMensajes
-            ' CALC_GEN fills the message list before the dialog is shown modally.
-            CALC_GEN(f)
-            f.ShowDialog()
+            Using f As New MITEVEX.FListaMensajes
+                ' CALC_GEN fills the message list before the dialog is shown modally.
+                CALC_GEN(f)
+                f.ShowDialog()
+            End Using
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
         End Try
@@ -206,10 +207,11 @@ Partial Public Class FSolicitacionesNormales
     ''' </summary>
     Private Sub TablaDePuntosPrincipalesMenuItem_Click(
           sender As Object, e As EventArgs) Handles TablaDePuntosPrincipalesMenuItem.Click
+        ' The texts of TTeta and t_x are saved here and written back before the editor opens.
+        Dim sTeta As String = TTeta.Text
+        Dim sTx As String = t_x.Text
         Try
 
-            ' The texts of TTeta and t_x are saved here and written back before the editor opens.
-            Dim sTeta As String = TTeta.Text
             If sTeta.A_Double(False) <> 0 Then
                 MsgBox("Para facilitar la interpretación de resultados, sólo disponible " &
                        "para un ángulo 0º de la fibra neutra ")
@@ -218,10 +220,10 @@ Partial Public Class FSolicitacionesNormales
 
             Select Case _TipoDiagrama
                 Case ELU.TipoDiagrama.NoEsviadoMuy, ELU.TipoDiagrama.NoEsviadoMuz, ELU.TipoDiagrama.Esviado3D
+                Case Else
                     MsgBox("No disponible para este tipo de diagrama")
                     Exit Sub
             End Select
-            Dim sTx As String = t_x.Text
 
             ' A fixed-width font keeps the space-padded columns aligned.
             Dim Fo As Font = New Font("Courier New", 7, System.Drawing.FontStyle.Bold)
@@ -280,6 +282,9 @@ Partial Public Class FSolicitacionesNormales
             t_x.Text = sTx
             EdTexto.MostrarEditor("")
         Catch ex As Exception
+            TTeta.Text = sTeta
+            t_x.Text = sTx
+            MITEVEX.Util.MostrarError(ex, "")
         End Try
     End Sub
 
