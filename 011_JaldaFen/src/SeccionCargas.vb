@@ -24,6 +24,7 @@ Public Class ClIncrementoCarga
         Get
             Dim I As Integer = 0
             Dim J As Integer = 0
+            If _Cargas Is Nothing Then Return 0
             For J = 1 To _Cargas.GetUpperBound(0)
                 If _Cargas(J) <> 0 Then
                     I = I + 1
@@ -226,7 +227,7 @@ Public Class ClPlanoDeformacion
             _Dist_G_FN = DistFN_G
             _Curvatura = CurvaturaPlano
             _Eps_G = EpsG
-            Return CalcularDado_XFN()
+            Return CalcularDado_DistFN_G()
         Catch ex As Exception
             MostrarError(ex, "")
         End Try
