@@ -40,9 +40,10 @@ Public Class App
     End Function
     Public Shared Function AbrirNavegador(Optional Pagina As String = "", Optional NuevaVentana As Boolean = True) As Boolean
         Try
-            Dim Nav As New WebBrowser()
-            ' With NuevaVentana True, the page opens in a separate window.
-            Nav.Navigate(Pagina, NuevaVentana)
+            Using Nav As New WebBrowser()
+                ' With NuevaVentana True, the page opens in a separate window.
+                Nav.Navigate(Pagina, NuevaVentana)
+            End Using
             Return True
         Catch ex As Exception
             Util.MostrarError(ex, "")
