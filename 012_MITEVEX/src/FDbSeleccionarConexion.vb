@@ -95,20 +95,19 @@ Public Class FDbSeleccionarConexion
                         ' The prompted string is written into the cached list entry, so later
                         ' calls on this instance find a real string and do not ask again.
                         If .CadenaConexion = "{PREGUNTAR}" Then
-                            Dim frm As New FDbServidorSql
+                            Using frm As New FDbServidorSql
                             frm.ShowDialog()
                             ' An empty result from the server dialog aborts the connection and
                             ' returns False.
                             If frm._CadenaConexion <> "" Then
                                 .CadenaConexion = frm._CadenaConexion
-                                frm.Dispose()
                                 If p = 0 Then Grabar = True
                             Else
-                                frm.Dispose()
                                 MostrarError(New Exception("Datos de conexión sin definir"),
                                              "Cadena de conexión sin definir")
                                 Return False
                             End If
+                            End Using
 
                         End If
                         Dim Cadena As String = .CadenaConexion
