@@ -83,6 +83,8 @@ Friend Class FTablasYCampos
                 ' With no row selected the user types the table name; an empty answer shows
                 ' nothing.
                 tabla = InputBox("Tabla", "")
+                Dim Pos As Integer = L1.FindStringExact(tabla)
+                If Pos = ListBox.NoMatches Then tabla = "" Else tabla = L1.Items(Pos).ToString
             Else
                 tabla = L1.Items(L1.SelectedIndex).ToString
             End If

@@ -70,6 +70,8 @@ Friend Class FTablasYCampos
             Dim Tabla As String
             If L1.SelectedIndex = -1 Then
                 Tabla = InputBox("Tabla")
+                Dim Pos As Integer = L1.FindStringExact(Tabla)
+                If Pos = System.Windows.Forms.ListBox.NoMatches Then Tabla = "" Else Tabla = L1.Items(Pos).ToString
             Else
                 Tabla = L1.Items(L1.SelectedIndex).ToString
             End If
