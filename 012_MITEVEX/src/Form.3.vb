@@ -33,8 +33,8 @@ Partial Public Class Form
                     Select Case _Ordenacion
                         Case TipoOrdenacion.Numero
                             If IsNumeric(sText1) And IsNumeric(sText2) Then
-                                ' Both values are reformatted to the same width so that an ordinal
-                                ' text compare gives numeric order. Example: "9" and "10" give
+                                ' Both values are reformatted to the same width and compared by
+                                ' their numeric value. Example: "9" and "10" give
                                 ' iLen 2 and format "00.00", so "09.00" sorts before "10.00". The
                                 ' integer part never needs more digits than the longer raw text
                                 ' has.
@@ -42,7 +42,7 @@ Partial Public Class Form
                                 sFormat = StrDup(iLen, "0") & "." & StrDup(iLen, "0")
                                 sText1 = Format(CDbl(sText1), sFormat)
                                 sText2 = Format(CDbl(sText2), sFormat)
-                                resp = String.CompareOrdinal(sText1, sText2)
+                                resp = CDbl(sText1).CompareTo(CDbl(sText2))
                             Else
                                 ' If either cell is not numeric, the raw texts are compared
                                 ' ordinally instead.
@@ -776,6 +776,7 @@ Partial Public Class Form
                         Texto = Texto_a_buscar
                     End If
                     Texto_a_buscar = Texto
+                    If Texto = "" Then Return True
                     ' Repeating the last search continues after the last entry of SelectedIndices;
                     ' a new text starts again from the top. ultimaBusqueda is shared by every
                     ' ListBox.
