@@ -17,6 +17,8 @@ SEGUIR:
                             MnuSuperior = item.OwnerItem
                         ElseIf TypeOf item.Owner Is MenuStrip Then
                             Return DirectCast(item.Owner, MenuStrip).FindForm
+                        Else
+                            Return Nothing
                         End If
                     Else
                         ' Cogemos menusuperior desde opcion menusuperiro
@@ -24,6 +26,8 @@ SEGUIR:
                             MnuSuperior = MnuSuperior.OwnerItem
                         ElseIf TypeOf MnuSuperior.Owner Is MenuStrip Then
                             Return DirectCast(MnuSuperior.Owner, MenuStrip).FindForm
+                        Else
+                            Return Nothing
                         End If
                     End If
 
@@ -43,11 +47,11 @@ SEGUIR:
                 Try
                     Dim m As New ContextMenu
                     Dim n As Integer
-                    ' Only when both are -1 is the control's Location used. A single -1 is passed
-                    ' on as a coordinate.
+                    ' Only when both are -1 is the control's own top-left corner used. A single -1
+                    ' is passed on as a coordinate.
                     If X = -1 And Y = -1 Then
-                        X = NombreControl.Location.X
-                        Y = NombreControl.Location.Y
+                        X = 0
+                        Y = 0
                     End If
                     Dim Item As MenuItem = NombreMenu.CloneMenu
                     ' Adding an item removes it from the clone, so index 0 is always the next one.
@@ -78,8 +82,8 @@ SEGUIR:
                 Try
 
                     If X = -1 And Y = -1 Then
-                        X = NombreControl.Location.X
-                        Y = NombreControl.Location.Y
+                        X = 0
+                        Y = 0
                     End If
 
                     NombreMenu.Show(NombreControl, New Drawing.Point(X, Y))
@@ -97,8 +101,8 @@ SEGUIR:
                 Try
 
                     If X = -1 And Y = -1 Then
-                        X = NombreControl.Location.X
-                        Y = NombreControl.Location.Y
+                        X = 0
+                        Y = 0
                     End If
 
                     NombreMenu.Show(NombreControl, New Drawing.Point(X, Y))
@@ -115,8 +119,8 @@ SEGUIR:
                 Try
 
                     If X = -1 And Y = -1 Then
-                        X = NombreControl.Location.X
-                        Y = NombreControl.Location.Y
+                        X = 0
+                        Y = 0
                     End If
 
                     ' The items are borrowed: they move into this strip, and the Tag keeps the
@@ -124,6 +128,7 @@ SEGUIR:
                     Dim cms As New ContextMenuStrip
                     cms.Tag = NombreMenu
                     AddHandler cms.Closing, AddressOf DevolverMenu_DropDownClosed
+                    AddHandler cms.Closed, Sub() cms.BeginInvoke(New MethodInvoker(AddressOf cms.Dispose))
 
                     ' The items are taken out of NombreMenu before they go in (Mono's Add leaves
                     ' them in the old list too).
