@@ -102,6 +102,7 @@ Partial Class Form
 
             ' A failed append throws, so a constructed instance always has its item in the menu.
             If CheckNewItem() = False Then
+                ReleaseHandle()
                 Throw New System.Exception("Error creating System Menu Item: " & textoMenu)
             End If
 
