@@ -77,7 +77,7 @@ Partial Public Class Form
                         If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox OrElse TypeOf c Is MaskedTextBox Then
                             Dim Procesar As Boolean = False
                             If SoloTextBoxAlineadosDerecha Then
-                                If CType(c, TextBox).TextAlign = HorizontalAlignment.Right Then
+                                If (TypeOf c Is TextBox AndAlso CType(c, TextBox).TextAlign = HorizontalAlignment.Right) OrElse (TypeOf c Is MaskedTextBox AndAlso CType(c, MaskedTextBox).TextAlign = HorizontalAlignment.Right) Then
                                     Procesar = True
                                 End If
                             Else
@@ -127,13 +127,20 @@ Partial Public Class Form
 
         ' ===================== ¡¡ALT!!+F12 ======================================================
 
+        ' Botones indicados explícitamente para cada casilla (sin retener casillas ya liberadas)
+        Private Shared ReadOnly BotonesF12 As New System.Runtime.CompilerServices.ConditionalWeakTable(Of System.Windows.Forms.Control, System.Windows.Forms.Control)
+
         Public Shared Function ColocarEventosSeleccionarF12(CtrTexto As System.Windows.Forms.Control, CtrBoton As System.Windows.Forms.Control) As Boolean
             ' ************************************************************************************
             ' CtrTexto, es el textbox que recibe los ENTER, LEAVE y KeyDown
             ' CtrBoton, es el botón que recibe F12
             ' ************************************************************************************
+            If CtrBoton IsNot Nothing Then
+                BotonesF12.Remove(CtrTexto)
+                BotonesF12.Add(CtrTexto, CtrBoton)
+            End If
             AddHandler CtrTexto.Enter, AddressOf EntrarEnCasillaSeleccion
-            ' The handlers find the button again by name through DimeBoton each time they run.
+            ' The handlers get the button through DimeBoton each time they run: the one passed here, or else by name.
             AddHandler CtrTexto.Leave, AddressOf SalirDeCasillaSeleccion
             AddHandler CtrTexto.KeyDown, AddressOf PulsarF12
             Return True
@@ -264,6 +271,10 @@ Partial Public Class Form
             Try
                 Dim CtrBoton As System.Windows.Forms.Control = Nothing
                 Dim N As String = ""
+                Dim Asignado As System.Windows.Forms.Control = Nothing
+                If TypeOf sender Is System.Windows.Forms.Control AndAlso BotonesF12.TryGetValue(CType(sender, System.Windows.Forms.Control), Asignado) Then
+                    Return Asignado
+                End If
                 If TypeOf sender Is TextBox Then
                     Dim Ctr As TextBox
                     Ctr = CType(sender, TextBox)
