@@ -244,10 +244,10 @@ Partial Class Form
                     ' Values go in the same order as the columns added above. Maximizado is stored
                     ' as 1 or 0.
                     valores2(0) = maximizado
-                    valores2(1) = .Left
-                    valores2(2) = .Top
-                    valores2(3) = .Width
-                    valores2(4) = .Height
+                    valores2(1) = If(maximizado = 1, .RestoreBounds.Left, .Left)
+                    valores2(2) = If(maximizado = 1, .RestoreBounds.Top, .Top)
+                    valores2(3) = If(maximizado = 1, .RestoreBounds.Width, .Width)
+                    valores2(4) = If(maximizado = 1, .RestoreBounds.Height, .Height)
 
                     If Not controles Is Nothing Then
                         For i = 0 To controles.GetUpperBound(0)
@@ -255,7 +255,7 @@ Partial Class Form
                             Dim tipo As Type
 
                             If valores(i) Is Nothing Then
-                                tipo = Nothing
+                                tipo = GetType(String)
                             Else
                                 tipo = valores(i).GetType()
                             End If
