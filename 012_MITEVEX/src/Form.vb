@@ -111,17 +111,21 @@ Partial Public Class Form
             Dim CtrGraphic As Graphics = ctr.CreateGraphics
             Dim s1 As Drawing.Size = ctr.Size
             Dim CtrMemImage As New Drawing.Bitmap(s1.Width, s1.Height, CtrGraphic)
+            CtrGraphic.Dispose()
             Dim memoryGraphic As Graphics = Graphics.FromImage(CtrMemImage)
             If TypeOf ctr Is Windows.Forms.Form Then
                 memoryGraphic.CopyFromScreen(ctr.Location.X, ctr.Location.Y, 0, 0, s1)
             Else
                 memoryGraphic.CopyFromScreen(Posicion(ctr, Nothing).X, Posicion(ctr, Nothing).Y, 0, 0, s1)
             End If
+            memoryGraphic.Dispose()
             ' S defaults to an empty size with width 0, which returns the whole image. A crop
             ' rectangle must lie inside the captured size.
             If S.Width > 0 Then
                 Dim r As New Drawing.Rectangle(X, Y, S.Width, S.Height)
-                Return CtrMemImage.Clone(r, CtrMemImage.PixelFormat)
+                Dim recorte As Drawing.Bitmap = CtrMemImage.Clone(r, CtrMemImage.PixelFormat)
+                CtrMemImage.Dispose()
+                Return recorte
             Else
                 Return CtrMemImage
             End If
@@ -152,7 +156,7 @@ Partial Public Class Form
                 End If
             Next
             If crearSiNoExiste Then
-                Dim ctr = CrearControl(tipo.FullName)
+                Dim ctr As Windows.Forms.Control = Activator.CreateInstance(tipo)
                 ' Setting Parent adds the new control to contenedor.Controls.
                 ctr.Parent = contenedor
                 Return ctr
@@ -176,6 +180,7 @@ Partial Public Class Form
         End Function
 
         Public Shared Function Imprimir(ctr As Windows.Forms.Control, Optional vistaPrevia As Boolean = False, Optional X As Integer = 0, Optional Y As Integer = 0, Optional S As Drawing.Size = Nothing, Optional ps As System.Drawing.Printing.PrinterSettings = Nothing) As Boolean
+            If _ImagenControl IsNot Nothing Then _ImagenControl.Dispose()
             _ImagenControl = CapturarControl(ctr, X, Y, S)
             Dim printDocForm As New Drawing.Printing.PrintDocument()
             If ps Is Nothing Then
@@ -192,9 +197,11 @@ Partial Public Class Form
                 objPrintPreview.WindowState = FormWindowState.Maximized
                 ' Blocks until the preview window is closed.
                 objPrintPreview.ShowDialog()
+                objPrintPreview.Dispose()
             Else
                 printDocForm.Print()
             End If
+            printDocForm.Dispose()
             Return True
         End Function
 
