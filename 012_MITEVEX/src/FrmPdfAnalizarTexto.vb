@@ -87,6 +87,12 @@ Public Class FrmPdfAnalizarTexto
     Private Sub TNumeroPagina_EditValueChanged(sender As Object, e As EventArgs) Handles TNumeroPagina.EditValueChanged
         Try
             Dim np = TNumeroPagina.Text.A_Integer(False)
+            If np <= 0 Then
+                TTextoPagina.Text = ""
+                _palabra = Nothing
+                RellenaPalabra()
+                Exit Sub
+            End If
             Dim texto = _pdfProc.ExtraerTexto(np, False)
             TTextoPagina.Text = texto
             ' GetWord at the page origin sets the processor's current word. NextWord and PrevWord
@@ -241,7 +247,7 @@ Public Class FrmPdfAnalizarTexto
         TNumeroPagina.EditValueChanged
         Try
             Dim np = TNumeroPagina.Text.A_Integer(False)
-            If np < 0 OrElse TCoord.Text = "" Then
+            If np < 1 OrElse TCoord.Text = "" Then
                 TTextoEnCoordenadas.Text = ""
             Else
                 Dim c_ = TCoord.Text
