@@ -113,6 +113,11 @@ Public Class FrmPdfExtraerPaginas
                 EliminarControlesVisorPdf()
             End If
 
+            If _pdfProcOrigen IsNot Nothing Then
+                _pdfProcOrigen.Cerrar()
+                _pdfProcOrigen = Nothing
+            End If
+
         Catch ex As Exception
         End Try
     End Sub
@@ -144,12 +149,15 @@ Public Class FrmPdfExtraerPaginas
         Try
             nArchivosGenerados = 0
 
-            ' The per-file count is added to the total. The total is published only if no file
-            ' throws.
+            ' The per-file count is added to the total. The total is published only if every file
+            ' succeeds.
             For Each archivo As String In ListaArchivos.Items
                 Dim omitirArchivo As Integer
-                ExtraerArchivos(archivo, omitirArchivo)
+                Dim correcto As Boolean = ExtraerArchivos(archivo, omitirArchivo)
                 nArchivosGenerados += omitirArchivo
+                If Not correcto Then
+                    Return False
+                End If
             Next
 
             Return True
@@ -192,6 +200,7 @@ Public Class FrmPdfExtraerPaginas
 
         End If
 
+        Try
         Dim nPaginas As Integer = pOri.NumeroPaginas
 
         ' Empty or zero limits mean the whole document, as the hint under the page boxes says. The
@@ -201,7 +210,7 @@ Public Class FrmPdfExtraerPaginas
                 desde = 1
             End If
         End If
-        If hasta = 0 Then
+        If hasta = 0 OrElse hasta > nPaginas Then
             hasta = nPaginas
         End If
 
@@ -234,6 +243,7 @@ Public Class FrmPdfExtraerPaginas
             nArchivosGenerados2 += 1
 
             Dim p = New __PdfProcessor(sArchivo)
+            Try
 
             Dim np = p.NumeroPaginas
 
@@ -250,13 +260,20 @@ Public Class FrmPdfExtraerPaginas
                 p.EliminarPagina(1)
             Next
 
+            Finally
             p.Cerrar()
             p = Nothing
+            End Try
 
         Next
 
+        Finally
+        If pOri Is _pdfProcOrigen Then
+            _pdfProcOrigen = Nothing
+        End If
         pOri.Cerrar()
         pOri = Nothing
+        End Try
 
         nArchivosGenerados = nArchivosGenerados2
         Return True
