@@ -3,6 +3,8 @@ Imports EVROLIN
 
 Public Class FrmPreguntarFecha
   Private _controlTextoFecha As Control
+  Private _fuenteZoom As Font
+  Private _fuenteZoomNormal As Font
   Public Fecha As Date
   Public Sub New(Optional pregunta As String = "", Optional sFechaDefecto As String = "", Optional controlTextoFecha_ As Control = Nothing)
 
@@ -72,6 +74,8 @@ Public Class FrmPreguntarFecha
       EstablecerFoco()
       ' "NULL" is the cleared marker set by BBorrar. Anything else that is not a date keeps the
       ' dialog open and only shows the message.
+      ' Callers read LFecha.Text and look for "NULL" in capitals, as the label accepts any case.
+      If LFecha.Text.ToUpper = "NULL" Then LFecha.Text = "NULL"
       If IsDate(LFecha.Text) Or (LFecha.Text = "NULL") Then
       Else
         LInfoFechaActual.Text = "La respuesta debe ser una fecha válida"
@@ -256,6 +260,10 @@ Public Class FrmPreguntarFecha
       appearance.DayCell.Font = fnormal
       appearance.DayCellSelected.Font = f
       appearance.DayCellToday.Font = fnormal
+      If _fuenteZoom IsNot Nothing Then _fuenteZoom.Dispose()
+      If _fuenteZoomNormal IsNot Nothing Then _fuenteZoomNormal.Dispose()
+      _fuenteZoom = f
+      _fuenteZoomNormal = fnormal
       appearance = Nothing
     Catch ex As Exception
     End Try
