@@ -116,7 +116,7 @@ Partial Public Class Form
               val = Nothing
             Else
               Dim nom As String = VCad(Valor, ";")
-              Dim tam As Single = VCad(Valor, ";").A_Integer
+              Dim tam As Single = VCad(Valor, ";").A_Double
               If Valor = "" Then
                 ' Obtenemos la fuente sin estilo
                 val = New Drawing.Font(nom, tam)
