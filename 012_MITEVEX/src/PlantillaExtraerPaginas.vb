@@ -22,6 +22,7 @@ End Class
 Public Class __ColPlantillaExtraerPaginas
     Implements Generic.ICollection(Of __PlantillaExtraerPaginas)
     Private _col As Generic.List(Of __PlantillaExtraerPaginas)
+    Private Shared _cargando As Boolean
 
     Public Sub New()
         _col = New Generic.List(Of __PlantillaExtraerPaginas)
@@ -70,7 +71,12 @@ Public Class __ColPlantillaExtraerPaginas
                 Using fs As New IO.FileStream(archivo, IO.FileMode.Open)
                     ' The new instance built above is used only for its type and is replaced by
                     ' the deserialized one.
-                    result = CType(serializer.Deserialize(fs), __ColPlantillaExtraerPaginas)
+                    _cargando = True
+                    Try
+                        result = CType(serializer.Deserialize(fs), __ColPlantillaExtraerPaginas)
+                    Finally
+                        _cargando = False
+                    End Try
                     fs.Close()
                 End Using
                 Return result
@@ -110,7 +116,7 @@ Public Class __ColPlantillaExtraerPaginas
     Public Sub Add(item As __PlantillaExtraerPaginas) Implements ICollection(Of __PlantillaExtraerPaginas).Add
         ' Plantilla must not be Nothing here, because Trim is called on it.
         item.Plantilla = item.Plantilla.Trim
-        If item.Plantilla = "" Then
+        If item.Plantilla = "" AndAlso Not _cargando Then
             ' If the prompt is cancelled or left blank, InputBox returns "" and the template is
             ' stored with an empty name.
             item.Plantilla = InputBox("Nombre")
