@@ -1044,7 +1044,7 @@ Public Class Sistema
 
                 <DllImport("kernel32.dll", EntryPoint:="EscapeCommFunction")> _
                 Private Shared Function EscapeCommFunction(ByVal hFile As Integer, _
-                                                           ByVal ifunc As Long) As Boolean
+                                                           ByVal ifunc As Integer) As Boolean
                 End Function
 
                 <DllImport("kernel32.dll", EntryPoint:="FormatMessage")> _
@@ -1404,6 +1404,10 @@ Public Class Sistema
                         CloseHandle(Me.mhRS)
                         Me.mhRS = INVALID_HANDLE_VALUE
                     End If
+                    If muOverlapped.hEvent <> 0 Then
+                        CloseHandle(muOverlapped.hEvent)
+                        muOverlapped.hEvent = 0
+                    End If
                 End Sub
 
 
@@ -1467,6 +1471,7 @@ Public Class Sistema
                             ' Every failure in this block, including the exceptions thrown above,
                             ' reaches the caller as CIOChannelException with the original
                             ' exception as InnerException.
+                            Me.Close()
                             Throw New CIOChannelException(ex.Message, ex)
 
                         End Try
@@ -1512,7 +1517,9 @@ Public Class Sistema
 
                     ' The event is manual-reset (second argument 1) and starts unsignalled (third
                     ' argument 0).
-                    muOverlapped.hEvent = CreateEvent(0, 1, 0, vbNullString)
+                    If muOverlapped.hEvent = 0 Then
+                        muOverlapped.hEvent = CreateEvent(0, 1, 0, vbNullString)
+                    End If
 
                     If muOverlapped.hEvent = 0 Then
                         Throw New ApplicationException("Error creating event for overlapped read.")
@@ -1587,13 +1594,14 @@ Public Class Sistema
                     ' this write are lost.
                     lResult = PurgeComm(Me.mhRS, PurgeBuffers.RXClear Or PurgeBuffers.TxClear)
 
-                    Me.mbWaitOnRead = True
+                    Me.mbWaitOnWrite = True
 
                     lResult = WriteFile(Me.mhRS, Buffer, Buffer.Length, lBytesWritten, muOverlappedW)
 
                     If lResult = 0 Then
                         lErr = GetLastError()
                         If lErr <> ERROR_IO_PENDING Then
+                            Me.mbWaitOnWrite = False
                             Throw New ArgumentException("Overlapped Read Error: " & Me.pErr2Text(lErr))
                         End If
 
@@ -1606,7 +1614,7 @@ Public Class Sistema
                             If GetOverlappedResult(Me.mhRS, muOverlappedW, lBytesWritten, 0) = 0 Then
                                 lRes = True
                             Else
-                                Me.mbWaitOnRead = False
+                                Me.mbWaitOnWrite = False
 
                                 RaiseEvent TxCompleted(Me)
                             End If
@@ -1617,6 +1625,7 @@ Public Class Sistema
                         lRes = False
                     End If
 
+                    Me.mbWaitOnWrite = False
                     CloseHandle(muOverlappedW.hEvent)
 
 
@@ -1926,8 +1935,12 @@ Public Class Sistema
 
 
             If _controlInfo IsNot Nothing Then
-                _controlInfo.Text = "<-" & _datosRecibidos
-                _controlInfo.Refresh()
+                Dim textoInfo As String = "<-" & _datosRecibidos
+                Dim controlDestino As Control = _controlInfo
+                controlDestino.BeginInvoke(New MethodInvoker(Sub()
+                                                                 controlDestino.Text = textoInfo
+                                                                 controlDestino.Refresh()
+                                                             End Sub))
             End If
             ' The event carries only the chunk just read, not the accumulated text.
             RaiseEvent Datos_Recibidos(incomingData)
@@ -1940,6 +1953,7 @@ Public Class Sistema
             If Not Me.disposedValue Then
                 If disposing Then
                     'aquí se puede liberar recursos (objetos manejados) explícitamente
+                    If _puertoCom IsNot Nothing Then _puertoCom.Dispose()
                 End If
 
                 'se libera la referencia al puerto
@@ -2279,6 +2293,7 @@ Public Class Sistema
                         'increasing the step var with the size of a single struct, to enable the loop step by step
                         StepRef = StepRef + Len(wts_csi)
                     Next
+                    WTSFreeMemory(TempArrPtr)
                     Return listaSesiones
                 End If
                 WTSFreeMemory(TempArrPtr)
