@@ -2190,7 +2190,7 @@ Public Class Sistema
                     Return Nothing
                 End If
             Catch ex As Exception
-                Return Nothing
+                Throw
             End Try
 
         End Function

@@ -156,7 +156,7 @@ Partial Public Class Sistema
                     Return Nothing
                 End If
             Catch ex As Exception
-                Return Nothing
+                Throw
             End Try
 
         End Function
