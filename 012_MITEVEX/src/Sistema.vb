@@ -2168,9 +2168,12 @@ Public Class Sistema
                             datos.NombreProceso = sProcesso
                             datos.IdProceso = WTSPinfo.ProcessID
                             datos.IdSesion = WTSPinfo.SessionID
-                            ' This stores the numeric value of the SID pointer as text, not a SID
-                            ' string.
-                            datos.sIdUsuario = WTSPinfo.UserSid
+                            ' This stores the SID in its string form, read before the array is freed.
+                            If WTSPinfo.UserSid <> 0 Then
+                                datos.sIdUsuario = New System.Security.Principal.SecurityIdentifier(New IntPtr(WTSPinfo.UserSid)).Value
+                            Else
+                                datos.sIdUsuario = WTSPinfo.UserSid
+                            End If
                             listaProcesos.Add(datos)
                         End If
                         'increasing the step var with the size of a single struct, to enable the loop step by step
