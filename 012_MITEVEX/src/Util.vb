@@ -36,7 +36,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                 ' Only a value that parses as a date is used to seed the picker; anything else
                 ' starts it empty.
                 If IsDate(respuesta) Then sFecha = respuesta
-                Dim winFrc As New MITEVEX.FrmPreguntarFecha(pregunta, sFecha)
+                Using winFrc As New MITEVEX.FrmPreguntarFecha(pregunta, sFecha)
                 If winFrc.ShowDialog() = DialogResult.OK Then
                     respuesta = winFrc.LFecha.Text
                     Cursor.Current = ratonAnterior
@@ -45,8 +45,9 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                     Cursor.Current = ratonAnterior
                     Return False
                 End If
+                End Using
             Else
-                Dim winInputBox As New MITEVEX.XF_Inputbox
+                Using winInputBox As New MITEVEX.XF_Inputbox
                 winInputBox.EsNumerico = esNumerico
                 winInputBox.EsFecha = esFecha
                 winInputBox.VerBotones = mostrarBotones
@@ -68,6 +69,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                     Cursor.Current = ratonAnterior
                     Return False
                 End If
+                End Using
 
             End If
         Catch ex As Exception
@@ -81,15 +83,16 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
         ' missing exception is replaced by one whose message is informacionAdicional.
         If lanzarExcepcion Then
             If ex Is Nothing Then ex = New System.Exception(informacionAdicional)
-            Throw ex
+            System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex).Throw()
         End If
 
         ' Without an interactive session, for example under a service, the error is neither shown
         ' nor thrown, yet the result is still True. Mono always reports UserInteractive False, so there
         ' the window is shown.
         If System.Environment.UserInteractive OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
-            Dim winError As New MITEVEX.FUtilError(ex, informacionAdicional)
+            Using winError As New MITEVEX.FUtilError(ex, informacionAdicional)
             winError.ShowDialog()
+            End Using
         End If
         Return True
     End Function
@@ -100,7 +103,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
             ' A date at or before year 1900, including the default DateTime of year 1, opens the
             ' calendar blank instead of showing that year.
             If fecha.Year > 1900 Then sFecha = Format(fecha, "d")
-            Dim winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
+            Using winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
             If winFrc.ShowDialog() = DialogResult.OK Then
                 ' fecha changes and True is returned only when the chosen text is a valid date;
                 ' the string is converted back to DateTime by assignment.
@@ -109,6 +112,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                     Return True
                 End If
             End If
+            End Using
             Return False
         Catch ex As Exception
             MostrarError(ex)
@@ -117,7 +121,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
     End Function
     Public Shared Function MostrarCalendario(ByRef sFecha As String) As Boolean
         Try
-            Dim winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
+            Using winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
             If winFrc.ShowDialog() = DialogResult.OK Then
                 If IsDate(winFrc.LFecha.Text) Then
                     If IsDate(winFrc.LFecha.Text) Then
@@ -128,6 +132,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                     Return True
                 End If
             End If
+            End Using
             Return False
 
         Catch ex As Exception
@@ -137,7 +142,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
     End Function
     Public Shared Function MostrarCalendario(Optional controlTexto As Control = Nothing, Optional ByRef sFecha As String = "") As Boolean
         Try
-            Dim winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
+            Using winFrc As New MITEVEX.FrmPreguntarFecha("", sFecha)
             If winFrc.ShowDialog() = DialogResult.OK Then
                 sFecha = winFrc.LFecha.Text
                 ' The date form can hand back the text "NULL", which is turned into an empty
@@ -150,6 +155,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                 End If
                 Return True
             End If
+            End Using
             Return False
         Catch ex As Exception
             MostrarError(ex)
@@ -174,7 +180,7 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
 
         ' Outside an interactive session nothing is shown and the function returns the default
         ' False.
-        If lanzarExcepcion Then Throw ex
+        If lanzarExcepcion Then System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex).Throw()
 
         If System.Environment.UserInteractive OrElse Type.GetType("Mono.Runtime") IsNot Nothing Then
             Return DarAlerta(Nothing, "Error", ex.Message, ex.ToString, __Imagenes.__DimeImage(__Imagenes.ClavesSvgStr.Error_, "{Images}", Nothing, Nothing))
@@ -437,7 +443,9 @@ Optional mostrarBotones As Boolean = False, Optional esPassword As Boolean = Fal
                     Case ".BMP", ".PNG", ".JPG", ".GIF", ".JPEG"
                         Dim p As DevExpress.XtraEditors.PictureEdit = DimePictureEdit(controlContenedor)
                         ' Image.FromFile keeps the file open for as long as the image is in use.
+                        Dim imagenAnterior As System.Drawing.Image = p.Image
                         p.Image = System.Drawing.Image.FromFile(archivo)
+                        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
                         p.Properties.ShowMenu = True
                         p.Properties.ShowZoomSubMenu = Utils.DefaultBoolean.True
                         p.Properties.ShowScrollBars = True
