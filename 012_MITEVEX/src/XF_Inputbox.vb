@@ -109,7 +109,7 @@ Public Class XF_Inputbox
                 Return False
             End If
 
-            If EsNumerico Then
+            If EsNumerico And TRespuesta.Text <> "" Then
                 ' The literal "NULL" is accepted as an answer in numeric and date modes.
                 If IsNumeric(TRespuesta.Text) Or TRespuesta.Text = "NULL" Then
 
@@ -130,7 +130,7 @@ Public Class XF_Inputbox
                 End If
             End If
 
-            If EsFecha Then
+            If EsFecha And TRespuesta.Text <> "" Then
                 If IsDate(TRespuesta.Text) Or TRespuesta.Text = "NULL" Then
 
                 Else
