@@ -259,6 +259,7 @@ Public Class __Datos
                     If Cadena <> "" Then
                         If Not Carg Then
                             Carg = True
+                            If ColCnx Is Nothing Then ColCnx = New __ColDB
                         End If
                         Dim Tipo As EVROLIN.__DB.TiposConexion = EVROLIN.__DB.__DimeTipoConexion(TipoC)
                         Dim NuevaConexion As New __DB(Tipo, Cadena, NombreC, Nothing, "", "", 45, "")
@@ -267,6 +268,7 @@ Public Class __Datos
                     c += 1
                 Loop While c <= 9
 
+                If ColCnx Is Nothing Then Return New List(Of __DB)
                 Return ColCnx.Col
             Catch ex As Exception
                 ' Every failure, including a missing file, surfaces with the original exception as
