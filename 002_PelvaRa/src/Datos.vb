@@ -295,6 +295,7 @@ Public Class Datos
                     ' did.
                     Dim F As New FDatosEstructura : F.StrDB = StrDb
                     F.ShowDialog()
+                    F.Dispose()
                     Return True
                 Catch ex As Exception
                     MITEVEX.Util.MostrarError(ex)

@@ -12,6 +12,7 @@ Public Class __Diccionario
 			Dim f As New FrmDiccionario(db, diccionarioInicial) With {.Tag = "Diccionario"}
 			If frmPadre Is Nothing Then
 				f.ShowDialog()
+				f.Dispose()
 			Else
 				' Throws unless frmPadre is an MDI container; the catch then returns False.
 				f.MdiParent = frmPadre
