@@ -17,6 +17,10 @@ Partial Public Class Form
                             _columnaEditarFinal = HastaColumna
                             _saltarColumnasNoEditables = SaltarLasColumnasNoEditables
 
+                            RemoveHandler _DataGr.CellEndEdit, AddressOf Me.CellEndEdit
+                            RemoveHandler _DataGr.CellEnter, AddressOf Me.CellEnter
+                            RemoveHandler _DataGr.KeyDown, AddressOf Me.KeyDown
+                            RemoveHandler _DataGr.EditingControlShowing, AddressOf Me.EditingControlShowing
                             AddHandler _DataGr.CellEndEdit, AddressOf Me.CellEndEdit
                             AddHandler _DataGr.CellEnter, AddressOf Me.CellEnter
                             AddHandler _DataGr.KeyDown, AddressOf Me.KeyDown
@@ -37,6 +41,7 @@ Partial Public Class Form
                         If _DataGr.CurrentCell Is Nothing Then Exit Sub
                         Select Case e.KeyCode
                             Case Keys.Tab, Keys.Right
+                                If e.KeyCode = Keys.Tab AndAlso e.Shift Then Exit Sub
 
                                 Dim columnasEditablesPrimera As Integer = _DataGr.CurrentCell.ColumnIndex + 1
                                 Dim columnasEditablesUltima As Integer = _DataGr.ColumnCount - 1
