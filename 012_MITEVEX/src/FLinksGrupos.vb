@@ -11,7 +11,7 @@ Friend Class FLinksGrupos
     End Property
     Private ReadOnly Property TablaDetalle() As String
         Get
-            Return z_Links.TablaLinksDetalle
+            Return z_Links.TablaLinksDetalleIncluyendoBBDD
         End Get
     End Property
     ''' <summary>
@@ -106,18 +106,13 @@ Friend Class FLinksGrupos
 
     Private Sub TSB_Editar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Editar.Click
         Try
-            Dim grupo, grupo2, sql As String
-            grupo2 = Form.Control.LV.SeleccionId(LV, True)
-            grupo = grupo2
-            ' An empty selection id skips the edit.
-            If grupo2 <> "" Then
-                If Util.StrInputBox("Nombre del grupo", grupo2, False, False, "", False, False, False, False) Then
-                    ' grupo keeps the old name for the WHERE clause, while grupo2 holds the edited
-                    ' name.
-                    sql = "UPDATE " & Tabla & " SET Grupo=" & grupo2.SQL_EntreComillas() & " WHERE Grupo=" & grupo.SQL_EntreComillas()
-                    If z_Links.Db.EjecutarSql(sql, False) <> 0 Then
-                        RellenaLista()
-                    End If
+            Dim grupo As String
+            grupo = Form.Control.LV.SeleccionId(LV, True)
+            ' An empty selection id skips the edit. GrupoEditar asks for the new name and moves the
+            ' group's links to it.
+            If grupo <> "" Then
+                If z_Links.GrupoEditar(grupo) Then
+                    RellenaLista()
                 End If
             End If
         Catch ex As Exception

@@ -75,15 +75,15 @@ Imports TallaVik
     End Sub
 
     Public Function DtGrupos() As DataTable
-        Dim SqlGrupos As String = "SELECT Grupo FROM " & TablaLinksGrupos & " ORDER BY Orden,Grupo"
         ' DtGrupos throws when no connection was given instead of returning an empty table.
         If _Db Is Nothing Then Throw New Exception("No se ha definido la conexión a la base de datos de los Links")
+        Dim SqlGrupos As String = "SELECT Grupo FROM " & TablaLinksGruposIncluyendoBBDD & " ORDER BY Orden,Grupo"
         Return _Db.DataTable(SqlGrupos)
     End Function
 
     Public Function DtLinks(ByVal Grupo As String) As DataTable
         Dim SqlGrupos As String = _
-            "SELECT Nombre,Link FROM " & TablaLinksDetalle & " WHERE Grupo=" & _Db.SQL.PonComillas(Grupo) & " ORDER BY Orden,Nombre"
+            "SELECT Nombre,Link FROM " & TablaLinksDetalleIncluyendoBBDD & " WHERE Grupo=" & _Db.SQL.PonComillas(Grupo) & " ORDER BY Orden,Nombre"
         Return _Db.DataTable(SqlGrupos)
     End Function
 
@@ -130,8 +130,24 @@ Imports TallaVik
         If nombreInicial <> "" Then
             Dim Nombre As String = nombreInicial
             If Not Util.StrInputBox("Nuevo nombre del grupo " & nombreInicial, Nombre) Then Return False
+            ' The group's links are detached while the group row is renamed, then attached to
+            ' the resulting name. The names reach the data layer as values (Actualizar).
+            Dim dtIds As DataTable = _Db.DataTable("SELECT Id,Grupo FROM " & TablaLinksDetalleIncluyendoBBDD)
+            Dim ids As String = ""
+            If dtIds IsNot Nothing Then
+                For Each rwId As DataRow In dtIds.Rows
+                    If rwId("Grupo").ToString = nombreInicial Then ids &= If(ids = "", "", ",") & rwId("Id").ToString
+                Next
+            End If
+            If ids <> "" Then _Db.Actualizar(TablaLinksDetalleIncluyendoBBDD, "Id IN (" & ids & ")", {"Grupo"}, {DBNull.Value})
             Dim sql As String = "UPDATE " & TablaLinksGruposIncluyendoBBDD & " SET Grupo=" & Nombre.SQL_EntreComillas & " WHERE Grupo=" & nombreInicial.SQL_EntreComillas
-            If _Db.EjecutarSql(sql) Then Return True
+            Dim ok As Boolean = False
+            Try
+                ok = _Db.EjecutarSql(sql)
+            Finally
+                If ids <> "" Then _Db.Actualizar(TablaLinksDetalleIncluyendoBBDD, "Id IN (" & ids & ")", {"Grupo"}, {If(ok, Nombre, nombreInicial)})
+            End Try
+            If ok Then Return True
         End If
 
         Return False
@@ -146,7 +162,7 @@ Imports TallaVik
             ' Links are detached rather than deleted. Clearing their Grupo first means the
             ' group row is no longer referenced when it is deleted under the
             ' FK_Links_Detalle_Grupo constraint.
-            Dim sql = "UPDATE " & TablaLinksDetalle & " SET Grupo=NULL WHERE Grupo=" & nombre.SQL_EntreComillas
+            Dim sql = "UPDATE " & TablaLinksDetalleIncluyendoBBDD & " SET Grupo=NULL WHERE Grupo=" & nombre.SQL_EntreComillas
             _Db.EjecutarSql(sql)
             sql = "DELETE FROM " & TablaLinksGruposIncluyendoBBDD & " WHERE Grupo=" & nombre.SQL_EntreComillas
             If _Db.EjecutarSql(sql) Then Return True
@@ -446,7 +462,7 @@ Imports TallaVik
     End Function
 
     Public Async Function RellenaMenuGrupos_Async(ByVal bsi As BarSubItem, Optional vaciarAntes As Boolean = False) As Task(Of Boolean)
-        Dim rdo = Await Task.Run(Function() RellenaMenuGrupos(bsi, vaciarAntes))
+        Dim rdo = Await Task.FromResult(RellenaMenuGrupos(bsi, vaciarAntes))
         Return rdo
     End Function
 
