@@ -12,6 +12,7 @@ Implements IDisposable
     Private _pdfViewer As DevExpress.XtraPdfViewer.PdfViewer
     Private _botonRatonApretado As Boolean
     Private _hayEventosSeleccion As Boolean
+    Private _fuenteCreada As Font
     Public Event NuevaSeleccion(sender As __PdfRectangulo, e As MouseEventArgs)
 
     Public Property Id As String
@@ -97,7 +98,10 @@ Implements IDisposable
             ' Texto ********************************************************************************************************
             If Texto <> "" Then
                 ' asegurarse que haya una fuente
-                If FuenteTexto Is Nothing Then FuenteTexto = New Font("Courier New", 10)
+                If FuenteTexto Is Nothing Then
+                    If _fuenteCreada Is Nothing Then _fuenteCreada = New Font("Courier New", 10)
+                    FuenteTexto = _fuenteCreada
+                End If
                 ' Alpha must be 0–255 or FromArgb throws. The Catch then discards the error and
                 ' the label is not drawn.
                 Using bru As New SolidBrush(Color.FromArgb(Alpha, ColorTexto))
@@ -432,6 +436,10 @@ Implements IDisposable
                 Me.Id = ""
                 Me.Texto = Nothing
                 Me.FuenteTexto = Nothing
+                If _fuenteCreada IsNot Nothing Then
+                    _fuenteCreada.Dispose()
+                    _fuenteCreada = Nothing
+                End If
 
             End If
 
