@@ -146,7 +146,9 @@ Public Class __StrVisorPdf
     Public Function AbrirArchivo(archivo As String, Optional esElArchivoInicial As Boolean = True) As Boolean
         Try
             Me.LoadDocument(archivo)
-            _archivoInicial = archivo
+            If esElArchivoInicial Then
+                _archivoInicial = archivo
+            End If
             Return True
         Catch ex As Exception
             Util.MostrarError(ex, "")
@@ -196,7 +198,7 @@ Public Class __StrVisorPdf
     End Function
 
     Public Function SeleccionExtraerImagenPortapapeles() As Boolean
-        If Seleccion Is Nothing Then
+        If Seleccion Is Nothing OrElse Not Seleccion.Hay Then
             Util.DarMensaje("Seleccione antes la imagen a extraer")
         Else
             Dim bmp As Bitmap = PdfProcessor.ExtraerImagen(Seleccion.Area_pdf)
@@ -215,7 +217,7 @@ Public Class __StrVisorPdf
     ''' image is also copied to the clipboard.
     ''' </summary>
     Public Function SeleccionExtraerImagen(Optional ByRef archivo As String = "") As Boolean
-        If Seleccion Is Nothing Then
+        If Seleccion Is Nothing OrElse Not Seleccion.Hay Then
             Util.DarMensaje("Seleccione antes la imagen a extraer")
         Else
             Dim bmp As Bitmap = PdfProcessor.ExtraerImagen(Seleccion.Area_pdf)
