@@ -552,6 +552,7 @@ Partial Public Class Form
                     Next
 
                     For Each Row As DataGridViewRow In Origen.Rows
+                        If Row.IsNewRow Then Continue For
                         Destino.Rows.Add(CType(Row.Clone, DataGridViewRow))
                         For i As Integer = 0 To Origen.Columns.Count - 1
                             ' The source row's Index is used on the copy because rows are added in
@@ -608,6 +609,7 @@ Partial Public Class Form
                     Next
 
                     For Each Row As DataGridViewRow In Origen.Rows
+                        If Row.IsNewRow Then Continue For
                         Destino.Rows.Add(CType(Row.Clone, DataGridViewRow))
                         For i As Integer = 0 To Origen.Columns.Count - 1
                             ' Indexes match because rows are added to the copy in source order.
