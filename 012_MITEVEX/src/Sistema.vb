@@ -2017,6 +2017,14 @@ Public Class Sistema
             Dim sIdUsuario As String
         End Structure
 
+        ''' <summary>
+        ''' SID del usuario en forma de texto, leído antes de liberar la tabla de procesos; "0" sin SID.
+        ''' </summary>
+        Friend Shared Function TextoSid(ByVal puntero As Long) As String
+            If puntero = 0 Then Return "0"
+            Return New System.Security.Principal.SecurityIdentifier(New IntPtr(puntero)).Value
+        End Function
+
         Structure Sesiones
             Dim IdSesion As Integer
             Dim Estado As WTS_CONNECTSTATE_CLASS
@@ -2169,11 +2177,7 @@ Public Class Sistema
                             datos.IdProceso = WTSPinfo.ProcessID
                             datos.IdSesion = WTSPinfo.SessionID
                             ' This stores the SID in its string form, read before the array is freed.
-                            If WTSPinfo.UserSid <> 0 Then
-                                datos.sIdUsuario = New System.Security.Principal.SecurityIdentifier(New IntPtr(WTSPinfo.UserSid)).Value
-                            Else
-                                datos.sIdUsuario = WTSPinfo.UserSid
-                            End If
+                            datos.sIdUsuario = TextoSid(WTSPinfo.UserSid)
                             listaProcesos.Add(datos)
                         End If
                         'increasing the step var with the size of a single struct, to enable the loop step by step

@@ -132,11 +132,7 @@ Partial Public Class Sistema
                             datos.IdProceso = WTSPinfo.ProcessID
                             datos.IdSesion = WTSPinfo.SessionID
                             ' This stores the SID in its string form, read before the array is freed.
-                            If WTSPinfo.UserSid <> 0 Then
-                                datos.sIdUsuario = New System.Security.Principal.SecurityIdentifier(New IntPtr(WTSPinfo.UserSid)).Value
-                            Else
-                                datos.sIdUsuario = WTSPinfo.UserSid
-                            End If
+                            datos.sIdUsuario = __TerminalServer.TextoSid(WTSPinfo.UserSid)
                             lista.Add(datos)
                         End If
                         ' Each entry is 24 bytes, so the third process starts 48 bytes after the
