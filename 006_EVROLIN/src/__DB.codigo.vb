@@ -279,23 +279,13 @@ Partial Public Class __DB
                     If _nivelTransaccion <= 1 Then
                         _hayTransaccion = False
                         _nivelTransaccion = 0
-                        If _DeboHacerRollBack Then
-                            Try
-                                _MyTrans.Rollback()
-                            Finally
-                                _MyTransCnx.Close()
-                                _MyTransCnx.Dispose()
-                            End Try
-                            Return False
-                        Else
-                            Try
-                                _MyTrans.Commit()
-                            Finally
-                                _MyTransCnx.Close()
-                                _MyTransCnx.Dispose()
-                            End Try
-                            Return True
-                        End If
+                        Try
+                            If _DeboHacerRollBack Then _MyTrans.Rollback() Else _MyTrans.Commit()
+                        Finally
+                            _MyTransCnx.Close()
+                            _MyTransCnx.Dispose()
+                        End Try
+                        Return Not _DeboHacerRollBack
                     Else
                         _nivelTransaccion -= 1
                         If _nivelTransaccion < 0 Then
