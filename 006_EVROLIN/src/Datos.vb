@@ -2477,7 +2477,7 @@ Public Class Datos
                 Dim longi As Integer
                 Dim poseanbase As String = codigo
                 Dim longCadena As String
-                Dim sigla As Integer
+                Dim suma As Integer
 
                 If longitud = 0 Then
                     longi = Len(codigo)
@@ -2490,7 +2490,7 @@ Public Class Datos
                     longCadena = StrDup(longi, "0")
                     poseanbase = Format(CLng(codigo), longCadena)
                 End If
-                sigla = 0
+                suma = 0
                 ' Weights run from the rightmost digit: n=1 weighs 3, n=2 weighs 1, alternating.
                 ' In the example the weighted sum is 89.
                 For n = 1 To longi
@@ -2499,12 +2499,12 @@ Public Class Datos
                         Case 2, 4, 6, 8, 10, 12, 14, 16, 18, 20, 22, 24, 26, 28, 30
                             digit = digit * 3
                     End Select
-                    sigla = sigla + digit
+                    suma = suma + digit
                 Next
                 ' The check digit is the distance to the next multiple of 10: 89 gives 90 - 89 =
                 ' 1. A sum that is already a multiple of 10 gives "0".
-                If sigla / 10 <> Int(sigla / 10) Then
-                    resp = Format((Int(sigla / 10) + 1) * 10 - sigla, "0")
+                If suma / 10 <> Int(suma / 10) Then
+                    resp = Format((Int(suma / 10) + 1) * 10 - suma, "0")
                 Else
                     resp = "0"
                 End If
@@ -2675,7 +2675,7 @@ Public Class Datos
         Private Shared Function __AddOn(chaine As String) As String
 
             Dim valeur As Integer
-            Dim erreur As Integer
+            Dim longitud As Integer
             Dim n As Integer
             Dim resp As String
             Dim temp As String = ""
@@ -2684,8 +2684,8 @@ Public Class Datos
                 Return ""
             End If
 
-            erreur = Len(chaine)
-            For n = 1 To erreur
+            longitud = Len(chaine)
+            For n = 1 To longitud
                 If Asc(Mid(chaine, n, 1)) < 48 Or Asc(Mid(chaine, n, 1)) > 57 Then
                     Return ""
                 End If

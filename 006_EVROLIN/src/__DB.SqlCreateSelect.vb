@@ -195,11 +195,11 @@ Partial Public Class __DB
                 InDB = Microsoft.VisualBasic.Right(InDB, InDB.Length - a - 5)
                 Where = Microsoft.VisualBasic.InStr(InDB.ToUpper, " WHERE ", CompareMethod.Text)
                 Dim [Group] As Integer = Microsoft.VisualBasic.InStr(InDB.ToUpper, " GROUP BY ", CompareMethod.Text)
-                Dim Ordrenar As Integer = Microsoft.VisualBasic.InStr(InDB.ToUpper, " ORDER BY ", CompareMethod.Text)
+                Dim Order As Integer = Microsoft.VisualBasic.InStr(InDB.ToUpper, " ORDER BY ", CompareMethod.Text)
                 If Where = 0 Then
                     RespCondicion = ""
                     If [Group] = 0 Then
-                        a = Ordrenar
+                        a = Order
                     Else : a = [Group]
                     End If
                 Else

@@ -478,15 +478,15 @@ Public Class __Diccionario
         dt.Columns.Add("FechaCreacion", Type.GetType("System.DateTime"))
         dt.Columns.Add("FechaObsoleta", Type.GetType("System.DateTime"))
         If Codigo Is Nothing Then Codigo = ""
-        For Each dternl As DiccTabla In Tablas
-            If dternl.Propietario Is Nothing Then dternl.Propietario = ""
-            If dternl.Tabla Is Nothing Then dternl.Tabla = ""
-            If dternl.AliasTabla Is Nothing Then dternl.AliasTabla = ""
-            If dternl.Descripcion Is Nothing Then dternl.Descripcion = ""
-            If dternl.TablaReplica Is Nothing Then dternl.TablaReplica = ""
-            If dternl.Observacion Is Nothing Then dternl.Observacion = ""
+        For Each dtc As DiccTabla In Tablas
+            If dtc.Propietario Is Nothing Then dtc.Propietario = ""
+            If dtc.Tabla Is Nothing Then dtc.Tabla = ""
+            If dtc.AliasTabla Is Nothing Then dtc.AliasTabla = ""
+            If dtc.Descripcion Is Nothing Then dtc.Descripcion = ""
+            If dtc.TablaReplica Is Nothing Then dtc.TablaReplica = ""
+            If dtc.Observacion Is Nothing Then dtc.Observacion = ""
             ' Table Tipo is written by name, matching the Select Case in LeerTablas.
-            Dim ValoresFila() As Object = {Codigo, dternl.Propietario, dternl.Tabla, dternl.AliasTabla, dternl.Descripcion, dternl.Tipo.ToString, dternl.TablaReplica, dternl.Version.ToString, dternl.Observacion, dternl.FechaCreacion, dternl.FechaObsoleta}
+            Dim ValoresFila() As Object = {Codigo, dtc.Propietario, dtc.Tabla, dtc.AliasTabla, dtc.Descripcion, dtc.Tipo.ToString, dtc.TablaReplica, dtc.Version.ToString, dtc.Observacion, dtc.FechaCreacion, dtc.FechaObsoleta}
             dt.Rows.Add(ValoresFila)
         Next
         Return dt
