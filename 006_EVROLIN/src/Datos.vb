@@ -1957,9 +1957,7 @@ Public Class Datos
 
                 Dim reglaSemanaAnual = Cultura_ES.DateTimeFormat.CalendarWeekRule
                 ' Week number under es-ES rules. Failure returns 0.
-                Dim RespSemana As Integer = Calendario_ES.GetWeekOfYear(fecha, reglaSemanaAnual, Cultura_ES.DateTimeFormat.FirstDayOfWeek)
-
-                Return RespSemana
+                Return Calendario_ES.GetWeekOfYear(fecha, reglaSemanaAnual, Cultura_ES.DateTimeFormat.FirstDayOfWeek)
 
             Catch ex As Exception
 
@@ -2085,8 +2083,7 @@ Public Class Datos
                 Dim n As Double = Diferencia_Double(fechaIni, fechaFin)
                 ' The day difference is read as an OLE date whose 0 is 30/12/1899, so 1.5 days
                 ' gives 31/12/1899 12:00.
-                Dim r As DateTime = DateTime.FromOADate(n)
-                Return r
+                Return DateTime.FromOADate(n)
             Catch ex As Exception
                 Return Nothing
             End Try

@@ -7,8 +7,7 @@ Partial Public Class Sistema
         ''' <summary>Devuelve el idioma en formato xx-YY  (S_ES, CA_ES, CA_FR, EN-US, EN_GB)</summary>
         Public Shared ReadOnly Property CurrentUICulture As String
             Get
-                Dim idioma As String = System.Globalization.CultureInfo.CurrentUICulture.ToString
-                Return idioma
+                Return System.Globalization.CultureInfo.CurrentUICulture.ToString
             End Get
         End Property
 

@@ -221,8 +221,7 @@ Imports TallaVik
         ''' <returns></returns>
         ''' <remarks>Hay que importar  System.Security.Principal  mediante: Imports System.Security.Principal</remarks>
         Public Shared Function GetWindowsUser() As WindowsIdentity
-            Dim windowsIdentity As WindowsIdentity = WindowsIdentity.GetCurrent()
-            Return windowsIdentity
+            Return WindowsIdentity.GetCurrent()
         End Function
 
         ''' <summary>
