@@ -4,7 +4,7 @@ Imports EVROLIN.TypeFunctions
 
 Partial Public Class __DB
 
-    '#15
+    ' Carga asíncrona de un DataTable: por proveedor sobre una conexión abierta, y la de esta instancia
 #Region "async"
 
 
