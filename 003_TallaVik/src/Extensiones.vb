@@ -993,18 +993,18 @@ Public Module Extensiones
         For Each col As DataColumn In dt.Columns
             Dim nombre As String = col.ColumnName
 
-            Dim esMio As Boolean = False
+            Dim omitido As Boolean = False
             If omitirCampos Is Nothing OrElse omitirCampos.Length = 0 Then
                 'no hay que omitir nada
             Else
                 For Each cam In omitirCampos
                     If nombre.ToUpper.Trim = cam.ToUpper.Trim Then
-                        esMio = True
+                        omitido = True
                         Exit For
                     End If
                 Next
             End If
-            If Not esMio Then
+            If Not omitido Then
 
                 If sal <> "" Then sal &= separador
                 sal &= nombre
