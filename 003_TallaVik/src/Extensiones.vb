@@ -960,7 +960,7 @@ Public Module Extensiones
                             End If
                         Case Else
                             Dim acepto As Boolean = False
-                            'cambio 20080313 soporta N-M
+                            ' Un + o - sin cifra delante es el signo de un número (p. ej. 5--3): se sigue buscando
                             Select Case operacion
                                 Case "+", "-"
                                     acepto = True
