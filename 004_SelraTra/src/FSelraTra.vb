@@ -1012,7 +1012,7 @@ Public Class FSelraTra
                     While pos >= 0
                         RTB.Select(pos, formReemplazar.z_Ini.Length)
                         RTB.SelectedText = formReemplazar.z_Fin
-                        pos = RTB.Find(formReemplazar.z_Ini, pos + CStr(formReemplazar.z_Fin).Length, RichTextBoxFinds.MatchCase)
+                        pos = RTB.Find(formReemplazar.z_Ini, pos + formReemplazar.z_Fin.Length, RichTextBoxFinds.MatchCase)
                     End While
                 End If
             End If
