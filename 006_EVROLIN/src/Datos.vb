@@ -2091,11 +2091,9 @@ Public Class Datos
 
         Shared Function Diferencia_Double(fechaIni As DateTime, fechaFin As DateTime) As Double
             Try
-                Dim n As Double
                 ' OLE dates count days, with the time as the fraction: one day and six hours gives
                 ' 1.25.
-                n = fechaFin.ToOADate - fechaIni.ToOADate
-                Return n
+                Return fechaFin.ToOADate - fechaIni.ToOADate
             Catch ex As Exception
                 Return 0
             End Try

@@ -202,9 +202,7 @@ Partial Public Class __DB
                     Table_Type = "table"
             End Select
             If Table_Type IsNot Nothing Then Restricciones(3) = Table_Type
-            Dim Result As DataTable
-            Result = DimeSchema("TABLES", Restricciones)
-            Return Result
+            Return DimeSchema("TABLES", Restricciones)
         End Function
         '===============================================================================
         '===============================================================================
@@ -380,9 +378,7 @@ Partial Public Class __DB
         End Function
 
         Public Function BasesDeDatos() As DataTable
-            Dim dt As DataTable
-            dt = DimeSchema("Databases")
-            Return dt
+            Return DimeSchema("Databases")
         End Function
         Public Function ExisteBaseDeDatos(ByVal BaseDeDatos As String) As Boolean
             Dim dt As DataTable
