@@ -545,7 +545,6 @@ Public Class StrGridView
     ''' </summary>
     Public Function ArchivoLayout() As String
         Try
-            Dim RtaAcu As String
             Dim sNomProg As String = ""
             For Each col As DataGridViewColumn In Columns
                 sNomProg = sNomProg & "-" & col.Name
@@ -560,8 +559,7 @@ Public Class StrGridView
             sNomProg = "StrGrV_" & Math.Abs(sNomProg.GetHashCode()).ToString & ".xml_GridLayout"
 
             Dim RutaEmpresa As String = CarpetaDatosUsuarioSinVersion()
-            RtaAcu = RutaEmpresa & "\" & sNomProg
-            Return RtaAcu
+            Return RutaEmpresa & "\" & sNomProg
         Catch ex As Exception
             MsgBox(ex.ToString)
             Return ""
@@ -964,10 +962,8 @@ Public Class StrGridView
     End Function
     Public Shared Function DimeSeparadorDecimal(Optional ByRef RespError As String = "") As String
         '28/11/2008
-        Dim Coma As String
         Try
-            Coma = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
-            Return Coma
+            Return System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
         Catch ex As Exception
             MsgBox(ex.ToString)
             Return "."
