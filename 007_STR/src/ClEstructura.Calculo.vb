@@ -240,7 +240,7 @@ Partial Public Class ClEstructura
         Dim NumeroBarras As Integer
         Dim IxBarra As Integer
         Dim NudosIncrementados As Boolean
-        Dim Flag As Boolean
+        Dim FalloCalculo As Boolean
         Dim ValorDelta As Double
         Dim i_i As Integer
         Dim ValorEsfuerzo As Double
@@ -400,7 +400,7 @@ Partial Public Class ClEstructura
                                 MensajeMaxIter = "Se ha alcanzado el número máximo de iteraciones: " & MaxIteraciones
                                 IteracionesMaxAlcanzadas = True
                                 FInfo.NuevaLinea(" *** " & MensajeMaxIter)
-                                Flag = False
+                                FalloCalculo = False
                                 Exit Do
                             ElseIf Iteraciones >= MinIteraciones Then
                                 ' Convergence needs both active criteria. Global uses a strict <
@@ -424,7 +424,7 @@ Partial Public Class ClEstructura
                                     Next
                                 Next
                             End If
-                            Flag = True
+                            FalloCalculo = True
                             Exit Do
                         End If
                     Loop
@@ -435,12 +435,12 @@ Partial Public Class ClEstructura
                     For IxBarra = 1 To NumeroBarras
                         ColBarras(IxBarra).AxilPDelta = 0
                     Next
-                    ' Results are recorded even when Flag is set. On failure they are deleted
+                    ' Results are recorded even when FalloCalculo is set. On failure they are deleted
                     ' straight after by BorrarDatosPDelta.
                     If ColCombi(Combi).GrabarResultadosPDelta(Me, Combi) Then
                         ColBarras.CalcularAlineaciones(Me)
                     End If
-                    If Flag Then
+                    If FalloCalculo Then
                         FInfo.NuevaLinea("  ****** FALLO AL CALCULAR COMBINACION " & Combi & " ******")
                         ColCombi(Combi).BorrarDatosPDelta()
                     Else

@@ -342,11 +342,11 @@ Partial Public Class ClEstructura
                 End If
                 Dim EnumerarNudos As Boolean = Me.Sesion.DibujarNumeracionNudos
 
-                Dim Macho As Boolean = True
+                Dim SoloSeleccionados As Boolean = True
                 ' When nodes are switched off, only selected nodes are drawn, but every node can
                 ' still show its number.
                 If DibNudos Then
-                    Macho = False
+                    SoloSeleccionados = False
                 End If
 
                 ' The radius is converted once here and passed to every node, rather than
@@ -360,7 +360,7 @@ Partial Public Class ClEstructura
                     If DibNudos Then
                         Dib_Valor = True
                     Else
-                        If Macho Then
+                        If SoloSeleccionados Then
                             If Me.ColNudos(i).Selected Then
                                 Dib_Valor = True
                             Else

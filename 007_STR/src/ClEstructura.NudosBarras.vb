@@ -143,9 +143,9 @@ Partial Public Class ClEstructura
                     RMin = RMax
                 Case 1
                     Dim Est_i As Integer
-                    Dim Esti_IN_Pot As Boolean
+                    Dim NoExcluyentes As Boolean
 
-                    Esti_IN_Pot = mvarColEnvol(Est).EstadosNoExcluyentes
+                    NoExcluyentes = mvarColEnvol(Est).EstadosNoExcluyentes
 
                     For Each CEEL In mvarColEnvol(Est).ColEnvolElem
                         Est_i = CEEL.Estado
@@ -154,7 +154,7 @@ Partial Public Class ClEstructura
                         ' reactions add to RMax and negative ones add to RMin. For example, states
                         ' giving 5, -3 and 2 produce RMax 7 and RMin -3. If all states are
                         ' positive, RMin stays 0.
-                        If Esti_IN_Pot Then
+                        If NoExcluyentes Then
                             If Rmax_2 > 0 Then
                                 RMax = RMax + Rmax_2
                             ElseIf Rmax_2 < 0 Then

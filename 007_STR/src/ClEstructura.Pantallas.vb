@@ -435,7 +435,7 @@ Partial Public Class ClEstructura
         ' Each selected bar is copied so that both its ends keep their offset from the origin
         ' point, measured from the paste point instead. A node at X = 5 with origin 2 and paste 10
         ' lands at X = 13.
-        Dim N1 As Integer, N2 As Integer, ID1 As Integer, ID2 As Integer, DIF As Integer, DIF1 As Double, DIF2 As Double, DIF3 As Integer
+        Dim N1 As Integer, N2 As Integer, ID1 As Integer, ID2 As Integer, Rotula As Integer, Inclinacion As Double, AnchoTributario As Double, DIF3 As Integer
         Dim X1 As Double, Y1 As Double, Z1 As Double, X2 As Double, Y2 As Double, Z2 As Double
         Dim XP1 As Double, YP1 As Double, ZP1 As Double, XP2 As Double, YP2 As Double, ZP2 As Double
         Dim NewN1 As Integer, NewN2 As Integer
@@ -453,9 +453,9 @@ Partial Public Class ClEstructura
                 If mvarColBarras.Item(ID1).Selected Then
                     ' Hinge, inclination and tributary width are copied together with section and
                     ' material. The remaining Add arguments take fixed values.
-                    DIF = mvarColBarras.Item(ID1).Rotula  'Se guardan sus datos
-                    DIF1 = mvarColBarras.Item(ID1).Incl
-                    DIF2 = mvarColBarras.Item(ID1).AnchoTributario
+                    Rotula = mvarColBarras.Item(ID1).Rotula  'Se guardan sus datos
+                    Inclinacion = mvarColBarras.Item(ID1).Incl
+                    AnchoTributario = mvarColBarras.Item(ID1).AnchoTributario
                     mvarColNudos.Item(mvarColBarras.Item(ID1).NNeg).DimeCoordenadas(X1, Y1, Z1, 0, 0)  'Tiene las coord del nudo Neg de la barra seleccionada
                     X1 = X1 - Origen1                            'Le quita las coordenadas origen
                     Y1 = Y1 - Origen2
@@ -484,9 +484,9 @@ Partial Public Class ClEstructura
                             NewN2,
                             mvarColBarras.Item(ID1).Seccion,
                             mvarColBarras.Item(ID1).Mate,
-                            DIF,
-                            DIF1,
-                            DIF2,
+                            Rotula,
+                            Inclinacion,
+                            AnchoTributario,
                             "",
                             "",
                             0,
