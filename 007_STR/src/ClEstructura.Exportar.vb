@@ -52,8 +52,7 @@ Partial Public Class ClEstructura
                 If Estr.ColSeccion.Materiales.Count > 0 Then
                     ' The materials text is returned as built, with no extra trailing line break
                     ' added here.
-                    Dim sfich As String = Estr.ColSeccion.Materiales.TextoGrabarMateriales(Esp, True)
-                    Return sfich
+                    Return Estr.ColSeccion.Materiales.TextoGrabarMateriales(Esp, True)
                 End If
                 Return ""
             Catch ex As Exception
