@@ -176,28 +176,28 @@ Partial Public Class FArmadoSoportes
         Dim ExcAdicionalMz As Double
         Dim ExcTotalMy As Double, ExcTotalMz As Double
 
-        Dim Excetricidad As Boolean
+        Dim SegundaFila As Boolean
         Dim NoLimitarEsbelted As Boolean = ChNoLimitarEsbelted.Checked
-        Dim Fck As Double
+        Dim Fcd As Double
 
         Try
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             Dim EjeMy, EjeMz As Boolean
             Dim K As Integer
-            Excetricidad = True
+            SegundaFila = True
             If Me.ChMyp.Checked Then EjeMy = True Else EjeMy = False
             If Me.ChMzp.Checked Then EjeMz = True Else EjeMz = False
             pb1.Visible = True
             pb1.Maximum = LV.Items.Count
-            Fck = EHE_Mat.Hormigon.fcd(BelreMex.EHE08.TiposSituacion.PersistenteTransitoria)
+            Fcd = EHE_Mat.Hormigon.fcd(BelreMex.EHE08.TiposSituacion.PersistenteTransitoria)
             For K = 0 To LV.Items.Count - 1
                 pb1.Value = K
                 ' When the first second-order type is chosen, NuevaLinea adds each bar end twice
                 ' in a row. This toggle makes the first row of each pair check only My and the
                 ' second only Mz, so sorting or deleting rows breaks the pairing.
                 If Me.CoTipoSegundoOrden.SelectedIndex = 0 Then
-                    Excetricidad = Not (Excetricidad)
-                    If Excetricidad Then
+                    SegundaFila = Not (SegundaFila)
+                    If SegundaFila Then
                         EjeMy = False
                         EjeMz = True
                     Else
@@ -264,7 +264,7 @@ Partial Public Class FArmadoSoportes
                                         ' The modulus follows the EHE expression 8500·f^(1/3), fed
                                         ' here with the design strength. It takes the same
                                         ' /9.80665*1000 conversion as the strength argument.
-                                        Call EHE_Pan.AsignaVariables(Area, I1, CantoY, Lpy, Betay, Ny, Ny, 8500 * Fck ^ (1 / 3) / 9.80665 * 1000, Fck / 9.80665 * 1000)
+                                        Call EHE_Pan.AsignaVariables(Area, I1, CantoY, Lpy, Betay, Ny, Ny, 8500 * Fcd ^ (1 / 3) / 9.80665 * 1000, Fcd / 9.80665 * 1000)
                                         'DETERMINACION DE LAS EXCENTRICIDADES AÑADIDAS EN FUNCION DEL PANDEO. EHE 08
                                         If OSegundoOrden_1.Checked Then
                                             ' CDbl throws on non-numeric text. The catch then
@@ -294,7 +294,7 @@ Partial Public Class FArmadoSoportes
                                         mpz = 0
                                     Else
                                         ' The z axis uses I2 and the section width as its depth.
-                                        Call EHE_Pan.AsignaVariables(Area, I2, CantoZ, Lpz, Betaz, Nz, Nz, 8500 * Fck ^ (1 / 3) / 9.80665 * 1000, Fck / 9.80665 * 1000)
+                                        Call EHE_Pan.AsignaVariables(Area, I2, CantoZ, Lpz, Betaz, Nz, Nz, 8500 * Fcd ^ (1 / 3) / 9.80665 * 1000, Fcd / 9.80665 * 1000)
                                         If OSegundoOrden_1.Checked Then
                                             ExcTotalMz = EHE_Pan.DimeExcTotalMetGeneral(NdMat, CDbl(TNsg.Text) * NdMat, CDbl(TCoefFluencia.Text))
                                         ElseIf OSegundoOrden_2.Checked Then
