@@ -34,7 +34,7 @@ Partial Public Class FHipo
 	Public WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
 	Public WithEvents ChZapatas As System.Windows.Forms.CheckBox
 
-	Private Sub FHipotesis_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub FHipo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		Try
 			_Eventos = New MITEVEX.Form.__Eventos
 			_Eventos.Enter_SelectAll(Me)

@@ -312,7 +312,7 @@ Partial Public Class FHipo
         End Try
     End Function
 
-    Private Sub _o_tipo_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaNudos.CheckedChanged, _
+    Private Sub RaNudos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaNudos.CheckedChanged, _
                                                                                                                RaBarras.CheckedChanged
         Try
             ' Only the node panels or only the member panels are shown at a time. The element
