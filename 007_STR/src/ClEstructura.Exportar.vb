@@ -290,7 +290,7 @@ Partial Public Class ClEstructura
                         ' Writes NPI + 1 stations including both ends, at X = i / NPI * L. For
                         ' example, NPI = 4 and L = 6 give 0, 1.5, 3, 4.5 and 6.
                         For i = 0 To Estr.NPI
-                            l = CDbl(i / (Estr.NPI)) * (Estr.ColBarras.Item(j).L)
+                            l = i / (Estr.NPI) * (Estr.ColBarras.Item(j).L)
                             ' A leading space, as CEstado.LeeArchivoEsfuerzos reads data lines, and then
                             ' the 21-wide field under ">" plus the X heading.
                             sInfo = " " & STR_PonEspacios(Format(l, Estr.Sesion.FmtDistancia), 21) & " "
