@@ -52,8 +52,7 @@ Partial Public Class ClEstructura
                 If Estr.ColSeccion.Materiales.Count > 0 Then
                     ' The materials text is returned as built, with no extra trailing line break
                     ' added here.
-                    Dim sfich As String = Estr.ColSeccion.Materiales.TextoGrabarMateriales(Esp, True)
-                    Return sfich
+                    Return Estr.ColSeccion.Materiales.TextoGrabarMateriales(Esp, True)
                 End If
                 Return ""
             Catch ex As Exception
@@ -291,7 +290,7 @@ Partial Public Class ClEstructura
                         ' Writes NPI + 1 stations including both ends, at X = i / NPI * L. For
                         ' example, NPI = 4 and L = 6 give 0, 1.5, 3, 4.5 and 6.
                         For i = 0 To Estr.NPI
-                            l = CDbl(i / (Estr.NPI)) * (Estr.ColBarras.Item(j).L)
+                            l = i / (Estr.NPI) * (Estr.ColBarras.Item(j).L)
                             ' A leading space, as CEstado.LeeArchivoEsfuerzos reads data lines, and then
                             ' the 21-wide field under ">" plus the X heading.
                             sInfo = " " & STR_PonEspacios(Format(l, Estr.Sesion.FmtDistancia), 21) & " "
