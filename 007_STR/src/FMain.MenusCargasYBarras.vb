@@ -137,8 +137,8 @@ Partial Public Class FMain
             If Estruct Is Nothing Then Exit Sub
             Estruct.OpcDib_DiagramaFactor = T_factor.Text.A_Double
             ' Redrawing happens only when a hypothesis other than type index 4 has a number, or in
-            ' the deformed-shape phase. Otherwise the new factor is only stored.
-            If (CoHipotesisTipo.SelectedIndex <> 4 And CoHipotesisNumero.Text <> "") Or Fase = FaseSTR.Fase309_Deformada Then
+            ' the influence-line phase. Otherwise the new factor is only stored.
+            If (CoHipotesisTipo.SelectedIndex <> 4 And CoHipotesisNumero.Text <> "") Or Fase = FaseSTR.Fase309_LineaInfluencia Then
                 Redibujar()
             End If
         Catch ex As Exception

@@ -50,7 +50,7 @@ Module ModEnum
     Public Enum FaseSTR As Integer
         Fase0_Inicial = 0
         Fase13_Apoyos = 13
-        Fase309_Deformada = 309
+        Fase309_LineaInfluencia = 309
     End Enum
     Public Enum FasesNo As Integer
         NO = 0
