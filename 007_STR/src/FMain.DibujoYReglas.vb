@@ -381,28 +381,28 @@ Partial Public Class FMain
 
 #Region "REGLAS"
     Private Sub ComprobarRegla()
-        Dim acverdad As Boolean
+        Dim ReglaPermitida As Boolean
 
         Try
             ' The ruler is allowed only when at least two of the three 3D scale factors equal 1.
             ' For example, X = 1, Y = 2, Z = 1 allows it, but X = 1, Y = 2, Z = 3 does not.
             If Estruct.VA.escalaX3D = 1 Then
                 If Estruct.VA.escalaY3D = 1 Then
-                    acverdad = True
+                    ReglaPermitida = True
                 ElseIf Estruct.VA.escalaZ3D = 1 Then
-                    acverdad = True
+                    ReglaPermitida = True
                 End If
             Else
                 If Estruct.VA.escalaY3D = 1 Then
                     If Estruct.VA.escalaZ3D = 1 Then
-                        acverdad = True
+                        ReglaPermitida = True
                     End If
                 End If
             End If
 
             ' Click_On_Ruler toggles the ruler, so it is called only when the current check state
             ' differs from the wanted one.
-            If acverdad Then
+            If ReglaPermitida Then
                 ReglaMenuItem.Enabled = True
                 If Not ReglaMenuItem.Checked Then
                     Click_On_Ruler()

@@ -323,14 +323,14 @@ Partial Public Class FMain
         Try
 
 
-            Dim CadVendim As String = ""
+            Dim EjeFijo As String = ""
 
             Select Case Index
-                Case 0 : CadVendim = "Z"
-                Case 1 : CadVendim = "Y"
-                Case 2 : CadVendim = "X"
+                Case 0 : EjeFijo = "Z"
+                Case 1 : EjeFijo = "Y"
+                Case 2 : EjeFijo = "X"
             End Select
-            Dim CoorPlano As Double = CStr(InputBox("Cooordenada " & CadVendim & " del plano:")).A_Double(False)
+            Dim CoorPlano As Double = CStr(InputBox("Cooordenada " & EjeFijo & " del plano:")).A_Double(False)
 
             Dim EstaEnPlano As Boolean
 

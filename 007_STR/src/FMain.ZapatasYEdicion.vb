@@ -226,7 +226,7 @@ Partial Public Class FMain
 
 #End Region
 
-#Region "Phyton"
+#Region "Zapatas"
 
 
 	''' <summary>

@@ -67,7 +67,7 @@ Module ModLeerArchivo
       ' Gdl stays 0 unless a section sets it: 1 for the old STRUCTURE.TYPE format, 2 for
       ' STRUCTURE.DOF. LeerApoyos receives it as its Version argument.
       Dim Gdl As Integer
-      Dim NumEsfructos As Integer
+      Dim TipoEstrAntiguo As Integer
       Dim i As Integer, j As Integer, k As Integer
       Dim numero_lineas = 0
       Dim TipoDeComando As String
@@ -171,7 +171,7 @@ Module ModLeerArchivo
                         Select Case tipo_estr
                            Case 1 To 5 ' comprobamos que sea una unica cifra de 1 a 5 para que no confunda las materiales
                               Gdl = 1
-                              NumEsfructos = tipo_estr
+                              TipoEstrAntiguo = tipo_estr
                               ' The default cursor is restored while the message is shown, then
                               ' the wait cursor again.
                               Cursor.Current = Cursors.Default
@@ -187,7 +187,7 @@ Module ModLeerArchivo
                               ' OrdG(j) is the global number of local component j, and 0 means
                               ' inactive. For example, type 5 numbers components 3, 4 and 5 as 1,
                               ' 2 and 3, giving GDL = 3.
-                              Select Case NumEsfructos
+                              Select Case TipoEstrAntiguo
                                  Case 1  ' Viga 2gdl.G1=1;G3=3
                                     Estr.GDL = 2
                                     Estr.OrdG(1) = 1
@@ -274,13 +274,13 @@ Module ModLeerArchivo
                         If Not LInfo1 Is Nothing Then LInfo1.Text = "Reading Supports"
                         ' Supports index existing nodes, so NODES must come before any support
                         ' section.
-                        LeerApoyos(Estr, Linea, 0, Gdl, NumEsfructos)
+                        LeerApoyos(Estr, Linea, 0, Gdl, TipoEstrAntiguo)
 
                      Case ParteArchivo.ApoyosElasticos 'elasticos
-                        LeerApoyos(Estr, Linea, 1, Gdl, NumEsfructos)
+                        LeerApoyos(Estr, Linea, 1, Gdl, TipoEstrAntiguo)
 
                      Case ParteArchivo.ApoyosDespla 'desplazados
-                        LeerApoyos(Estr, Linea, 2, Gdl, NumEsfructos)
+                        LeerApoyos(Estr, Linea, 2, Gdl, TipoEstrAntiguo)
 
                      Case ParteArchivo.Acciones
                         'leemos los estados
