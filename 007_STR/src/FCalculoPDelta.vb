@@ -21,12 +21,12 @@ Public Class FCalculoPDelta
     Private Sub FCalculoPDelta_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
             If z_UdLongi <> "" Then LUdLongi.Text = z_UdLongi
-            TTolerancia.Text = Format(CDbl(z_Tolerancia))
+            TTolerancia.Text = Format(z_Tolerancia)
             TIteraciones.Text = Format(z_MaxIteraciones)
             TIteracionesMin.Text = Format(z_MinIteraciones)
             ' This replaces the designer text "1/100" with the caller's value.
-            TUComprMin.Text = Format(CDbl(z_UComprMin))
-            TIncrAxil.Text = Format(CDbl(z_IncrAxil))
+            TUComprMin.Text = Format(z_UComprMin)
+            TIncrAxil.Text = Format(z_IncrAxil)
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)
@@ -87,11 +87,11 @@ Public Class FCalculoPDelta
 
             Select Case z_UComprMin
                 Case Is < 0.001
-                    TUComprMin.Text = Format(CDbl(0.001))
+                    TUComprMin.Text = Format(0.001)
                 ' This keeps u within [0.001, 4.49], the same range as the 4.49 limit in the
                 ' checkbox text.
                 Case Is > 4.49
-                    TUComprMin.Text = Format(CDbl(4.49))
+                    TUComprMin.Text = Format(4.49)
             End Select
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex)

@@ -463,7 +463,7 @@ Partial Public Class FCargasBarras
             ' radio is checked, the For loop leaves Ic at 7 before this step.
             If Not Me.o_local.Checked Then Ic += 6
 
-            Select Case CInt(Tipo)
+            Select Case Tipo
                 Case 0 ''''''''''''''''''''''''''''''''''''''''PUNTUAL
                     Pz = _t_carga_0.Text.A_Double(False)   ' ('Pz)
                     L1 = t_distancia.Text.A_Double(False)
@@ -588,7 +588,7 @@ Partial Public Class FCargasBarras
             P1 = T_L1.Text
             P2 = T_L2.Text
 
-            Select Case CInt(Tipo)
+            Select Case Tipo
                 Case 0 '----carga puntual
                     ' For a point load, the distance box replaces L1 as the position argument.
                     P1 = t_distancia.Text

@@ -33,8 +33,8 @@ Partial Public Class FMain
         Try
 
             ' The node numbers are passed to Swap as typed, without a range check here.
-            Dim Nudo1 As Integer = CStr(InputBox("Nudo 1")).A_Integer(False)
-            Dim Nudo2 As Integer = CStr(InputBox("Nudo 2")).A_Integer(False)
+            Dim Nudo1 As Integer = InputBox("Nudo 1").A_Integer(False)
+            Dim Nudo2 As Integer = InputBox("Nudo 2").A_Integer(False)
             Estruct.ColNudos.Swap(Estruct, Nudo1, Nudo2)
             Redibujar()
         Catch ex As Exception
@@ -225,7 +225,7 @@ Partial Public Class FMain
             Visu = 13
             Do
                 Cad = InputBox("Nº del NUDO:", "Node:")
-                NNudo = CStr(Cad).A_Integer(False)
+                NNudo = Cad.A_Integer(False)
                 Select Case NNudo
                     Case Is <= 0, Is > Estruct.ColNudos.Count
                         Exit Do
@@ -277,7 +277,7 @@ Partial Public Class FMain
         Try
 
 
-            Dim Nseccion As Integer = CStr(InputBox("Nº de sección:")).A_Integer(False)
+            Dim Nseccion As Integer = InputBox("Nº de sección:").A_Integer(False)
             ' Section 0 is accepted here, while material numbers must start at 1.
             If Nseccion >= 0 And Nseccion <= Estruct.ColSeccion.Count Then
                 ' Selection by section, material or plane adds to what is already selected.
@@ -299,7 +299,7 @@ Partial Public Class FMain
         Try
 
 
-            Dim Nmaterial As Integer = CStr(InputBox("Nº de material:")).A_Integer(False)
+            Dim Nmaterial As Integer = InputBox("Nº de material:").A_Integer(False)
             If Nmaterial > 0 And Nmaterial <= Estruct.ColSeccion.Materiales.Count Then
                 For n As Integer = 1 To Estruct.ColBarras.Count
                     ' Material is obtained through the structure, not stored on the bar, which is
@@ -330,7 +330,7 @@ Partial Public Class FMain
                 Case 1 : EjeFijo = "Y"
                 Case 2 : EjeFijo = "X"
             End Select
-            Dim CoorPlano As Double = CStr(InputBox("Cooordenada " & EjeFijo & " del plano:")).A_Double(False)
+            Dim CoorPlano As Double = InputBox("Cooordenada " & EjeFijo & " del plano:").A_Double(False)
 
             Dim EstaEnPlano As Boolean
 
@@ -386,11 +386,11 @@ Partial Public Class FMain
         Try
 
             Dim Cad As String = InputBox("Seleccionar barras con valores positivos MAYORES a:")
-            Dim V_min As Double = CStr(Cad).A_Double(False)
+            Dim V_min As Double = Cad.A_Double(False)
             ' The second prompt defaults to the negated first value: entering 50 offers -50 as the
             ' lower limit for negative values.
             Cad = InputBox("Seleccionar barras con valores negativos MENORES a:", , Format$(-V_min))
-            Dim V_max As Double = CStr(Cad).A_Double(False)
+            Dim V_max As Double = Cad.A_Double(False)
             If Estruct.SelBarrasConValoresDiagramaMayorValor(V_min, V_max) Then
                 Redibujar()
             End If

@@ -430,7 +430,7 @@ Partial Public Class FMain
                                 ' hypothesis, that is, when its number is above 0.
                                 If Estruct.HipotesisActualNumero > 0 Then
                                     Using F As New FDiag
-                                        F.Barra = CInt(NN)
+                                        F.Barra = NN
                                         F.Estr = Estruct
                                         F.ShowDialog()
                                     End Using

@@ -244,7 +244,7 @@ Public Class FNudosBarras
 
             ' Moving to the next number fires _tb_0_TextChanged, which loads that member or
             ' prepares a new one.
-            _tb_0.Text = Format(CInt(elem) + 1)
+            _tb_0.Text = Format(elem + 1)
             _tb_0.Focus()
         Catch ex As Exception
             Util.MostrarError(ex, "")
