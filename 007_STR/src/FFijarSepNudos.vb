@@ -111,9 +111,7 @@ Public Class FFijarSepNudos
     ''' </summary>
     Private Function DimeIndiceActual() As Integer
         Try
-            Dim Indice As Integer
-            Indice = LGrupos.SelectedIndex
-            Return Indice
+            Return LGrupos.SelectedIndex
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

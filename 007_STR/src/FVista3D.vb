@@ -211,14 +211,11 @@ Public Class FVista3D
     Private Sub P_diana_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles P_diana.Click
         ' Click while axonometric is checked: applies and closes. Otherwise it only switches to
         ' axonometric, and a second click applies.
-        Const True_ As Boolean = 1 > 0
-        Const False_ As Boolean = 1 < 0
-
         Select Case o_axonometrica.Checked
-            Case True_
+            Case True
                 VFF.tipo = EVROLIN.Dibujo.__Vista.TiposVista.Axonometrica
                 b_ok_Click(b_ok, New System.EventArgs)
-            Case False_
+            Case False
                 o_axonometrica.Checked = True
         End Select
     End Sub

@@ -73,9 +73,7 @@ Module ModSubs
     ''' </summary>
     Public Function API_Ejecutar(ByRef hwnd As Integer, ByRef Archivo As String) As Integer
         Try
-            Dim Cadena As Integer
-            Cadena = ShellExecute(hwnd, "Open", Archivo, 0, 0, SW_NORMAL)
-            Return Cadena
+            Return ShellExecute(hwnd, "Open", Archivo, 0, 0, SW_NORMAL)
 
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -416,7 +414,7 @@ Module ModSubs
     Function DimeDistancia_PuntoARecta2D(ByVal Xp As Double, ByVal Yp As Double, ByVal X1r As Double, ByVal Y1r As Double,
                                          ByVal X2r As Double, ByVal Y2r As Double) As Double
         Try
-            Dim Alfa, Xc, Yc, Respuesta As Double
+            Dim Alfa, Xc, Yc As Double
             ' Equal x values, including two coincident points, are treated as a vertical line, and
             ' the result is the horizontal distance.
             If X1r = X2r Then
@@ -428,8 +426,7 @@ Module ModSubs
                 Yc = Y1r + m * (Xp - X1r)
                 ' The vertical offset times cos(atan m) is the perpendicular distance to the
                 ' infinite line. For y = x and the point (0,1), this gives 0.707.
-                Respuesta = Math.Abs(Math.Cos(Alfa) * (Yp - Yc))
-                Return Respuesta
+                Return Math.Abs(Math.Cos(Alfa) * (Yp - Yc))
             End If
 
         Catch ex As Exception
