@@ -120,10 +120,10 @@ Partial Public Class FMain
                 Cambiar_Fase(2)
             ElseIf RaP_Cargas.Checked Then
                 LTituloPanel.Text = "CARGAS"
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             ElseIf RaP_Apoyos.Checked Then
                 LTituloPanel.Text = "APOYOS"
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
         Catch ex As Exception
             MostrarError(ex)
@@ -183,7 +183,7 @@ Partial Public Class FMain
             ' Si ya estaba en estados el cambio no salta: la lista de hipótesis se rellena igual.
             If CoHipotesisTipo.SelectedIndex = TipoHipotesis.ESTADOS Then CoHipotesisTipo_SelectedIndexChanged(CoHipotesisTipo, EventArgs.Empty) Else CoHipotesisTipo.SelectedIndex = TipoHipotesis.ESTADOS
             LInfo2.Text = "Nº NUDOS: " & Estruct.ColNudos.Count & "  Nº BARRAS: " & Estruct.ColBarras.Count
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             If P1.ClientSize.Width <= 0 Or P1.ClientSize.Height <= 0 Then Exit Sub
             If Estruct.ColNudos.Count > 0 Then ZoomTodo() Else Redibujar()
         Catch ex As Exception

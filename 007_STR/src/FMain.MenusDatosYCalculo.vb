@@ -17,7 +17,7 @@ Partial Public Class FMain
     ''' <summary>Cálculo lineal (ClEstructura.Calcular, tras la comprobación de la clave) y vista de resultados.</summary>
     Private Sub CalcularEstructura()
         Try
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             If Estruct.Calcular(Me.Left + 50, Me.Top + 100) Then
                 PonerVistaEstructuraCalculada(False)
             End If
@@ -113,7 +113,7 @@ Partial Public Class FMain
 
     Private Sub DatosNudosCoordenadasMenuItem_Click(sender As Object, e As EventArgs) Handles DatosNudosCoordenadasMenuItem.Click
         Try
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             Estruct.ColNudos.MostrarPantalla(Estruct, 0)
             LInfo2.Text = "Nº nudos: " & Estruct.ColNudos.Count
             Redibujar()
@@ -152,7 +152,7 @@ Partial Public Class FMain
 
     Private Sub GeneracionAutomatica_Click(sender As Object, e As EventArgs) Handles GeneraciónAutomáticaToolStripMenuItem.Click
         Try
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             Estruct.MostrarPantallaGeneracionAutomatica()
             LInfo2.Text = "Nº NUDOS: " & Estruct.ColNudos.Count & "  Nº BARRAS: " & Estruct.ColBarras.Count
             ZoomTodo()

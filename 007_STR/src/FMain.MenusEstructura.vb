@@ -96,7 +96,7 @@ Partial Public Class FMain
                     Select Case Fase
                         Case 301 To 307, 310
                             CadEstad = B_tipos_esf.Text
-                        Case 309
+                        Case FaseSTR.Fase309_LineaInfluencia
                             CadEstad = "Linea de influencia"
                     End Select
                     Dim Texto As String = CoHipotesisTipo.Text & ": " & CoHipotesisNumero.Text
@@ -153,11 +153,11 @@ Partial Public Class FMain
         Try
             ' The phase is reset before the P-Delta calculation. If the calculation fails, the
             ' view stays at phase 0.
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             If Estruct.CalculoPDelta() Then
                 PonerVistaEstructuraCalculada(True)
             Else
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -197,7 +197,7 @@ Partial Public Class FMain
                 Estruct.LI_Distancia = F.z_Distancia
                 If Estruct.CalcularLI(F.z_Locales, F.z_DireccionCarga) Then
                     ' Phase 309 shows the influence line, drawn at once.
-                    Cambiar_Fase(309)
+                    Cambiar_Fase(FaseSTR.Fase309_LineaInfluencia)
                     Redibujar()
                 End If
             End If
@@ -687,7 +687,7 @@ Partial Public Class FMain
                     'escribir en la barra de estado que se puede mover la vista
                     LInfo1.Text = "Desplazar vista"
 
-                    Visu = 9
+                    Visu = VisuNo.PANTALLA_DESPLAZAR_PASO2
 
                     'activar boton finalizar
                     BFinalizar.Enabled = True
@@ -745,7 +745,7 @@ Partial Public Class FMain
                 Redibujar()
             Else
                 MsgBox("Seleccione las barras a copiar")
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
 
         Catch ex As Exception
@@ -783,7 +783,7 @@ Partial Public Class FMain
                 If NumBarra > 0 And NumBarra <= Estruct.ColBarras.Count Then
                     Estruct.ColBarras.Remove(NumBarra, Estruct)
                     LInfo2.Text = "Nº BARRAS: " & Format$(Estruct.ColBarras.Count)
-                    Cambiar_Fase(0)
+                    Cambiar_Fase(FaseSTR.Fase0_Inicial)
                     Redibujar()
                 End If
             End If
@@ -801,7 +801,7 @@ Partial Public Class FMain
             ' redraw.
             Estruct.ColBarras.BorrarSeleccion(Estruct)
             LInfo2.Text = "Nº BARRAS: " & Format$(Estruct.ColBarras.Count)
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             Redibujar()
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

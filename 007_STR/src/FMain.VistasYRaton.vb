@@ -442,7 +442,7 @@ Partial Public Class FMain
                     ' With the Selection button checked, Visu is forced to 11 before the dispatch,
                     ' except in the editing phases (1 to 299), whose clicks go to P1_Click.
                     ' Visu 0 leaves the left click with no effect.
-                    If TS_Seleccionar.Checked And Not (Fase > 0 And Fase < 300) Then Visu = 11
+                    If TS_Seleccionar.Checked And Not (Fase > 0 And Fase < 300) Then Visu = VisuNo.SELEC_W
                     Select Case Visu
                         Case 0 ' Se llamó la ventana Selección desde la barra de menús
                         Case Else
@@ -686,7 +686,7 @@ Partial Public Class FMain
                 FinalizarOpcionesVisualizacion()
                 ' Phases of 300 and above are kept, so the diagram modes survive turning Selection
                 ' on. Lower phases return to 0. Unchecking the button does nothing.
-                If Fase < 300 Then Cambiar_Fase(0)
+                If Fase < 300 Then Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
         Catch ex As Exception
             MostrarError(ex, "")

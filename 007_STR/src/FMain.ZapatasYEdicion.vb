@@ -307,7 +307,7 @@ Partial Public Class FMain
 		Try
 			' The phase is reset before the parameters dialog opens. The node count in the status
 			' bar is refreshed after the dialog closes.
-			Cambiar_Fase(0)
+			Cambiar_Fase(FaseSTR.Fase0_Inicial)
 			Estruct.MostrarPantallaParametros()
 			LInfo2.Text = "Nº nudos: " & Me.Estruct.ColNudos.Count
 			Redibujar()
