@@ -16,7 +16,7 @@ Partial Public Class FImprimir
             Dim TituloVALORES As String
             Dim I_D As String()
             Dim ii As Integer
-            Dim Lbifurcada As Double
+            Dim LBarra As Double
 
             Dim NPSEC As Integer
             Dim ICONT As Integer
@@ -98,13 +98,13 @@ Partial Public Class FImprimir
                         PASO = CInt(Estr.NPI / (Diagramas - 1))
                     End If
 
-                    Lbifurcada = Estr.ColBarras(ii).L
+                    LBarra = Estr.ColBarras(ii).L
 
                     For ICONT = 0 To Estr.NPI
 
                         ' ValorX is the distance from the dorsal node: with L = 6, NPI = 20 and
                         ' ICONT = 5 it is 1.5.
-                        ValorX = ICONT * Lbifurcada / Estr.NPI
+                        ValorX = ICONT * LBarra / Estr.NPI
                         ValorY = Estr.VECT_ZMAX(ii, ICONT)
                         ' A point prints only when ICONT equals FROM_POS exactly, and FROM_POS
                         ' then moves on by PASO, so each printed point sets the next target.
