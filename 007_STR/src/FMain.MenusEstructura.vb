@@ -33,8 +33,8 @@ Partial Public Class FMain
         Try
 
             ' The node numbers are passed to Swap as typed, without a range check here.
-            Dim Nudo1 As Integer = CStr(InputBox("Nudo 1")).A_Integer(False)
-            Dim Nudo2 As Integer = CStr(InputBox("Nudo 2")).A_Integer(False)
+            Dim Nudo1 As Integer = InputBox("Nudo 1").A_Integer(False)
+            Dim Nudo2 As Integer = InputBox("Nudo 2").A_Integer(False)
             Estruct.ColNudos.Swap(Estruct, Nudo1, Nudo2)
             Redibujar()
         Catch ex As Exception
@@ -96,7 +96,7 @@ Partial Public Class FMain
                     Select Case Fase
                         Case 301 To 307, 310
                             CadEstad = B_tipos_esf.Text
-                        Case 309
+                        Case FaseSTR.Fase309_LineaInfluencia
                             CadEstad = "Linea de influencia"
                     End Select
                     Dim Texto As String = CoHipotesisTipo.Text & ": " & CoHipotesisNumero.Text
@@ -153,11 +153,11 @@ Partial Public Class FMain
         Try
             ' The phase is reset before the P-Delta calculation. If the calculation fails, the
             ' view stays at phase 0.
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             If Estruct.CalculoPDelta() Then
                 PonerVistaEstructuraCalculada(True)
             Else
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -197,7 +197,7 @@ Partial Public Class FMain
                 Estruct.LI_Distancia = F.z_Distancia
                 If Estruct.CalcularLI(F.z_Locales, F.z_DireccionCarga) Then
                     ' Phase 309 shows the influence line, drawn at once.
-                    Cambiar_Fase(309)
+                    Cambiar_Fase(FaseSTR.Fase309_LineaInfluencia)
                     Redibujar()
                 End If
             End If
@@ -225,7 +225,7 @@ Partial Public Class FMain
             Visu = 13
             Do
                 Cad = InputBox("Nº del NUDO:", "Node:")
-                NNudo = CStr(Cad).A_Integer(False)
+                NNudo = Cad.A_Integer(False)
                 Select Case NNudo
                     Case Is <= 0, Is > Estruct.ColNudos.Count
                         Exit Do
@@ -277,7 +277,7 @@ Partial Public Class FMain
         Try
 
 
-            Dim Nseccion As Integer = CStr(InputBox("Nº de sección:")).A_Integer(False)
+            Dim Nseccion As Integer = InputBox("Nº de sección:").A_Integer(False)
             ' Section 0 is accepted here, while material numbers must start at 1.
             If Nseccion >= 0 And Nseccion <= Estruct.ColSeccion.Count Then
                 ' Selection by section, material or plane adds to what is already selected.
@@ -299,7 +299,7 @@ Partial Public Class FMain
         Try
 
 
-            Dim Nmaterial As Integer = CStr(InputBox("Nº de material:")).A_Integer(False)
+            Dim Nmaterial As Integer = InputBox("Nº de material:").A_Integer(False)
             If Nmaterial > 0 And Nmaterial <= Estruct.ColSeccion.Materiales.Count Then
                 For n As Integer = 1 To Estruct.ColBarras.Count
                     ' Material is obtained through the structure, not stored on the bar, which is
@@ -323,14 +323,14 @@ Partial Public Class FMain
         Try
 
 
-            Dim CadVendim As String = ""
+            Dim EjeFijo As String = ""
 
             Select Case Index
-                Case 0 : CadVendim = "Z"
-                Case 1 : CadVendim = "Y"
-                Case 2 : CadVendim = "X"
+                Case 0 : EjeFijo = "Z"
+                Case 1 : EjeFijo = "Y"
+                Case 2 : EjeFijo = "X"
             End Select
-            Dim CoorPlano As Double = CStr(InputBox("Cooordenada " & CadVendim & " del plano:")).A_Double(False)
+            Dim CoorPlano As Double = InputBox("Cooordenada " & EjeFijo & " del plano:").A_Double(False)
 
             Dim EstaEnPlano As Boolean
 
@@ -386,11 +386,11 @@ Partial Public Class FMain
         Try
 
             Dim Cad As String = InputBox("Seleccionar barras con valores positivos MAYORES a:")
-            Dim V_min As Double = CStr(Cad).A_Double(False)
+            Dim V_min As Double = Cad.A_Double(False)
             ' The second prompt defaults to the negated first value: entering 50 offers -50 as the
             ' lower limit for negative values.
             Cad = InputBox("Seleccionar barras con valores negativos MENORES a:", , Format$(-V_min))
-            Dim V_max As Double = CStr(Cad).A_Double(False)
+            Dim V_max As Double = Cad.A_Double(False)
             If Estruct.SelBarrasConValoresDiagramaMayorValor(V_min, V_max) Then
                 Redibujar()
             End If
@@ -687,7 +687,7 @@ Partial Public Class FMain
                     'escribir en la barra de estado que se puede mover la vista
                     LInfo1.Text = "Desplazar vista"
 
-                    Visu = 9
+                    Visu = VisuNo.PANTALLA_DESPLAZAR_PASO2
 
                     'activar boton finalizar
                     BFinalizar.Enabled = True
@@ -745,7 +745,7 @@ Partial Public Class FMain
                 Redibujar()
             Else
                 MsgBox("Seleccione las barras a copiar")
-                Cambiar_Fase(0)
+                Cambiar_Fase(FaseSTR.Fase0_Inicial)
             End If
 
         Catch ex As Exception
@@ -783,7 +783,7 @@ Partial Public Class FMain
                 If NumBarra > 0 And NumBarra <= Estruct.ColBarras.Count Then
                     Estruct.ColBarras.Remove(NumBarra, Estruct)
                     LInfo2.Text = "Nº BARRAS: " & Format$(Estruct.ColBarras.Count)
-                    Cambiar_Fase(0)
+                    Cambiar_Fase(FaseSTR.Fase0_Inicial)
                     Redibujar()
                 End If
             End If
@@ -801,7 +801,7 @@ Partial Public Class FMain
             ' redraw.
             Estruct.ColBarras.BorrarSeleccion(Estruct)
             LInfo2.Text = "Nº BARRAS: " & Format$(Estruct.ColBarras.Count)
-            Cambiar_Fase(0)
+            Cambiar_Fase(FaseSTR.Fase0_Inicial)
             Redibujar()
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
