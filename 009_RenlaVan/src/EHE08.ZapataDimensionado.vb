@@ -9,7 +9,7 @@ Partial Public Class EHE08
 
         ''' <summary>Cuando el deslizamiento obliga a redimensionar, se alterna entre incrementar el canto
         ''' y incrementar la zapata; cada vez que ocurre esta variable cambia de estado</summary>
-        Private g As Boolean
+        Private _IncrementarCantoAlDeslizar As Boolean
 
         ''' <summary> Dimensionar la zapata </summary>
         ''' <param name="ReiniciarDimensiones">Forzar el dimensionamiento a partir de las dimensiones mínimas</param>
@@ -87,7 +87,7 @@ Partial Public Class EHE08
                                 ' When sliding fails, the depth is raised and the footing enlarged
                                 ' on alternate passes. The flag is a field, so its state carries
                                 ' over between calls.
-                                If g Then
+                                If _IncrementarCantoAlDeslizar Then
                                     Canto += 0.05
                                 Else
                                     If IncrementaZapata() = False Then
@@ -99,7 +99,7 @@ Partial Public Class EHE08
                                         Return False
                                     End If
                                 End If
-                                g = Not g
+                                _IncrementarCantoAlDeslizar = Not _IncrementarCantoAlDeslizar
                                 Iterar = False
                                 Exit For
                             ElseIf _Res_PunzCDS(n1) < 1 Then

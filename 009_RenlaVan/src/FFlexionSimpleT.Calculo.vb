@@ -343,7 +343,7 @@ Partial Public Class FFlexionSimpleT
             ' Later calls return at once, so the combo lists and the unit items are never added
             ' twice. When a caller initialises the form with arguments before it loads, the
             ' argumentless call from Load returns here and keeps those values.
-            If b Then Return True
+            If _IniciarFormularioHecho Then Return True
             RellenaComboTiposSituacion(Me.CoSituacion)
             RellenaComboRedondosArmado(CoDiametroT)
             RellenaComboRedondosArmado(CoDiametroC)
@@ -386,7 +386,7 @@ Partial Public Class FFlexionSimpleT
 
             ' The flag is set only after every step succeeded. On an exception the function ends
             ' without a Return and yields False.
-            b = True
+            _IniciarFormularioHecho = True
             Return True
         Catch ex As Exception
             MsgBox(ex.ToString)

@@ -32,7 +32,7 @@ Partial Public Class FFlexionSimpleT
     ''' <summary>
     ''' True once IniciarFormulario has filled the combos and the units; later calls return at once.
     ''' </summary>
-    Private b As Boolean
+    Private _IniciarFormularioHecho As Boolean
 
 #Region "Niveles de control"
 

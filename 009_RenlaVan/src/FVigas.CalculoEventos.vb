@@ -39,7 +39,7 @@ Partial Public Class FVigas
     End Class
 
     ''' <summary>Evita que Calc_Viga se ejecute dentro de sí mismo.</summary>
-    Private c As Boolean
+    Private _CalculandoViga As Boolean
     ''' <summary>True tras pulsar Calcular; hasta entonces el dibujo queda vacío.</summary>
     Private _Calculado As Boolean
     ''' <summary>Abscisa (m, desde el inicio de la viga) del punto del que se muestran los esfuerzos.</summary>
@@ -368,7 +368,7 @@ Partial Public Class FVigas
     ''' </summary>
     Private Sub Redibujar()
         Try
-            If c Then Exit Sub
+            If _CalculandoViga Then Exit Sub
             If Not _Calculado Or NBarras = 0 Or P1.ClientSize.Width < 1 Or P1.ClientSize.Height < 1 Then
                 If _Imagen IsNot Nothing Then _Imagen.Dispose()
                 _Imagen = Nothing

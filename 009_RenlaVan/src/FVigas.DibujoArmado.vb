@@ -68,9 +68,9 @@ Partial Public Class FVigas
 
     Private Sub Calc_Viga(ByVal SD As System.Drawing.Graphics, ByRef Device As Integer, Optional ByRef DatosDXF As String = "")
         Try
-            ' Re-entrancy guard. The Finally block clears c even after the early Exit Sub below.
-            If c Then Exit Sub
-            c = True
+            ' Re-entrancy guard. The Finally block clears _CalculandoViga even after the early Exit Sub below.
+            If _CalculandoViga Then Exit Sub
+            _CalculandoViga = True
 
             If NBarras > 0 Then
                 If Not OUds_0.Checked And Not OUds_1.Checked And TBarra.Text <> "" Then
@@ -109,7 +109,7 @@ Partial Public Class FVigas
         Catch ex As System.Exception
             MITEVEX.Util.MostrarError(ex, "")
         Finally
-            c = False
+            _CalculandoViga = False
         End Try
     End Sub
 
