@@ -535,7 +535,7 @@ Public Class FMain
     ''' Clicking the fyd label opens the steel editor. The table is then rebuilt with the resulting
     ''' fyd.
     ''' </summary>
-    Private Sub P_Fyk_Click(sender As Object, e As EventArgs) Handles P_Fyd.Click
+    Private Sub P_Fyd_Click(sender As Object, e As EventArgs) Handles P_Fyd.Click
         MostrarMaterialAcero()
         RellenaLvRedondosArmado()
     End Sub

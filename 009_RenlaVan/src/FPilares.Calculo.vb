@@ -256,7 +256,7 @@ Partial Friend Class FPilares
     End Sub
 
 
-    Private Sub b_salir_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TSB_Cerrar.Click
+    Private Sub TSB_Cerrar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TSB_Cerrar.Click
         Me.Close()
     End Sub
 

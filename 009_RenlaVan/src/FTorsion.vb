@@ -395,7 +395,7 @@ Public Class FTorsion
         MITEVEX.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 
-    Private Sub T_A_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles t_rec.KeyPress
+    Private Sub t_rec_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles t_rec.KeyPress
         MITEVEX.Form.__Eventos.KeyPress_CorrigeComa(e)
     End Sub
 

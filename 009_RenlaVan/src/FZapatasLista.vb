@@ -17,7 +17,7 @@ Public Class FZapatasLista
     ''' </summary>
     Public z_Zap As Zapatas
 
-    Private Sub TSB_Cerrar_Click(sender As System.Object, e As System.EventArgs) Handles CerrarMenuItem.Click
+    Private Sub CerrarMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CerrarMenuItem.Click
         Try
             Me.Close()
         Catch ex As Exception

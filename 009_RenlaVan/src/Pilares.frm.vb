@@ -282,7 +282,7 @@ Partial Friend Class FPilares
 		End Try
 	End Sub
 
-	Private Sub BComprobarSeccion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiagramaNMMenuItem.Click
+	Private Sub DiagramaNMMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiagramaNMMenuItem.Click
 		Try
 
 			ComprobarArmaduraActual()
