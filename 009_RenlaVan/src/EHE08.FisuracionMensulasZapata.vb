@@ -123,7 +123,7 @@ Partial Public Class EHE08
                     Dim Hy_cm As Double = Canto_m * 100
                     ' Zero width or depth returns False before any ByRef result is written.
                     If Bx_cm = 0 Or Hy_cm = 0 Then Return False
-                    Dim Als As Double = CType(EHE_Mat.AceroPasivo, BelreMex.EHE08.Acero).Es_Nmm2
+                    Dim Es_Nmm2 As Double = CType(EHE_Mat.AceroPasivo, BelreMex.EHE08.Acero).Es_Nmm2
 
                     'Recubrimientos
                     Dim r_cm As Double = c_mm / 10 '(en elementos prefabricados el recubrimiento en 1,5 cm)
@@ -200,11 +200,11 @@ Partial Public Class EHE08
                     End If
 
                     '8.- Deformacion unitaria media de las armaduras
-                    RespEsm = RespSigmaS / Als * (1 - K2 * (RespSigmaSr / RespSigmaS) ^ 2)
+                    RespEsm = RespSigmaS / Es_Nmm2 * (1 - K2 * (RespSigmaSr / RespSigmaS) ^ 2)
                     ' Lower bound 0.4·σs/Es holds even when σsr is close to σs. For example, with
                     ' K2 = 0.5 and σsr = σs the formula alone would give 0.5·σs/Es, which is above
                     ' the bound.
-                    RespEsm = Max(RespEsm, 0.4 * RespSigmaS / Als)
+                    RespEsm = Max(RespEsm, 0.4 * RespSigmaS / Es_Nmm2)
 
                     '9.- Calculo de la abertura de fisura  Wk(mm)
                     RespWk_mm = Beta * RespSm_cm * RespEsm * 10

@@ -616,16 +616,15 @@ Partial Public Class EHE08
                 '   2º cociente entre el área encerrada por la línea media del perímetro (A_m2)
                 ' y su perímetro (U_m) 
                 Try
-                    Dim RespuestaOld As Double = A_m2 / U_m
+                    Dim CocienteAU As Double = A_m2 / U_m
                     Dim hmin As Double = 2 * c_m
-                    Dim ho As Double = ho_m
 
                     Dim Resultado As Double
 
 
-                    Resultado = System.Math.Max(RespuestaOld, hmin)
+                    Resultado = System.Math.Max(CocienteAU, hmin)
 
-                    If EsHueco Then Resultado = System.Math.Min(Resultado, ho)
+                    If EsHueco Then Resultado = System.Math.Min(Resultado, ho_m)
 
                     EspesorEficaz_he_m = Resultado
 
