@@ -75,7 +75,7 @@ Partial Public Class FFlexionSimpleT
                                  z_TipoElemento, 2, , z_Superior, z_DiamComprimida)
 
 
-            UsCortante.Text = CStr(z_Cort.LIncT.Text)
+            UsCortante.Text = z_Cort.LIncT.Text
 
         Catch ex As Exception
             ' On any error UsCortante keeps its previous text.

@@ -15,7 +15,7 @@ Public Class FTorsion
 
     Private _Seccion As ClSeccion
 
-    Dim _Situacion As TiposSituacion = 0
+    Dim _Situacion As TiposSituacion = TiposSituacion.Persistente
 
     Private Function CalcularTorsion() As Boolean
 
