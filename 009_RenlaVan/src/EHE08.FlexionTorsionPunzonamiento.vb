@@ -169,7 +169,7 @@ Partial Public Class EHE08
                 If mvarCalcMinMeca Then
                     'ARMADURA LONGITUDINAL BANDA TRACCION
                     fmd_kN_cm = Material.AceroPasivo.fyd_Nmm2(_Situacion) / 98
-                    fcd_kN_cm2 = Material.Hormigon.fcd_Nmm2(_Situacion) * 1000 / 9.80665
+                    fcd_kN_cm2 = Material.Hormigon.fcd_Nmm2(_Situacion) * 1000 / gl_g
                     D = mvarSeccion.ColContornos(1).D(1)
                     ' z is the distance from the centroid to the fibre at D, and W = I1/z. A zero
                     ' or negative z leaves W, and so the result, at 0.
@@ -207,7 +207,7 @@ Partial Public Class EHE08
                 ' When fyd or H is 0 the function value is never assigned, so it returns 0.
                 If (_Material.AceroPasivo.fyd_Nmm2(_Situacion) = 0) Or (H = 0) Then
                 Else
-                    As_primer_tanteo = Md_mKN / 9.80665 * 1000 / 0.81 / (_Material.AceroPasivo.fyd_Nmm2(_Situacion) * 100 / 9.80665) / H
+                    As_primer_tanteo = Md_mKN / gl_g * 1000 / 0.81 / (_Material.AceroPasivo.fyd_Nmm2(_Situacion) * 100 / gl_g) / H
                 End If
 
             End Function

@@ -313,8 +313,8 @@ Partial Public Class EHE08
 
                 ' This converts kg/cm2 to MPa: 1 kg/cm2 × 9.80665 / 100 = 0.0981 MPa, so 2 kg/cm2
                 ' is written as 0.2.
-                Texto = Texto.Replace("$$TAdm$", Format(TAdm * 9.80665 / 100, "0.##"))
-                Texto = Texto.Replace("$$TAdm_MPa$", Format(TAdm * 9.80665 / 100, "0.##"))
+                Texto = Texto.Replace("$$TAdm$", Format(TAdm * gl_g / 100, "0.##"))
+                Texto = Texto.Replace("$$TAdm_MPa$", Format(TAdm * gl_g / 100, "0.##"))
                 Texto = Texto.Replace("$$TAdm_kgcm2$", Format(TAdm, "0.##"))
 
 

@@ -502,8 +502,8 @@ Partial Public Class EHE08
                     If EnTon Then
                         ' The input was in tonnes-force, so 9.80665 converts it to kN before any
                         ' resistance is compared with it.
-                        Vrd = Vrd * 9.80665
-                        Nd = Nd * 9.80665
+                        Vrd = Vrd * gl_g
+                        Nd = Nd * gl_g
                     End If
                     Dim Seno_Alfa As Double
 

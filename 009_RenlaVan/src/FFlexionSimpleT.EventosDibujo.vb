@@ -178,7 +178,7 @@ Partial Public Class FFlexionSimpleT
                     LMd.Visible = False
                     LUds.Visible = False
                 Case 1
-                    LMd.Text = t_md.Text.A_Double * 9.80665
+                    LMd.Text = t_md.Text.A_Double * gl_g
                     LMd.Visible = True
                     LUds.Visible = True
                 Case 2
