@@ -536,9 +536,9 @@ Partial Public Class FSolicitacionesNormales
 
             ELU.AsignaDatos(Secc, Subseccion, _DivisionesSeccion, z_Situacion)
 
-            ' A balance search runs only with the T force unit option checked.
-            Dim NoBuscarBalanceo As Boolean = (Not UdFuerzaTMenuItem.Checked)
-            ELU.CalculaNuMu(NoBuscarBalanceo, PlanoDeform, TetaRad, R_EsfuerzosUltimos, _
+            ' Results come in kN unless the T force unit option is checked.
+            Dim En_kN As Boolean = (Not UdFuerzaTMenuItem.Checked)
+            ELU.CalculaNuMu(En_kN, PlanoDeform, TetaRad, R_EsfuerzosUltimos, _
                             ElimininarHormigonTraccionadoMenuItem.Checked, R_Dominio, _
                             DefMaxAcero, AxilContornos, PretN_cm, _Presol_SubseccionAfectada, _Presol_Curvatura(0), _Presol_EpsG(0), _
                             UsarResistenciasCaracteristicas, FLog)
