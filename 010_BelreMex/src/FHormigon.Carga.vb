@@ -15,7 +15,7 @@ Partial Public Class FHormigon
         Try
             If z_Hormigon Is Nothing Then z_Hormigon = New CMaterial(CMaterial.TipoMaterial.HormigonArmado, "", "", CMaterial.Normativas.Ehe08)
             If z_Hormigon.Hormigon Is Nothing Then z_Hormigon.Hormigon = New EHE08.Hormigon
-            c = True
+            _Cargando = True
             _Hormigon = z_Hormigon.Clonar
             Dim M As CMaterial = z_Hormigon
             Dim H As EHE08.Hormigon = M.Hormigon
@@ -102,10 +102,10 @@ Partial Public Class FHormigon
                 GrAceroPasivo.Enabled = False
                 GrDiagramaAcero.Enabled = False
             End If
-            c = False
+            _Cargando = False
             RellenarMaterial()
         Catch ex As Exception
-            c = False
+            _Cargando = False
             MostrarError(ex, "")
         End Try
     End Sub
@@ -146,7 +146,7 @@ Partial Public Class FHormigon
     ''' </summary>
     Private Function RellenarMaterial() As Boolean
         Try
-            If c Then Return False
+            If _Cargando Then Return False
             If _Hormigon Is Nothing OrElse _Hormigon.Hormigon Is Nothing Then Return False
             Dim H As EHE08.Hormigon = _Hormigon.Hormigon
             Dim Pers As EHE08.TiposSituacion = EHE08.TiposSituacion.Persistente

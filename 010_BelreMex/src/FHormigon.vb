@@ -43,6 +43,6 @@ Partial Public Class FHormigon
     ''' </summary>
     Private _Hormigon As CMaterial
 
-    Private c As Boolean
+    Private _Cargando As Boolean
 
 End Class
