@@ -143,7 +143,7 @@ Partial Public Class FHormigon
             ' 9.80665 is standard gravity, so dividing the kN figure by it gives tonnes-force.
             ' Example: 30 → 30,000 kN and 3,059 t, rounded to whole numbers with thousands
             ' separators.
-            LEcmton.Text = Format(LEcm.Text.A_Double * 1000 / 9.80665, "#,###,###,##0")
+            LEcmton.Text = Format(LEcm.Text.A_Double * 1000 / gl_g, "#,###,###,##0")
         Catch ex As Exception
 
         End Try
@@ -153,7 +153,7 @@ Partial Public Class FHormigon
         Try
             ' Same conversion as for LEcm: ×1000 for kN, then ÷9.80665 for tonnes-force.
             LEcKN.Text = Format(LEc.Text.A_Double * 1000, "#,###,###,##0")
-            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / 9.80665, "#,###,###,##0")
+            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / gl_g, "#,###,###,##0")
         Catch ex As Exception
 
         End Try

@@ -297,7 +297,7 @@ Partial Public Class FHormigonAci
             ' gravity 9.80665 gives t/m². For example, 25000 N/mm² shows 25,000,000 kN/m² and
             ' about 2,549,290 t/m².
             LEcKN.Text = Format(LEc.Text.A_Double * 1000, "#,###,###,##0")
-            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / 9.80665, "#,###,###,##0")
+            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / gl_g, "#,###,###,##0")
 
         Catch ex As Exception
         End Try

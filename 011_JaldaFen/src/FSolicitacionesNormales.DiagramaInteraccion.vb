@@ -506,7 +506,7 @@ Partial Public Class FSolicitacionesNormales
                         ' cap. With PhiAci = 0.65 and LCoefMax = 1000 the cap is 650, or 66.28
                         ' after dividing by 9.80665 when UdFuerzaTMenuItem is checked.
                         Dim NMaxFijada As Double = (Diagrama(NP, NS).PhiAci * LCoefMax.Text.A_Double(False))
-                        If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / 9.80665
+                        If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / gl_g
                         If NMaxFijada <> 0 Then
                             N = Math.Min(N, NMaxFijada)
                         End If
@@ -546,7 +546,7 @@ Partial Public Class FSolicitacionesNormales
                             Muy = Muy * Diagrama(NP, NS).PhiAci
                             Muz = Muz * Diagrama(NP, NS).PhiAci
                             Dim NMaxFijada As Double = (Diagrama(NP, NS).PhiAci * LCoefMax.Text.A_Double(False))
-                            If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / 9.80665
+                            If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / gl_g
                             If NMaxFijada <> 0 Then
                                 N = Math.Min(N, NMaxFijada)
                             End If
