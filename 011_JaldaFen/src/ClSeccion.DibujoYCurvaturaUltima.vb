@@ -28,13 +28,13 @@ Partial Public Class ClSeccion
                 'Si no hay subsecciones lo dibujamos todo
                 Dim Nc As Integer = Me.ColContornos.Count
                 For i As Integer = 1 To Nc
-                    Dim hacerlo As Boolean = False
+                    Dim BordeNegrita As Boolean = False
 
                     ' Contorno is 1-based and is matched against the loop index, so 0 highlights
                     ' nothing.
-                    If Contorno = i Then hacerlo = True
+                    If Contorno = i Then BordeNegrita = True
 
-                    Me.ColContornos.Item(i).Dibuja(Superficie, False, Vista, Rellenar, False, hacerlo, False, False, Nothing, False)
+                    Me.ColContornos.Item(i).Dibuja(Superficie, False, Vista, Rellenar, False, BordeNegrita, False, False, Nothing, False)
                 Next
             Else
                 'Sólo dibujo la subsección que me han pedido
@@ -42,11 +42,11 @@ Partial Public Class ClSeccion
                 ' Highlighting compares against Orden, which AsignaOrden assigns just before this
                 ' loop.
                 For Each Contorno_Subseccion As ClContorno In Me.ColSubsecciones(Subseccion).ColContornos
-                    Dim hacerlo As Boolean = False
+                    Dim BordeNegrita As Boolean = False
 
-                    If Contorno = Contorno_Subseccion.Orden Then hacerlo = True
+                    If Contorno = Contorno_Subseccion.Orden Then BordeNegrita = True
 
-                    Contorno_Subseccion.Dibuja(Superficie, False, Vista, Rellenar, False, hacerlo, False, False, Nothing, False)
+                    Contorno_Subseccion.Dibuja(Superficie, False, Vista, Rellenar, False, BordeNegrita, False, False, Nothing, False)
                 Next
             End If
 

@@ -57,19 +57,19 @@ Partial Public Class ClSeccion
 
     Function PantallaNuevoContorno(ByVal Seccion As ClSeccion, ByRef Materiales As BelreMex.ColMateriales) As Boolean
         Try
-            Dim searchForm As New FContorno
+            Dim pantalla As New FContorno
             Dim Contorno As New ClContorno(UdLon)
             Contorno.MostrarArmado = MostrarArmado
-            searchForm.z_Seccion = Seccion
-            searchForm.z_Contorno = Contorno
-            searchForm.z_LetraX = LetraX
-            searchForm.z_LetraY = LetraY
-            searchForm.z_SignoX = 1
-            searchForm.z_SignoY = 1
-            searchForm.z_Materiales = Materiales
+            pantalla.z_Seccion = Seccion
+            pantalla.z_Contorno = Contorno
+            pantalla.z_LetraX = LetraX
+            pantalla.z_LetraY = LetraY
+            pantalla.z_SignoX = 1
+            pantalla.z_SignoY = 1
+            pantalla.z_Materiales = Materiales
             ' Returns False when the dialog is not accepted, because the function value is never
             ' set on that path.
-            If searchForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If pantalla.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Add creates the entry from the basic dimensions only. CopiaContorno then copies
                 ' the dialog's full contour into the last element, so this relies on Add appending
                 ' at index Count.
@@ -109,19 +109,19 @@ Partial Public Class ClSeccion
 
     Function PantallaEditarContorno(ByVal Contorno As Integer, ByVal Materiales As BelreMex.ColMateriales, Optional ByVal PantallaArmado As Boolean = False) As Boolean
         Try
-            Dim searchForm As New FContorno
-            searchForm.z_LetraX = LetraX
-            searchForm.z_LetraY = LetraY
-            searchForm.z_SignoX = 1
-            searchForm.z_SignoY = 1
+            Dim pantalla As New FContorno
+            pantalla.z_LetraX = LetraX
+            pantalla.z_LetraY = LetraY
+            pantalla.z_SignoX = 1
+            pantalla.z_SignoY = 1
 
-            searchForm.z_Seccion = Me
+            pantalla.z_Seccion = Me
             ' The dialog edits a copy. Cancelling leaves the stored contour untouched, and the
             ' copy is written back only on OK.
             Dim Cont As New ClContorno(UdLon)
             ColContornos.CopiaContorno(ColContornos(Contorno), Cont)
-            searchForm.z_Contorno = Cont
-            searchForm.z_Materiales = Materiales
+            pantalla.z_Contorno = Cont
+            pantalla.z_Materiales = Materiales
 
             ' Reinforcement is shown when the section asks for it or the contour already has
             ' perimeter or coordinate reinforcement.
@@ -130,11 +130,11 @@ Partial Public Class ClSeccion
                 ' Tab selection applies only when reinforcement is shown and PantallaArmado is
                 ' requested.
                 If PantallaArmado Then
-                    searchForm.TabControl1.SelectedIndex = 2
+                    pantalla.TabControl1.SelectedIndex = 2
                 End If
             End If
 
-            If searchForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If pantalla.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ColContornos.CopiaContorno(Cont, ColContornos(Contorno))
                 Dim i As Double = Nothing,
                      minG As Double = Nothing,
@@ -634,10 +634,10 @@ Partial Public Class ClSeccion
     Function PantallaNuevaSubseccion() As Boolean
         Try
             ' The dialog receives only the section, with no sub-section set.
-            Dim searchForm As New FSubseccion
-            searchForm.z_Seccion = Me
+            Dim pantalla As New FSubseccion
+            pantalla.z_Seccion = Me
             ' Returns True whatever the dialog result.
-            searchForm.ShowDialog()
+            pantalla.ShowDialog()
 
             Return True
         Catch ex As Exception
@@ -646,10 +646,10 @@ Partial Public Class ClSeccion
     End Function
     Function PantallaEditarSubseccion(Subseccion As Integer) As Boolean
         Try
-            Dim searchForm As New FSubseccion
-            searchForm.z_Seccion = Me
-            searchForm.z_Subseccion = ColSubsecciones(Subseccion)
-            searchForm.ShowDialog()
+            Dim pantalla As New FSubseccion
+            pantalla.z_Seccion = Me
+            pantalla.z_Subseccion = ColSubsecciones(Subseccion)
+            pantalla.ShowDialog()
 
             Return True
         Catch ex As Exception
