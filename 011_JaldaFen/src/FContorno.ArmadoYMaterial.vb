@@ -67,15 +67,15 @@ Partial Public Class FContorno
     Private Function AsignaArmado() As Boolean
         Try
             ' The last grid row is left out, so a grid with N rows gives N - 1 bars.
-            Dim param As Integer = StrGr.StrGr.RowCount - 1
+            Dim NumArmaduras As Integer = StrGr.StrGr.RowCount - 1
             With z_Contorno.ColArmaduras
                 ' Surplus bars are removed from the end before CrearArmaduras is asked for the new
                 ' count.
-                Do While .Count > param
+                Do While .Count > NumArmaduras
                     .Remove(.Count)
                 Loop
-                z_Contorno.ColArmaduras.CrearArmaduras(param)
-                For I = 0 To param - 1
+                z_Contorno.ColArmaduras.CrearArmaduras(NumArmaduras)
+                For I = 0 To NumArmaduras - 1
                     ' Column order (area in cm2, uc, vc) must match the order written in
                     ' ListaArmadoPorCoordenadas.
                     Dim Area_cm2 As Double = StrGr.StrGr.ValorD(0, I)
@@ -103,17 +103,17 @@ Partial Public Class FContorno
     Private Sub ChCentrado_CheckedChanged(sender As Object, e As EventArgs) Handles ChCentrado.CheckedChanged, ChCentrado.VisibleChanged
         Try
             If _Iniciado Then
-                Dim centrado As Boolean
+                Dim EditarIncrementos As Boolean
                 ' The increment boxes are enabled only when the origin is not centred.
                 If ChCentrado.Visible And ChCentrado.Checked Then
-                    centrado = False
+                    EditarIncrementos = False
                     z_Contorno.CentrarOrigen = True
                 Else
-                    centrado = True
+                    EditarIncrementos = True
                     z_Contorno.CentrarOrigen = False
                 End If
-                TIncremento_u.Enabled = centrado
-                TIncremento_v.Enabled = centrado
+                TIncremento_u.Enabled = EditarIncrementos
+                TIncremento_v.Enabled = EditarIncrementos
                 ' Re-runs the TD0 handler so the new centring choice is applied at once.
                 If _Iniciado Then _TD_0_TextChanged(TD0, Nothing)
             End If
