@@ -98,9 +98,9 @@ Partial Public Class FSolicitacionesNormales
             ' skipped, and J indexes Def and Cos together, so both must list the same contours
             ' from 1 upward.
             For J As Integer = 1 To Def.GetUpperBound(0)
-                Dim RRR As New System.Windows.Forms.ListViewItem(J.ToString & "-" & Cos(J).Nombre)
-                RRR.SubItems.Add(Format(PonSigno(Def(J)), "0.00"))
-                LvContorno.Items.Add(RRR)
+                Dim ItemContorno As New System.Windows.Forms.ListViewItem(J.ToString & "-" & Cos(J).Nombre)
+                ItemContorno.SubItems.Add(Format(PonSigno(Def(J)), "0.00"))
+                LvContorno.Items.Add(ItemContorno)
             Next
             P_I.Invalidate()
             PictSeccion.Invalidate()
