@@ -359,9 +359,7 @@ Partial Public Class FHormigon
                 Exit Sub
             End If
 
-            Dim Valor As Double = TMu.Text.A_Double
-
-            _Hormigon.Mu = Valor
+            _Hormigon.Mu = TMu.Text.A_Double
             ' A change in Poisson's ratio changes G, so G is recomputed here as well.
             TG_Nmm2.Text = Format(_Hormigon.CalcularG_Nmm2(ChGNulo.Checked), "")
         Catch ex As Exception
@@ -419,9 +417,7 @@ Partial Public Class FHormigon
                 Exit Sub
             End If
 
-            Dim t As Double = TJ1.Text.A_Double
-
-            _Hormigon.Hormigon.J1 = t
+            _Hormigon.Hormigon.J1 = TJ1.Text.A_Double
         Catch ex As Exception
 
         End Try
@@ -432,9 +428,7 @@ Partial Public Class FHormigon
                 Exit Sub
             End If
 
-            Dim t As Double = TJ2.Text.A_Double
-
-            _Hormigon.Hormigon.J2 = t
+            _Hormigon.Hormigon.J2 = TJ2.Text.A_Double
         Catch ex As Exception
 
         End Try
@@ -670,9 +664,8 @@ Partial Public Class FHormigon
                 Exit Sub
             End If
 
-            Dim t As Double = TG_Nmm2.Text.A_Double
             ' The unit display box is rebuilt from the material's G_ud after G is stored.
-            _Hormigon.G_Nmm2 = t
+            _Hormigon.G_Nmm2 = TG_Nmm2.Text.A_Double
             TG.Text = Format(_Hormigon.G_ud, EHE08.DimeFormato(_Hormigon.G_ud))
 
         Catch ex As Exception
@@ -685,9 +678,8 @@ Partial Public Class FHormigon
             If _Hormigon Is Nothing Then
                 Exit Sub
             End If
-            Dim t As Double = TTerm.Text.A_Double
             ' The thermal value is stored as parsed, with no range check.
-            _Hormigon.Term = t
+            _Hormigon.Term = TTerm.Text.A_Double
         Catch ex As Exception
             MostrarError(ex, "")
         End Try

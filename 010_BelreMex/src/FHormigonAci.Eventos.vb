@@ -644,8 +644,7 @@ Partial Public Class FHormigonAci
 
         Try
 
-            Dim G As Double = TG_Nmm2.Text.A_Double
-            _Horm.G_Nmm2 = G
+            _Horm.G_Nmm2 = TG_Nmm2.Text.A_Double
 
             TG.Text = Format(_Horm.G_ud, EHE08.DimeFormato(_Horm.G_ud))
 

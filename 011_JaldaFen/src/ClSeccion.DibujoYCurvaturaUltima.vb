@@ -190,8 +190,7 @@ Partial Public Class ClSeccion
             '-Calculamos la escala en x e y:
             If Vista Is Nothing Then Vista = New __Vista("Defecto", __Vista.TiposVista.Planta, 0, 0)
             '-Nos salimos de la rejilla verdadera para que tenga un pequeño boder alrededor
-            Dim Resultado = Vista.Centrar(AreaDibujo, AreaPiezas, False, 20, False, False)
-            Return Resultado
+            Return Vista.Centrar(AreaDibujo, AreaPiezas, False, 20, False, False)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

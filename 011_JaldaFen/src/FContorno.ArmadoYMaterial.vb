@@ -48,8 +48,7 @@ Partial Public Class FContorno
     ''' TextChanged is also handled, so each typed change updates the diameter.
     ''' </summary>
     Private Sub CoDiametro_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CoDiametro.SelectedIndexChanged, CoDiametro.TextChanged
-        Dim diametro = CoDiametro.Text.A_Double
-        z_Contorno.ArmaduraPerimetralDiametro_mm = diametro
+        z_Contorno.ArmaduraPerimetralDiametro_mm = CoDiametro.Text.A_Double
         ColocaRec()
     End Sub
 
