@@ -169,7 +169,7 @@ Partial Public Class FHormigonAci
     ''' Activated fires each time the form regains focus, so RellenarMaterial reruns every time. The
     ''' guard covers activation before a material has been assigned.
     ''' </summary>
-    Private Sub FMaterial_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FHormigonAci_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         If _Horm Is Nothing Then Exit Sub
 
