@@ -56,7 +56,7 @@ Partial Public Class ClSeccion
             ReDim RespEpsilonGR(1)
             ReDim RespCurvatura(1)
 
-            Dim CoefMayoracion = SeccCalculo(0).Coef_m
+            Dim Coef_m = SeccCalculo(0).Coef_m
 
             Select Case OBJ.TipoEsfuerzo
                 Case ClCarga.TiposEsfuerzos.Pretensado
@@ -74,7 +74,7 @@ Partial Public Class ClSeccion
                     ' A and VG_m are read right after the geometric calculation for the origin
                     ' subsection. The next property calculation on the same object recomputes
                     ' them.
-                    ARB_i = SeccCalculo(0).A * CoefMayoracion * CoefMayoracion
+                    ARB_i = SeccCalculo(0).A * Coef_m * Coef_m
                     VG_i = SeccCalculo(0).VG_m
 
 
@@ -236,8 +236,8 @@ Partial Public Class ClSeccion
                     Next
 
                     'Epsilon de rigidez final a aplicar a los contornos
-                    EpsilonCr = Math.Sqrt(SeccCalculo(0).I1 / SeccCalculo(0).A) * CoefMayoracion
-                    Dim Alfa As Double = (1 + (BrazoMaximaCurvatura / EpsilonCr) ^ 2) * ARB_i / (SeccCalculo(0).A * CoefMayoracion * CoefMayoracion)
+                    EpsilonCr = Math.Sqrt(SeccCalculo(0).I1 / SeccCalculo(0).A) * Coef_m
+                    Dim Alfa As Double = (1 + (BrazoMaximaCurvatura / EpsilonCr) ^ 2) * ARB_i / (SeccCalculo(0).A * Coef_m * Coef_m)
 
                     'Como estima que se recuperan completamente las tensiones, la que se mantiene la indica el coeficiente Alfa.
 
