@@ -169,7 +169,7 @@ Partial Public Class FHormigonAci
     ''' Activated fires each time the form regains focus, so RellenarMaterial reruns every time. The
     ''' guard covers activation before a material has been assigned.
     ''' </summary>
-    Private Sub FMaterial_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FHormigonAci_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         If _Horm Is Nothing Then Exit Sub
 
@@ -297,7 +297,7 @@ Partial Public Class FHormigonAci
             ' gravity 9.80665 gives t/m². For example, 25000 N/mm² shows 25,000,000 kN/m² and
             ' about 2,549,290 t/m².
             LEcKN.Text = Format(LEc.Text.A_Double * 1000, "#,###,###,##0")
-            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / 9.80665, "#,###,###,##0")
+            LEcTon.Text = Format(LEc.Text.A_Double * 1000 / gl_g, "#,###,###,##0")
 
         Catch ex As Exception
         End Try
@@ -644,8 +644,7 @@ Partial Public Class FHormigonAci
 
         Try
 
-            Dim G As Double = TG_Nmm2.Text.A_Double
-            _Horm.G_Nmm2 = G
+            _Horm.G_Nmm2 = TG_Nmm2.Text.A_Double
 
             TG.Text = Format(_Horm.G_ud, EHE08.DimeFormato(_Horm.G_ud))
 

@@ -98,9 +98,9 @@ Partial Public Class FSolicitacionesNormales
             ' skipped, and J indexes Def and Cos together, so both must list the same contours
             ' from 1 upward.
             For J As Integer = 1 To Def.GetUpperBound(0)
-                Dim RRR As New System.Windows.Forms.ListViewItem(J.ToString & "-" & Cos(J).Nombre)
-                RRR.SubItems.Add(Format(PonSigno(Def(J)), "0.00"))
-                LvContorno.Items.Add(RRR)
+                Dim ItemContorno As New System.Windows.Forms.ListViewItem(J.ToString & "-" & Cos(J).Nombre)
+                ItemContorno.SubItems.Add(Format(PonSigno(Def(J)), "0.00"))
+                LvContorno.Items.Add(ItemContorno)
             Next
             P_I.Invalidate()
             PictSeccion.Invalidate()
@@ -506,7 +506,7 @@ Partial Public Class FSolicitacionesNormales
                         ' cap. With PhiAci = 0.65 and LCoefMax = 1000 the cap is 650, or 66.28
                         ' after dividing by 9.80665 when UdFuerzaTMenuItem is checked.
                         Dim NMaxFijada As Double = (Diagrama(NP, NS).PhiAci * LCoefMax.Text.A_Double(False))
-                        If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / 9.80665
+                        If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / gl_g
                         If NMaxFijada <> 0 Then
                             N = Math.Min(N, NMaxFijada)
                         End If
@@ -546,7 +546,7 @@ Partial Public Class FSolicitacionesNormales
                             Muy = Muy * Diagrama(NP, NS).PhiAci
                             Muz = Muz * Diagrama(NP, NS).PhiAci
                             Dim NMaxFijada As Double = (Diagrama(NP, NS).PhiAci * LCoefMax.Text.A_Double(False))
-                            If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / 9.80665
+                            If UdFuerzaTMenuItem.Checked Then NMaxFijada = NMaxFijada / gl_g
                             If NMaxFijada <> 0 Then
                                 N = Math.Min(N, NMaxFijada)
                             End If
