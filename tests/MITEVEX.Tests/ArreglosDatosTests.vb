@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-' Arreglos de la incidencia 46 en los diálogos, las conexiones, los enlaces y la rejilla: respuesta en blanco permitida,
+' Arreglos en los diálogos, las conexiones, los enlaces y la rejilla: respuesta en blanco permitida,
 ' DbCon.ini sin conexiones, renombrar un grupo con enlaces, Mayúsculas+Tab en la rejilla
 Public Class ArreglosDatosTests
 

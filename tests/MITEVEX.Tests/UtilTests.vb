@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Los diálogos y ayudas de la incidencia 5 por los que pasan los trabajos de base de datos: error, mensaje, PIN,
+' Los diálogos y ayudas por los que pasan los trabajos de base de datos: error, mensaje, PIN,
 ' pregunta de un valor o una fecha, archivo que abrir o guardar, correo; posición de las ventanas; ayudas de listas
 Public Class UtilTests
 
