@@ -185,8 +185,8 @@ Public Class FDatosEstructura
             Dim SSQL As String = "SELECT * FROM ZA_COLUMNAS"
 
             ' An empty combo text applies no filter and loads every column. The name is quoted
-            ' through PonComillas rather than concatenated raw, and StrDB must also be an SL.__DB.
-            If CoTablas.Text <> "" Then SSQL &= " WHERE TABLA=" & CType(StrDB, EVROLIN.__DB).SQL.PonComillas(CoTablas.Text)
+            ' through PonComillas rather than concatenated raw.
+            If CoTablas.Text <> "" Then SSQL &= " WHERE TABLA=" & StrDB.SQL.PonComillas(CoTablas.Text)
             ' Rows are grouped per table and kept in their stored ORDEN within each table.
             SSQL &= " ORDER BY BASE,PROPIETARIO,TABLA,ORDEN,CAMPO"
             Return RellenaLista(DataGrCampos, DsCampos, SSQL)

@@ -178,7 +178,7 @@ Public Class FrmPdfExtraerPaginas
 
         ' Without a folder template, output goes next to each source file.
         ' Paths are written with "\" (MONO_IOMAP on Linux), so the character filter only drops the "/" of the values
-        Dim carpeta = CStr(TCarpeta.Text).Replace(IO.Path.DirectorySeparatorChar, "\"c)
+        Dim carpeta = TCarpeta.Text.Replace(IO.Path.DirectorySeparatorChar, "\"c)
         If String.IsNullOrWhiteSpace(carpeta) Then
             carpeta = "{{CarpetaArchivo}}"
         End If
@@ -689,7 +689,7 @@ Public Class FrmPdfExtraerPaginas
             nPlantilla.Campo4 = New __Campo(Me.TCampo4.Text, True)
 
             nPlantilla.NombreArchivo = Me.TNombre.Text
-            nPlantilla.NombreCarpeta = CStr(Me.TCarpeta.Text)
+            nPlantilla.NombreCarpeta = Me.TCarpeta.Text
             nPlantilla.DesdePagina = Me.TDesde.Text.A_Integer(False)
             nPlantilla.HastaPagina = Me.THasta.Text.A_Integer(False)
 

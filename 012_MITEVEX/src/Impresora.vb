@@ -313,7 +313,7 @@ Public Class Impresora
                                         If IsNothing(DataGr.Item(DimFrom._Columnas(i), PrintFila).Value) Then
                                             Dato = ""
                                         Else
-                                            Dato = CStr(DataGr.Item(DimFrom._Columnas(i), PrintFila).Value.ToString)
+                                            Dato = DataGr.Item(DimFrom._Columnas(i), PrintFila).Value.ToString
                                         End If
                                 End Select
                                 Dim longitud As Integer = DimFrom._Longitudes(i)

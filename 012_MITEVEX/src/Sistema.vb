@@ -1426,11 +1426,11 @@ Public Class Sistema
                     If msPort <> "" Then
                         Try
                             ' Share mode 0 opens the port exclusively, so this fails if another
-                            ' process holds the port. Creation mode 3 is OPEN_EXISTING. CreateFile
+                            ' process holds the port. CreateFile
                             ' accepts names from COM10 upward only in the \\.\COM10 form.
-                            Me.mhRS = CreateFile(Me.msPort, CType(GENERIC_READ, Integer) Or _
-                                                            CType(GENERIC_WRITE, Integer), _
-                                                            0, 0, 3, lFlags, 0)
+                            Me.mhRS = CreateFile(Me.msPort, GENERIC_READ Or _
+                                                            GENERIC_WRITE, _
+                                                            0, 0, OPEN_EXISTING, lFlags, 0)
 
                             If Me.mhRS <> INVALID_HANDLE_VALUE Then
                                 ' Pending line errors are cleared and both queues purged, so the
