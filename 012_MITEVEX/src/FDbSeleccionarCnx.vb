@@ -64,8 +64,7 @@ Public Class FDbSeleccionarCnx
 
     Private ReadOnly Property ArchivoCfg As String
         Get
-            Dim sArchivo As String = Application.StartupPath & "\StrSchemaCnn.cfg"
-            Return sArchivo
+            Return Application.StartupPath & "\StrSchemaCnn.cfg"
         End Get
     End Property
 

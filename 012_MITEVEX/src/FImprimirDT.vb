@@ -500,10 +500,7 @@ Public Class FImprimirDT
                     A = "Der"
             End Select
 
-            Dim LineaL As String = ""
-
-            LineaL = Nombre + Longitud + " " + A
-            Return LineaL
+            Return Nombre + Longitud + " " + A
         Catch ex As Exception
             Util.MostrarError(ex, "")
             Return ""

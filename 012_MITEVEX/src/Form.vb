@@ -32,8 +32,7 @@ Partial Public Class Form
     Public Shared Function AnchoBorde(ByRef formulario As Windows.Forms.Form) As Integer
         Try
             ' This is floating-point division rounded on return. A width difference of 16 gives 8.
-            Dim Resultado = (formulario.Width - formulario.ClientSize.Width) / 2
-            Return Resultado
+            Return (formulario.Width - formulario.ClientSize.Width) / 2
         Catch ex As Exception
             Return 0
         End Try
@@ -42,8 +41,7 @@ Partial Public Class Form
         Try
             Dim AnchoBorde As Integer = MITEVEX.Form.AnchoBorde(formulario)
             ' The total non-client height minus one side border. For example, 39 − 8 gives 31.
-            Dim Resultado = formulario.Height - formulario.ClientSize.Height - AnchoBorde
-            Return Resultado
+            Return formulario.Height - formulario.ClientSize.Height - AnchoBorde
         Catch ex As Exception
             Return 0
         End Try

@@ -457,8 +457,7 @@ Partial Public Class Form
                             Case "", "{UserProgramData}", "{UserData}" : CarpetaLayouts = EVROLIN.Sistema.Carpeta.datosUsuario(True)
                         End Select
                         ' Example: id "-1234" gives the folder followed by \LV_-1234.xml.
-                        Dim rutaArchivo As String = CarpetaLayouts & "\" & "LV_" & IdentificadorListado & ".xml"
-                        Return rutaArchivo
+                        Return CarpetaLayouts & "\" & "LV_" & IdentificadorListado & ".xml"
                     Else
                         Return ""
                     End If

@@ -6,8 +6,7 @@ Public Class Sistema
         If TypeOf My.User.CurrentPrincipal Is System.Security.Principal.WindowsPrincipal Then
             'Devuelve solo el nombre de usuario, sin el dominio
             Dim separado As String() = Split(My.User.Name, "\")
-            Dim usuario As String = separado(1)
-            Return usuario
+            Return separado(1)
         Else
             'The application is using custom authentication.
             Return My.User.Name

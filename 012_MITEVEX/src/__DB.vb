@@ -22,9 +22,7 @@ Public Class __DB : Inherits EVROLIN.__DB
     Public Property DetenerTraspaso As Boolean
     Private _info As __Info
     Public Overloads Function slDB() As EVROLIN.__DB
-        Dim aux As EVROLIN.__DB
-        aux = New EVROLIN.__DB(TipoConexion, CnxCadena, CnxNombre, Diccionario, CnxUsuario, CnxPassword, 0, "")
-        Return aux
+        Return New EVROLIN.__DB(TipoConexion, CnxCadena, CnxNombre, Diccionario, CnxUsuario, CnxPassword, 0, "")
     End Function
     Public Property Diccionario As MITEVEX.__Diccionario
     Public Shadows ReadOnly Property Info() As __Info

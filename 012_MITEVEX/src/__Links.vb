@@ -462,8 +462,7 @@ Imports TallaVik
     End Function
 
     Public Async Function RellenaMenuGrupos_Async(ByVal bsi As BarSubItem, Optional vaciarAntes As Boolean = False) As Task(Of Boolean)
-        Dim rdo = Await Task.FromResult(RellenaMenuGrupos(bsi, vaciarAntes))
-        Return rdo
+        Return Await Task.FromResult(RellenaMenuGrupos(bsi, vaciarAntes))
     End Function
 
 End Class
