@@ -1139,14 +1139,14 @@ Public Class __DB : Inherits EVROLIN.__DB
                         'Controlar los medios de campos numéricos y separador decimal de windows
                         Dim tcampo As EVROLIN.Datos.TiposBasicos
                         Dim longitud As Integer
-                        Dim condicion As String = ""
-                        Dim longitudUtil As Integer = 0
-                        Dim sepDecimal As Integer = 0
-                        Dim esAutonumerico As Boolean = False
-                        Dim esNotNull As Boolean = False
+                        Dim tipoSql As String = ""
+                        Dim precision As Integer = 0
+                        Dim escala As Integer = 0
                         Dim esClave As Boolean = False
-                        Dim tieneIndice As Boolean = False
-                        Info.DimeDataType(tablaDestino, campo, tcampo, longitud, sDtTable, condicion, longitudUtil, sepDecimal, esAutonumerico, esNotNull, esClave, tieneIndice)
+                        Dim esIdentidad As Boolean = False
+                        Dim esUnico As Boolean = False
+                        Dim admiteNulos As Boolean = False
+                        Info.DimeDataType(tablaDestino, campo, tcampo, longitud, sDtTable, tipoSql, precision, escala, esClave, esIdentidad, esUnico, admiteNulos)
                         If tcampo = EVROLIN.Datos.TiposBasicos.Numero Then
                             If sepDec <> "." Then
                                 If InStr(valor, ".") > 0 And InStr(valor, sepDec) = 0 Then
