@@ -611,7 +611,7 @@ Private Function DimeSqlActualizacion() As String
 Dim l As String = ""
 Try
 Dim IndiceRows As Integer
-Dim Valor As String
+Dim Campo As String
 Dim ValorFormateado As String
 Dim a0 As String = ""
 Dim NumCambios As Integer
@@ -633,16 +633,16 @@ For IndiceRows = 0 To Me.LV.Items.Count - 1
 If Me.HayQueGrabarLinea(IndiceRows) Then
 HayCambiosaGrabar = True
 NumCambios = NumCambios + 1
-Valor = Me.NombreCampo(Me.LV.Items(IndiceRows).Tag) 'Nombre
+Campo = Me.NombreCampo(Me.LV.Items(IndiceRows).Tag)
 ValorFormateado = Me.LV.Items(IndiceRows).SubItems(1).Text
 ValorFormateado = StrBaseDatos.Info.FormateaValor(TipoCampo(IndiceRows), ValorFormateado)
 If a0 <> "" Then MsgBox(a0)
 If EsNuevoRegistro Then
-l = StrBaseDatos.SQL.ColocarCampoINSERT(l, Valor, ValorFormateado, False)
+l = StrBaseDatos.SQL.ColocarCampoINSERT(l, Campo, ValorFormateado, False)
 ElseIf NumCambios > 1 Then
-l = l & "," & Valor & " = " & ValorFormateado
+l = l & "," & Campo & " = " & ValorFormateado
 Else
-l = l & Valor & " = " & ValorFormateado
+l = l & Campo & " = " & ValorFormateado
 End If
 End If
 Next
