@@ -153,7 +153,7 @@ Module ModEnum
         Z = 3
     End Enum
     ''' <summary>
-    ''' Leyes de las vigas del plano XZ que se escriben en el archivo .FLX (ClEstructura.13): el
+    ''' Leyes de las vigas del plano XZ que se escriben en el archivo .FLX (ClEstructura.ArmadoFlexion): el
     ''' cortante Qz y el flector My de la flexión en el plano.
     ''' </summary>
     Public Enum TiposCalculo As Integer
