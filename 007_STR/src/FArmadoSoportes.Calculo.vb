@@ -242,9 +242,9 @@ Partial Public Class FArmadoSoportes
                                 ' value, which is 0 on the first row.
                                 Select Case UdFza.ToUpper
                                     Case "N"
-                                        NdMat = Nd / 9.80665 / 1000
+                                        NdMat = Nd / gl_g / 1000
                                     Case "KN"
-                                        NdMat = Nd / 9.80665
+                                        NdMat = Nd / gl_g
 
                                     Case "T"
                                         NdMat = Nd
@@ -264,7 +264,7 @@ Partial Public Class FArmadoSoportes
                                         ' The modulus follows the EHE expression 8500·f^(1/3), fed
                                         ' here with the design strength. It takes the same
                                         ' /9.80665*1000 conversion as the strength argument.
-                                        Call EHE_Pan.AsignaVariables(Area, I1, CantoY, Lpy, Betay, Ny, Ny, 8500 * Fcd ^ (1 / 3) / 9.80665 * 1000, Fcd / 9.80665 * 1000)
+                                        Call EHE_Pan.AsignaVariables(Area, I1, CantoY, Lpy, Betay, Ny, Ny, 8500 * Fcd ^ (1 / 3) / gl_g * 1000, Fcd / gl_g * 1000)
                                         'DETERMINACION DE LAS EXCENTRICIDADES AÑADIDAS EN FUNCION DEL PANDEO. EHE 08
                                         If OSegundoOrden_1.Checked Then
                                             ' CDbl throws on non-numeric text. The catch then
@@ -294,7 +294,7 @@ Partial Public Class FArmadoSoportes
                                         mpz = 0
                                     Else
                                         ' The z axis uses I2 and the section width as its depth.
-                                        Call EHE_Pan.AsignaVariables(Area, I2, CantoZ, Lpz, Betaz, Nz, Nz, 8500 * Fcd ^ (1 / 3) / 9.80665 * 1000, Fcd / 9.80665 * 1000)
+                                        Call EHE_Pan.AsignaVariables(Area, I2, CantoZ, Lpz, Betaz, Nz, Nz, 8500 * Fcd ^ (1 / 3) / gl_g * 1000, Fcd / gl_g * 1000)
                                         If OSegundoOrden_1.Checked Then
                                             ExcTotalMz = EHE_Pan.DimeExcTotalMetGeneral(NdMat, CDbl(TNsg.Text) * NdMat, CDbl(TCoefFluencia.Text))
                                         ElseIf OSegundoOrden_2.Checked Then

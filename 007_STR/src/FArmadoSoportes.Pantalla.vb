@@ -108,7 +108,7 @@ Partial Public Class FArmadoSoportes
             Dim EnkN As Boolean = (Estr.Ud_Fza.ToUpper <> "T")
             Dim Nd_kN As Double
             Select Case Estr.Ud_Fza.ToUpper
-                Case "T" : Nd_kN = Nd * 9.80665
+                Case "T" : Nd_kN = Nd * gl_g
                 Case "N" : Nd_kN = Nd / 1000
                 Case Else : Nd_kN = Nd
             End Select

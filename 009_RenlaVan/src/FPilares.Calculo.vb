@@ -70,12 +70,12 @@ Partial Friend Class FPilares
 
 
             'comprueba compresiones
-            Azul = CType(Seccion.Material.AceroPasivo, BelreMex.EHE08.Acero).fycd(BelreMex.EHE08.TipoSituacionDelCombo(CoSituacion)) / 9.80665 * 100
+            Azul = CType(Seccion.Material.AceroPasivo, BelreMex.EHE08.Acero).fycd(BelreMex.EHE08.TipoSituacionDelCombo(CoSituacion)) / gl_g * 100
             Dim NNUdcm2 As Double
 
             ' 9.80665 is standard gravity, converting between newton-based and kilopond-based
             ' force; OUds_0 decides which branch applies to Nmax_Ud.
-            If OUds_0.Checked Then NNUdcm2 = Nmax_Ud * 100 / 9.80665 Else NNUdcm2 = Nmax_Ud * 100
+            If OUds_0.Checked Then NNUdcm2 = Nmax_Ud * 100 / gl_g Else NNUdcm2 = Nmax_Ud * 100
 
             ' Area the steel alone needs to carry the largest axial at its compression design
             ' strength; the larger of this and the geometric minimum is returned.

@@ -321,7 +321,7 @@ Partial Public Class FVigas
             If Not EHE08.ELU.Cortante.Calcular(Seccion.AnchoMax(), d, V, 0, EHE_Mat, z_Situacion, AsL, True, False, DCerco, NRamas,
                                                TipoElemento:=z_TipoElemento, EnTon:=OUds_1.Checked, RespVu1:=Vu1,
                                                RespSFinal:=SFinal, RespAAlfaFinal:=AAlfa) Then Return -1
-            If V * If(OUds_1.Checked, 9.80665, 1) > Vu1 Then Return -1
+            If V * If(OUds_1.Checked, gl_g, 1) > Vu1 Then Return -1
             Return SFinal
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")
@@ -725,7 +725,7 @@ Partial Public Class FVigas
             Dim K As Integer
             If Not EsfuerzosEnPunto(_XPunto, MMax, MMin, QMax, QMin, K, XLocal) Then Exit Sub
             Dim B As Barra = Barras(K)
-            Dim Ud As Double = If(OUds_1.Checked, 9.80665, 1)
+            Dim Ud As Double = If(OUds_1.Checked, gl_g, 1)
             Dim Flexion As New EHE08.ELU.Flexion()
             Flexion.AsignaPropiedades(EHE_Mat, z_Situacion, CoDSuperior.Text.A_Double(False), t_d_1.Text.A_Double(False), CoDCercos.Text.A_Double(False),
                                       If(ChMontaje.Checked, CoMontaje.Text.A_Double(False), 0), C_Min_C.Checked, C_Geom.Checked, C_Mecanic.Checked,

@@ -332,8 +332,8 @@ Partial Public Class FVigas
                 Dim M_max_mg As Double = Barras(Pos_i).MdpMax(r)
                 Dim M_min_mg As Double = Barras(Pos_i).MdpMin(r)
                 If OUds_1.Checked Then
-                    M_max_mg *= 9.80665
-                    M_min_mg *= 9.80665
+                    M_max_mg *= gl_g
+                    M_min_mg *= gl_g
                 End If
                 Calc_Punto(YY, Barras(Pos_i).NSeccion, Barras(Pos_i).QdpMax(r), Barras(Pos_i).QdPMin(r), M_max_mg, M_min_mg, Codigo_D, NRedTrac, NRedComp, A_Inf, A_Sup)
                 Barras(Pos_i).AsInf(r) = A_Inf

@@ -576,7 +576,7 @@ Partial Public Class FZapatas
 		
 		
 		' Converts N/mm² to kg/cm². For example, 25 gives 254.9.
-		fck = EHE_Mat.Hormigon.fck_Nmm2 / 9.80665 * 100 'a kg/cm2
+		fck = EHE_Mat.Hormigon.fck_Nmm2 / gl_g * 100 'a kg/cm2
 		GammaC = EHE_Mat.Hormigon.GammaC_Persistente
 		
 		Muro_Pila = O_Muro_0.Checked

@@ -152,8 +152,8 @@ Partial Friend Class FPilares
 
 			' Dividing N/mm² by 9.80665 gives kp/mm², and × 100 gives kp/cm². Both strengths get
 			' the same conversion, so it cancels in Asu.
-			Dim fcdN As Double = Seccion.Material.Hormigon.fcd_Nmm2(_Situacion) / 9.80665 * 100
-			Dim fydN As Double = CType(Seccion.Material.AceroPasivo, BelreMex.EHE08.Acero).fycd(_Situacion) / 9.80665 * 100
+			Dim fcdN As Double = Seccion.Material.Hormigon.fcd_Nmm2(_Situacion) / gl_g * 100
+			Dim fydN As Double = CType(Seccion.Material.AceroPasivo, BelreMex.EHE08.Acero).fycd(_Situacion) / gl_g * 100
 
 			Dim Nd_max As Double = 0
 			Dim i As Integer

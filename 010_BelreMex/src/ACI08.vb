@@ -176,7 +176,7 @@ Public Class ACI08
         Public ReadOnly Property Densidad_kN_m3 As Double
             Get
                 ' Converts using standard gravity. 2500 kg/m³ gives 24.52 kN/m³.
-                Return Densidad_kg_m3 * 9.80665 / 1000.0
+                Return Densidad_kg_m3 * gl_g / 1000.0
             End Get
         End Property
         Public Property OcultarAmbiente As Boolean

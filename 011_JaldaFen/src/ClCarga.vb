@@ -71,7 +71,7 @@ Public Class ClCarga
         Get
             ' Divides by standard gravity, 9.80665 m/s², so a value of 98.0665 reads as 10. It is
             ' recomputed on every read and always follows ValorAccion.
-            Return ValorAccion / 9.80665
+            Return ValorAccion / gl_g
         End Get
     End Property
     ''' <summary>

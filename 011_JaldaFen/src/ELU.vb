@@ -238,13 +238,13 @@ Public Class ELU
                 EsfuerzosUltimos_kN.PhiAci = EsfUltimos_T.PhiAci
                 ' 1 T = 9.80665 kN. Example: 100 T becomes 980.665 kN, and 10 m·T becomes 98.07
                 ' kN·m.
-                EsfuerzosUltimos_kN.N = EsfUltimos_T.N * 9.80665
-                EsfuerzosUltimos_kN.M_y = EsfUltimos_T.M_y * 9.80665
-                EsfuerzosUltimos_kN.M_z = EsfUltimos_T.M_z * 9.80665
+                EsfuerzosUltimos_kN.N = EsfUltimos_T.N * gl_g
+                EsfuerzosUltimos_kN.M_y = EsfUltimos_T.M_y * gl_g
+                EsfuerzosUltimos_kN.M_z = EsfUltimos_T.M_z * gl_g
                 ' Slot 0 of AxilContornos is never used. The array was sized inside CalculaNuMu_T,
                 ' so it is not Nothing here.
                 For i As Integer = 1 To AxilContornos.GetUpperBound(0)
-                    AxilContornos(i) = AxilContornos(i) * 9.80665
+                    AxilContornos(i) = AxilContornos(i) * gl_g
                 Next i
                 EsfuerzosUltimos_kN.Pld_m = PLD_m.Clonar
 
@@ -618,7 +618,7 @@ Public Class ELU
                     End If
                     Dim linea As String = STR_PonEspacios("(" & ei & ")" & ColContornos(ei).Nombre, 25)
                     linea = linea & " " & STR_PonEspacios(Format(AxilContornos(ei), "0.00"), 12, True)
-                    linea = linea & " " & STR_PonEspacios(Format(AxilContornos(ei) * 9.80665, "0.00"), 12, True)
+                    linea = linea & " " & STR_PonEspacios(Format(AxilContornos(ei) * gl_g, "0.00"), 12, True)
                     FLog.NuevaLinea(linea)
                 Next
             End If
@@ -1040,8 +1040,8 @@ Public Class ELU
                 N_kN = Nd
                 F_kN = 1
             Else
-                N_kN = Nd * 9.80665
-                F_kN = 9.80665
+                N_kN = Nd * gl_g
+                F_kN = gl_g
             End If
 
             With MaxMin
@@ -1338,13 +1338,13 @@ Public Class ELU
         Try
             Dim R_Mu_kNm As Double
             Dim Nu_KN As Double
-            R_Mu_kNm = 0 : Nu_KN = Nu_T * 9.80665
+            R_Mu_kNm = 0 : Nu_KN = Nu_T * gl_g
 
 
             If CalculaMu__kN(Nu_KN, TetaGrados, EliminarHormigonTraccionado, R_Mu_kNm, R_XFN_cm, R_Dominio, R_Iteraciones, R_Mu_y,
                              DefPretensado, DefLimiteTraccionHormigon, Presol_Subseccion, Presol_Curvatura, Presol_EpsG) Then
-                R_Mu_mT = R_Mu_kNm / 9.80665
-                R_Mu_y = R_Mu_y / 9.80665
+                R_Mu_mT = R_Mu_kNm / gl_g
+                R_Mu_y = R_Mu_y / gl_g
                 CalculaMu__T = True
             End If
         Catch ex As Exception
