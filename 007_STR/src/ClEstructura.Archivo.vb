@@ -785,7 +785,7 @@ Partial Public Class ClEstructura
                 ' RESULTADOS DE FASE 2
                 ' *****************
 
-                If TieneEnvolvente And Estr.EstaCalculada And Not (ModGlobal.Fase = 309) And Not TieneArchivo And Not Estr.HayCombinacionesPDelta() Then
+                If TieneEnvolvente And Estr.EstaCalculada And Not (ModGlobal.Fase = FaseSTR.Fase309_LineaInfluencia) And Not TieneArchivo And Not Estr.HayCombinacionesPDelta() Then
 
                     ' Result values carry no captions, so only their order identifies them.
                     ' Displacements come first by case, node and degree of freedom, then member

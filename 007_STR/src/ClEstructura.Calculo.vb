@@ -48,7 +48,7 @@ Partial Public Class ClEstructura
     Public Function CalcularLI(ByVal UsarDirLocal As Boolean, _
                                ByVal Direccion_xyz_123 As Integer) As Boolean
         Try
-            Fase = 309
+            Fase = FaseSTR.Fase309_LineaInfluencia
             cancelarCalculo = False
             Dim F As New FCalcular
             F._LinInfl_UsarDirLocal = UsarDirLocal
@@ -478,7 +478,7 @@ Partial Public Class ClEstructura
                 EsfueMatr = Nothing
                 mvarEstaCalculada = False
                 mvarEstaCalculadaConPDelta = False
-                Fase = 0
+                Fase = FaseSTR.Fase0_Inicial
             End If
             Return True
         Catch ex As Exception

@@ -611,12 +611,12 @@ Partial Public Class ClEstructura
             ' No status label is passed, so this pass does not change any status text.
             DibujarTodo(DrawArea, Nothing, False)
             ' The influence line needs no calculated load cases.
-            If Me.EstaCalculada Or ModGlobal.Fase = 309 Then
+            If Me.EstaCalculada Or ModGlobal.Fase = FaseSTR.Fase309_LineaInfluencia Then
 
                 'SI TIENE LA OPCION QUIERE DIBUJAR UN DIAGRAMA
                 If DibujarDiagrama AndAlso (ModGlobal.Fase > 300 And ModGlobal.Fase < 312 And ModGlobal.Fase <> 311) Then
                     ' A hypothesis number above zero is needed except in phase 309.
-                    If Me.HipotesisActualNumero > 0 Or ModGlobal.Fase = 309 Then
+                    If Me.HipotesisActualNumero > 0 Or ModGlobal.Fase = FaseSTR.Fase309_LineaInfluencia Then
                         ' The factor scales every ordinate, so with zero there is nothing to draw.
                         If Me.OpcDib_DiagramaFactor <> 0 Then
                             Me.DibujarDiagrama(DrawArea, ModGlobal.Fase - 300, 1, BarraProgreso, False, "")

@@ -27,7 +27,7 @@ Public Class FCalcular
                     Estr.cancelarCalculo = False
                     ' Fase 309 runs the influence-line calculation; any other value runs the
                     ' load-case calculation.
-                    If Fase = 309 Then
+                    If Fase = FaseSTR.Fase309_LineaInfluencia Then
                         Calcular_Li(_LinInfl_UsarDirLocal, _LinInfl_Dir_xyz_123)
                     Else
                         Calcular()
