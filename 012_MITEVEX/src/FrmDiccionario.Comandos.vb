@@ -395,7 +395,7 @@ Partial Public Class FrmDiccionario
                 End If
                 ' A duplicate name shows a message and asks for another name. The loop keeps
                 ' going.
-                If _diccionario.Existe(_Tabla.Propietario & "." & _Tabla.Tabla, Campo) Then
+                If _diccionario.Existe(_Tabla.Propietario, _Tabla.Tabla, Campo) Then
                     MsgBox("Ya existe el campo " & Campo)
                     Continue While
                 End If
