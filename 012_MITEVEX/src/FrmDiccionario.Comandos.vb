@@ -465,7 +465,7 @@ Partial Public Class FrmDiccionario
     ''' <summary>
     ''' Confirming removes the field from _Tabla.Campos, renumbers the rest and rebuilds the grid
     ''' from the model. The grid's own delete is then cancelled because the grid has already been
-    ''' refilled without that field.
+    ''' refilled without that field. Answering No cancels it as well, so the row stays.
     ''' </summary>
     Private Sub StrGrCampos_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles StrGrCampos.UserDeletingRow
         Dim Cad As String
@@ -478,8 +478,8 @@ Partial Public Class FrmDiccionario
                     _Tabla.RecalcularOrden()
                     TSB_Guardar.Enabled = True
                     RellenarTabla()
-                    e.Cancel = True
                 End If
+                e.Cancel = True
             End If
         Catch ex As Exception
             MITEVEX.Util.MostrarError(ex, "")

@@ -147,4 +147,36 @@ Public Class DiccionarioTests
         Assert.Equal(New Date(2025, 6, 30), leido.DimeTabla("DIC_ART").Campos.Single(Function(c) c.Campo = "NOMBRE").FechaObsoleto)
     End Sub
 
+    ' Rejilla de campos del editor: borrar una fila contestando No la deja en la rejilla, y un campo nuevo con el nombre
+    ' de otro de la tabla no entra (el aviso se cierra solo; si entrase, se aceptan título, descripción y tipo propuestos)
+    <Fact>
+    Public Sub Editor_BorrarConNoYCampoRepetido_NoCambianLosCampos()
+        Dim dic = Diccionario()
+        Dim cancelado As Boolean, filas As Integer
+        Dialogos.AlAbrir(Of FrmDiccionario)(Sub(f)
+                                                 Dialogos.Control(Of TabControl)(f, "TabC").SelectedTab = Dialogos.Control(Of TabPage)(f, "TabTablas")
+                                                 Dialogos.Control(Of ListBox)(f, "ListaTablas").SelectedIndex = 0
+                                                 ' Supr en la fila: la rejilla pregunta con UserDeletingRow (la de Mono no lo lanza)
+                                                 Dim gr = Dialogos.Control(Of TelreVia.StrGrid)(f, "StrGrCampos").StrGr
+                                                 Dim borrar As New DataGridViewRowCancelEventArgs(gr.Rows(1))
+                                                 GetType(DataGridView).GetMethod("OnUserDeletingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gr, {borrar})
+                                                 cancelado = borrar.Cancel
+                                                 Dialogos.Pulsar(f, "BCamposMas")
+                                                 filas = gr.Rows.Count
+                                                 Dialogos.Pulsar(f, "TSB_Salir")
+                                             End Sub)
+        Dialogos.AlAbrirMensaje(DialogResult.No)
+        For Each respuesta In {"cod", Nothing, Nothing, Nothing}
+            Dialogos.AlAbrir("Form", Sub(f)
+                                         If respuesta IsNot Nothing Then Dialogos.Todos(f).OfType(Of TextBox).First.Text = respuesta
+                                         f.DialogResult = DialogResult.OK
+                                     End Sub)
+        Next
+        Dialogos.AlAbrirMensaje(DialogResult.No)
+        Assert.True(dic.W_Mostrar(Nothing, Bases.SQLite()))
+        Assert.True(cancelado)
+        Assert.Equal(2, filas)
+        Assert.Equal("COD,NOMBRE", String.Join(",", dic.DimeTabla("DIC_ART").Campos.Select(Function(c) c.Campo)))
+    End Sub
+
 End Class
