@@ -61,8 +61,9 @@ Public Class FDbServidorSql
                 CadenaConexion &= ";User=" & _Usuario
                 ' The connection string carries the value returned by Cifrado.Encriptar, not the
                 ' typed text, while _Password keeps the typed text. A caller reading
-                ' _CadenaConexion gets the transformed password.
-                CadenaConexion &= ";Password=" & EVROLIN.Datos.__Cifrado.__Encriptar(_Password, 0)
+                ' _CadenaConexion gets the transformed password. A password already in that form
+                ' (the box filled at Load from a saved string) goes in as it is.
+                CadenaConexion &= ";Password=" & If(_Password.StartsWith("###STR.CRYP."), _Password, EVROLIN.Datos.__Cifrado.__Encriptar(_Password, 0))
             Else
                 _AutentificacionWindows = True
                 CadenaConexion &= ";Integrated Security=SSPI"
