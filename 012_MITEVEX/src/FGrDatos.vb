@@ -203,6 +203,8 @@ Public Class FGrDatos
                 If DS.HasChanges Then
                     If StrBaseDatos.DataGr_GrabaCambios(Me.StrGr.DataGr, DS, PedirConfirmacion) Then
                         Return True
+                    Else
+                        Return False
                     End If
                 Else
                     Return True

@@ -110,6 +110,27 @@ Public Class RejillaTests
         Next
     End Sub
 
+    ' FGrDatos en la rejilla: con un cambio sin grabar, si al cerrar se contesta No a grabarlo, la ventana sigue abierta
+    <Fact>
+    Public Sub RejillaFGrDatos_NoGrabarAlCerrarNoLaCierra()
+        Dim db = Bases.SQLite()
+        Bases.LlenarArticulos(db, "ART_GR")
+        Dim abierta As Boolean
+        Dialogos.AlAbrir(Of FGrDatos)(Sub(f)
+                                          Dim gr = Dialogos.Control(Of TelreVia.StrGrid)(f, "StrGr").DataGr
+                                          If gr.DataSource Is Nothing Then Dialogos.Pulsar(f, "BMostrar")
+                                          CType(gr.DataSource, DataSet).Tables(0).Rows(0)("NOMBRE") = "Tornillo de acero"
+                                          Dialogos.AlAbrirMensaje(DialogResult.No)
+                                          Dialogos.Pulsar(f, "BCerrar")
+                                          abierta = f.Visible
+                                          f.Close()
+                                      End Sub)
+        Dim r = New FGrDatos().MostrarLista(db, "SELECT Id, COD, NOMBRE, PRECIO FROM ART_GR", "", False, True, False)
+        Assert.True(abierta)
+        Assert.Equal(DialogResult.Cancel, r)
+        Assert.Equal("Tornillo", db.DimeValorCampo("SELECT NOMBRE FROM ART_GR WHERE COD='A1'"))
+    End Sub
+
     ' FInsertarRegistros: filas copiadas de una hoja de cálculo (tabuladores), una errónea queda en el registro de fallos
     <Fact>
     Public Sub PegarFilas_FInsertarRegistros()
