@@ -58,10 +58,11 @@ Public Class __Inactividad
 			Return
 		End If
 
-		RaiseEvent InactividadAlcanzada()
-		' Saved after raising, so further ticks in the same idle period return early until new
-		' input changes dwTime.
+		' Saved before raising, so ticks inside the handler (a modal dialog keeps the timer
+		' running) and further ticks in the same idle period return early until new input changes
+		' dwTime.
 		_lastConsumedTime = _input.dwTime
+		RaiseEvent InactividadAlcanzada()
 
 	End Sub
 
