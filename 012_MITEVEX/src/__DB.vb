@@ -1918,7 +1918,7 @@ Public Class __DB : Inherits EVROLIN.__DB
                 ok = False
                 ti = 0
             End If
-            Return ti
+            Throw ex
         End Try
     End Function
     Public Shadows Function WPantalla_SeleccionarCnx() As __DB

@@ -55,7 +55,8 @@ Public Class MoverDatosTests
         Assert.Equal(1, origen.TraspasarDatos("COD,NOMBRE,PRECIO", "ART_OR", "COD='C3'", "ART_DE", True, "COD", destino))
         Assert.Equal("A1=Tornillo|B2=Tuerca", Codigos(origen, "ART_OR"))
         Assert.Equal("A1=Tornillo|B2=Tuerca|C3=Arandela", Codigos(destino, "ART_DE"))
-        ' Con transacción global, los registros que fallan (COD repetido) deshacen todo el traspaso y salen en el registro
+        ' Con transacción global, los registros que fallan (COD repetido) deshacen todo el traspaso, salen en el registro y
+        ' el traspaso acaba con su error
         destino.EjecutarSql("CREATE UNIQUE INDEX ART_DE_COD ON ART_DE (COD)")
         origen.EjecutarSql("INSERT INTO ART_OR (COD, NOMBRE, PRECIO) VALUES ('D4', 'Clavo', 0.5)")
         Dim registro As String = ""
@@ -63,7 +64,8 @@ Public Class MoverDatosTests
                                                 registro = String.Join(vbLf, f.Lista.Items.Cast(Of Object))
                                                 f.Close()
                                             End Sub)
-        Assert.Equal(0, origen.TraspasarDatos("COD,NOMBRE,PRECIO", "ART_OR", "", "ART_DE", False, "", destino, False, True, "", Nothing, False, True, True))
+        Dim ex = Assert.ThrowsAny(Of Exception)(Function() origen.TraspasarDatos("COD,NOMBRE,PRECIO", "ART_OR", "", "ART_DE", False, "", destino, False, True, "", Nothing, False, True, True))
+        Assert.StartsWith("Fallo el traspaso de 2 registros", ex.Message)
         Assert.Contains("Fallo el traspaso de 2 registros", registro)
         Assert.Equal("A1=Tornillo|B2=Tuerca|C3=Arandela", Codigos(destino, "ART_DE"))
     End Sub
