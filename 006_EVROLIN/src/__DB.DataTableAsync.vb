@@ -118,10 +118,10 @@ Partial Public Class __DB
     ''' </summary>
     <DebuggerStepThrough>
     Public Shared Async Function __DataTable_Async(ByVal instruccionSql As String, ByVal cnx As Data.SqlClient.SqlConnection, Optional ByVal nombre As String = "Table",
-                                                                Optional ByVal timeOut As Integer = 0) As Task(Of DataTable)
+                                                                Optional ByVal timeOut As Integer = 0, Optional transaccion As IDbTransaction = Nothing) As Task(Of DataTable)
         Dim drSql As Data.SqlClient.SqlDataReader = Nothing
         Try
-            drSql = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            drSql = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             ' When no reader is returned, the result is Nothing rather than an empty table.
             If drSql Is Nothing Then Return Nothing
             Dim dtSql As New DataTable
@@ -140,10 +140,10 @@ Partial Public Class __DB
     ''' </summary>
     <DebuggerStepThrough>
     Public Shared Async Function __DataTable_Async(ByVal instruccionSql As String, ByVal cnx As Data.OleDb.OleDbConnection, Optional ByVal nombre As String = "Table",
-                                                                Optional ByVal timeOut As Integer = 0) As Task(Of DataTable)
+                                                                Optional ByVal timeOut As Integer = 0, Optional transaccion As IDbTransaction = Nothing) As Task(Of DataTable)
         Dim drSql As Data.Common.DbDataReader = Nothing
         Try
-            drSql = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            drSql = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             If drSql Is Nothing Then Return Nothing
             Dim dtSql As New DataTable
             dtSql.TableName = nombre

@@ -13,14 +13,15 @@ Partial Public Class __DB
     Shared Async Function __DataTable_Async(ByVal instruccionSql As String,
                                             ByVal cnx As Odbc.OdbcConnection,
                                             Optional ByVal nombre As String = "Table",
-                                            Optional ByVal timeOut As Integer = 0) As Threading.Tasks.Task(Of DataTable)
+                                            Optional ByVal timeOut As Integer = 0,
+                                            Optional transaccion As IDbTransaction = Nothing) As Threading.Tasks.Task(Of DataTable)
 
         Dim res As DataTable
 
         Dim dr As Common.DbDataReader = Nothing
 
         Try
-            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             ' A missing reader gives Nothing rather than an empty table. The Finally below still
             ' runs, and it skips the Close because dr is Nothing.
             If dr Is Nothing Then Return Nothing
@@ -44,14 +45,15 @@ Partial Public Class __DB
     Shared Async Function __DataTable_Async(ByVal instruccionSql As String,
                                             ByVal cnx As OracleClient.OracleConnection,
                                             Optional ByVal nombre As String = "Table",
-                                            Optional ByVal timeOut As Integer = 0) As Threading.Tasks.Task(Of DataTable)
+                                            Optional ByVal timeOut As Integer = 0,
+                                            Optional transaccion As IDbTransaction = Nothing) As Threading.Tasks.Task(Of DataTable)
 
         Dim res As DataTable
 
         Dim dr As Common.DbDataReader = Nothing
 
         Try
-            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             ' As in the ODBC overload, no reader means Nothing, not an empty table.
             If dr Is Nothing Then Return Nothing
             Dim dt As New DataTable
@@ -72,14 +74,15 @@ Partial Public Class __DB
     Shared Async Function __DataTable_Async(ByVal instruccionSql As String,
                                             ByVal cnx As MySql.Data.MySqlClient.MySqlConnection,
                                             Optional ByVal nombre As String = "Table",
-                                            Optional ByVal timeOut As Integer = 0) As Threading.Tasks.Task(Of DataTable)
+                                            Optional ByVal timeOut As Integer = 0,
+                                            Optional transaccion As IDbTransaction = Nothing) As Threading.Tasks.Task(Of DataTable)
 
         Dim res As DataTable
 
         Dim dr As Common.DbDataReader = Nothing
 
         Try
-            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             If dr Is Nothing Then Return Nothing
             Dim dt As New DataTable
             dt.TableName = nombre
@@ -99,14 +102,15 @@ Partial Public Class __DB
     Shared Async Function __DataTable_Async(ByVal instruccionSql As String,
                                             ByVal cnx As SQLite.SQLiteConnection,
                                             Optional ByVal nombre As String = "Table",
-                                            Optional ByVal timeOut As Integer = 0) As Threading.Tasks.Task(Of DataTable)
+                                            Optional ByVal timeOut As Integer = 0,
+                                            Optional transaccion As IDbTransaction = Nothing) As Threading.Tasks.Task(Of DataTable)
 
         Dim res As DataTable
 
         Dim dr As Common.DbDataReader = Nothing
 
         Try
-            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut)
+            dr = Await __DimeDataReader_Async(instruccionSql, cnx, CommandBehavior.Default, timeOut, transaccion)
             If dr Is Nothing Then Return Nothing
             Dim dt As New DataTable
             dt.TableName = nombre
@@ -137,22 +141,22 @@ Partial Public Class __DB
             Select Case tipoCnx
 
                 Case TiposConexion.SQL
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.SqlClient.SqlConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.SqlClient.SqlConnection), nombre, timeOut, transaccion)
 
                 Case TiposConexion.OleDB
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.OleDb.OleDbConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.OleDb.OleDbConnection), nombre, timeOut, transaccion)
 
                 Case TiposConexion.ODBC
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.Odbc.OdbcConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.Odbc.OdbcConnection), nombre, timeOut, transaccion)
 
                 Case TiposConexion.Oracle
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.OracleClient.OracleConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, System.Data.OracleClient.OracleConnection), nombre, timeOut, transaccion)
 
                 Case TiposConexion.MySql
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, MySql.Data.MySqlClient.MySqlConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, MySql.Data.MySqlClient.MySqlConnection), nombre, timeOut, transaccion)
 
                 Case TiposConexion.SQLite
-                    Return Await __DataTable_Async(instruccionSql, CType(cnx, SQLite.SQLiteConnection), nombre, timeOut)
+                    Return Await __DataTable_Async(instruccionSql, CType(cnx, SQLite.SQLiteConnection), nombre, timeOut, transaccion)
 
                 ' The Catch below also catches this exception, so callers receive it as the inner
                 ' exception of the DATATABLE error.
@@ -190,7 +194,7 @@ Partial Public Class __DB
         ' runs outside the transaction.
         If (_hayTransaccion AndAlso Not excluirDeLaTransaccion AndAlso TipoConexion <> TiposConexion.StrWS) AndAlso _MyTransCnx IsNot Nothing Then
 
-            Return Await __DB.__DataTable_Async(instruccionSql, TipoConexion, _MyTransCnx, nombre, CnxTimeOut_s, Nothing)
+            Return Await __DB.__DataTable_Async(instruccionSql, TipoConexion, _MyTransCnx, nombre, CnxTimeOut_s, _MyTrans)
 
         Else
 

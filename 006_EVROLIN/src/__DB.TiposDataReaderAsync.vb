@@ -29,7 +29,7 @@ Partial Public Class __DB
     ''' CommandBehavior.CloseConnection, closing the reader also closes Conexion.
     ''' </summary>
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As OleDb.OleDbConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of DbDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As OleDb.OleDbConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of DbDataReader)
         Dim ReaderX As DbDataReader
 
         Dim CommandX = New OleDb.OleDbCommand(InstruccionSql, Conexion)
@@ -37,6 +37,7 @@ Partial Public Class __DB
         ' default. Setting CommandTimeout to 0 would mean waiting without limit, and a negative
         ' value is rejected.
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ReaderX = Await CommandX.ExecuteReaderAsync(Comportamiento)
 
@@ -47,44 +48,48 @@ Partial Public Class __DB
     ''' Server members.
     ''' </summary>
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As SqlClient.SqlConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of SqlClient.SqlDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As SqlClient.SqlConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of SqlClient.SqlDataReader)
         Dim ReaderX As SqlClient.SqlDataReader
 
         Dim CommandX = New SqlClient.SqlCommand(InstruccionSql, Conexion)
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ReaderX = Await CommandX.ExecuteReaderAsync(Comportamiento)
 
         Return ReaderX
     End Function
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As Odbc.OdbcConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of DbDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As Odbc.OdbcConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of DbDataReader)
         Dim ReaderX As DbDataReader
 
         Dim CommandX = New Odbc.OdbcCommand(InstruccionSql, Conexion)
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ReaderX = Await CommandX.ExecuteReaderAsync(Comportamiento)
 
         Return ReaderX
     End Function
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As OracleClient.OracleConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of DbDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As OracleClient.OracleConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of DbDataReader)
         Dim ReaderX As DbDataReader
 
         Dim CommandX = New OracleClient.OracleCommand(InstruccionSql, Conexion)
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ReaderX = Await CommandX.ExecuteReaderAsync(Comportamiento)
 
         Return ReaderX
     End Function
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As MySql.Data.MySqlClient.MySqlConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of DbDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As MySql.Data.MySqlClient.MySqlConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of DbDataReader)
         Dim ReaderX As DbDataReader
 
         Dim CommandX = New MySql.Data.MySqlClient.MySqlCommand(InstruccionSql, Conexion)
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ' The cast binds the call to DbCommand.ExecuteReaderAsync, so the result is typed as
         ' DbDataReader.
@@ -93,11 +98,12 @@ Partial Public Class __DB
         Return ReaderX
     End Function
     <DebuggerStepThrough()> _
-    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As SQLite.SQLiteConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0) As Task(Of DbDataReader)
+    Public Shared Async Function __DimeDataReader_Async(InstruccionSql As String, Conexion As SQLite.SQLiteConnection, Optional Comportamiento As CommandBehavior = CommandBehavior.Default, Optional ByVal TimeOut As Integer = 0, Optional ByVal Transaccion As IDbTransaction = Nothing) As Task(Of DbDataReader)
         Dim ReaderX As DbDataReader
 
         Dim CommandX = New SQLite.SQLiteCommand(InstruccionSql, Conexion)
         If TimeOut > 0 Then CommandX.CommandTimeout = TimeOut
+        If Transaccion IsNot Nothing Then CommandX.Transaction = Transaccion
 
         ' The cast gives the same DbCommand binding as the MySQL overload.
         ReaderX = Await DirectCast(CommandX, DbCommand).ExecuteReaderAsync(Comportamiento)
