@@ -477,6 +477,8 @@ Partial Public Class __DB
         Dim dr As DataRow
 
         For Each dr In dt.Rows
+            ' Only the tables whose name contains FiltroTablas, ignoring case; an empty filter takes them all.
+            If InStr(dr.Item(2).ToString, FiltroTablas, CompareMethod.Text) = 0 Then Continue For
             DataSetAgregarTabla(Ds, "SELECT * FROM " & dr.Item(2).ToString, dr.Item(2).ToString)
         Next
 

@@ -150,4 +150,14 @@ Public Class DBTests
         Assert.Equal("C1,C2,C3,C4,C5,C6,C7,C8,C9,C10,C11", String.Join(",", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
     End Sub
 
+    ' Esquema XML de las tablas cuyo nombre lleva el filtro: sale la tabla que lo lleva y no las demás
+    <Fact>
+    Public Sub XML_GeneraSchemaTablas_SoloLasTablasDelFiltro()
+        Dim db As New __DB(__DB.TiposConexion.SQLite, "Data Source=" & IO.Path.Combine(IO.Path.GetTempPath(), "evrolin_" & Guid.NewGuid.ToString("N") & ".sqlite"))
+        CrearTablas(db, "COD VARCHAR(10)", "EVR_CLIENTES", "EVR_PEDIDOS")
+        Dim esquema As String = db.XML_GeneraSchemaTablas("cli")
+        Assert.Contains("EVR_CLIENTES", esquema)
+        Assert.DoesNotContain("EVR_PEDIDOS", esquema)
+    End Sub
+
 End Class
