@@ -323,6 +323,9 @@ Public Class StrPrint
             ' first page its configured number. With NumeroPaginaInicial = 1 the first page is 1.
             PaginaActual = mvarNumeroPaginaInicial - 1
             EstadoImpresion = EstadoActual.Iniciando
+            ' Normal flow starts again from object 1 on every run, not after the last one printed
+            ' by the previous run.
+            UltimoObjetoImpreso = 0
             ' The bar maximum is the object count, and each page sets its value to the last object
             ' index printed.
             If BarraInfo IsNot Nothing And NObjetos > 0 Then

@@ -130,6 +130,22 @@ Public Class StrPrintTests
     End Sub
 
     <Fact>
+    Public Sub SuperficieDibujo_SegundaImpresionVuelveADibujarLaPagina()
+        ' Volver a dibujar la superficie (un repintado) llama otra vez a IniciaImpresion: sale la misma página
+        Dim sp As New Global.StrPrint.StrPrint
+        Dim bmp As New Bitmap(800, 1200)
+        Using g = Graphics.FromImage(bmp)
+            sp.IniciarSuperficieDibujo(g)
+            Componer(sp, "Prueba")
+            Assert.True(sp.IniciaImpresion())
+            g.Clear(Color.White)
+            Assert.True(sp.IniciaImpresion())
+        End Using
+        Assert.True(Oscuros(bmp, 30, 39.5, 100, 1) > 300, "línea")
+        Assert.Equal(Color.Red.ToArgb, Pixel(bmp, 25, 55).ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub SelraTra_LlevaElInformeAlEditorConSaltoEImagen()
         Dim sp As New Global.StrPrint.StrPrint
         sp.IniciarSelraTra()
