@@ -267,8 +267,9 @@ Public Class StrPrint
         Try
             mvarDispositivo = TiposDispositivos.Imagen
             ' The Bitmap size is in pixels, while drawing on it uses millimetres because of the
-            ' PageUnit set below.
-            mvarImagen = New Bitmap(Ancho_mm, Alto_mm)
+            ' PageUnit set below, so the size is turned into pixels at the bitmap's 96 dpi.
+            mvarImagen = New Bitmap(CInt(EVROLIN.Dibujo.Convertir.mm_a_pixel(96, Ancho_mm)), CInt(EVROLIN.Dibujo.Convertir.mm_a_pixel(96, Alto_mm)))
+            CType(mvarImagen, Bitmap).SetResolution(96, 96)
             Dib = New EVROLIN.Dibujo.__Dibujo(Graphics.FromImage(mvarImagen))
             Dib.Superficie.PageUnit = GraphicsUnit.Millimeter
         Catch ex As Exception

@@ -146,6 +146,18 @@ Public Class StrPrintTests
     End Sub
 
     <Fact>
+    Public Sub Imagen_UnaPaginaEnMilimetrosLlevaLaLineaYLaImagen()
+        ' Una imagen de 210 x 297 mm: la línea a 40 mm y la imagen en (20, 50) mm caen dentro de ella
+        Dim sp As New Global.StrPrint.StrPrint
+        sp.IniciarImagen(210, 297)
+        Componer(sp, "Prueba")
+        Assert.True(sp.IniciaImpresion())
+        Dim bmp As Bitmap = sp.Imagen
+        Assert.Equal(255, Pixel(bmp, 150, 40).A)
+        Assert.Equal(Color.Red.ToArgb, Pixel(bmp, 25, 55).ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub SelraTra_LlevaElInformeAlEditorConSaltoEImagen()
         Dim sp As New Global.StrPrint.StrPrint
         sp.IniciarSelraTra()
