@@ -23,9 +23,10 @@ Public Class ClRtb
 #Region "Imprimir marco"
     Public Function Print(ByVal charFrom As Integer, ByVal charTo As Integer, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal ColocarCabecera As Boolean, NumeroPagina As Integer) As Integer
         ' The text starts lower to leave room for the 80-high title block and the 25-high page
-        ' header drawn by ImprimirMarco. Space is also kept when only the logo is on.
+        ' header drawn by ImprimirMarco. Space is also kept when only the logo is on, and when
+        ' only the page header is on, since ImprimirMarco always draws it below the title block.
         Dim Incremento As Integer = e.MarginBounds.Top
-        If Me._ColocarLogo = True Or Me._TituloNombre <> "" Or Me._TituloDescripcion <> "" Or Me._TituloFecha <> "" Then
+        If Me._ColocarLogo = True Or Me._TituloNombre <> "" Or Me._TituloDescripcion <> "" Or Me._TituloFecha <> "" Or Me._CabeceraPagina <> "" Then
             Incremento += 80
         End If
         If Me._CabeceraPagina <> "" Then

@@ -33,6 +33,28 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
+    Public Sub Print_ConCabeceraSinTituloElTextoEmpiezaBajoElRecuadro()
+        ' Cabecera de página sin logo ni título: el recuadro de la cabecera queda por encima del texto
+        Using rtb As New ClRtb With {.Font = New Font("Courier New", 8)}
+            rtb.Text = String.Join(vbLf, Enumerable.Repeat(New String("X"c, 60), 10))
+            rtb.CabeceraPagina = "C"
+            Dim pd As New PrintDocument
+            Dim pc As New PreviewPrintController
+            pd.PrintController = pc
+            Dim recuadro As Rectangle
+            AddHandler pd.PrintPage, Sub(s, e)
+                                         recuadro = New Rectangle(e.MarginBounds.Left + 100, e.MarginBounds.Top + 63, 300, 19)
+                                         rtb.Print(0, rtb.TextLength, e, True, 1)
+                                     End Sub
+            pd.Print()
+            Dim pagina = CType(pc.GetPreviewPageInfo(0).Image, Bitmap)
+            ' Dentro del recuadro (entre sus líneas) no hay texto; el texto sale debajo
+            Assert.Equal(0, EditorTests.Oscuro(pagina, recuadro))
+            Assert.True(EditorTests.Oscuro(pagina, New Rectangle(recuadro.Left, recuadro.Bottom + 30, 300, 60)) > 100)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Cerrar_ConCambiosPreguntaYCancelarLoDejaAbierto()
         Dim ed As New ClassSelraTra
         ed.IniciarEditor()
