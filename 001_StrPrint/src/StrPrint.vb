@@ -267,8 +267,9 @@ Public Class StrPrint
         Try
             mvarDispositivo = TiposDispositivos.Imagen
             ' The Bitmap size is in pixels, while drawing on it uses millimetres because of the
-            ' PageUnit set below.
-            mvarImagen = New Bitmap(Ancho_mm, Alto_mm)
+            ' PageUnit set below, so the size is turned into pixels at the bitmap's 96 dpi.
+            mvarImagen = New Bitmap(CInt(EVROLIN.Dibujo.Convertir.mm_a_pixel(96, Ancho_mm)), CInt(EVROLIN.Dibujo.Convertir.mm_a_pixel(96, Alto_mm)))
+            CType(mvarImagen, Bitmap).SetResolution(96, 96)
             Dib = New EVROLIN.Dibujo.__Dibujo(Graphics.FromImage(mvarImagen))
             Dib.Superficie.PageUnit = GraphicsUnit.Millimeter
         Catch ex As Exception
@@ -323,6 +324,9 @@ Public Class StrPrint
             ' first page its configured number. With NumeroPaginaInicial = 1 the first page is 1.
             PaginaActual = mvarNumeroPaginaInicial - 1
             EstadoImpresion = EstadoActual.Iniciando
+            ' Normal flow starts again from object 1 on every run, not after the last one printed
+            ' by the previous run.
+            UltimoObjetoImpreso = 0
             ' The bar maximum is the object count, and each page sets its value to the last object
             ' index printed.
             If BarraInfo IsNot Nothing And NObjetos > 0 Then

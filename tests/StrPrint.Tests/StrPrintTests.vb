@@ -130,6 +130,34 @@ Public Class StrPrintTests
     End Sub
 
     <Fact>
+    Public Sub SuperficieDibujo_SegundaImpresionVuelveADibujarLaPagina()
+        ' Volver a dibujar la superficie (un repintado) llama otra vez a IniciaImpresion: sale la misma página
+        Dim sp As New Global.StrPrint.StrPrint
+        Dim bmp As New Bitmap(800, 1200)
+        Using g = Graphics.FromImage(bmp)
+            sp.IniciarSuperficieDibujo(g)
+            Componer(sp, "Prueba")
+            Assert.True(sp.IniciaImpresion())
+            g.Clear(Color.White)
+            Assert.True(sp.IniciaImpresion())
+        End Using
+        Assert.True(Oscuros(bmp, 30, 39.5, 100, 1) > 300, "línea")
+        Assert.Equal(Color.Red.ToArgb, Pixel(bmp, 25, 55).ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub Imagen_UnaPaginaEnMilimetrosLlevaLaLineaYLaImagen()
+        ' Una imagen de 210 x 297 mm: la línea a 40 mm y la imagen en (20, 50) mm caen dentro de ella
+        Dim sp As New Global.StrPrint.StrPrint
+        sp.IniciarImagen(210, 297)
+        Componer(sp, "Prueba")
+        Assert.True(sp.IniciaImpresion())
+        Dim bmp As Bitmap = sp.Imagen
+        Assert.Equal(255, Pixel(bmp, 150, 40).A)
+        Assert.Equal(Color.Red.ToArgb, Pixel(bmp, 25, 55).ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub SelraTra_LlevaElInformeAlEditorConSaltoEImagen()
         Dim sp As New Global.StrPrint.StrPrint
         sp.IniciarSelraTra()
