@@ -385,8 +385,8 @@ Module ModSubs
                 m1 = (Y2R1 - Y1R1) / (X2R1 - X1R1)
             End If
             If X2R2 - X1R2 = 0 Then Br2 = True : m2 = 999999999 Else m2 = (Y2R2 - Y1R2) / (X2R2 - X1R2)
-            ' Slopes of equal magnitude return False with the outputs untouched.
-            If Math.Abs(m1) = Math.Abs(m2) Then Exit Function
+            ' Parallel lines (equal slopes) return False with the outputs untouched.
+            If m1 = m2 Then Exit Function
             If Br1 Then
                 ' The first line is vertical, so x is fixed and y comes from the second line. For
                 ' x = 2 and a second line through (0,0) and (1,1), the result is (2,2).
@@ -397,11 +397,11 @@ Module ModSubs
                 RespYp = Y1R1 + m1 * (RespXp - X1R1)
             Else
                 'm1(x-x1)+y1 = m2(x-x2)+y2 == (y1-y2-m2x2+m1x1) = x(m1-m2)    ;     (y1 + m1(Xp - x1)) = (y2 + m2(Xp-x2))
-                RespYp = (Y1R2 - Y1R1 - m2 * X1R2 + m1 * X1R1) / (m1 - m2)
+                RespXp = (Y1R2 - Y1R1 - m2 * X1R2 + m1 * X1R1) / (m1 - m2)
                 If m1 = 0 Then
-                    RespXp = (RespYp - Y1R2) / m2 + X1R2
+                    RespYp = Y1R2 + m2 * (RespXp - X1R2)
                 Else
-                    RespXp = (RespYp - Y1R1) / m1 + X1R1
+                    RespYp = Y1R1 + m1 * (RespXp - X1R1)
                 End If
             End If
             Return True

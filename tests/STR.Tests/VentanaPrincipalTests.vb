@@ -62,6 +62,34 @@ Public Class VentanaPrincipalTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Con los nudos alineados a los ejes, una pulsación junto a un cruce hace el nudo en él: el del eje
+    ''' (0,1)-(4,3) con el horizontal Z = 3 es (4, 0, 3), y con el eje de pendiente opuesta (0,7)-(2,6),
+    ''' (6, 0, 4).
+    ''' </summary>
+    <Fact>
+    Public Sub Dibujo_NudoEnElCruceDeDosEjes()
+        Dim E = Portico()
+        E.ColEjes.Add(New CEje With {.Nombre = "A", .Plano = "XZ", .Todo = True, .V1 = 0, .W1 = 1, .V2 = 4, .W2 = 3})
+        E.ColEjes.Add(New CEje With {.Nombre = "B", .Plano = "XZ", .Todo = True, .V1 = 0, .W1 = 3, .V2 = 5, .W2 = 3})
+        E.ColEjes.Add(New CEje With {.Nombre = "C", .Plano = "XZ", .Todo = True, .V1 = 0, .W1 = 7, .V2 = 2, .W2 = 6})
+        Using C As New CerradorDialogos, F As New FMain With {.Estruct = E}
+            F.Show()
+            Application.DoEvents()
+            F.TSB_EjesAlinearNudos.Checked = True
+            F.RaP_Nudos.PerformClick()
+            Pulsar(F, 4.1, 0, 2.9)
+            Assert.Empty(C.Dialogos)
+            Assert.Equal(5, E.ColNudos.Count)
+            Assert.Equal({4.0, 0.0, 3.0}, {E.ColNudos(5).X, E.ColNudos(5).Y, E.ColNudos(5).Z})
+            Pulsar(F, 5.9, 0, 4.1)
+            Assert.Equal(6, E.ColNudos.Count)
+            Assert.Equal({6.0, 0.0, 4.0}, {E.ColNudos(6).X, E.ColNudos(6).Y, E.ColNudos(6).Z})
+            E.HayCambios = False
+            F.Close()
+        End Using
+    End Sub
+
     ''' <summary>Abrir con la ventana ya en estados rellena la lista de hipótesis con los del archivo.</summary>
     <Fact>
     Public Sub Abrir_RellenaLaListaDeHipotesis()
