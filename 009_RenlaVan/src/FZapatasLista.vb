@@ -198,6 +198,11 @@ Public Class FZapatasLista
             Dim Numero As Integer = DimeIndiceZapata(False)
             If Numero > 0 Then
                 If MsgBox("¿Está seguro de que desea borrar la zapata " & Numero.ToString & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    ' The windows of this footing and of those after it hold positions that the
+                    ' deletion shifts, so they are closed.
+                    For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
+                        If Ventana.Tag IsNot Nothing AndAlso Ventana.Tag.ToString.StartsWith("Z") AndAlso CInt(Ventana.Tag.ToString.Substring(1)) >= Numero Then Ventana.Close()
+                    Next
                     z_Zap.Zapatas.Remove(Numero)
                 End If
             End If

@@ -273,6 +273,30 @@ Public Class ZapatasTests
     End Sub
 
     ''' <summary>
+    ''' Borrar la zapata A con la ventana de B, que la sigue, abierta: editar después la segunda (C)
+    ''' abre la ventana de C, no la de B con su número anterior.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_BorrarConVentanasAbiertasEditaLaZapataQueQueda()
+        Using C As New CerradorDialogos With {.Respuesta = DialogResult.Yes}
+            Dim Z As New EHE08.Zapatas
+            NuevaZapata(Z, "A", 800) : NuevaZapata(Z, "B", 800) : NuevaZapata(Z, "C", 800)
+            Using F As New FZapatasLista With {.z_Zap = Z}
+                F.Show()
+                F.ListaZapatas.SelectedIndex = 1
+                F.TSB_EditarZapata.PerformClick()
+                F.ListaZapatas.SelectedIndex = 0
+                F.TSB_BorrarZapata.PerformClick()
+                Assert.Equal(2, Z.Zapatas.Count)
+                F.ListaZapatas.SelectedIndex = 1
+                F.TSB_EditarZapata.PerformClick()
+                Assert.Equal("C", F.MdiChildren.Single(Function(V) CStr(V.Tag) = "Z2").Text)
+                Assert.DoesNotContain("Exception", C.Todo)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Listado de zapatas y de tipos (al editor de textos) tras dimensionar desde el mínimo: cada
     ''' zapata sale con su planta dimensionada y el tipo con las hipótesis de las dos.
     ''' </summary>
