@@ -287,7 +287,7 @@ Public Class CCargaBarra
                 Dim Material As Integer = _Estr.ColBarras(Barra).Material(_Estr)
                 ' Material falls back to the section's material. When there is none, 0 takes the
                 ' place of D.
-                sValor = sValor.Replace("D", EVROLIN.Datos.PA_Texto(If(Material = 0, 0, _Estr.ColSeccion.Materiales(Material).Ro_ud)))
+                sValor = sValor.Replace("D", EVROLIN.Datos.PA_Texto(If(Material = 0, 0, _Estr.ColSeccion.Materiales(Material).Ro(_Estr.Ud_Fza, _Estr.Ud_Longitud))))
             End If
             DimeValor = EVROLIN.Datos.PA_Numero(sValor)
         Catch ex As Exception

@@ -388,6 +388,18 @@ Public Class ModeloTests
         Assert.Equal(50 + Peso, Math.Abs(SumaReacciones(E, 3, 1)), 6)
     End Sub
 
+    ''' <summary>
+    ''' Con la estructura pasada a t (como en Preferencias) y los materiales aún en kN, el peso propio de
+    ''' la viga sale en t/m: 25 kN/m³ / 9,80665 por el área 0,15.
+    ''' </summary>
+    <Fact>
+    Public Sub Cargas_PesoPropio_EnLasUnidadesDeLaEstructura()
+        Dim E = Portico()
+        E.Ud_Fza = "t"
+        Assert.True(E.GenerarAccionesPesoPropio(1, False))
+        Assert.Equal(25 / 9.80665 * 0.15, E.ColEstados(1).ColCargasBarra(3).V1, 9)
+    End Sub
+
     <Fact>
     Public Sub Cargas_PesoPropio_SoloEnLaSeleccionYEstadoIncorrecto()
         Dim E = Portico()
