@@ -313,15 +313,15 @@ Partial Public Class ClSeccion
                     '---Comprobamos que el acero alcanza el Vmin/Vmax de Hormigon
                     If Contorno.VMinCalc >= VminHormigon And Contorno.VMinCalc <= VmaxHormigon Then
                         '-tiene su min dentro
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                     If Contorno.VMaxCalc >= VminHormigon And Contorno.VMaxCalc <= VmaxHormigon Then
                         '-tiene su max dentro
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                     If Contorno.VMinCalc <= VminHormigon And Contorno.VMaxCalc >= VmaxHormigon Then
                         '-el acero lo engloba
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                 End If
             Next
@@ -348,15 +348,15 @@ Partial Public Class ClSeccion
                     '---Comprobamos que el acero alcanza el Vmin/Vmax de Hormigon
                     If Contorno.VMinCalc >= VminHormigon And Contorno.VMinCalc <= VmaxHormigon Then
                         '-tiene su min dentro
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                     If Contorno.VMaxCalc >= VminHormigon And Contorno.VMaxCalc <= VmaxHormigon Then
                         '-tiene su max dentro
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                     If Contorno.VMinCalc <= VminHormigon And Contorno.VMaxCalc >= VmaxHormigon Then
                         '-el acero lo engloba
-                        Return Contorno.Material
+                        Return mMaterial
                     End If
                 End If
             Next

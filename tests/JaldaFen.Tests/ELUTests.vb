@@ -57,6 +57,24 @@ Public Class ELUTests
         Next
         Assert.InRange(Math.Abs(Mu), 110, 120)
     End Sub
+
+    ' Rectángulo de HM-25 en una sección de material B 500 S: las barras sin material propio toman el acero de la
+    ' sección y la curvatura última es la misma que si lo llevaran ellas.
+    <Fact>
+    Public Sub BarrasConElAceroDeLaSeccion_CurvaturaUltima()
+        Dim Curvaturas As New List(Of Double)
+        For Each Propio As Boolean In {True, False}
+            Dim S As New ClSeccion
+            Dim H As New CMaterial(CMaterial.TipoMaterial.Hormigon, "kN", "m", CMaterial.Normativas.Ehe08)
+            Dim B As New CMaterial(CMaterial.TipoMaterial.ArmaduraPasiva, "kN", "m", CMaterial.Normativas.Ehe08)
+            S.Material = B
+            S.ColContornos.Add("R", False, ClContorno.TiposContorno.Rectangular, 0.5, 0.3, 0, 0, 0, 0, H, S.UdLon, Nothing, "")
+            S.ColContornos.Add("B", True, ClContorno.TiposContorno.Redondos, 0.02, 2, 2, 0.2, 0.4, 0, If(Propio, B, Nothing), S.UdLon, New __Sistema2D(0, 0.25, 0), "")
+            S.CalcularPropiedades()
+            Curvaturas.Add(S.CurvaturaUltima_m(0, 0, 0.1, 0, 0, 0, 0, 0))
+        Next
+        Assert.Equal(Curvaturas(0), Curvaturas(1), 9)
+    End Sub
 End Class
 
 ' Ventana de solicitaciones normales (FSolicitacionesNormales) con las fuerzas en T y maximizada:
