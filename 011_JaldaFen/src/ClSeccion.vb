@@ -605,7 +605,7 @@ Partial Public Class ClSeccion
         Get
             Dim DCanto, Valor As Double
             Dim VMin As Double = 0, VMax As Double = 0
-            DCanto = Me.CantoMax(VMin, VMax, 0)
+            DCanto = Me.AnchoMax(VMin, VMax, 0)
             If DCanto = 0 Then Return ""
             Valor = 2 * _I2 / DCanto
             If UdV Then Valor = Valor * _Coef_Vis ^ 3

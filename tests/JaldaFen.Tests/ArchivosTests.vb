@@ -77,6 +77,9 @@ Public Class ArchivoSecTests
             ' b·h y b·h³/12
             Assert.Equal(0.15, CDbl(LV.Items(0).SubItems(2).Text), 4)
             Assert.Equal(0.003125, CDbl(LV.Items(0).SubItems(3).Text), 6)
+            ' Módulos resistentes b·h²/6 y h·b²/6
+            Assert.Equal(0.0125, CDbl(LV.Items(0).SubItems(11).Text), 6)
+            Assert.Equal(0.0075, CDbl(LV.Items(0).SubItems(12).Text), 6)
         End Using
     End Sub
 
