@@ -20,7 +20,7 @@ Public Class ColIncrementosCarga
 	''' it.
 	''' </summary>
 	Public Sub Add(ByVal Carga As ClIncrementoCarga, Optional ByVal Clave As String = Nothing, _
-		Optional ByVal Before As ClCarga = Nothing, Optional ByVal After As ClCarga = Nothing)
+		Optional ByVal Before As Object = Nothing, Optional ByVal After As Object = Nothing)
 		mCol.Add(Carga, Clave, Before, After)
 	End Sub
 

@@ -66,4 +66,16 @@ Public Class ArreglosSeccionTests
         Assert.Equal(0.5, LA(1).ColContornos(1).D(1), 6)
         Assert.Equal(0.3, LA(1).ColContornos(1).D(2), 6)
     End Sub
+
+    ' Un incremento de carga añadido con Before o After queda en esa posición.
+    <Fact>
+    Public Sub IncrementosYSubsecciones_AnadirEnUnaPosicion()
+        Dim Inc As New ColIncrementosCarga
+        For Each Nombre In {"A", "C"}
+            Inc.Add(New ClIncrementoCarga With {.Nombre = Nombre})
+        Next
+        Inc.Add(New ClIncrementoCarga With {.Nombre = "B"}, , 2)
+        Inc.Add(New ClIncrementoCarga With {.Nombre = "D"}, , , 3)
+        Assert.Equal({"A", "B", "C", "D"}, Enumerable.Range(1, Inc.Count).Select(Function(i) Inc(i).Nombre).ToArray)
+    End Sub
 End Class
