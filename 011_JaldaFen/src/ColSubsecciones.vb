@@ -18,7 +18,7 @@ Public Class ColSubsecciones
     ''' Before and After are handed to Collection.Add as positions, and only one of them may be
     ''' given.
     ''' </summary>
-    Public Sub Add(ByVal Subseccion As ClSubseccion, Optional ByVal Clave As String = Nothing, Optional ByVal Before As CArmado = Nothing, Optional ByVal After As CArmado = Nothing)
+    Public Sub Add(ByVal Subseccion As ClSubseccion, Optional ByVal Clave As String = Nothing, Optional ByVal Before As Object = Nothing, Optional ByVal After As Object = Nothing)
         mCol.Add(Subseccion, Clave, Before, After)
     End Sub
     Default Public ReadOnly Property Item(ByVal vntIndexKey As Object) As ClSubseccion

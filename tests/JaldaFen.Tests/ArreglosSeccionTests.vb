@@ -67,7 +67,7 @@ Public Class ArreglosSeccionTests
         Assert.Equal(0.3, LA(1).ColContornos(1).D(2), 6)
     End Sub
 
-    ' Un incremento de carga añadido con Before o After queda en esa posición.
+    ' Un incremento de carga o una subsección añadidos con Before o After quedan en esa posición.
     <Fact>
     Public Sub IncrementosYSubsecciones_AnadirEnUnaPosicion()
         Dim Inc As New ColIncrementosCarga
@@ -77,5 +77,9 @@ Public Class ArreglosSeccionTests
         Inc.Add(New ClIncrementoCarga With {.Nombre = "B"}, , 2)
         Inc.Add(New ClIncrementoCarga With {.Nombre = "D"}, , , 3)
         Assert.Equal({"A", "B", "C", "D"}, Enumerable.Range(1, Inc.Count).Select(Function(i) Inc(i).Nombre).ToArray)
+        Dim Subs As New ColSubsecciones
+        Subs.Add(New ClSubseccion With {.Nombre = "S2"})
+        Subs.Add(New ClSubseccion With {.Nombre = "S1"}, , 1)
+        Assert.Equal("S1", Subs(1).Nombre)
     End Sub
 End Class
