@@ -598,7 +598,7 @@ Public Class StrPrint
                                 Select Case mvarDispositivo
                                     Case TiposDispositivos.SelraTra
                                         SelraTra.AgregarLinea("", Nothing)
-                                    Case TiposDispositivos.Impresora, TiposDispositivos.VistaPrevia
+                                    Case TiposDispositivos.Impresora, TiposDispositivos.VistaPrevia, TiposDispositivos.SuperficieDibujo, TiposDispositivos.Imagen
                                         ImprimirTexto("", Elem.X1_mm, Elem.Y1_mm, Elem.Fuente, Elem.Alineacion, Elem.Brocha)
                                 End Select
                             Next

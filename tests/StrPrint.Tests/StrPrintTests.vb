@@ -204,6 +204,28 @@ Public Class StrPrintTests
     End Sub
 
     <Fact>
+    Public Sub SaltoLinea_EnImagenYSuperficieBajaElTextoSiguiente()
+        ' Diez saltos de línea entre dos textos: el segundo queda diez líneas más abajo, no pegado al primero
+        For Each superficie In {False, True}
+            Dim sp As New Global.StrPrint.StrPrint
+            Dim bmp As New Bitmap(800, 1200)
+            Using g = Graphics.FromImage(bmp)
+                If superficie Then sp.IniciarSuperficieDibujo(g) Else sp.IniciarImagen(210, 297)
+                sp.SuperficieBorrar(Color.White)
+                sp.Ymm_Minima = 20
+                sp.DibujaTexto("N", "Primera", 20, -1)
+                sp.ImprimeSaltoLinea("N", 10)
+                sp.DibujaTexto("N", "Segunda", 20, -1)
+                Assert.True(sp.IniciaImpresion())
+            End Using
+            If Not superficie Then bmp = sp.Imagen
+            Assert.True(Oscuros(bmp, 15, 19, 60, 6) > 0, "primera")
+            Assert.Equal(0, Oscuros(bmp, 15, 25, 60, 30))
+            Assert.True(Oscuros(bmp, 15, 55, 60, 40) > 0, "segunda")
+        Next
+    End Sub
+
+    <Fact>
     Public Sub IniciaImpresion_ConElDispositivoSinIniciarDevuelveFalseConLaCausa()
         ' El editor elegido como dispositivo sin IniciarSelraTra: no hay editor al que mandar el texto
         Dim sp As New Global.StrPrint.StrPrint
