@@ -773,7 +773,7 @@ Public Class StrPrint
     ''' <param name="D4"></param>
     ''' <param name="Fuente">Pasaremos nothing.</param>
     ''' <remarks></remarks>
-    Public Sub Parrafo(ByRef TI As String, ByRef T_Parra As String, ByRef TD1 As String, ByRef TD2 As String, ByRef D1 As Integer, ByRef D2 As Integer, ByRef D3 As Integer, ByRef D4 As Integer, Optional ByVal Fuente As Font = Nothing)
+    Public Sub Parrafo(ByRef TI As String, ByRef T_Parra As String, ByRef TD1 As String, ByRef TD2 As String, ByVal D1 As Integer, ByRef D2 As Integer, ByRef D3 As Integer, ByRef D4 As Integer, Optional ByVal Fuente As Font = Nothing)
         'Los bordes D1,D2,D3 y D4 se han pensado para imprimir.
         'Al haber sido programados en origen, cuando iban en pulgadas
         'era justo al tamaño. En mm son mayores.

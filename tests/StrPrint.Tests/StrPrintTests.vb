@@ -183,6 +183,29 @@ Public Class StrPrintTests
     End Sub
 
     <Fact>
+    Public Sub Parrafo_ConLasMismasVariablesSaleIgualEnElEditor()
+        ' El margen se recorta en 10 para el editor solo dentro de Parrafo: dos párrafos con las mismas variables
+        ' salen con la misma sangría y el texto de la derecha igual
+        Dim sp As New Global.StrPrint.StrPrint
+        sp.IniciarSelraTra()
+        Dim margen As Integer = 25, sangria As Integer = 0, ancho As Integer = 20, derecha As Integer = 5
+        Dim unidad As String = "kN"
+        sp.Parrafo("", "Axil", "", unidad, margen, sangria, ancho, derecha)
+        sp.Parrafo("", "Cortante", "", unidad, margen, sangria, ancho, derecha)
+        Dim texto As String = ""
+        Dim fallo = AlAbrirse(Of FSelraTra)(Sub(f)
+                                                texto = CType(f.Controls.Find("RTB", True)(0), ClRtb).Text
+                                                ResponderMensaje(DialogResult.No)
+                                                f.Close()
+                                            End Sub)
+        Assert.True(sp.IniciaImpresion())
+        CancelarEsperas()
+        SinFallo(fallo)
+        Dim lineas = texto.Split(ControlChars.Lf).Select(Function(l) l.TrimEnd).Where(Function(l) l <> "").ToArray
+        Assert.Equal({Space(15) & "Axil", Space(15) & "kN", Space(15) & "Cortante", Space(15) & "kN"}, lineas)
+    End Sub
+
+    <Fact>
     Public Sub SaltoAutomatico_PrimeraUltimaYTodasLasPaginas()
         ' 80 líneas no caben en una página: la página salta sola. El objeto P va solo en la primera, el U
         ' solo en la última y el marco T en todas
