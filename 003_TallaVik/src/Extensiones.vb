@@ -1164,7 +1164,7 @@ Public Module Extensiones
 
     <Extension()>
     Public Function STR_ToBinary(ByVal DenaryNumber As Integer) _
-As Integer
+As String
         Dim Result As String = ""
 
         Do While DenaryNumber > 0
@@ -1176,8 +1176,8 @@ As Integer
             DenaryNumber \= 2
         Loop
 
-        If Result = "" Then Return 0
-        Return CInt(Result)
+        If Result = "" Then Return "0"
+        Return Result
 
     End Function
 

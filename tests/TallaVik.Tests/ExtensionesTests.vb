@@ -30,6 +30,13 @@ Public Class ExtensionesTests
         Assert.Equal(12, EnCultura("es-ES", Function() "3*4".A_Integer))
         Assert.Equal(8.0, EnCultura("", Function() "2^3".A_Double))
     End Sub
+
+    <Fact>
+    Public Sub STR_ToBinary_DaLasCifrasBinarias()
+        Assert.Equal("101", 5.STR_ToBinary)
+        Assert.Equal("10000000000", 1024.STR_ToBinary)
+        Assert.Equal("0", 0.STR_ToBinary)
+    End Sub
 #End Region
 
 #Region "TEXTO"
