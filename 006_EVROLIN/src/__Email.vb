@@ -83,6 +83,9 @@ Public Class __Email
                 If Not __Enviar(clienteSmtp, de, destinatario, asunto, cuerpo, CC, CCO, archivosAdjuntos, esHtml, codificacion, False) Then
                     hayError = True
                 End If
+                ' Las copias (CC y CCO) van solo en el primer correo, no una por destinatario
+                CC = ""
+                CCO = ""
             Loop
 
             If hayError Then

@@ -38,7 +38,8 @@ Public Class EmailTests
             Loop
             Assert.Equal(2, servidor.Mensajes.Count)
             Assert.Equal({"ana@prueba.es", "copia@prueba.es", "oculta@prueba.es"}, servidor.Mensajes(0).Key.OrderBy(Function(d) d).ToArray)
-            Assert.Contains("luis@prueba.es", servidor.Mensajes(1).Key)
+            ' Copia y copia oculta reciben un solo correo, no uno por destinatario
+            Assert.Equal({"luis@prueba.es"}, servidor.Mensajes(1).Key.ToArray)
             Dim datos As String = servidor.Mensajes(0).Value
             Assert.Contains("text/html", datos)
             Assert.Contains("evrolin_adjunto.txt", datos)
