@@ -25,7 +25,7 @@ Public Class FNudosBarras
     Private Sub FNudosBarras_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             'NOTA: Hay que impedir el cierre si se está editando y darle la opción de grabar los cambios
-            If Not ComprobarCambios() Then
+            If Not ComprobarCambios() OrElse Not ComprobarCambiosParametros() Then
                 e.Cancel = True
             Else
                 Estr.ColNudos.EvaluarCoodenadas(Estr.Parametros, Estr.VA)

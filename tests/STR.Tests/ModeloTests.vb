@@ -600,6 +600,21 @@ Public Class ModeloTests
         End Using
     End Sub
 
+    ''' <summary>Un parámetro escrito y sin grabar: al cerrar, la pantalla pregunta y, con "Sí", lo graba.</summary>
+    <Fact>
+    Public Sub Pantallas_NudosBarras_AlCerrarPreguntaPorLosParametrosSinGrabar()
+        Dim E = Portico()
+        Using C As New CerradorDialogos With {.Respuesta = DialogResult.Yes}, F As New FNudosBarras With {.Estr = E, .Accion = 3}
+            F.Show()
+            F.StrGrParametros.StrGr.Rows.Add("a", "2")
+            Llamar(F, "StrGrParametros_CellEndEdit", Nothing, New DataGridViewCellEventArgs(1, 0))
+            F.Close()
+            Assert.Contains("¿Desea grabar los cambios en los parámetros?", C.Todo)
+        End Using
+        Assert.Equal("a", E.Parametros.Single.Parametro)
+        Assert.Equal("2", E.Parametros.Single.Expresion)
+    End Sub
+
 #End Region
 
 End Class
