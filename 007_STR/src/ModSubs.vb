@@ -38,7 +38,7 @@ Module ModSubs
                       "Versión programa:" & VersionPrograma
             Msg = Msg & vbCrLf & "*** COMPRUEBE QUE LOS DATOS SEAN CORRECTOS ***"
 
-            ' Components are compared as text, position by position, and the first differing
+            ' Components are compared as numbers, position by position, and the first differing
             ' component decides. The loop runs over the program's components, so a file with fewer
             ' components falls into the Else branch and is reported as older.
             Dim vPrograma() As String = VersionPrograma.Split(".")
@@ -49,7 +49,7 @@ Module ModSubs
                 If vArchivo.GetUpperBound(0) >= i AndAlso vPrograma(i) = vArchivo(i) Then
                     'continuar
 
-                ElseIf vArchivo.GetUpperBound(0) >= i AndAlso vPrograma(i) < vArchivo(i) Then
+                ElseIf vArchivo.GetUpperBound(0) >= i AndAlso Val(vPrograma(i)) < Val(vArchivo(i)) Then
                     MsgBox("El archivo es de una versión superior a la que está ejecutando" & Msg)
                     ArchivoEsPosterior = True
                     ' Both mismatch branches still return True, so callers must read the ByRef
