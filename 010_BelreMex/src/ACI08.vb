@@ -337,13 +337,14 @@ Public Class ACI08
         Public Property FormulaSV As String
         ''' <summary>
         ''' Recomputes the minimum cover in mm and writes it to _RecMinimo_mm as it goes. The
-        ''' general exposure class sets the base. The thresholds are a service life of 100 and fc of
+        ''' general exposure class sets the base; F_Freezing takes the undefined class's base, which
+        ''' its specific classes then raise. The thresholds are a service life of 100 and fc of
         ''' 40 N/mm². For example, P_Permeability with fc 30 and life 50 gives 20.
         ''' </summary>
         Private ReadOnly Property CalculaRecMinimo_mm As Double
             Get
                 Select Case _AmbClaseGeneral
-                    Case ACI08.Hormigon.TiposAmbiente.SinDefinir
+                    Case ACI08.Hormigon.TiposAmbiente.SinDefinir, ACI08.Hormigon.TiposAmbiente.F_Freezing
                         If _VidaUtil < 100 Then
                             _RecMinimo_mm = 15
                         Else

@@ -129,6 +129,18 @@ Public Class MaterialesTests
         Assert.Equal(H.fctm, H.fctmfl(800), 6)
     End Sub
 
+    ' Hielo y deshielo (F) elegido tras sulfatos (S): el recubrimiento mínimo parte del de la clase sin definir
+    ' (15 mm con f'c 25 y vida útil 50), que F3 sube a 25, y no se queda en los 35 de S.
+    <Fact>
+    Public Sub HormigonAci_RecubrimientoMinimoConHeladaTrasOtraClase()
+        Dim H As New ACI08.Hormigon With {.AmbClaseGeneral = ACI08.Hormigon.TiposAmbiente.S_Sulfate}
+        Assert.Equal(35.0, H.RecMinimo_mm, 6)
+        H.AmbClaseGeneral = ACI08.Hormigon.TiposAmbiente.F_Freezing
+        Assert.Equal(15.0, H.RecMinimo_mm, 6)
+        H.AmbClaseEspecifica = ACI08.Hormigon.TiposAmbEspecificos.F3
+        Assert.Equal(25.0, H.RecMinimo_mm, 6)
+    End Sub
+
     <Fact>
     Public Sub Fluencia_CrecConElTiempo()
         Dim F As New EHE08.Fluencia With {.TIniFluencia = 28, .Humedad = 70, .AreaSeccion = 0.15, .Perimetro = 1.6}
