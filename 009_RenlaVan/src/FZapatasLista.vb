@@ -257,8 +257,16 @@ Public Class FZapatasLista
     Private Sub ArchivoAbrirMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ArchivoAbrirMenuItem.Click
         Try
             Dim Archivo As String = ""
-            ' The path is kept only when reading succeeds.
-            If z_Zap.ArchivoLeer(Archivo) Then _Archivo = Archivo
+            ' The path is kept only when reading succeeds. Open windows show the data from before
+            ' the file was read, so they are closed and the lists rebuilt.
+            If z_Zap.ArchivoLeer(Archivo) Then
+                _Archivo = Archivo
+                For Each Ventana As System.Windows.Forms.Form In Me.MdiChildren
+                    Ventana.Close()
+                Next
+                RellenaListaZapatas()
+                RellenaTiposZapatas()
+            End If
         Catch ex As Exception
             Util.MostrarError(ex, "")
         End Try

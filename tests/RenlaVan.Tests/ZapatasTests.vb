@@ -297,6 +297,42 @@ Public Class ZapatasTests
     End Sub
 
     ''' <summary>
+    ''' Abrir un .zap (Archivo > Abrir) con la zapata y los parámetros generales abiertos: sus
+    ''' ventanas se cierran, y los parámetros que se vuelven a pedir muestran lo leído.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_AbrirArchivoCierraLasVentanasDeAntes()
+        Dim Archivo = Path.Combine(Carpeta, "abrir.zap")
+        Using C As New CerradorDialogos
+            Assert.True(New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 3.5}.ArchivoGrabar(Archivo))
+            ' El diálogo de abrir: el nombre va en su caja editable y se acepta
+            C.AlAbrir = Function(D)
+                            Dim Nombre = D.Controls.OfType(Of ComboBox).FirstOrDefault(Function(Co) Co.DropDownStyle = ComboBoxStyle.DropDown)
+                            If Nombre Is Nothing OrElse D.AcceptButton Is Nothing Then Return False
+                            Nombre.Text = Archivo
+                            D.AcceptButton.PerformClick()
+                            Return True
+                        End Function
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            NuevaZapata(Z, "A", 800)
+            Using F As New FZapatasLista With {.z_Zap = Z}
+                F.Show()
+                F.ListaZapatas.SelectedIndex = 0
+                F.TSB_EditarZapata.PerformClick()
+                F.ParametrosGeneralesMenuItem.PerformClick()
+                Assert.Equal(2, F.MdiChildren.Length)
+                F.ArchivoAbrirMenuItem.PerformClick()
+                Assert.Equal(3.5, Z.TensionAdm_kg_cm2)
+                Assert.Empty(F.MdiChildren)
+                Assert.Equal(1, F.ListaZapatas.Items.Count)
+                F.ParametrosGeneralesMenuItem.PerformClick()
+                Assert.Equal(3.5, Num(F.MdiChildren.OfType(Of FZapatasParametros).Single.TTensionAdmisible.Text))
+                Assert.DoesNotContain("Exception", C.Todo)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Listado de zapatas y de tipos (al editor de textos) tras dimensionar desde el mínimo: cada
     ''' zapata sale con su planta dimensionada y el tipo con las hipótesis de las dos.
     ''' </summary>
