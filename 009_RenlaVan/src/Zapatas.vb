@@ -288,9 +288,9 @@ Partial Public Class EHE08
                                                     ' The file always stores "." as the decimal
                                                     ' separator, so it is turned back into the local
                                                     ' separator before A_Double parses the value. The
-                                                    ' replacement applies to text properties as well as
-                                                    ' numbers.
-                                                    If gl_SepDec <> "." Then Cadena = Cadena.Replace(".", gl_SepDec)
+                                                    ' project fields ("Proyect..." keys) are text saved
+                                                    ' as typed, so they keep their points.
+                                                    If gl_SepDec <> "." And Not Propiedad.StartsWith("Proyect") Then Cadena = Cadena.Replace(".", gl_SepDec)
 
                                                     ' Unknown keys fall through without effect, so extra
                                                     ' lines in the file do not stop the load.
@@ -393,6 +393,9 @@ Partial Public Class EHE08
                 Datos += vbCrLf + "- ProyectoSituacion=" + ProyectoSituacion
                 Datos += vbCrLf + "- ProyectoFecha=" + ProyectoFecha
                 Datos += vbCrLf + "- ProyectoAutor=" + ProyectoAutor
+                ' The project fields are text and are written as typed: the change of decimal
+                ' separator at the end starts after them.
+                Dim FinTextos As Integer = Datos.Length
 
                 Datos += vbCrLf + "- LargoMin(m)=" + LargoMin_m.ToString
                 Datos += vbCrLf + "- AnchoMin(m)=" + AnchoMin_m.ToString
@@ -424,11 +427,11 @@ Partial Public Class EHE08
 
                 Datos += vbCrLf + "</EHE_08.ZAPATAS>"
 
-                ' Every gl_SepDec in the text becomes ".", so the file always uses a point as the
-                ' decimal separator, whatever the regional settings. ArchivoLeer reverses this.
+                ' Every gl_SepDec after the project fields becomes ".", so the file always uses a point
+                ' as the decimal separator, whatever the regional settings. ArchivoLeer reverses this.
                 ' With gl_SepDec = "," a Kah of 0,333 is written as 0.333. The replacement covers
-                ' the whole text, including project fields and the material block.
-                If gl_SepDec <> "." Then Datos = Datos.Replace(gl_SepDec, ".")
+                ' the rest of the text, including ArmadoPasos and the material block.
+                If gl_SepDec <> "." Then Datos = Datos.Substring(0, FinTextos) + Datos.Substring(FinTextos).Replace(gl_SepDec, ".")
                 Return Datos
             Catch ex As Exception
                 MostrarError(ex)

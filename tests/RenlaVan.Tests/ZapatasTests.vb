@@ -212,6 +212,34 @@ Public Class ZapatasTests
     End Sub
 
     ''' <summary>
+    ''' Con la coma decimal (es-ES) los datos de texto del proyecto vuelven del .zap como se
+    ''' escribieron, con sus puntos y sus comas; los números siguen yendo con "." al archivo.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivoZap_TextosDelProyectoConComaDecimal()
+        Dim Antes = ModGlobal.gl_SepDec
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.GetCultureInfo("es-ES")
+        ModGlobal.gl_SepDec = ","
+        Try
+            Using C As New CerradorDialogos
+                Dim Z As New EHE08.Zapatas With {.ProyectoNombre = "Nave 1.2", .ProyectoSituacion = "Calle Mayor, 5", .ProyectoFecha = "01.02.2024", .TensionAdm_kg_cm2 = 2.5}
+                Dim Archivo = Path.Combine(Carpeta, "coma.zap")
+                Assert.True(Z.ArchivoGrabar(Archivo))
+                Assert.Contains("- TensionAdm(kg/cm2)=2.5", File.ReadAllText(Archivo))
+                Dim L As New EHE08.Zapatas
+                Assert.True(L.ArchivoLeer(Archivo), C.Todo)
+                Assert.Equal("Nave 1.2", L.ProyectoNombre)
+                Assert.Equal("Calle Mayor, 5", L.ProyectoSituacion)
+                Assert.Equal("01.02.2024", L.ProyectoFecha)
+                Assert.Equal(2.5, L.TensionAdm_kg_cm2)
+            End Using
+        Finally
+            ModGlobal.gl_SepDec = Antes
+            FijarCultura()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Zapata con cáliz calculada con un momento grande y después con uno pequeño: la armadura
     ''' vertical del cáliz es la de una zapata igual calculada solo con el pequeño.
     ''' </summary>
