@@ -212,6 +212,34 @@ Public Class ZapatasTests
     End Sub
 
     ''' <summary>
+    ''' Con la coma decimal (es-ES) los datos de texto del proyecto vuelven del .zap como se
+    ''' escribieron, con sus puntos y sus comas; los números siguen yendo con "." al archivo.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivoZap_TextosDelProyectoConComaDecimal()
+        Dim Antes = ModGlobal.gl_SepDec
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.GetCultureInfo("es-ES")
+        ModGlobal.gl_SepDec = ","
+        Try
+            Using C As New CerradorDialogos
+                Dim Z As New EHE08.Zapatas With {.ProyectoNombre = "Nave 1.2", .ProyectoSituacion = "Calle Mayor, 5", .ProyectoFecha = "01.02.2024", .TensionAdm_kg_cm2 = 2.5}
+                Dim Archivo = Path.Combine(Carpeta, "coma.zap")
+                Assert.True(Z.ArchivoGrabar(Archivo))
+                Assert.Contains("- TensionAdm(kg/cm2)=2.5", File.ReadAllText(Archivo))
+                Dim L As New EHE08.Zapatas
+                Assert.True(L.ArchivoLeer(Archivo), C.Todo)
+                Assert.Equal("Nave 1.2", L.ProyectoNombre)
+                Assert.Equal("Calle Mayor, 5", L.ProyectoSituacion)
+                Assert.Equal("01.02.2024", L.ProyectoFecha)
+                Assert.Equal(2.5, L.TensionAdm_kg_cm2)
+            End Using
+        Finally
+            ModGlobal.gl_SepDec = Antes
+            FijarCultura()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Zapata con cáliz calculada con un momento grande y después con uno pequeño: la armadura
     ''' vertical del cáliz es la de una zapata igual calculada solo con el pequeño.
     ''' </summary>
@@ -291,6 +319,42 @@ Public Class ZapatasTests
                 F.ListaZapatas.SelectedIndex = 1
                 F.TSB_EditarZapata.PerformClick()
                 Assert.Equal("C", F.MdiChildren.Single(Function(V) CStr(V.Tag) = "Z2").Text)
+                Assert.DoesNotContain("Exception", C.Todo)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Abrir un .zap (Archivo > Abrir) con la zapata y los parámetros generales abiertos: sus
+    ''' ventanas se cierran, y los parámetros que se vuelven a pedir muestran lo leído.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_AbrirArchivoCierraLasVentanasDeAntes()
+        Dim Archivo = Path.Combine(Carpeta, "abrir.zap")
+        Using C As New CerradorDialogos
+            Assert.True(New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 3.5}.ArchivoGrabar(Archivo))
+            ' El diálogo de abrir: el nombre va en su caja editable y se acepta
+            C.AlAbrir = Function(D)
+                            Dim Nombre = D.Controls.OfType(Of ComboBox).FirstOrDefault(Function(Co) Co.DropDownStyle = ComboBoxStyle.DropDown)
+                            If Nombre Is Nothing OrElse D.AcceptButton Is Nothing Then Return False
+                            Nombre.Text = Archivo
+                            D.AcceptButton.PerformClick()
+                            Return True
+                        End Function
+            Dim Z As New EHE08.Zapatas With {.TensionAdm_kg_cm2 = 2}
+            NuevaZapata(Z, "A", 800)
+            Using F As New FZapatasLista With {.z_Zap = Z}
+                F.Show()
+                F.ListaZapatas.SelectedIndex = 0
+                F.TSB_EditarZapata.PerformClick()
+                F.ParametrosGeneralesMenuItem.PerformClick()
+                Assert.Equal(2, F.MdiChildren.Length)
+                F.ArchivoAbrirMenuItem.PerformClick()
+                Assert.Equal(3.5, Z.TensionAdm_kg_cm2)
+                Assert.Empty(F.MdiChildren)
+                Assert.Equal(1, F.ListaZapatas.Items.Count)
+                F.ParametrosGeneralesMenuItem.PerformClick()
+                Assert.Equal(3.5, Num(F.MdiChildren.OfType(Of FZapatasParametros).Single.TTensionAdmisible.Text))
                 Assert.DoesNotContain("Exception", C.Todo)
             End Using
         End Using
