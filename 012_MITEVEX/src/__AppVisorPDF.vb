@@ -91,6 +91,8 @@ Public Class __AppVisorPDF
     Return Formulario.ShowDialog()
   End Function
   Public Function ShowDialog(Owner As IWin32Window) As System.Windows.Forms.DialogResult
+    ' Hidden first for the same reason as in the overload without owner.
+    Formulario.Visible = False
     Return Formulario.ShowDialog(Owner)
   End Function
 #End Region

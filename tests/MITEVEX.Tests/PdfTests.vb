@@ -279,6 +279,18 @@ Public Class PdfTests
                      Assert.ThrowsAny(Of Exception)(Function() New __AppVisorPDF(malo, __AppVisorPDF.Acciones.Ninguna)).Message)
     End Sub
 
+    ' Abierto ya por el constructor (acción Abrir), se vuelve a mostrar como diálogo de otra ventana
+    <Fact>
+    Public Sub Ver_AbiertoSeMuestraComoDialogoConPropietario()
+        Using duena As New System.Windows.Forms.Form, v As New __AppVisorPDF(CrearPdf("ver.pdf", 1), __AppVisorPDF.Acciones.Abrir)
+            duena.Show()
+            Assert.True(v.Formulario.Visible)
+            Dialogos.AlAbrir(Of DevExpress.XtraEditors.XtraForm)(Sub(f) f.Close())
+            Assert.Equal(DialogResult.Cancel, v.ShowDialog(duena))
+            Assert.Equal(0, Dialogos.QuedanPendientes)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Imprimir_SinVentanaEnLaImpresoraPdf()
         Dim a = CrearPdf("imprimir.pdf", 2)
