@@ -375,13 +375,13 @@ Public Class __PdfProcessor
                         Else
                             Dim otro_processor As New PdfDocumentProcessor
                             otro_processor.LoadDocument(rutaedocumento)
-                            ' The filled-in range stays in rangoPaginas, so later files in the
-                            ' same call reuse the range built from this file's page count.
-                            If String.IsNullOrWhiteSpace(rangoPaginas) Then
-                                rangoPaginas = "1-" & otro_processor.Document.Pages.Count
+                            ' Without a range, each file takes all of its own pages.
+                            Dim rangoDocumento As String = rangoPaginas
+                            If String.IsNullOrWhiteSpace(rangoDocumento) Then
+                                rangoDocumento = "1-" & otro_processor.Document.Pages.Count
                             End If
-                            rangoPaginas = rangoPaginas.Replace(";", ",")
-                            Dim tmp2() As String = rangoPaginas.Split(","c)
+                            rangoDocumento = rangoDocumento.Replace(";", ",")
+                            Dim tmp2() As String = rangoDocumento.Split(","c)
                             For Each rangoPag In tmp2
                                 If String.IsNullOrWhiteSpace(rangoPag) Then
                                     Continue For

@@ -352,6 +352,12 @@ Public Class PdfTests
         Dim d = CrearPdf("d.pdf", 3, "D")
         Assert.True(New __PdfProcessor(d).AnexarDocumento(b, "1-2", 2, True))
         Assert.Equal({"D1", "B1", "D2", "B2", "D3"}, Marcas(d))
+        ' Varios documentos sin rango delante de la página 2: cada uno con todas sus páginas
+        Dim e = CrearPdf("e.pdf", 2, "E")
+        Dim f = CrearPdf("f.pdf", 1, "F")
+        CerrarMensajes()
+        Assert.True(New __PdfProcessor(e).AnexarDocumento(f & "," & b, "", 2))
+        Assert.Equal({"E1", "F1", "B1", "B2", "E2"}, Marcas(e))
     End Sub
 
     <Fact>
