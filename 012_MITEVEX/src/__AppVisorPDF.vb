@@ -373,7 +373,7 @@ Public Class __AppVisorPDF
         Cad += seleccion.TextoCoordenadas_cm & vbCrLf
         Cad += "TEXTO:" & vbCrLf
         ' Appends the text found inside the current selection.
-        Cad += Visor.PdfProcessor.ExtraerTexto(Visor.Seleccion, False)
+        Cad += Visor.PdfProcessor?.ExtraerTexto(Visor.Seleccion, False)
         StrInputBox("Coordenadas:", Cad, False, False, "", False, True, False, False)
         seleccion = Nothing
       End If
@@ -451,6 +451,7 @@ Public Class __AppVisorPDF
       Dim archivo As String = Me.ArchivoActual
       If String.IsNullOrWhiteSpace(archivo) Then DarMensaje("No hay archivo abierto") : Exit Sub
       Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+      If pdf_p Is Nothing Then DarMensaje("No hay documento") : Exit Sub
       If pdf_p.Conectado Then
         Dim pagina = PaginaActual
         ' The dialog gets the processor and the page under the mouse as the default insertion
@@ -475,6 +476,7 @@ Public Class __AppVisorPDF
       Dim archivo As String = Me.ArchivoActual
       If String.IsNullOrWhiteSpace(archivo) Then DarMensaje("No hay archivo abierto") : Exit Sub
       Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+      If pdf_p Is Nothing Then DarMensaje("No hay documento") : Exit Sub
       If pdf_p.Conectado Then
         Visor.CloseDocument()
         ' Integer.MaxValue is passed as the insertion position, beyond any page number, with no
@@ -493,6 +495,7 @@ Public Class __AppVisorPDF
       Dim archivo As String = Me.ArchivoActual
       If String.IsNullOrWhiteSpace(archivo) Then DarMensaje("No hay archivo abierto") : Exit Sub
       Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+      If pdf_p Is Nothing Then DarMensaje("No hay documento") : Exit Sub
       If pdf_p.Conectado Then
         Visor.CloseDocument()
         Dim res = pdf_p.NuevaPagina()
@@ -516,6 +519,7 @@ Public Class __AppVisorPDF
       ' dialog is the page deleted.
       If StrInputBox("Página que desea borrar", pag_s, True, False, "", False, False, True, False) Then
         Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+        If pdf_p Is Nothing Then DarMensaje("No hay documento") : Exit Sub
         If pdf_p.Conectado Then
           Visor.CloseDocument()
           Dim res = pdf_p.EliminarPagina(pag_s.A_Integer(False))
@@ -545,6 +549,7 @@ Public Class __AppVisorPDF
         pag_s = _BSI_P.Caption.Replace("Pag:", "")
       End If
       Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+      If pdf_p Is Nothing Then DarMensaje("No hay documento") : Exit Sub
       If pdf_p.Conectado Then
         Dim todoOk = True
         Visor.CloseDocument()
@@ -571,6 +576,7 @@ Public Class __AppVisorPDF
         pag_s = _BSI_P.Caption.Replace("Pag:", "")
       End If
       Dim pdf_p As __PdfProcessor = Me.PdfProcessor
+      If pdf_p Is Nothing Then DarMensaje("No hay documento") : Return False
       If pdf_p.Conectado Then
         Visor.CloseDocument()
         ' The page comes from the status caption, the page under the mouse at its last move.

@@ -200,6 +200,8 @@ Public Class __StrVisorPdf
     Public Function SeleccionExtraerImagenPortapapeles() As Boolean
         If Seleccion Is Nothing OrElse Not Seleccion.Hay Then
             Util.DarMensaje("Seleccione antes la imagen a extraer")
+        ElseIf PdfProcessor Is Nothing Then
+            Util.DarMensaje("No hay documento")
         Else
             Dim bmp As Bitmap = PdfProcessor.ExtraerImagen(Seleccion.Area_pdf)
             If bmp Is Nothing Then
@@ -219,6 +221,8 @@ Public Class __StrVisorPdf
     Public Function SeleccionExtraerImagen(Optional ByRef archivo As String = "") As Boolean
         If Seleccion Is Nothing OrElse Not Seleccion.Hay Then
             Util.DarMensaje("Seleccione antes la imagen a extraer")
+        ElseIf PdfProcessor Is Nothing Then
+            Util.DarMensaje("No hay documento")
         Else
             Dim bmp As Bitmap = PdfProcessor.ExtraerImagen(Seleccion.Area_pdf)
             If bmp Is Nothing Then

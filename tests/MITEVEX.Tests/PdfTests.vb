@@ -599,6 +599,31 @@ Public Class PdfTests
             Assert.Equal("Factura F-001", leido)
         End Using
     End Sub
+
+    ' Con una selección, el archivo abierto deja de estar en el disco: cada orden lo dice en lugar de fallar
+    <Fact>
+    Public Sub Analizar_SeleccionConElArchivoYaBorrado()
+        Dim a = CrearPdf("imagen.pdf", 1, conImagen:=True)
+        Using v As New __AppVisorPDF(a, __AppVisorPDF.Acciones.Ninguna, Nothing, __AppVisorPDF.TipoMenus.Ribbon)
+            v.Show()
+            Raton(v.Visor, "OnMouseDown", EnPantalla(v.Visor, 1, 1.5, 25.6))
+            Raton(v.Visor, "OnMouseMove", EnPantalla(v.Visor, 1, 16, 9))
+            Raton(v.Visor, "OnMouseUp", EnPantalla(v.Visor, 1, 16, 9))
+            File.Delete(a)
+            CerrarMensajes(3)
+            Assert.False(v.Visor.SeleccionExtraerImagen(Path.Combine(_carpeta, "nada.png")))
+            PulsarCinta(v, "Copiar imagen")
+            PulsarCinta(v, "Girar todas (horario)")
+            Dim info As String = Nothing
+            Dialogos.AlAbrir(Of XF_Inputbox)(Sub(f)
+                                                 info = Texto(f, "TRespuesta")
+                                                 Dialogos.Pulsar(f, "BAceptar")
+                                             End Sub)
+            PulsarCinta(v, "Info selección")
+            Assert.Contains("INICIO: Pagina 1", info)
+            Assert.Equal(3, Dialogos.Vistos.Where(Function(x) x.Contains("No hay documento")).Count)
+        End Using
+    End Sub
 #End Region
 
 #Region "Firmar y proteger"
