@@ -638,6 +638,7 @@ Partial Public Class Form
                 Public Property columnaEditarFinal As Integer
                 Private _CeldaEditadaFila As Integer
                 Private _CeldaEditadaColumna As Integer
+                Private _enterEnEdicion As Boolean
                 Public Property saltarColumnasNoEditables As Boolean
 
                 Public Property ControlDataGridView() As DataGridView

@@ -111,11 +111,12 @@ Partial Public Class Form
                 Private Sub CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
                     Try
                         ' When Enter commits an edit, the grid itself moves down one row.
-                        ' Entering the cell straight below the one just edited means that move
-                        ' happened, so Up then Right lands to the right of the edited cell.
+                        ' Entering the cell straight below the one just edited after an Enter
+                        ' in its editor means that move happened (Down or a click there are
+                        ' left alone), so Up then Right lands to the right of the edited cell.
                         ' Example: an edit ends at row 2, column 1, the grid enters row 3,
                         ' column 1, and the keys bring it to row 2, column 2.
-                        If _CeldaEditadaFila = (e.RowIndex - 1) And _CeldaEditadaColumna = e.ColumnIndex Then
+                        If _enterEnEdicion And _CeldaEditadaFila = (e.RowIndex - 1) And _CeldaEditadaColumna = e.ColumnIndex Then
                             SendKeys.Send("{UP}")
                             SendKeys.Send("{RIGHT}")
                         End If
@@ -124,6 +125,7 @@ Partial Public Class Form
                         ' match again.
                         _CeldaEditadaFila = -1
                         _CeldaEditadaColumna = -1
+                        _enterEnEdicion = False
                     Catch ex As Exception
                     End Try
                 End Sub
@@ -132,6 +134,16 @@ Partial Public Class Form
                     ' Non-text editors such as combo or check boxes give Nothing, so Escape is
                     ' handled only in text cells.
                     cellTextBox = TryCast(e.Control, DataGridViewTextBoxEditingControl)
+                    _enterEnEdicion = False
+                    ' The grid reuses its editors, so the handler is attached only once.
+                    RemoveHandler e.Control.PreviewKeyDown, AddressOf Me.Editor_PreviewKeyDown
+                    AddHandler e.Control.PreviewKeyDown, AddressOf Me.Editor_PreviewKeyDown
+                End Sub
+                ''' <summary>
+                ''' Records whether the last key pressed in the cell editor was Enter.
+                ''' </summary>
+                Private Sub Editor_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs)
+                    _enterEnEdicion = (e.KeyCode = Keys.Return)
                 End Sub
 
                 'comprobar separador decimal
