@@ -279,6 +279,18 @@ Public Class PdfTests
                      Assert.ThrowsAny(Of Exception)(Function() New __AppVisorPDF(malo, __AppVisorPDF.Acciones.Ninguna)).Message)
     End Sub
 
+    ' Abierto ya por el constructor (acción Abrir), se vuelve a mostrar como diálogo de otra ventana
+    <Fact>
+    Public Sub Ver_AbiertoSeMuestraComoDialogoConPropietario()
+        Using duena As New System.Windows.Forms.Form, v As New __AppVisorPDF(CrearPdf("ver.pdf", 1), __AppVisorPDF.Acciones.Abrir)
+            duena.Show()
+            Assert.True(v.Formulario.Visible)
+            Dialogos.AlAbrir(Of DevExpress.XtraEditors.XtraForm)(Sub(f) f.Close())
+            Assert.Equal(DialogResult.Cancel, v.ShowDialog(duena))
+            Assert.Equal(0, Dialogos.QuedanPendientes)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Imprimir_SinVentanaEnLaImpresoraPdf()
         Dim a = CrearPdf("imprimir.pdf", 2)
@@ -340,6 +352,12 @@ Public Class PdfTests
         Dim d = CrearPdf("d.pdf", 3, "D")
         Assert.True(New __PdfProcessor(d).AnexarDocumento(b, "1-2", 2, True))
         Assert.Equal({"D1", "B1", "D2", "B2", "D3"}, Marcas(d))
+        ' Varios documentos sin rango delante de la página 2: cada uno con todas sus páginas
+        Dim e = CrearPdf("e.pdf", 2, "E")
+        Dim f = CrearPdf("f.pdf", 1, "F")
+        CerrarMensajes()
+        Assert.True(New __PdfProcessor(e).AnexarDocumento(f & "," & b, "", 2))
+        Assert.Equal({"E1", "F1", "B1", "B2", "E2"}, Marcas(e))
     End Sub
 
     <Fact>
@@ -579,6 +597,31 @@ Public Class PdfTests
                                              End Sub)
             PulsarCinta(v, "Extraer texto")
             Assert.Equal("Factura F-001", leido)
+        End Using
+    End Sub
+
+    ' Con una selección, el archivo abierto deja de estar en el disco: cada orden lo dice en lugar de fallar
+    <Fact>
+    Public Sub Analizar_SeleccionConElArchivoYaBorrado()
+        Dim a = CrearPdf("imagen.pdf", 1, conImagen:=True)
+        Using v As New __AppVisorPDF(a, __AppVisorPDF.Acciones.Ninguna, Nothing, __AppVisorPDF.TipoMenus.Ribbon)
+            v.Show()
+            Raton(v.Visor, "OnMouseDown", EnPantalla(v.Visor, 1, 1.5, 25.6))
+            Raton(v.Visor, "OnMouseMove", EnPantalla(v.Visor, 1, 16, 9))
+            Raton(v.Visor, "OnMouseUp", EnPantalla(v.Visor, 1, 16, 9))
+            File.Delete(a)
+            CerrarMensajes(3)
+            Assert.False(v.Visor.SeleccionExtraerImagen(Path.Combine(_carpeta, "nada.png")))
+            PulsarCinta(v, "Copiar imagen")
+            PulsarCinta(v, "Girar todas (horario)")
+            Dim info As String = Nothing
+            Dialogos.AlAbrir(Of XF_Inputbox)(Sub(f)
+                                                 info = Texto(f, "TRespuesta")
+                                                 Dialogos.Pulsar(f, "BAceptar")
+                                             End Sub)
+            PulsarCinta(v, "Info selección")
+            Assert.Contains("INICIO: Pagina 1", info)
+            Assert.Equal(3, Dialogos.Vistos.Where(Function(x) x.Contains("No hay documento")).Count)
         End Using
     End Sub
 #End Region
